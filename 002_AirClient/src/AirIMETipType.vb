@@ -1,0 +1,7 @@
+''' <summary>
+''' AirIME is 0, so an unset tip type reads as AirIME.
+''' </summary>
+Public Enum AirIMETipType
+    AirIME
+    File
+End Enum

@@ -1,0 +1,11 @@
+''' <summary>
+''' KNOCKOUT is 0, so an unset value reads as KNOCKOUT.
+''' </summary>
+Public Enum AirKnockOutType
+    KNOCKOUT
+    CHANGE_PASSWORD
+    SERVER_DISCONNECTED
+    UNBIND_PC
+    JWT_TOKEN_FAILED
+    FORBIDDED
+End Enum

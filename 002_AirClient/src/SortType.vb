@@ -1,0 +1,7 @@
+''' <summary>
+''' ASC is 0, so an unset sort order reads as ASC.
+''' </summary>
+Public Enum SortType
+    ASC
+    DESC
+End Enum

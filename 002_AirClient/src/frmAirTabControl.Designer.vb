@@ -1,0 +1,139 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmAirTabControl
+    Inherits quameVik.Components.tbBaseGuiForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.picUserIcon = New System.Windows.Forms.PictureBox()
+        Me.lblUserName = New quameVik.Components.tbLabel()
+        Me.atcTabControl = New AirClient.AirTabControl()
+        Me.pnlMain = New System.Windows.Forms.Panel()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.pnlDialog = New quameVik.Components.tbPanel()
+        Me.pnlTop = New quameVik.Components.tbPanel()
+        Me.tlpMain = New System.Windows.Forms.TableLayoutPanel()
+        Me.pnlAirCloud = New quameVik.Components.tbPanel()
+        Me.pnlFileManagement = New quameVik.Components.tbPanel()
+        Me.btnEdit = New quameVik.Components.tbButtonEx()
+        Me.txtEditName = New quameVik.Components.tbTextBox()
+        Me.picUnderLine = New System.Windows.Forms.PictureBox()
+        Me.picLoading = New System.Windows.Forms.PictureBox()
+        Me.pnlPhoneCall = New quameVik.Components.tbPanel()
+        Me.SuspendLayout()
+        '
+        'picUserIcon
+        '
+        Me.picUserIcon.Name = "picUserIcon"
+        '
+        'lblUserName
+        '
+        Me.lblUserName.Name = "lblUserName"
+        '
+        'atcTabControl
+        '
+        Me.atcTabControl.Name = "atcTabControl"
+        '
+        'pnlMain
+        '
+        Me.pnlMain.Name = "pnlMain"
+        '
+        'Button4
+        '
+        Me.Button4.Name = "Button4"
+        '
+        'Button3
+        '
+        Me.Button3.Name = "Button3"
+        '
+        'Button2
+        '
+        Me.Button2.Name = "Button2"
+        '
+        'Button1
+        '
+        Me.Button1.Name = "Button1"
+        '
+        'pnlDialog
+        '
+        Me.pnlDialog.Name = "pnlDialog"
+        '
+        'pnlTop
+        '
+        Me.pnlTop.Name = "pnlTop"
+        '
+        'tlpMain
+        '
+        Me.tlpMain.Name = "tlpMain"
+        '
+        'pnlAirCloud
+        '
+        Me.pnlAirCloud.Name = "pnlAirCloud"
+        '
+        'pnlFileManagement
+        '
+        Me.pnlFileManagement.Name = "pnlFileManagement"
+        '
+        'btnEdit
+        '
+        Me.btnEdit.Name = "btnEdit"
+        '
+        'txtEditName
+        '
+        Me.txtEditName.Name = "txtEditName"
+        '
+        'picUnderLine
+        '
+        Me.picUnderLine.Name = "picUnderLine"
+        '
+        'picLoading
+        '
+        Me.picLoading.Name = "picLoading"
+        '
+        'pnlPhoneCall
+        '
+        Me.pnlPhoneCall.Name = "pnlPhoneCall"
+        '
+        'frmAirTabControl
+        '
+        Me.Name = "frmAirTabControl"
+        Me.ResumeLayout(False)
+    End Sub
+
+    Friend WithEvents picUserIcon As PictureBox
+    Friend WithEvents lblUserName As quameVik.Components.tbLabel
+    Friend WithEvents atcTabControl As AirClient.AirTabControl
+
+    Friend WithEvents pnlMain As System.Windows.Forms.Panel
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents pnlDialog As quameVik.Components.tbPanel
+    Friend WithEvents pnlTop As quameVik.Components.tbPanel
+    Friend WithEvents tlpMain As TableLayoutPanel
+    Friend WithEvents pnlAirCloud As quameVik.Components.tbPanel
+    Friend WithEvents pnlFileManagement As quameVik.Components.tbPanel
+    Friend WithEvents btnEdit As quameVik.Components.tbButtonEx
+    Friend WithEvents txtEditName As quameVik.Components.tbTextBox
+    Friend WithEvents picUnderLine As PictureBox
+    Friend WithEvents picLoading As PictureBox
+    Friend WithEvents pnlPhoneCall As quameVik.Components.tbPanel
+End Class

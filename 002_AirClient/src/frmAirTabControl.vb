@@ -1,0 +1,240 @@
+Public Class frmAirTabControl
+    Inherits quameVik.Components.tbBaseGuiForm
+    Private mInlineVNC As frmInlineVNC
+    Private mSelectControl As ucImeMirrorSelect
+    Private mAirIme As ucAirIme
+    Private mShowTitle As Boolean
+    Public Event OnSelectionChanged As EventHandler
+    Public Event OnAirMirrorConnectStatusChanged As EventHandler(Of quameVik.Android.AirEventArgs)
+    Private Shared imgTarget As Image
+    Private Shared mWanDataIcon As Image
+
+    Public Sub New(application As IApplication, dev As quameVik.Android.AirDevice, Optional blnShowTitle As Boolean = True)
+
+        ' 此调用是设计器所必需的。
+        InitializeComponent()
+        ' The icon is shared by every window, so it is read from disk only once; FromFile throws
+        ' if the file is missing, which fails construction.
+        If imgTarget Is Nothing Then
+            imgTarget = Drawing.Bitmap.FromFile(String.Format("{0}\img\tab\window_icon_mirror.png", quameVik.Properties.Settings.LocalDirectory))
+        End If
+        RefreshDeviceStatus()
+
+        Me.pnlFileManagement.BackColor = quameVik.Components.tbGUISettings.BackColor
+        Me.pnlTop.BackColor = quameVik.Components.tbGUISettings.BackColor
+        Me.pnlDialog.BackColor = quameVik.Components.tbGUISettings.BackColor
+        Me.pnlAirCloud.BackColor = quameVik.Components.tbGUISettings.BackColor
+        Me.ControlBox = False
+        Me.MinimizeBox = False
+
+        ' A device with no name gets an empty header rather than Nothing.
+        Title = If(dev.Name, "")
+        Me.mShowTitle = blnShowTitle
+        ' The title is only touched when it must be hidden; otherwise the base form's default
+        ' stays.
+        If Me.mShowTitle = False Then
+            Me.SetTitleVisible(mShowTitle)
+        End If
+
+        AddHandler Me.FormClosing, AddressOf frmAirTabControl_FormClosing
+
+        AddHandler atcTabControl.Closeing, AddressOf atcTabControl_Closeing
+        AddHandler atcTabControl.SelectedChanged, AddressOf atcTabControl_SelectedChanged
+        AddHandler atcTabControl.Remove, AddressOf atcTabControl_Remove
+
+        Me.SuspendLayout()
+        Me.ResumeLayout()
+    End Sub
+    Private Sub RefreshDeviceStatus()
+    End Sub
+
+    ''' <summary>
+    ''' No CloseReason is checked, so every close request only hides the window and the instance
+    ''' with its tabs stays alive for reuse.
+    ''' </summary>
+    Private Sub frmAirTabControl_FormClosing(sender As Object, e As FormClosingEventArgs)
+        Me.Visible = False
+        ' Cancelling is what keeps the form from being disposed; hiding alone would not stop the
+        ' close.
+        e.Cancel = True
+    End Sub
+    Protected Overrides Sub BeforeFormClose(ByRef pblnCancelClose As Boolean)
+    End Sub
+
+    ''' <summary>
+    ''' Only closing the Mirror tab is passed on to listeners; other tab types are ignored here.
+    ''' </summary>
+    Private Sub atcTabControl_Closeing(sender As Object, e As quameVik.Android.AirEventArgs(Of AirTabControlButtonType, Boolean))
+        Select Case e.Parameter1
+            Case AirTabControlButtonType.Mirror
+                RaiseEvent OnAirMirrorConnectStatusChanged(sender, e)
+
+        End Select
+    End Sub
+    Private Sub atcTabControl_SelectedChanged(sender As Object, e As EventArgs)
+
+        ' Listeners receive the tab control as sender, not this form.
+        RaiseEvent OnSelectionChanged(sender, e)
+    End Sub
+    Private mApp As IApplication
+    Private mPhoneCall As frmPhoneCall
+    Public Sub ShowPhoneCall(contact As quameVik.CoreFoundation.Contact, strPhone As String)
+    End Sub
+    ''' <summary>
+    ''' Removing the Mirror tab tears down mirroring; removing Office needs no cleanup.
+    ''' </summary>
+    Private Sub atcTabControl_Remove(sender As Object, e As quameVik.Android.AirEventArgs(Of AirTabControlButtonType))
+        Dim mType = e.Parameter1
+        Select Case mType
+            Case AirTabControlButtonType.Office
+
+            Case AirTabControlButtonType.Mirror
+                CloseAirMirror()
+        End Select
+    End Sub
+
+    Public Sub AddButtonType(type As AirTabControlButtonType)
+        Me.atcTabControl.AddButtonType(type)
+    End Sub
+
+
+    Public Sub SelectButtonType(type As AirTabControlButtonType)
+        Me.atcTabControl.SelectButtonType(type)
+    End Sub
+    Public Sub RemoveButtonType(type As AirTabControlButtonType)
+        Me.atcTabControl.RemoveButtonType(type)
+    End Sub
+    Public Sub RefreshButtonText(type As AirTabControlButtonType, strText As String)
+        Me.atcTabControl.RefreshButtonText(type, strText)
+    End Sub
+    Public Sub RefreshAllButton()
+        Me.atcTabControl.RefreshAllButtonText()
+    End Sub
+    Public Sub SetButtonText(buttonType As quameVik.Android.AirTargetType, strText As String)
+        ' The text goes to the tab control itself, then every button label is recomputed.
+        Me.atcTabControl.Text = strText
+        atcTabControl.RefreshAllButtonText()
+    End Sub
+    Private Sub ShowSelect()
+    End Sub
+
+    Private Sub mSelectControl_SelectedChanged(sender As Object, e As EventArgs)
+    End Sub
+
+    Public Sub ShowAirIme()
+    End Sub
+
+    Public Sub CloseAirIme()
+    End Sub
+
+    Private Sub ShowAirMirror()
+
+    End Sub
+    Private Sub OnAirMirrorConntecStatusChanged(sender As Object, e As quameVik.Android.AirEventArgs)
+        SetButtonText(AirTabControlButtonType.Mirror, cor.LanguageHelper.GetWord("WORD_SCREEN_MIRROR"))
+        Dim blnShow = e.BooleanValue
+        If blnShow Then
+            ' The shared icon is reloaded only if it has not been loaded yet.
+            If imgTarget Is Nothing Then
+                imgTarget = Drawing.Bitmap.FromFile(String.Format("{0}\img\tab\window_icon_mirror.png", quameVik.Properties.Settings.LocalDirectory))
+            End If
+        End If
+    End Sub
+    Private Sub mInlineVNC_Remove(sender As Object, e As EventArgs)
+    End Sub
+
+    Private Sub mInlineVNC_Close(sender As Object, e As EventArgs)
+    End Sub
+    Private Sub mAirIMEVNC_Close(sender As Object, e As EventArgs)
+    End Sub
+    Private Sub CloseAirMirror()
+    End Sub
+
+
+    ''' <summary>
+    ''' Shadows means code holding this form as a tbBaseGuiForm still reaches the base Title, not
+    ''' this label.
+    ''' </summary>
+    Public Shadows Property Title As String
+        Get
+            Return Me.lblUserName.Text
+        End Get
+        Set(value As String)
+            Me.lblUserName.Text = value
+        End Set
+    End Property
+    ''' <summary>
+    ''' 抬头是否可见
+    ''' </summary>
+    Public Shadows Property TitleVisible As Boolean
+        Get
+            Return False
+        End Get
+        Set(value As Boolean)
+        End Set
+    End Property
+
+    Private Sub OnDeviceStatusChanges(sender As Object, e As quameVik.Android.AirDeviceStatusArgs)
+    End Sub
+    ''' <summary>
+    ''' 第一次change 在生命周期结束时发出的回调
+    ''' </summary>
+    Private Sub OnCallBack(sender As Object, e As quameVik.Android.AirEventArgs)
+    End Sub
+    Public Shadows Sub HideTitle()
+        Me.mShowTitle = False
+        SetTitleVisible(mShowTitle)
+    End Sub
+    Private Sub atcTabControl_Remove(sender As Object, e As quameVik.Android.AirEventArgs)
+
+    End Sub
+
+    Private Sub atcTabControl_Closeing(sender As Object, e As quameVik.Android.AirEventArgs)
+
+    End Sub
+
+
+    Private Sub btnEdit_Click(sender As Object, e As EventArgs)
+    End Sub
+
+    Private Sub endEdit_Click(sender As Object, e As EventArgs)
+    End Sub
+
+    Private mEditStatus As EditNameStatus
+
+    ''' <summary>
+    ''' States of the device-name edit: SetDeviceName enters Loading and ShowEndLoading returns to
+    ''' None.
+    ''' </summary>
+    Private Enum EditNameStatus
+        None
+        Editing
+        Loading
+    End Enum
+
+    Private Sub ShowEditSuccess()
+
+    End Sub
+    Private Sub ShowEditFailed()
+
+    End Sub
+    Private Sub ShowEndLoading()
+        mEditStatus = EditNameStatus.None
+    End Sub
+    Private Sub SetDeviceName(strNewName As String)
+        mEditStatus = EditNameStatus.Loading
+    End Sub
+    Private mSelectedType As AirTabControlButtonType
+
+    Public ReadOnly Property SelectedTabType As AirTabControlButtonType
+        Get
+
+        End Get
+    End Property
+
+
+    Private Sub frmAirTabControl_TextChanged(sender As Object, e As EventArgs)
+    End Sub
+    Private mCanLimitDeviceNameLength As Boolean
+
+End Class

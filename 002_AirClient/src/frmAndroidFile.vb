@@ -1,0 +1,546 @@
+Imports quameVik.Android
+Imports System.IO
+Imports quameVik.Components
+Imports System.Security.Permissions
+Imports quameVik.CoreFoundation
+Imports System.Runtime.InteropServices
+Imports quameVik
+Imports quameVik.Network
+
+Partial Public Class frmAndroidFile
+    Inherits frmAndroidFileBase
+
+    Friend WithEvents btnCut As quameVik.Components.tbButton
+    Friend WithEvents btnCopy As quameVik.Components.tbButton
+    Friend WithEvents btnRotateRight As quameVik.Components.tbButton
+    Friend WithEvents btnRotateLeft As quameVik.Components.tbButton
+    Friend WithEvents btnFavourite As quameVik.Components.tbButton
+    Friend WithEvents btnEditor As quameVik.Components.tbButton
+
+#Region "Events"
+
+#End Region
+
+#Region "Constructor"
+
+    ''' <summary>
+    ''' Kept for the Windows Forms designer. It leaves m_objApplication, m_objDevice,
+    ''' m_objFileFormType and m_objPackageInfo at their default values.
+    ''' </summary>
+    Sub New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' With this overload m_objFileFormType keeps its default value and m_objPackageInfo is not
+    ''' set. Use a longer overload when either one is needed.
+    ''' </summary>
+    Sub New(application As IApplication, device As AirDevice)
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+        '-- Init 
+        m_objApplication = application
+        m_objDevice = device
+    End Sub
+
+    ''' <summary>
+    ''' m_objPackageInfo is not set by this overload.
+    ''' </summary>
+    Sub New(application As IApplication, device As AirDevice, type As FileFormType)
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+        '-- Init 
+        m_objApplication = application
+        m_objDevice = device
+        m_objFileFormType = type
+    End Sub
+
+    ''' <summary>
+    ''' This is the only constructor that stores m_objPackageInfo.
+    ''' </summary>
+    Sub New(application As IApplication, device As AirDevice, type As FileFormType, info As FileSharingPackageInfo)
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+        '-- Init 
+        m_objApplication = application
+        m_objDevice = device
+        m_objFileFormType = type
+        m_objPackageInfo = info
+    End Sub
+#End Region
+
+#Region "Init Components"
+    ''' <summary>
+    ''' Init Components
+    ''' </summary>
+    ''' <remarks></remarks>
+    Protected Overrides Sub InitControls()
+    End Sub
+
+    Private Sub RefreshTitle()
+    End Sub
+
+    Private Sub InitFonts()
+    End Sub
+
+
+    Protected Overrides Sub SetInterface()
+    End Sub
+
+    Private Sub InitDeviceSelectButton()
+
+    End Sub
+
+    Private Sub ShowTitle()
+    End Sub
+
+    Private Sub HideTitle()
+    End Sub
+
+    Private Sub ShowPushTitle()
+    End Sub
+
+    Private Sub HidePushTitle()
+    End Sub
+
+    Private Function CheckIsMoreDevice() As Boolean
+        Return True
+    End Function
+
+
+    ''' <summary>
+    ''' Init Form
+    ''' </summary>
+    ''' <remarks></remarks> 
+    Private Sub InitForm()
+    End Sub
+
+    Private Sub OnRetryTransfer(sender As Object, e As DataTransferEventArgs)
+        RetryTransfer(e)
+    End Sub
+
+    ''' <summary>
+    ''' The transfer is removed before the current tree node is refreshed, so the refresh runs after
+    ''' the removal rather than before it.
+    ''' </summary>
+    Private Sub OnStopTransfer(sender As Object, e As DataTransferEventArgs)
+        RemoveTransfer(e)
+
+        OnRefreshCurrentTreeNode(Nothing)
+    End Sub
+
+    Private Sub OnTaskCountChange(sender As Object, e As DataTransferEventArgs)
+    End Sub
+
+    ''' <summary>
+    ''' Unlike a stop, a cancel does not refresh the current tree node here.
+    ''' </summary>
+    Private Sub OnCancelTransfer(sender As Object, e As DataTransferEventArgs)
+        CancelTransfer(e)
+    End Sub
+
+    Private Sub InitImageList()
+    End Sub
+
+    Private Sub InitListViewImageList()
+    End Sub
+
+#End Region
+
+    Public Property tbParent As Form
+        Get
+            Return Nothing
+        End Get
+        Set(value As Form)
+        End Set
+    End Property
+
+    Private Sub InitEvent(blnConnect As Boolean)
+    End Sub
+
+
+    Private Sub frmFile_FormClosing(sender As Object, e As FormClosingEventArgs)
+    End Sub
+
+    Private Sub frmFile_Shown(sender As Object, e As EventArgs)
+    End Sub
+
+    Private Sub InitTreeViewForFileSystem()
+    End Sub
+
+    Private Sub RefreshTreeViewForFileSystem()
+    End Sub
+
+
+    Private Sub InitTreeViewForUDisk()
+    End Sub
+
+    Private Sub InitBtnPosition()
+    End Sub
+
+    Private Sub InitCtlLayout()
+    End Sub
+
+
+    Private Sub SetFileEmptyContral()
+    End Sub
+
+    Private Sub InitTreeViewByApp()
+
+    End Sub
+
+    Private Sub SetLoading(blnVisable As Boolean)
+    End Sub
+
+    Private Sub InitCtlLayoutThread()
+    End Sub
+
+
+#Region "Selected Node"
+    Public Sub SetTreeNode(sku As String)
+    End Sub
+#End Region
+
+#Region "Create TreeNode"
+
+#Region "Set NodeType"
+    Private Function GetTreeNodeType(node As TreeNode) As TreeNodeType
+    End Function
+
+
+#End Region
+
+#Region " Create TreeNode "
+    ''' <summary>
+    ''' Create Node
+    ''' </summary>
+    ''' <param name="strPath"></param>
+    ''' <param name="strName"></param>
+    ''' <param name="nodeType"></param>
+    ''' <param name="info"></param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function CreateTreeNode(strPath As String, strName As String, nodeType As TreeNodeType, info As AndroidFileEntry) As Object
+    End Function
+    ''' <summary>
+    ''' Same as the four-argument form but without an AndroidFileEntry.
+    ''' </summary>
+    Public Function CreateTreeNode(strPath As String, strName As String, nodeType As TreeNodeType) As Object
+    End Function
+
+#End Region
+
+#Region "Update TreeNode"
+    ''' <summary>
+    ''' Update TreeNode
+    ''' </summary>
+    ''' <param name="node"></param>
+    ''' <remarks></remarks> 
+    Private Sub UpdateTreeNode(node As TreeNode, blnLoadDetail As Boolean, blnLoadTreeNode As Boolean, Optional bisRefresh As Boolean = False)
+    End Sub
+
+    ''' <summary>
+    ''' Get Node Name
+    ''' </summary>
+    ''' <param name="node"></param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Private Function GetNodeName(node As TreeNode) As String
+    End Function
+
+#End Region
+
+#Region "Favorite Tip"
+
+    Private Sub LoadMyFavorite()
+    End Sub
+
+    ''' <summary>
+    ''' The single Object parameter fits a delegate that passes one Object argument, such as a
+    ''' thread pool callback or a parameterized thread start.
+    ''' </summary>
+    Private Sub LoadFavouriteInfoThread(state As Object)
+
+    End Sub
+    Private Sub UpdateFavouriteNodeText()
+    End Sub
+
+    Private Sub UpdateMyFavouriteListviewItem(strPath As String, ByVal file As AndroidFileEntry)
+    End Sub
+
+    ''' <summary>
+    ''' Set ValueState
+    ''' </summary>
+    ''' <param name="strFilePath"></param>
+    ''' <remarks></remarks>
+    Private Sub SetMyFavoriteState(strFilePath As String)
+    End Sub
+#End Region
+
+#End Region
+
+#Region "TreeView Event"
+
+    Private Sub tvwLeft_AfterExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    End Sub
+
+#Region " AfterSelect "
+    ''' <summary>
+    ''' When tvwLeft AfterSelect
+    ''' </summary>
+    ''' <param name="sender"></param>
+    ''' <param name="e"></param>
+    ''' <remarks></remarks>
+    Private Sub tvwLeft_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    End Sub
+
+#End Region
+
+    Private Sub CollapseTreeNode(strPath As String)
+
+    End Sub
+
+
+#Region "Add Node"
+
+#Region " Add TreeNode "
+    ''' <summary>
+    ''' Add TreeNode 
+    ''' </summary>
+    ''' <param name="node"></param>
+    ''' <param name="subNode"></param>
+    ''' <remarks></remarks>
+    Public Sub AddTreeNode(node As TreeNode, subNode As TreeNode, bIsDoEvents As Boolean)
+
+    End Sub
+
+    ''' <summary>
+    ''' Add TrereNodelist
+    ''' </summary>
+    ''' <param name="node"></param>
+    ''' <param name="subNodeList"></param>
+    ''' <remarks></remarks>
+    Public Sub AddTreeNodeList(node As TreeNode, subNodeList As List(Of TreeNode))
+
+    End Sub
+
+#End Region
+#End Region
+
+    Private Sub ClearTreeNode(node As TreeNode)
+
+    End Sub
+
+    Private Sub ExpandTreeNode(node As TreeNode)
+
+    End Sub
+
+    Private Sub EnsurePhotoGalleryNodeVisible()
+    End Sub
+
+    Private Sub EnsureFavouriteGalleryNodeVisible()
+    End Sub
+
+#End Region
+
+#Region "Global Method"
+
+    ''' <summary>
+    ''' This public overload works from a source and a destination path. The private UpdateTreeNode
+    ''' overload takes a TreeNode instead.
+    ''' </summary>
+    Public Sub UpdateTreeNode(srcPath As String, desPath As String)
+    End Sub
+
+#End Region
+
+#Region "CreateListView"
+    Private Function CreateListView(nodeType As TreeNodeType, imlSmall As ImageList, imlLarge As ImageList, Optional lvw As tbListView = Nothing, Optional allowDrag As Boolean = True) As tbListView
+
+    End Function
+
+#Region " Draw Item "
+    Private Sub lvw_DrawSubItem(sender As Object, e As DrawListViewSubItemEventArgs)
+
+    End Sub
+
+#End Region
+
+    Private Sub lvw_DrawItem(sender As Object, e As DrawListViewItemEventArgs)
+
+    End Sub
+
+    Private Sub DrawItemInvoke(sender As Object, e As DrawListViewItemEventArgs)
+
+    End Sub
+
+    Private Sub lvw_MouseMove(sender As Object, e As MouseEventArgs)
+
+    End Sub
+
+    Private Sub OpenItem(lvw As ListView)
+
+    End Sub
+
+    ''' <summary>
+    ''' A call whose argument is typed as Object binds to this overload rather than to the String
+    ''' overload below, so the two must stay distinct.
+    ''' </summary>
+    Private Sub OnOpenSuccess(strFile As Object)
+    End Sub
+
+    Private Sub OnOpenSuccess(strFile As String)
+    End Sub
+
+    Private Sub OpenWithTextEditor(ByVal item As ListViewItem)
+
+    End Sub
+
+    ''' <summary>
+    ''' The one-Object form fits a delegate that passes a single Object argument. The two-String
+    ''' overload below takes the phone path and the local file separately.
+    ''' </summary>
+    Private Sub OnOpenTextSuccess(paras As Object)
+    End Sub
+
+
+    Private Sub OnOpenTextSuccess(strFileIniPhone As String, strFile As String)
+
+    End Sub
+
+    Private Sub OnEditorDeleteSuccess(item As ListViewItem)
+
+    End Sub
+
+    Private Function CheckFileIsUsed(strFilePath As String) As Boolean
+        Return True
+    End Function
+
+#End Region
+
+#Region " ImageView"
+
+    ''' <summary>
+    ''' The single Object parameter fits a delegate that passes one Object argument, such as a
+    ''' thread pool callback or a parameterized thread start.
+    ''' </summary>
+    Private Sub DownloadImageThread(args As Object)
+    End Sub
+
+    Private Function DownloadImage(imgPath As String) As Image
+    End Function
+
+    Private Sub ImageDownloadProgress(e As DataTransferEventArgs)
+    End Sub
+
+    Private Sub ImageView_Delete(ByVal sender As Object, ByVal e As ImageEventArgs)
+
+    End Sub
+
+    Private Sub ImageView_Rotation(ByVal sender As Object, ByVal e As ImageEventArgs)
+
+    End Sub
+
+    Private Sub ImageView_SelectItemChanged(ByVal sender As Object, ByVal e As ImageEventArgs)
+
+    End Sub
+
+
+#End Region
+
+
+#Region "LabelEdit"
+
+    Private Function ContainSpecialChar(strName As String) As Boolean
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Before LabelEdit Event
+    ''' </summary>
+    ''' <param name="sender"></param>
+    ''' <param name="e"></param>
+    ''' <remarks></remarks>
+    Public Sub lvw_BeforeLabelEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LabelEditEventArgs)
+
+    End Sub
+
+    ''' <summary>
+    ''' AfterLabelEdit
+    ''' </summary>
+    ''' <param name="sender"></param>
+    ''' <param name="e"></param>
+    ''' <remarks></remarks>
+    Private Sub lvw_AfterLabelEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LabelEditEventArgs)
+
+    End Sub
+
+    ''' <summary>
+    ''' The one-Object form fits a delegate that passes a single Object argument. The overload below
+    ''' takes the list view, event args, item, names, parent path and entry type separately.
+    ''' </summary>
+    Private Sub AfterLabelEdit(obj As Object)
+    End Sub
+
+    Private Sub AfterLabelEdit(lvw_files As ListView, e As System.Windows.Forms.LabelEditEventArgs, lstItem As System.Windows.Forms.ListViewItem, strOldName As String, strNewName As String, strParentPathName As String, fileEntryType As ListViewItemType)
+
+    End Sub
+
+    Private Sub OnAfterLabelEditSuccess(strNewName As String, strOldName As String, lstItem As ListViewItem, ByVal e As LabelEditEventArgs, lvw_files As ListView)
+
+    End Sub
+
+    Private Sub OnRenameFailed(lvw_files As ListView, e As LabelEditEventArgs)
+    End Sub
+
+    Private Sub OnRenameFailedPermissionDenied(ByVal lvw_files As ListView, e As LabelEditEventArgs)
+
+    End Sub
+
+    Private Sub OnCreateDirectoryFailure(e As LabelEditEventArgs, lvw_files As ListView)
+    End Sub
+
+    Private Sub OnCreateDirectoryPermissionDenied(ByVal e As LabelEditEventArgs, lvw_files As ListView)
+
+    End Sub
+
+    Private Sub OnCreateDirectorySuccess(strNewName As String, lstItem As System.Windows.Forms.ListViewItem)
+
+    End Sub
+
+    Private Sub OnAfterLabelEditFileExistsed(lstItem As ListViewItem, ByVal e As LabelEditEventArgs)
+
+    End Sub
+
+#End Region
+
+#Region " ListView Event "
+
+
+    Private Sub lvw_ItemSelectionChange(sender As Object, e As ListViewItemSelectionChangedEventArgs)
+
+    End Sub
+
+    Private Sub lvw_SelectedIndexChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+#End Region
+
+    Private Function GetUploadTargetPath() As String
+    End Function
+
+#Region " Drag Drop "
+
+
+    Private Sub lvw_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
+
+    End Sub
+
+#End Region
+
+
+End Class

@@ -1,0 +1,652 @@
+Option Explicit On
+Imports Helper
+Imports quameVik.Android
+Imports System.Web
+Imports quameVik.CoreFoundation
+Imports System.Collections.Generic
+Imports quameVik.Components
+
+Partial Public Class frmAndroidSMS
+    Inherits frmAirBase
+
+#Region "Delete SMSGroup"
+
+
+    Private Sub btnCancelDelete_Click(sender As Object, e As EventArgs)
+    End Sub
+
+    Private Sub btnBatchDelete_Click(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub SetListSelectDeleteSMS(ByVal strJson As String)
+
+    End Sub
+
+    Private Sub SwitchDeleteState(ByVal blnDelete As Boolean)
+    End Sub
+
+    Private Sub DeleteSMSMessage()
+    End Sub
+
+#End Region
+
+#Region "Grid View "
+
+    ''' <summary>
+    ''' dgv is ByRef, so assigning a new grid to it here replaces the caller's variable, not just
+    ''' this local copy.
+    ''' </summary>
+    Private Sub InitGridView(ByRef dgv As tbDataGridViewEx)
+
+    End Sub
+
+    Private Sub dgv_KeyDown(
+            ByVal sender As Object, ByVal e As KeyEventArgs)
+    End Sub
+
+    Private Sub dgv_MouseEnter(
+            ByVal sender As Object, ByVal e As EventArgs)
+    End Sub
+
+    Private Function GetDeviceGridView(ByVal dev As AirDevice) As tbDataGridViewEx
+
+        Return Nothing
+    End Function
+
+    Private Sub dgvData_Scroll(
+            ByVal sender As Object, ByVal e As ScrollEventArgs)
+
+    End Sub
+
+    Public Sub mDgvGroup_SelectionChanged(
+            ByVal sender As Object, ByVal e As EventArgs)
+
+    End Sub
+
+    Private Sub rowSMS_DeleteEvent(
+            ByVal sender As Object, ByVal e As EventArgs
+        )
+
+    End Sub
+
+
+
+
+    Private Sub rowSMS_OperationHandler(
+           ByVal sender As Object, ByVal e As EventArgs
+            )
+
+    End Sub
+
+    Private Sub ShowRowSelected(ByVal dgv As tbDataGridViewEx)
+
+    End Sub
+
+    Private Sub ShowRowSelected(ByVal dgv As tbDataGridViewEx,
+                               ByVal blnIsAuto As Boolean)
+
+    End Sub
+
+    Private Sub ShowSelectedRow(ByVal dgv As tbDataGridViewEx)
+
+    End Sub
+
+#End Region
+
+#Region "SMS Control"
+
+#Region "Row"
+
+    Private Sub InsertRow(ByVal dev As AirDevice,
+                          ByVal smsGroup As AirSMSGroup,
+                          ByVal inIndex As Integer,
+                          ByVal blnSelected As Boolean)
+
+    End Sub
+
+
+    Private Sub RemoveRow(ByVal dev As AirDevice,
+                          ByVal smsGroup As AirSMSGroup,
+                          ByVal inIndex As Integer)
+    End Sub
+
+    Private Sub RemoveRow(ByVal dev As AirDevice,
+                          ByVal smsGroup As AirSMSGroup,
+                          ByVal inIndex As Integer,
+                          ByVal blnIsAuto As Boolean)
+
+    End Sub
+
+    Private Sub SelectedRow(ByVal dev As AirDevice,
+                          ByVal smsGroup As AirSMSGroup,
+                          ByVal inIndex As Integer)
+
+    End Sub
+
+    Private Sub DeleteingSMSGroupRow(ByVal dev As AirDevice,
+                                    ByVal smsGroup As AirSMSGroup,
+                                    ByVal inIndex As Integer)
+
+    End Sub
+
+    Private Sub DeleteFailureSMSGroupRow(ByVal dev As AirDevice,
+                                         ByVal smsGroup As AirSMSGroup,
+                                         ByVal inIndex As Integer)
+
+    End Sub
+
+    Private Sub RefreshRow(ByVal dev As AirDevice,
+                          ByVal smsGroup As AirSMSGroup,
+                          ByVal inIndex As Integer)
+
+    End Sub
+
+    Private Sub MoveRowEvent(ByVal dev As AirDevice,
+                          ByVal smsGroup As AirSMSGroup,
+                          ByVal inOldIndex As Integer,
+                          ByVal inNewIndex As Integer)
+
+    End Sub
+
+    Private Function GetSMSGroupFromRow(ByVal dgv As tbDataGridView,
+                                        ByVal inIndex As Integer
+                                        ) As AirSMSGroup
+
+        Return Nothing
+    End Function
+
+    Private Function GetSMSGroupFromRow(ByVal rowSMSGroup As AirDataGridViewRow
+                                        ) As AirSMSGroup
+
+        Return Nothing
+
+    End Function
+
+    Private Function GetInsertIndex() As Integer
+
+        Return 0
+    End Function
+
+#End Region
+
+#Region "Select Device"
+
+    Private Sub mDeviceSelectButton_OnDeviceSelectionChange(ByVal sender As Object, ByVal e As quameVik.Android.AirEventArgs)
+    End Sub
+
+    Private Sub OnDeviceSelectionChange(ByVal sender As Object, ByVal e As quameVik.Android.AirEventArgs)
+    End Sub
+
+    Private Sub SelectedOneDevice(ByVal dev As AirDevice)
+
+    End Sub
+
+
+    Private Sub OnDeviceChanged(ByVal sender As Object, ByVal e As quameVik.Android.AirEventArgs)
+
+    End Sub
+
+    Private Sub mDeviceControl_OnSelectDevice(ByVal sender As Object, e As EventArgs)
+
+
+    End Sub
+
+#End Region
+
+#Region "UnRead"
+
+
+    Private Sub OnCallBack(ByVal sender As Object, ByVal e As quameVik.Android.AirEventArgs)
+
+    End Sub
+
+    Private Sub OnUnreadChanged(ByVal sender As Object,
+                                ByVal e As quameVik.Android.AirUnreadMsgArgs)
+    End Sub
+
+#End Region
+
+#Region "Init"
+
+    Private Sub InitUnreadCount()
+
+    End Sub
+
+    ''' <summary>
+    ''' Overrides the frmAirBase member, so the base form calls this when the selection changes.
+    ''' </summary>
+    Public Overrides Sub OnSelectedChanged()
+    End Sub
+
+
+    Public Sub ClearDeviceUnreadCount()
+    End Sub
+
+#End Region
+
+    Private Sub InitMessageControl()
+
+    End Sub
+
+
+    Private Sub mMessageControl_ShowMessageEvent(ByVal dev As AirDevice, ByVal strMessage As String, ByVal blnLoading As Boolean)
+    End Sub
+
+
+    Private Sub mMessageControl_HideMessageEvent(ByVal dev As AirDevice)
+    End Sub
+
+
+    Private Sub ShowGetGroupLoading(ByVal dev As AirDevice)
+
+    End Sub
+
+
+    Private Sub HideGetGroupLoading(ByVal dev As AirDevice)
+
+    End Sub
+
+
+    Private Sub ShowGetGroupToEnd(ByVal dev As AirDevice)
+    End Sub
+
+
+    Private Sub ShowGetGroupFailure(ByVal dev As AirDevice)
+
+    End Sub
+
+
+    Private Sub ShowDeleteGroupFailure(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+
+    End Sub
+
+
+    Private Sub ShowDeleteGroupSucceed(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal inCount As Integer)
+    End Sub
+
+
+    Private Function CheckIsMoreDevice() As Boolean
+        Return True
+    End Function
+
+
+    Private Sub SwitchView(ByVal view As ViewStyle)
+    End Sub
+
+
+    Private Sub SwitchView(ByVal view As ViewStyle, ByVal blnRefresh As Boolean)
+    End Sub
+
+    Private Sub ShowTitle()
+
+    End Sub
+
+    Private Sub HideTitle()
+    End Sub
+
+    Private Sub ShowPushTitle()
+    End Sub
+
+    Private Sub HidePushTitle()
+    End Sub
+
+    Private Sub ShowDataGridView(ByVal dev As AirDevice)
+
+    End Sub
+
+
+    Private Sub SelectedDevice(ByVal dev As AirDevice)
+    End Sub
+
+#End Region
+
+#Region "search"
+
+    Private Sub txtSearchSMS_TextChanged(sender As Object, e As System.EventArgs)
+    End Sub
+
+    Private Sub txtSearchSMS_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+
+    End Sub
+
+    Private Sub SearchSMS()
+    End Sub
+
+
+    Private Sub SearchSMS(ByVal dev As AirDevice, ByVal strSearchText As String)
+    End Sub
+
+
+    Private Sub ThreadSearchSMS(ByVal obj As Object)
+
+    End Sub
+
+
+    Private Sub EndThreadSearchSMS(ByVal searchResult As AirSMSSearchGroupResult)
+    End Sub
+
+
+    Private Sub btnSearchFailureReply_Click(sender As Object, e As System.EventArgs)
+
+
+    End Sub
+
+
+    Private Sub AddSearchResult(ByVal dgv As tbDataGridViewEx, ByVal searchResult As AirSMSSearchGroupResult)
+
+    End Sub
+
+
+    Private Sub AddSearchGroupRow(ByVal dgv As tbDataGridViewEx, ByVal strGroupName As String)
+
+    End Sub
+
+
+    Private Sub AddSearchRow(ByVal dev As AirDevice,
+                    ByVal dgv As tbDataGridViewEx,
+                    ByVal smsGroup As AirSMSGroup)
+
+    End Sub
+
+
+    Private Function GetSearchRow(ByVal dev As AirDevice,
+                                  ByVal smsGroup As AirSMSGroup) As AirDataGridViewRow
+        Return Nothing
+    End Function
+
+
+    Private Sub RefreshSearchRow(ByVal dev As AirDevice,
+                                       ByVal smsGroup As AirSMSGroup)
+
+    End Sub
+
+    Private Sub RemoveSearchRow(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+    End Sub
+
+    ''' <summary>
+    ''' dgv is ByRef, as in InitGridView: assigning to it here replaces the caller's variable.
+    ''' </summary>
+    Private Sub InitSearchGridView(ByRef dgv As tbDataGridViewEx)
+
+    End Sub
+
+    Private Function GetDeviceSearchGridView(ByVal dev As AirDevice) As tbDataGridViewEx
+        Return Nothing
+    End Function
+
+
+    Private Sub SelectedSearchSMSList(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+
+    End Sub
+
+    Private Sub SelectedSearchSMSList(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal lnSId As Long)
+    End Sub
+
+    Private Sub GetSearchSMS(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal lnSId As Long)
+    End Sub
+
+    Private Sub ThreadGetSearchSMS(ByVal obj As Object)
+
+    End Sub
+
+    Private Sub ThreadEndGetSearchSMS(ByVal blnSucceed As Boolean, ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal lnSId As Long)
+    End Sub
+
+    Private Sub ShowSearchSMSList(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal lnSId As Long)
+
+    End Sub
+
+
+    Private Sub ShowSearchSMSList(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal lnSId As Long, ByVal lnWebToSId As Long)
+
+    End Sub
+
+
+    ''' <summary>
+    ''' strSId is declared as Long, not String, so callers pass the numeric message id unchanged.
+    ''' </summary>
+    Private Function GetSearchSMSJson(ByVal lstMessage As List(Of SMSMessage),
+                                      ByVal smsGroup As AirSMSGroup,
+                                      ByVal strSId As Long) As Object
+
+        Return Nothing
+    End Function
+
+    Public Sub DeleteSMSMessage(ByVal dev As AirDevice,
+                                     ByVal smsGroup As AirSMSGroup,
+                               ByVal lnSId As Long,
+                               ByVal listSMSMessage As List(Of String))
+
+    End Sub
+
+
+    Private Sub ThreadDeleteSMSMessage(ByVal objQu As Object)
+    End Sub
+
+
+    Private Sub ThreadEndDeleteSMSMessage(ByVal dev As AirDevice,
+                                          ByVal smsGroup As AirSMSGroup,
+                                          ByVal lnSId As Long,
+                                          ByVal listSMSMessage As List(Of String),
+                                          ByVal blnResult As Boolean)
+
+    End Sub
+
+
+    Public Sub DeleteSMSMessageSucceed(ByVal dev As AirDevice,
+                                ByVal smsGroup As AirSMSGroup,
+                                ByVal listSMSMessage As List(Of String),
+                                ByVal lnSId As Long)
+
+    End Sub
+
+
+    Public Sub RefreshSMSGroupSelect(ByVal dev As AirDevice, ByVal strGroupID As String)
+
+    End Sub
+
+
+    Private Sub DeleteSMSGroup(ByVal dev As AirDevice,
+                               ByVal smsGroup As AirSMSGroup,
+                               ByVal smsRow As AirDataGridViewRow)
+
+    End Sub
+
+
+    Private Sub ThreadDeleteSMSGroupMessage(ByVal objQu As Object)
+
+    End Sub
+
+
+    Private Sub ThreadEndDeleteSMSGroupMessage(ByVal dev As AirDevice,
+                                          ByVal smsGroup As AirSMSGroup,
+                                          ByVal smsRow As AirDataGridViewRow,
+                                          ByVal blnResult As Boolean)
+    End Sub
+
+
+    Public Sub DeleteSMSGroupSucceed(ByVal dev As AirDevice,
+                                     ByVal smsGroup As AirSMSGroup)
+
+    End Sub
+
+
+    Private Sub DeleteSMSGroupRow(ByVal dgv As tbDataGridViewEx,
+                                    ByVal smsGroup As AirSMSGroup)
+
+    End Sub
+
+
+    Private Sub ReplySearchSMS(ByVal strReplyText As String)
+    End Sub
+
+
+    Private Function GetReyplySMS(ByVal strReplyText As String) As SMSMessage
+        Return Nothing
+    End Function
+
+    Private Sub SendSMS(ByVal sendSMS As SMSMessage)
+
+    End Sub
+
+
+    Private Sub ThreadQueueSendSMS(ByVal obj As Object)
+    End Sub
+
+
+    Public Sub ThreadSendSMS(ByVal dev As AirDevice,
+                            ByVal smsGroup As AirSMSGroup,
+                            ByVal sms As quameVik.CoreFoundation.SMSMessage)
+    End Sub
+
+
+
+    Public Sub ThreadEndSendSMS(ByVal dev As AirDevice,
+                                ByVal smsGroup As AirSMSGroup,
+                               ByVal sms As quameVik.CoreFoundation.SMSMessage)
+
+    End Sub
+
+#End Region
+
+#Region "SMS Message Control"
+
+    Private Sub mSmcSMSMessageControl_FailureGetSMSMessageEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+    End Sub
+
+    Private Sub mSmcSMSMessageControl_HaveGetToEndEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal lonMaxTimestamp As Long)
+    End Sub
+
+
+    Private Sub mSmcSMSMessageControl_StartGetSMSMessageEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+    End Sub
+
+
+    Private Sub mSmcSMSMessageControl_AddBeforeMessageEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal listSMSMessage As List(Of SMSMessage), ByVal lonMaxTimestamp As Long)
+    End Sub
+
+    Private Sub mSmcSMSMessageControl_AddAfterMessageEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal listSmsMessage As List(Of SMSMessage), ByVal lonMinTimestamp As Long)
+    End Sub
+
+    Private Sub mSmcSMSMessageControl_UpdateMessageStatusEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal smsMessage As SMSMessage, ByVal smsStatus As MessageStatus)
+    End Sub
+
+
+    Private Sub mSmcSMSMessageControl_NoSelectedContactEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+    End Sub
+
+
+    Private Sub mSmcSMSMessageControl_DeleteSMSMessageFailureEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+        ShowDeleteSMSMessageFailure(dev, smsGroup)
+    End Sub
+
+    Private Sub ShowDeleteSMSMessageFailure(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+    End Sub
+
+
+    Private Sub mSmcSMSMessageControl_DeleteSMSMessageSucceedEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal listSMSMessage As List(Of String))
+    End Sub
+
+#End Region
+
+#Region "SMS Group Control"
+
+
+    Private Sub SetSMSMessageControl(ByVal smsGroup As AirSMSGroup)
+    End Sub
+
+
+    Private Sub mSgcSMSGroupControl_InsertRow(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal inIndex As Integer)
+    End Sub
+
+
+    Private Sub mSgcSMSGroupControl_RemoveRowEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal inIndex As Integer, ByVal blnIsAuto As Boolean)
+    End Sub
+
+
+    Private Sub mSgcSMSGroupControl_SelectedRowEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal inIndex As Integer)
+    End Sub
+
+    Private Sub mSgcSMSGroupControl_RefreshRowEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal inIndex As Integer)
+
+    End Sub
+
+    Private Sub mSgcSMSGroupControl_MoveRowEvent(ByVal dev As AirDevice,
+                                                 ByVal smsGroup As AirSMSGroup,
+                                                 ByVal inOldIndex As Integer,
+                                                 ByVal inNewIndex As Integer)
+
+    End Sub
+
+    Private Sub mSgcSMSGroupControl_GetSMSGroupFailureEvent(ByVal args As AirEventArgs)
+
+    End Sub
+
+
+    Private Sub mSgcSMSGroupControl_HaveGetToEndEvent(ByVal args As AirEventArgs)
+    End Sub
+
+
+    Private Sub mSgcSMSGroupControl_StartGetSMSGroupEvent(ByVal args As AirEventArgs)
+    End Sub
+
+
+    Private Sub mSgcSMSGroupControl_EndGetSMSGroupEvent(ByVal args As AirEventArgs)
+
+    End Sub
+
+
+    Private Sub ShowSendMessage()
+
+    End Sub
+
+    Private Sub mSgcSMSGroupControl_CannotDeleteSMSGroupEvent(ByVal dev As AirEventArgs)
+    End Sub
+
+
+    Private Sub ShowCannotDelete()
+    End Sub
+
+
+    ''' <summary>
+    ''' blnIsDelete is passed ByRef, so any value assigned here is what the event raiser sees after
+    ''' the handler returns.
+    ''' </summary>
+    Private Sub mSgcSMSGroupControl_IsDeleteSMSGroupEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal inIndex As Integer, ByRef blnIsDelete As Boolean)
+    End Sub
+
+    Private Function GetIsDeleteSMSGroup(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal inIndex As Integer) As Boolean
+        Return True
+    End Function
+
+    Private Sub mSgcSMSGroupControl_DeletingDeleteSMSGroupEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal inIndex As Integer)
+    End Sub
+
+
+    Private Sub mSgcSMSGroupControl_FailureDeleteSMSGroupEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal inIndex As Integer)
+    End Sub
+
+
+    Private Sub mSgcSMSGroupControl_SucceedDeleteSMSGroupEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal inIndex As Integer)
+    End Sub
+
+
+    Private Sub mSgcSMSGroupControl_NewMessageGroupSelectedEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal listNewMessageContact As List(Of NewMessageContact))
+
+    End Sub
+
+
+    Private Sub mSgcSMSGroupControl_GroupSelectedEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+
+    End Sub
+
+
+    Private Function SetSMSGroupControl(ByVal dev As AirDevice) As SMSGroupControl
+        Return Nothing
+    End Function
+
+#End Region
+
+
+End Class

@@ -1,0 +1,68 @@
+Imports System.Text
+Imports quameVik.Android
+Imports Helper
+
+Public Class frmClipboard
+    Inherits quameVik.Components.tbBaseGuiForm
+
+    Protected Declare Function SetClipboardViewer Lib "user32.dll" (ByVal hWndNewViewer As Integer) As Integer
+    Declare Auto Function ChangeClipboardChain Lib "user32.dll" (ByVal hWndRemove As IntPtr, ByVal hWndNewNext As IntPtr) As Boolean
+    Declare Auto Function SendMessage Lib "user32.dll" (ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Integer
+
+
+    Private nextClipboardViewer As IntPtr
+
+    Private lastClip As String
+
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+
+        Const WM_DRAWCLIPBOARD As Integer = &H308
+        Const WM_CHANGECBCHAIN As Integer = &H30D
+
+        Select Case m.Msg
+            Case WM_DRAWCLIPBOARD
+                onClipboardChange()
+                ' Forward the notice so later viewers in the chain still see clipboard changes.
+                SendMessage(nextClipboardViewer, m.Msg, m.WParam, m.LParam)
+            Case WM_CHANGECBCHAIN
+                ' Our successor is leaving the chain, so link to its successor in LParam instead
+                ' of forwarding.
+                If m.WParam.Equals(nextClipboardViewer) = True Then
+                    nextClipboardViewer = m.LParam
+                Else
+                    SendMessage(nextClipboardViewer, m.Msg, m.WParam, m.LParam)
+                End If
+            Case Else
+                MyBase.WndProc(m)
+        End Select
+    End Sub
+
+    Private Sub onClipboardChange()
+        If (Clipboard.ContainsText) Then
+            Dim text As String = Clipboard.GetText()
+            Dim fun As Action(Of Object) = AddressOf SendClipboard
+            ' The clipboard is read on the form's thread; only the send moves to the thread pool.
+            fun.BeginInvoke(text, Nothing, Nothing)
+        End If
+    End Sub
+
+    Private Sub SendClipboard(objContent As Object)
+        Dim strContent As String = (objContent)
+
+        ' Text over 2,097,152 characters is dropped and lastClip stays unchanged. UTF-8 needs at
+        ' most 3 bytes per character, so a payload can reach 6,291,456 bytes.
+        If strContent.Length > (1024 * 1024 * 2) Then
+            Exit Sub
+        End If
+        lastClip = strContent
+
+        Dim content As Byte() = UTF8Encoding.UTF8.GetBytes(strContent)
+        Dim airEvent As AirEvent = AirEvent.createRequest(AirEvent.EVENT_PACKAGE_PHONECLIPBOARD, content)
+        airEvent.Raise()
+    End Sub
+
+    Private Sub socket_CallBack(sender As Object, e As quameVik.Android.AirEventArgs)
+
+    End Sub
+
+End Class

@@ -1,0 +1,9 @@
+''' <summary>
+''' Downloading is 0, the value of an unset driver view.
+''' </summary>
+Public Enum frmDriverView
+    Downloading
+    Install
+    DownloadFailure
+    InstallFailure
+End Enum

@@ -1,0 +1,25 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class frmFriends
+    Inherits quameVik.Components.tbBaseGuiForm
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。  
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+
+    End Sub
+    Friend WithEvents btnAddFriends As quameVik.Components.tbButton
+    Friend WithEvents pnlDgv As quameVik.Components.tbPanel
+    Friend WithEvents tmrDragAndDrop As Timer
+    Friend WithEvents pnlDragAndDrop As quameVik.Components.tbPanel
+    Friend WithEvents lblDragAndDrop As LinkLabel
+End Class

@@ -1,0 +1,26 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmImportPhoneNumbers
+    Inherits AirClient.frmPngBase
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+    End Sub
+    Friend WithEvents pnlMain As quameVik.Components.tbPanel
+    Friend WithEvents btnCancel As quameVik.Components.tbButton
+    Friend WithEvents btnOK As quameVik.Components.tbButton
+    Friend WithEvents pnlCode As quameVik.Components.tbPanel
+    Friend WithEvents btnclose As quameVik.Components.tbButton
+    Friend WithEvents lblErr As quameVik.Components.tbLabel
+End Class

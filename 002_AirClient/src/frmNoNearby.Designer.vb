@@ -1,0 +1,27 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmNoNearby
+    Inherits quameVik.Components.tbBaseGuiForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+    End Sub
+    Friend WithEvents picNoNearby As System.Windows.Forms.PictureBox
+    Friend WithEvents lblNoNearby As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTogetherAirDroid As System.Windows.Forms.Label
+    Friend WithEvents btnFacebook As System.Windows.Forms.PictureBox
+    Friend WithEvents btnGoogle As System.Windows.Forms.PictureBox
+    Friend WithEvents btnTwitter As System.Windows.Forms.PictureBox
+
+End Class

@@ -1,0 +1,38 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmPushReconnectTitle
+    Inherits AirClient.frmAirBase
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lnkReconnect = New System.Windows.Forms.LinkLabel()
+        Me.SuspendLayout()
+        '
+        'lnkReconnect
+        '
+        Me.lnkReconnect.Name = "lnkReconnect"
+        '
+        'frmPushReconnectTitle
+        '
+        Me.ClientSize = New System.Drawing.Size(328, 196)
+        Me.Controls.Add(Me.lnkReconnect)
+        Me.Name = "frmPushReconnectTitle"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Public WithEvents lnkReconnect As System.Windows.Forms.LinkLabel
+End Class

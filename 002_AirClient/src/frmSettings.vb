@@ -1,0 +1,105 @@
+Imports System.Drawing
+Imports System.Windows.Forms
+Imports quameVik.Android
+Imports quameVik.Components
+Imports System
+
+Public Class frmSettings : Inherits AirClient.frmPngBase
+    Public Sub New(ByVal mApplication As AirClient.IApplication)
+
+        ' This call is required by the designer.
+        InitializeComponent()
+        ' Add any initialization after the InitializeComponent() call.
+
+    End Sub
+
+    Protected Overrides Sub SetInterface()
+        PI = CType(ApplicationPresentation.Instance, IApplicationPresentation)
+        ' Each call adds another subscription, so this must run once per form.
+        AddHandler MyBase.SettingsChanged, AddressOf Me.OnSettingsUpdate
+    End Sub
+
+    Private Sub SetStyle()
+
+    End Sub
+
+    Protected Overrides Sub InitControls()
+        MyBase.InitControls()
+        SetStyle()
+    End Sub
+
+    Private Sub RestoreMouseMove(ByVal c As Control)
+        ' Only direct children are visited; nested controls keep their handlers.
+        For Each sub_c As Control In c.Controls
+            RemoveHandler sub_c.MouseMove, AddressOf Me.frmSettings_MouseMove
+        Next
+    End Sub
+    Private Sub frmSettings_MouseMove(ByVal c As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    End Sub
+    Private Sub frmSettings_MouseDown(ByVal c As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    End Sub
+    Private Sub frmSettings_MouseUp(ByVal c As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    End Sub
+    Public Shared Sub ShowSettings(ByVal mApplication As IApplication)
+        ' The dialog runs on its own thread with its own message loop, so this method returns as
+        ' soon as that thread starts.
+        Dim dispatherThread As New System.Threading.Thread(Sub()
+                                                               Dim settings As New frmSettings(mApplication)
+                                                               settings.ShowDialog()
+                                                           End Sub)
+        ' Windows Forms dialogs need an STA thread, and the apartment state only takes effect if
+        ' set before Start.
+        dispatherThread.TrySetApartmentState(Threading.ApartmentState.STA)
+        dispatherThread.Start()
+    End Sub
+#Region "Methods"
+    Private _FileSendFailure As Integer
+    Private _ShowOrder As Integer
+    Private _SortOrder As Integer
+    Private _imagePath As String
+    Private _filePath As String
+    Private _CloseAirMirror As Integer
+    Private _SMSCloseTime As Integer
+    Private _NotifyCloseTime As Integer
+
+    Private Sub SelectedValueChange(ByVal c As Object, ByVal e As EventArgs)
+        ' Dispatch goes by the control's Tag, not its Name; a combo box whose Tag is not one of
+        ' these strings changes nothing.
+        Dim whatSelected As String = CType(CType(c, Control).Tag, String)
+        Select Case whatSelected
+            Case "cbxFileSendFailure"
+                ' Indexes are stored, so -1 means no selection and each value depends on the item
+                ' order.
+                _FileSendFailure = CType(c, ComboBox).SelectedIndex
+            Case "cbxShowOrder"
+                _ShowOrder = CType(c, ComboBox).SelectedIndex
+            Case "cbxSortOrder"
+                _SortOrder = CType(c, ComboBox).SelectedIndex
+            Case "cbCloseAirMirror"
+                _CloseAirMirror = CType(c, ComboBox).SelectedIndex
+            Case "cbxSMSCloseTime"
+                _SMSCloseTime = CType(c, ComboBox).SelectedIndex
+            Case "cbxNotifyCloseTime"
+                _NotifyCloseTime = CType(c, ComboBox).SelectedIndex
+
+        End Select
+    End Sub
+
+    Private Sub TextChanged(ByVal c As Object, ByVal e As EventArgs)
+    End Sub
+
+    Private Sub PathChanged(ByVal sender As Object, _
+                                ByVal e As quameVik.Android.SettingsChangedEventArgs)
+        Select Case e.Key
+            Case AirModelKey.ImageDownloadPath
+                _imagePath = CType(e.Value, String)
+            Case AirModelKey.FileDownloadPath
+                _filePath = CType(e.Value, String)
+
+        End Select
+
+    End Sub
+
+#End Region
+
+End Class

@@ -1,0 +1,176 @@
+Imports System.Threading
+Imports System.Windows.Forms.ComponentModel
+Imports System.Windows.Forms.Design
+Imports quameVik.Android
+Imports quameVik.Components
+
+Public Class ucBatchCall
+
+    Public Event StartCall As EventHandler
+    Public Event ResumeCall As EventHandler
+    Public Event PauseCall As EventHandler
+    Public Event EndCall As EventHandler
+
+    Public Event SelectNumber As EventHandler(Of AirEventArgs(Of String))
+    Public Event ImportNumbers As EventHandler
+
+    Private mApplication As IApplication
+    Private Language As quameVik.CoreFoundation.LanguageInterface
+
+    Private mNumbers As List(Of Tuple(Of Integer, String))
+    Private mStatus As BatchCallStatus
+    Private mIsLoading As Boolean
+    Private mHasClose As Boolean
+    Public mIsNewBatch As Boolean
+    Private mSetting As frmDialPadSetting
+
+    ''' <summary>
+    ''' Only two states, so both a pause and an end map to Ended.
+    ''' </summary>
+    Public Enum BatchCallStatus
+        Processing
+        Ended
+    End Enum
+
+    Sub New()
+
+
+        ' 此调用是设计器所必需的。
+        InitializeComponent()
+
+        ' 在 InitializeComponent() 调用之后添加任何初始化。
+
+    End Sub
+
+    Private Sub InitDataGrid()
+
+    End Sub
+
+    Private Sub OnSelectionChanged(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+
+    End Sub
+
+    Private Sub btnImport_Click(sender As Object, e As EventArgs) Handles btnImport.Click
+
+        ' The panel reads no numbers itself; the import is left to the host's ImportNumbers
+        ' handler.
+        RaiseEvent ImportNumbers(Me, EventArgs.Empty)
+
+
+    End Sub
+
+    Public Function AddNumber(ByVal number As String) As Integer
+
+    End Function
+
+    Private Sub ShowGoPremium(ByVal dev As AirDevice)
+
+
+    End Sub
+
+
+    Private Sub lnkRemoteControlPay_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    End Sub
+
+    Private Sub AutoLogin(ByVal handler As ParameterizedThreadStart, ByVal objParas As Object)
+
+    End Sub
+
+    Private Sub AutoLoginManageAccount(ByVal objObject As Object)
+    End Sub
+
+    Private Sub AutoLoginExchanged(ByVal objObject As Object)
+    End Sub
+
+    Private Sub btnStart_Click(sender As Object, e As EventArgs) Handles btnStart.Click
+
+        ' Status and buttons change before StartCall is raised, so handlers see Processing with
+        ' only Pause visible.
+        mStatus = BatchCallStatus.Processing
+        btnStart.Visible = False
+        btnPause.Visible = True
+
+
+        RaiseEvent StartCall(Me, EventArgs.Empty)
+    End Sub
+
+
+    Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
+    End Sub
+
+    Public Sub SetRowID(ByVal index As Integer, ByVal lngID As Long)
+
+
+    End Sub
+
+
+    Public Sub SetRowID(ByVal strPhoneNumber As String, ByVal lngID As Long)
+
+    End Sub
+
+    Public Function GetRowState(ByVal lngID As Long) As DialState
+
+
+    End Function
+
+    Public Sub SelectRow(ByVal lngID As Long)
+
+
+    End Sub
+
+    Public Sub ClearRowStatus()
+
+    End Sub
+
+    Public Sub SetRowStatus(ByVal lngID As Long, ByVal state As DialState, ByVal strMsg As String)
+
+
+    End Sub
+
+    Private Sub btnPause_Click(sender As Object, e As EventArgs) Handles btnPause.Click
+
+        ' Pausing sets Ended, since the enum has no paused state. It is set before PauseCall is
+        ' raised, so handlers already read the new status.
+        mStatus = BatchCallStatus.Ended
+
+        btnPause.Visible = False
+        btnStart.Visible = True
+
+
+        RaiseEvent PauseCall(Me, EventArgs.Empty)
+
+    End Sub
+
+    ''' <summary>
+    ''' Shows the picture and the Start button again; mStatus is left unchanged here.
+    ''' </summary>
+    Public Sub Finish()
+
+        picBatch.Visible = True
+
+        btnStart.Visible = True
+
+    End Sub
+
+    Private Sub btnSetting_Click(sender As Object, e As EventArgs) Handles btnSetting.Click
+
+
+    End Sub
+
+    Private Sub btnFeedback_Click(sender As Object, e As EventArgs) Handles btnFeedback.Click
+
+    End Sub
+
+    ''' <summary>
+    ''' Hands out and stores the caller's list reference itself, so changes made through either side
+    ''' are shared. Nothing is accepted as is.
+    ''' </summary>
+    Public Property Numbers As List(Of Tuple(Of Integer, String))
+        Get
+            Return mNumbers
+        End Get
+        Set(value As List(Of Tuple(Of Integer, String)))
+            mNumbers = value
+        End Set
+    End Property
+End Class
