@@ -1,0 +1,34 @@
+#!/usr/bin/env bash
+# One entry point: `bash build.sh test` builds everything and runs every test;
+# `bash build.sh run` builds the program and starts it (under Xvfb when there is no display).
+set -uo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
+
+display() {
+  if [ -z "${DISPLAY:-}" ]; then
+    Xvfb :99 -screen 0 1280x800x24 >/dev/null 2>&1 &
+    export DISPLAY=:99
+    sleep 1
+  fi
+}
+
+case "${1:-test}" in
+  test)
+    for p in tests/quameVik.Tests/quameVik.Tests.csproj tests/AirClient.Tests/AirClient.Tests.vbproj; do
+      dotnet build "$p" -c Debug -nologo -v q || { echo "0 passed, 1 failed (build broke: $p)"; exit 1; }
+    done
+    display
+    runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+    mono "$runner" tests/quameVik.Tests/bin/Debug/net48/quameVik.Tests.dll tests/AirClient.Tests/bin/Debug/net48/AirClient.Tests.dll -noshadow -parallel none | tee /tmp/airclient-tests.log
+    awk '/Total: [0-9]+/ { gsub(/,/, ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t += $(i+1); if ($i == "Errors:") e += $(i+1); if ($i == "Failed:") f += $(i+1); if ($i == "Skipped:") s += $(i+1) } }
+         END { printf "%d passed, %d failed\n", t - f - s, f + e; exit (f + e > 0 || t == 0) }' \
+      <(grep -E "^\s+\S+\s+Total: " /tmp/airclient-tests.log)
+    ;;
+  run)
+    dotnet build 002_AirClient/src/AirClient.vbproj -c Debug -nologo -v q || exit 1
+    display
+    exec mono 002_AirClient/src/bin/Debug/net48/AirClient.exe "${@:2}"
+    ;;
+  *) echo "usage: bash build.sh [test|run]"; exit 2 ;;
+esac
