@@ -1,5 +1,8 @@
 using System;
+using System.IO;
+using System.Net;
 using System.Net.Sockets;
+using System.Text;
 
 namespace quameVik.CoreFoundation
 {
@@ -19,6 +22,8 @@ namespace quameVik.CoreFoundation
         private HttpUploadCompletedHandler callbackcompleted = null; //回调函数--上传完成状态
         private HttpUploadProgressEventArgs ea = new HttpUploadProgressEventArgs();
         private HttpUploadCompletedEventArgs completedea = new HttpUploadCompletedEventArgs();
+        private HttpWebRequest request;
+        private volatile bool cancelled;
 
         /// <summary>
         /// 获取或设置上传文件路径
@@ -121,11 +126,62 @@ namespace quameVik.CoreFoundation
         /// </summary>
         public void CancelUpload()
         {
+            cancelled = true;
+            request?.Abort();
         }
 
+        /// <summary>
+        /// Posts the file as the one part of a multipart form, with the phone path as a field when
+        /// there is one. Returns the reply, or null when the attempt failed or was cancelled.
+        /// </summary>
         private string UploadFile(string url, string path)
         {
-            return null;
+            if (cancelled)
+                return null;
+            string boundary = "----" + Guid.NewGuid().ToString("N");
+            StringBuilder head = new StringBuilder();
+            if (file_share_phone_path != null)
+                head.AppendFormat("--{0}\r\nContent-Disposition: form-data; name=\"path\"\r\n\r\n{1}\r\n", boundary, file_share_phone_path);
+            head.AppendFormat("--{0}\r\nContent-Disposition: form-data; name=\"file\"; filename=\"{1}\"\r\nContent-Type: application/octet-stream\r\n\r\n", boundary, Path.GetFileName(path));
+            byte[] headBytes = Encoding.UTF8.GetBytes(head.ToString());
+            byte[] tailBytes = Encoding.UTF8.GetBytes("\r\n--" + boundary + "--\r\n");
+            try
+            {
+                using (FileStream file = File.OpenRead(path))
+                {
+                    request = (HttpWebRequest)WebRequest.Create(url);
+                    request.Method = "POST";
+                    request.ContentType = "multipart/form-data; boundary=" + boundary;
+                    request.ContentLength = headBytes.Length + file.Length + tailBytes.Length;
+                    request.AllowWriteStreamBuffering = false;
+                    ea.TotalBytes = file.Length;
+                    ea.BytesSent = 0;
+                    using (Stream body = request.GetRequestStream())
+                    {
+                        body.Write(headBytes, 0, headBytes.Length);
+                        byte[] buffer = new byte[64 * 1024];
+                        int count;
+                        while ((count = file.Read(buffer, 0, buffer.Length)) > 0)
+                        {
+                            body.Write(buffer, 0, count);
+                            ea.BytesSent += count;
+                            callbackprogress?.Invoke(this, ea);
+                        }
+                        body.Write(tailBytes, 0, tailBytes.Length);
+                    }
+                    using (WebResponse response = request.GetResponse())
+                    using (StreamReader reader = new StreamReader(response.GetResponseStream()))
+                        completedea.Result = reader.ReadToEnd();
+                    completedea.Error = null;
+                }
+            }
+            catch (Exception ex) when (ex is WebException || ex is IOException)
+            {
+                completedea.Result = null;
+                completedea.Error = ex;
+            }
+            callbackcompleted?.Invoke(this, completedea);
+            return completedea.Result;
         }
     }
 }

@@ -1,0 +1,4 @@
+namespace quameVik.CoreFoundation
+{
+	public delegate void HttpUploadCompletedHandler(object sender, HttpUploadCompletedEventArgs e);
+}
