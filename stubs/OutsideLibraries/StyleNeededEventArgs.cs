@@ -1,0 +1,7 @@
+// Stand-in for ScintillaNET.StyleNeededEventArgs.
+namespace ScintillaNET
+{
+	public class StyleNeededEventArgs : System.EventArgs
+	{
+	}
+}
