@@ -174,7 +174,7 @@ namespace quameVik.CoreFoundation
 				item.Status = TaskState.Processing;
 				OnTaskStart?.Invoke(this, item);
 				Exception error = null;
-				for (int attempt = 0; attempt <= MaxRetryCount && !item.mCancelled; attempt++)
+				for (int attempt = 0; attempt <= MaxRetryCount && !item.mCancelled && item.Status != TaskState.Paused; attempt++)
 				{
 					try
 					{
