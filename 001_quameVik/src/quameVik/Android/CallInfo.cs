@@ -1,7 +1,6 @@
 using System;
 using System.Drawing;
 using System.Collections.Generic;
-using quameVik.DataAccess.iPhone;
 
 namespace quameVik.Android
 {

@@ -1,0 +1,13 @@
+namespace quameVik.CoreFoundation
+{
+    /// <summary>
+    /// Another name for LanguageInterface.
+    /// </summary>
+    public static class ApplicationGui
+    {
+        public static string GetLanauageResource(string key)
+        {
+            return LanguageInterface.GetInstance().GetString(key);
+        }
+    }
+}

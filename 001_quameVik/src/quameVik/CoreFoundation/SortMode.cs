@@ -1,0 +1,8 @@
+namespace quameVik.CoreFoundation
+{
+	public enum SortMode
+	{
+		ASC,
+		DESC
+	}
+}
