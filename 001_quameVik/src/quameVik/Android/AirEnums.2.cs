@@ -1084,5 +1084,18 @@ namespace quameVik.Android
 		StopTransferRow = 3290006,
 		RemoveTransferRow = 3290007,
 		#endregion
+
+		#region Keys the client and the log name
+		/// <summary>
+		/// Nothing is another name for None.
+		/// </summary>
+		Nothing = None,
+		Air2PC = 3300000,
+		ExtraScreen = 3300001,
+		VideoCam = 3300002,
+		AppNotify = 3300003,
+		ImageDownloadPath = 3300004,
+		FileDownloadPath = 3300005,
+		#endregion
 	}
 }

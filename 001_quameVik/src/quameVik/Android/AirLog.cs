@@ -24,7 +24,7 @@ namespace quameVik.Android
 
         private static object lockOfmVariable = new object();
         private static AirLogDB mVariable_AirLogDB { get { return AirLogDB.GetInstance(); } }
-        private static Logger mVariable_Logger = null;
+        private static NLog.Logger mVariable_Logger = null;
         // 日志配置
         static AirLog()
         {
@@ -65,9 +65,9 @@ namespace quameVik.Android
             AsyncTargetWrapper vAsyncTargetWrapper_File = new AsyncTargetWrapper(vFileTarget);
             AsyncTargetWrapper vAsyncTargetWrapper_Console = new AsyncTargetWrapper(vConsoleTarget);
             // Both rules match every logger name and pass Debug and above to their target.
-            LoggingRule vLoggingRule_Error = new LoggingRule("*", LogLevel.Debug, vAsyncTargetWrapper_Console);
+            LoggingRule vLoggingRule_Error = new LoggingRule("*", NLog.LogLevel.Debug, vAsyncTargetWrapper_Console);
             vLoggingConfiguration.LoggingRules.Add(vLoggingRule_Error);
-            LoggingRule vLoggingRule_Debug = new LoggingRule("*", LogLevel.Debug, vAsyncTargetWrapper_File);
+            LoggingRule vLoggingRule_Debug = new LoggingRule("*", NLog.LogLevel.Debug, vAsyncTargetWrapper_File);
             vLoggingConfiguration.LoggingRules.Add(vLoggingRule_Debug);
             // Assigning the configuration applies it, so targets and rules must be added before
             // this line.

@@ -238,7 +238,7 @@ namespace quameVik.Android
                 string str = vDataSet_Log.GetXml();
                 System.Xml.XmlDocument doc = new System.Xml.XmlDocument();
                 doc.LoadXml(str);
-                Newtonsoft.Json.XmlNodeConverter converter = new Newtonsoft.Json.XmlNodeConverter();
+                Newtonsoft.Json.Converters.XmlNodeConverter converter = new Newtonsoft.Json.Converters.XmlNodeConverter();
                 Newtonsoft.Json.JsonSerializer serializer = new Newtonsoft.Json.JsonSerializer();
                 System.IO.StringWriter writer = new System.IO.StringWriter();
                 serializer.Serialize(writer, doc, converter.GetType());
