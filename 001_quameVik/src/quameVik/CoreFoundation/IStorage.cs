@@ -1,0 +1,14 @@
+using System.Runtime.InteropServices;
+
+namespace quameVik.CoreFoundation
+{
+    /// <summary>
+    /// The COM structured-storage interface IStorage, as the storage helpers pass it on.
+    /// </summary>
+    [ComImport]
+    [Guid("0000000B-0000-0000-C000-000000000046")]
+    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
+    public interface IStorage
+    {
+    }
+}
