@@ -23,7 +23,15 @@ namespace quameVik.Android
 		NotHasDaemon,
 		NotHostTransport,
 		Disconnected,
-		AdbSockError
+		AdbSockError,
+
+		// The states of a phone on the USB connection page.
+		RegularConnection,
+		AirConnection,
+		InstallDriver,
+		QRCodeConnection,
+		AirOK,
+		USBDebugging
 	}
 
 	[Flags]
@@ -69,7 +77,13 @@ namespace quameVik.Android
 		AllCall,
 		EnterCall,
 		OutCall,
-		MissCall
+		MissCall,
+
+		// Other names of the same kinds.
+		CLT_INCOMING = EnterCall,
+		CLT_OUTGOING = OutCall,
+		CLT_MISSED_INCOMING = MissCall,
+		Missed = MissCall
 	}
 
 	public enum CallState
