@@ -8,7 +8,7 @@ namespace quameVik.Android;
 /// Summary row for one text-message conversation, parsed from JSON with its search hits kept per
 /// search id.
 /// </summary>
-public class AirSMSGroup
+public partial class AirSMSGroup
 {
     public int GroupId { get; set; }
 
