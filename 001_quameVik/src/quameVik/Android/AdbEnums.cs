@@ -23,7 +23,14 @@ namespace quameVik.Android
 		NotHasDaemon,
 		NotHostTransport,
 		Disconnected,
-		AdbSockError
+		AdbSockError,
+		RegularConnection,
+		AirConnection,
+		Unauthorized,
+		InstallDriver,
+		QRCodeConnection,
+		AirOK,
+		USBDebugging
 	}
 
 	[Flags]

@@ -20,7 +20,7 @@ namespace quameVik.Android
 	using System.Windows.Forms;
 	using System.Xml;
 
-	public class AirSetting
+	public partial class AirSetting
 	{
 		private static Dictionary<string, string> mIniValues;
 		public static string mEncryptKey;

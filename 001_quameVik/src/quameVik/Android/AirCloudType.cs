@@ -1,0 +1,12 @@
+namespace quameVik.Android;
+
+public enum AirCloudType
+{
+    SMS,
+    PHOTO,
+    MUSIC,
+    VIDEO,
+    APP,
+    Backup,
+    Recover
+}

@@ -1,0 +1,8 @@
+namespace quameVik.Android;
+
+public enum AirDeviceType
+{
+    Device,
+    Friend,
+    Nearby
+}

@@ -1,0 +1,7 @@
+namespace quameVik.Android;
+
+public enum AirIMECmdType
+{
+    StartUseAirime = 1,
+    CloseAirime = 2
+}

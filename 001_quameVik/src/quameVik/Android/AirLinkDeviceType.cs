@@ -1,0 +1,7 @@
+namespace quameVik.Android;
+
+public enum AirLinkDeviceType
+{
+    Normal,
+    VideoBackup
+}

@@ -1,0 +1,7 @@
+namespace quameVik.Android;
+
+public enum AirMirrorScreenshotType
+{
+    Jpg,
+    Png
+}

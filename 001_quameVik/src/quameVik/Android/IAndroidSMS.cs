@@ -1,0 +1,8 @@
+namespace quameVik.Android;
+
+/// <summary>
+/// The SMS page of a device.
+/// </summary>
+public interface IAndroidSMS
+{
+}
