@@ -152,22 +152,29 @@ public class AirSocket
         req.Method = "POST";
         req.ContentType = "application/json";
         req.Timeout = req.ReadWriteTimeout = 40000;
+        req.KeepAlive = false;
         byte[] data = Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(body));
         using (Stream s = req.GetRequestStream())
         {
             s.Write(data, 0, data.Length);
         }
 
+        WebResponse resp;
         try
         {
-            using WebResponse resp = req.GetResponse();
-            using StreamReader sr = new StreamReader(resp.GetResponseStream(), Encoding.UTF8);
-            return JToken.Parse(sr.ReadToEnd());
+            resp = req.GetResponse();
         }
         catch (WebException ex) when (ex.Response != null)
         {
-            using StreamReader sr = new StreamReader(ex.Response.GetResponseStream(), Encoding.UTF8);
-            return JToken.Parse(sr.ReadToEnd());
+            resp = ex.Response;
+        }
+
+        // An error answer carries the server's JSON too; an empty one is a lost link.
+        using (resp)
+        using (StreamReader sr = new StreamReader(resp.GetResponseStream(), Encoding.UTF8))
+        {
+            string text = sr.ReadToEnd();
+            return text.Length > 0 ? JToken.Parse(text) : throw new WebException("empty answer from " + path);
         }
     }
 

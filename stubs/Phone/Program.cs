@@ -1,0 +1,496 @@
+// Stand-in for the phones (Android devices) and for the account and push servers.
+// It plays the phones of data/phones/<serial>/ over HTTP + JSON on 127.0.0.1:<port>, stores what
+// the client changes, and pushes what arrives on a phone (files dropped into its incoming/ folder,
+// or lines typed on the console). Start: mono Phone.exe <port> [data folder]
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Net;
+using System.Security.Cryptography;
+using System.Text;
+using System.Threading;
+using Newtonsoft.Json;
+using Newtonsoft.Json.Linq;
+
+public class PhoneServer
+{
+    private readonly string mRoot;
+    private readonly HttpListener mListener = new HttpListener();
+    private readonly List<JObject> mEvents = new List<JObject>();
+    private int mSeq;
+
+    /// <summary>
+    /// A premium account; the stand-in answers unpaid unless a test sets it.
+    /// </summary>
+    public bool Paid;
+
+    public PhoneServer(int port, string root)
+    {
+        mRoot = Path.GetFullPath(root);
+        mListener.Prefixes.Add("http://127.0.0.1:" + port + "/");
+    }
+
+    public static void Main(string[] args)
+    {
+        PhoneServer server = new PhoneServer(int.Parse(args[0]), args.Length > 1 ? args[1] : Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data"));
+        server.Start();
+        Console.WriteLine("phones on http://127.0.0.1:" + args[0] + "/ ; type: <serial> sms <number> <text> | call <number> [missed] | notify <title> <text>");
+        string line;
+        while ((line = Console.ReadLine()) != null)
+        {
+            string[] p = line.Split(new[] { ' ' }, 4, StringSplitOptions.RemoveEmptyEntries);
+            if (p.Length < 3)
+            {
+                continue;
+            }
+
+            JObject jo = new JObject { ["type"] = p[1] };
+            if (p[1] == "notify")
+            {
+                jo["title"] = p[2];
+                jo["text"] = p.Length > 3 ? p[3] : "";
+            }
+            else
+            {
+                jo["number"] = p[2];
+                jo[p[1] == "sms" ? "content" : "state"] = p.Length > 3 ? p[3] : "ringing";
+            }
+
+            server.Incoming(p[0], jo);
+        }
+
+        Thread.Sleep(Timeout.Infinite);
+    }
+
+    public void Start()
+    {
+        mListener.Start();
+        new Thread(() =>
+        {
+            while (mListener.IsListening)
+            {
+                HttpListenerContext ctx;
+                try
+                {
+                    ctx = mListener.GetContext();
+                }
+                catch (HttpListenerException)
+                {
+                    return;
+                }
+
+                ThreadPool.QueueUserWorkItem(_ => Handle(ctx));
+            }
+        }) { IsBackground = true }.Start();
+        new Thread(WatchIncoming) { IsBackground = true }.Start();
+    }
+
+    /// <summary>
+    /// Stops listening and drops the open connections, so the clients see the server gone.
+    /// </summary>
+    public void Stop()
+    {
+        mListener.Abort();
+        lock (mEvents)
+        {
+            Monitor.PulseAll(mEvents);
+        }
+    }
+
+    private void Handle(HttpListenerContext ctx)
+    {
+        byte[] body;
+        using (MemoryStream ms = new MemoryStream())
+        {
+            ctx.Request.InputStream.CopyTo(ms);
+            body = ms.ToArray();
+        }
+
+        object answer;
+        try
+        {
+            string[] parts = ctx.Request.Url.AbsolutePath.Trim('/').Split('/').Select(Uri.UnescapeDataString).ToArray();
+            string path = ctx.Request.QueryString["path"];
+            JObject req = path == null && body.Length > 0 ? JObject.Parse(Encoding.UTF8.GetString(body)) : new JObject();
+            if (parts[0] == "phone")
+            {
+                lock (this)
+                {
+                    answer = Phone(parts[1], parts[2], req, path, body);
+                }
+            }
+            else if (parts[0] == "push")
+            {
+                answer = Push((string)req["account"], (int)req["since"]);
+            }
+            else if (parts[0] == "nearby")
+            {
+                answer = new JArray(Devices().Where(d => (bool?)d["nearby"] == true));
+            }
+            else
+            {
+                answer = Account(parts[1], req);
+            }
+        }
+        catch (Exception ex) when (ex is IOException || ex is JsonException || ex is ArgumentException || ex is IndexOutOfRangeException || ex is UnauthorizedAccessException)
+        {
+            ctx.Response.StatusCode = 400;
+            answer = new JObject { ["code"] = -1, ["msg"] = ex.Message };
+        }
+
+        byte[] data = answer as byte[] ?? Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(answer));
+        try
+        {
+            ctx.Response.OutputStream.Write(data, 0, data.Length);
+            ctx.Response.Close();
+        }
+        catch (Exception ex) when (ex is HttpListenerException || ex is ObjectDisposedException || ex is IOException)
+        {
+        }
+    }
+
+    private IEnumerable<JObject> Devices()
+    {
+        return Directory.GetDirectories(Path.Combine(mRoot, "phones")).Select(d => JObject.Parse(File.ReadAllText(Path.Combine(d, "device.json"))));
+    }
+
+    private object Account(string what, JObject req)
+    {
+        JObject acc = JArray.Parse(File.ReadAllText(Path.Combine(mRoot, "accounts.json"))).Cast<JObject>()
+            .FirstOrDefault(a => (string)a["account"] == (string)req["account"] && (string)a["password"] == (string)req["password"]);
+        if (acc == null)
+        {
+            return new JObject { ["code"] = -1, ["msg"] = "wrong account or password" };
+        }
+
+        JArray devices = new JArray(Devices().Where(d => (string)d["account"] == (string)acc["account"]));
+        switch (what)
+        {
+            case "login":
+                return new JObject
+                {
+                    ["code"] = 1,
+                    ["user"] = new JObject { ["account"] = acc["account"], ["id"] = acc["id"], ["nick"] = acc["nick"], ["vip"] = Paid },
+                    ["devices"] = devices
+                };
+            case "devices":
+                return devices;
+            case "vip":
+                return new JObject { ["vip"] = Paid };
+            default:
+                return acc[what] ?? throw new ArgumentException("unknown request " + what);
+        }
+    }
+
+    /// <summary>
+    /// Waits up to 25 s for events of the account newer than since.
+    /// </summary>
+    private object Push(string account, int since)
+    {
+        lock (mEvents)
+        {
+            if (since <= mSeq && !mEvents.Any(e => (int)e["seq"] > since))
+            {
+                Monitor.Wait(mEvents, 25000);
+            }
+
+            return new JObject
+            {
+                ["seq"] = mSeq,
+                ["events"] = new JArray(mEvents.Where(e => (int)e["seq"] > since && (string)e["account"] == account))
+            };
+        }
+    }
+
+    private void Raise(string serial, string type, JObject data)
+    {
+        string account = (string)Devices().First(d => (string)d["serial"] == serial)["account"];
+        lock (mEvents)
+        {
+            mEvents.Add(new JObject { ["seq"] = ++mSeq, ["account"] = account, ["serial"] = serial, ["type"] = type, ["data"] = data });
+            Monitor.PulseAll(mEvents);
+        }
+    }
+
+    private string Dir(string serial)
+    {
+        string dir = Path.Combine(mRoot, "phones", serial);
+        return Directory.Exists(dir) ? dir : throw new ArgumentException("no phone " + serial);
+    }
+
+    private JArray Load(string serial, string name)
+    {
+        string file = Path.Combine(Dir(serial), name + ".json");
+        return File.Exists(file) ? JArray.Parse(File.ReadAllText(file)) : new JArray();
+    }
+
+    private void Save(string serial, string name, JArray list)
+    {
+        File.WriteAllText(Path.Combine(Dir(serial), name + ".json"), list.ToString());
+    }
+
+    private void Log(string serial, string text)
+    {
+        File.AppendAllText(Path.Combine(Dir(serial), "log.txt"), DateTime.Now.ToString("s") + " " + text + Environment.NewLine);
+    }
+
+    private static long Now => DateTimeOffset.Now.ToUnixTimeMilliseconds();
+
+    private static long Time(FileSystemInfo f) => new DateTimeOffset(f.LastWriteTimeUtc).ToUnixTimeMilliseconds();
+
+    private static int NextId(JArray list, string key) => list.Count == 0 ? 1 : list.Max(j => (int)j[key]) + 1;
+
+    /// <summary>
+    /// A path on the phone's storage (sdcard/), never outside it.
+    /// </summary>
+    private string Sd(string serial, string path)
+    {
+        string root = Path.Combine(Dir(serial), "sdcard");
+        string full = Path.GetFullPath(Path.Combine(root, (path ?? "").TrimStart('/')));
+        return full.StartsWith(root) ? full : throw new ArgumentException("outside the storage: " + path);
+    }
+
+    private object Phone(string serial, string cmd, JObject req, string qpath, byte[] body)
+    {
+        string p = Sd(serial, qpath ?? (string)req["path"]);
+        switch (cmd)
+        {
+            case "list":
+                return new JArray(new DirectoryInfo(p).GetFileSystemInfos().OrderBy(f => f.Name).Select(f => new JObject
+                {
+                    ["name"] = f.Name, ["dir"] = f is DirectoryInfo, ["size"] = (f as FileInfo)?.Length ?? 0, ["time"] = Time(f)
+                }));
+            case "stat":
+                FileSystemInfo fi = Directory.Exists(p) ? new DirectoryInfo(p) : new FileInfo(p);
+                return new JObject { ["exists"] = fi.Exists, ["dir"] = fi is DirectoryInfo, ["size"] = fi is FileInfo file && file.Exists ? file.Length : 0, ["time"] = fi.Exists ? Time(fi) : 0 };
+            case "file":
+                return File.ReadAllBytes(p);
+            case "upload":
+                Directory.CreateDirectory(Path.GetDirectoryName(p));
+                File.WriteAllBytes(p, body);
+                break;
+            case "delete":
+                if (Directory.Exists(p)) Directory.Delete(p, true); else File.Delete(p);
+                break;
+            case "move":
+            case "copy":
+                string to = Sd(serial, (string)req["to"]);
+                if (cmd == "copy") File.Copy(p, to, true); else if (Directory.Exists(p)) Directory.Move(p, to); else File.Move(p, to);
+                break;
+            case "mkdir":
+                Directory.CreateDirectory(p);
+                break;
+            case "touch":
+                File.SetLastWriteTimeUtc(p, DateTimeOffset.FromUnixTimeMilliseconds((long)req["time"]).UtcDateTime);
+                break;
+            case "hash":
+                byte[] data = File.ReadAllBytes(p);
+                long length = (long?)req["length"] ?? 0;
+                using (MD5 md5 = MD5.Create())
+                {
+                    byte[] hash = md5.ComputeHash(data, 0, length > 0 && length < data.Length ? (int)length : data.Length);
+                    return new JObject { ["md5"] = BitConverter.ToString(hash).Replace("-", "").ToLowerInvariant() };
+                }
+            case "smsgroups":
+                return new JArray(Load(serial, "sms").GroupBy(m => (int)m["GroupID"]).Select(g => SmsGroup(serial, g.Key, g.ToList())));
+            case "smsmessages":
+                JArray sms = Load(serial, "sms");
+                List<JToken> msgs = sms.Where(m => (int)m["GroupID"] == (int)req["groupID"]).OrderBy(m => (long)m["SendDate"]).ToList();
+                msgs.ForEach(m => m["Status"] = 1);
+                Save(serial, "sms", sms);
+                return new JObject
+                {
+                    ["GroupID"] = req["groupID"], ["Order"] = 0, ["Total"] = msgs.Count, ["Count"] = msgs.Count,
+                    ["MinTimestamp"] = msgs.Count > 0 ? msgs[0]["SendDate"] : 0, ["SelectTimestamp"] = 0, ["SelectMessageID"] = 0, ["SMSMessages"] = new JArray(msgs)
+                };
+            case "sendsms":
+                JArray all = Load(serial, "sms");
+                JToken first = all.First(m => (int)m["GroupID"] == (int)req["groupID"]);
+                int id = AddSms(serial, all, (int)req["groupID"], (string)first["PhoneNumber"], (string)req["content"], 2);
+                return new JObject { ["taskId"] = "task" + id, ["MsgID"] = id };
+            case "contacts":
+                return Load(serial, "contacts");
+            case "savecontact":
+                JArray contacts = Load(serial, "contacts");
+                if (req["id"] == null) req["id"] = NextId(contacts, "id").ToString();
+                contacts.Where(c => (string)c["id"] == (string)req["id"]).ToList().ForEach(c => c.Remove());
+                contacts.Add(req);
+                Save(serial, "contacts", contacts);
+                return new JObject { ["id"] = req["id"] };
+            case "deletecontact":
+                return Remove(serial, "contacts", (string)req["id"]);
+            case "calllog":
+                long before = (long?)req["before"] ?? 0;
+                return new JArray(Load(serial, "calls").OrderByDescending(c => (long)c["date"]).Where(c => before == 0 || (long)c["date"] < before).Take((int?)req["count"] ?? 50));
+            case "deletecall":
+                if ((bool?)req["all"] == true) Save(serial, "calls", new JArray());
+                else return Remove(serial, "calls", (string)req["id"]);
+                break;
+            case "call":
+                AddCall(serial, (string)req["number"], 2);
+                Log(serial, "dial " + req["number"] + " id " + req["id"]);
+                break;
+            case "notifications":
+                return Load(serial, "notifications");
+            case "deletenotification":
+                if (req["id"] == null) Save(serial, "notifications", new JArray());
+                else return Remove(serial, "notifications", (string)req["id"]);
+                break;
+            case "clipboard":
+                File.WriteAllText(Path.Combine(Dir(serial), "clipboard.txt"), (string)req["text"]);
+                break;
+            case "screen":
+                return File.ReadAllBytes(Path.Combine(Dir(serial), "screen.png"));
+            case "ime":
+                Log(serial, "ime " + ((int)req["cmd"] == 1 ? "on" : "off"));
+                return new JObject { ["code"] = 0 };
+            case "uts":
+                return new JObject { ["photo"] = Newest(Sd(serial, "DCIM")), ["video"] = Newest(Sd(serial, "Movies")) };
+            case "asklist":
+                return new JArray(Newer(serial, "DCIM", (long)req["photo"]).Concat(Newer(serial, "Movies", (long)req["video"])));
+            case "updatelts":
+                if ((bool)req["success"]) File.WriteAllText(Path.Combine(Dir(serial), "lts.txt"), Now.ToString());
+                break;
+            case "albums":
+                return new JArray(new[] { "DCIM", "Pictures" }.Select(a => Sd(serial, a)).Where(Directory.Exists).SelectMany(Directory.GetDirectories)
+                    .Select(d => new JObject { ["name"] = Path.GetFileName(d), ["path"] = d.Substring(Sd(serial, "").Length - 1).Replace('\\', '/'), ["count"] = Directory.GetFiles(d).Length }));
+            case "input":
+            case "link":
+            case "cloud":
+            case "filestatus":
+            case "sendlog":
+                Log(serial, cmd + " " + req.ToString(Formatting.None));
+                break;
+            case "ping":
+                break;
+            default:
+                throw new ArgumentException("unknown command " + cmd);
+        }
+
+        return new JObject { ["code"] = 1 };
+    }
+
+    private JObject SmsGroup(string serial, int groupID, List<JToken> msgs)
+    {
+        JToken last = msgs.OrderBy(m => (long)m["SendDate"]).Last();
+        string number = (string)last["PhoneNumber"];
+        JToken contact = Load(serial, "contacts").FirstOrDefault(c => c["phone_items"].Any(i => (string)i["value"] == number));
+        return new JObject
+        {
+            ["groupID"] = groupID, ["messageCount"] = msgs.Count, ["unReadMessageCount"] = msgs.Count(m => (int)m["Status"] == 0),
+            ["contactName"] = contact?["full_name"] ?? number, ["contactPhoneNumber"] = number, ["summary"] = last["Content"],
+            ["lastSMSType"] = last["SMSType"], ["maxDate"] = DateTimeOffset.FromUnixTimeMilliseconds((long)last["SendDate"]).LocalDateTime, ["maxDateTimestamp"] = last["SendDate"]
+        };
+    }
+
+    /// <summary>
+    /// Stores a message (type 1 received, unread; 2 sent) and gives back its id.
+    /// </summary>
+    private int AddSms(string serial, JArray all, int groupID, string number, string content, int type)
+    {
+        int id = NextId(all, "MsgID");
+        all.Add(new JObject
+        {
+            ["MsgID"] = id, ["GroupID"] = groupID, ["SMSType"] = type, ["Status"] = type == 2 ? 1 : 0, ["PhoneNumber"] = number, ["Service"] = 0,
+            ["SendDate"] = Now, ["SendSeqNumber"] = 0, ["Summary"] = content, ["Content"] = content, ["ReadReportCount"] = 0, ["SMSCount"] = 1, ["SMSIndex"] = 0
+        });
+        Save(serial, "sms", all);
+        return id;
+    }
+
+    /// <summary>
+    /// Logs a call: type 1 incoming, 2 outgoing, 3 missed.
+    /// </summary>
+    private int AddCall(string serial, string number, int type)
+    {
+        JArray calls = Load(serial, "calls");
+        int id = NextId(calls, "id");
+        calls.Add(new JObject { ["id"] = id, ["number"] = number, ["type"] = type, ["date"] = Now, ["duration"] = 0 });
+        Save(serial, "calls", calls);
+        return id;
+    }
+
+    private JObject Remove(string serial, string name, string id)
+    {
+        JArray list = Load(serial, name);
+        List<JToken> found = list.Where(j => (string)j["id"] == id).ToList();
+        if (found.Count == 0)
+        {
+            throw new ArgumentException("no " + name + " item " + id);
+        }
+
+        found.ForEach(j => j.Remove());
+        Save(serial, name, list);
+        return new JObject { ["code"] = 1 };
+    }
+
+    private static long Newest(string dir)
+    {
+        return Directory.Exists(dir) ? new DirectoryInfo(dir).GetFiles("*", SearchOption.AllDirectories).Select(Time).DefaultIfEmpty(0).Max() : 0;
+    }
+
+    private IEnumerable<JObject> Newer(string serial, string folder, long lts)
+    {
+        string dir = Sd(serial, folder);
+        return !Directory.Exists(dir) ? Enumerable.Empty<JObject>() : new DirectoryInfo(dir).GetFiles("*", SearchOption.AllDirectories).Where(f => Time(f) > lts)
+            .Select(f => new JObject { ["path"] = f.FullName.Substring(Sd(serial, "").Length - 1).Replace('\\', '/'), ["size"] = f.Length, ["time"] = Time(f) });
+    }
+
+    /// <summary>
+    /// Something arrives on a phone: an SMS, a call (ringing or missed) or a notification.
+    /// It is stored as the phone would, then pushed to the client.
+    /// </summary>
+    public void Incoming(string serial, JObject jo)
+    {
+        lock (this)
+        {
+            string number = (string)jo["number"];
+            switch ((string)jo["type"])
+            {
+                case "sms":
+                    JArray all = Load(serial, "sms");
+                    int groupID = all.Where(m => (string)m["PhoneNumber"] == number).Select(m => (int)m["GroupID"]).DefaultIfEmpty(all.Select(m => (int)m["GroupID"]).DefaultIfEmpty(0).Max() + 1).First();
+                    int id = AddSms(serial, all, groupID, number, (string)jo["content"], 1);
+                    Raise(serial, "sms", new JObject { ["id"] = id.ToString(), ["groupID"] = groupID.ToString(), ["number"] = number, ["content"] = jo["content"] });
+                    break;
+                case "call":
+                    bool missed = (string)jo["state"] == "missed";
+                    int callId = AddCall(serial, number, missed ? 3 : 1);
+                    Raise(serial, "call", new JObject { ["id"] = callId.ToString(), ["number"] = number, ["state"] = missed ? "missed" : "ringing" });
+                    break;
+                case "notify":
+                    JArray list = Load(serial, "notifications");
+                    JObject n = new JObject { ["id"] = NextId(list, "id").ToString(), ["app"] = jo["app"] ?? "", ["title"] = jo["title"], ["text"] = jo["text"], ["time"] = Now };
+                    list.Add(n);
+                    Save(serial, "notifications", list);
+                    Raise(serial, "notify", n);
+                    break;
+            }
+        }
+    }
+
+    /// <summary>
+    /// Reads the files dropped into phones/*/incoming/ twice a second.
+    /// </summary>
+    private void WatchIncoming()
+    {
+        while (mListener.IsListening)
+        {
+            try
+            {
+                foreach (string file in Directory.GetDirectories(Path.Combine(mRoot, "phones")).Select(d => Path.Combine(d, "incoming")).Where(Directory.Exists).SelectMany(Directory.GetFiles))
+                {
+                    Incoming(Path.GetFileName(Path.GetDirectoryName(Path.GetDirectoryName(file))), JObject.Parse(File.ReadAllText(file)));
+                    File.Delete(file);
+                }
+            }
+            catch (Exception ex) when (ex is IOException || ex is JsonException)
+            {
+                Console.WriteLine(ex.Message);
+            }
+
+            Thread.Sleep(500);
+        }
+    }
+}
