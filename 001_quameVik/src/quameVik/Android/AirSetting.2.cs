@@ -24,11 +24,11 @@ public partial class AirSetting
     private static string mServerUrl;
 
     /// <summary>
-    /// The adb program that lists the phones on USB.
+    /// The adb program that lists the phones on USB (a path in the file is taken from the program's folder).
     /// </summary>
     public static string AdbPath
     {
-        get => mAdbPath ?? GetFileValue("AdbPath") ?? "adb";
+        get => mAdbPath ?? (GetFileValue("AdbPath") is string path ? Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, path)) : "adb");
         set => mAdbPath = value;
     }
 
