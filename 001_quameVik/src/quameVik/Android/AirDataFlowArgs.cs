@@ -1,7 +1,5 @@
 using System;
 using System.Windows.Forms;
-using quameVik.CoreObject;
-using quameVik.Device;
 
 namespace quameVik.Android
 {

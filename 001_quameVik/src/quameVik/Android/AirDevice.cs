@@ -5,6 +5,7 @@ using System.IO;
 using System.Linq;
 using System.Net;
 using Newtonsoft.Json.Linq;
+using quameVik.CoreFoundation;
 
 namespace quameVik.Android;
 
@@ -13,7 +14,7 @@ namespace quameVik.Android;
 /// phone itself through the device's AirSocket. It is also the phone's storage (IAirFileSystem)
 /// and its data service (IAirMobileDeviceData, which acts on the device it is given).
 /// </summary>
-public class AirDevice : IAirFileSystem, IAirMobileDeviceData
+public class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloudSettingFile
 {
     public string SerialNumber { get; set; }
 
@@ -484,6 +485,28 @@ public class AirDevice : IAirFileSystem, IAirMobileDeviceData
     public bool PingPhone(AirDevice dev)
     {
         return Succeeded(() => dev.Ask("ping"));
+    }
+
+    // IAirCloudSettingFile: the AirCloud settings file kept on the phone's storage.
+
+    public AirCloudLTS GetLTS(out JsonObject joContents, string settingsFile)
+    {
+        joContents = new JsonParser(ReadAllFile(settingsFile)).ParseObject();
+        return new AirCloudLTS { PhotoLTS = joContents["photo"].AsLong, VideoLTS = joContents["video"].AsLong };
+    }
+
+    public AirCloudBackupFileInfo GetLastFileInfo(string settingsFile)
+    {
+        JToken last = JObject.Parse(ReadAllFile(settingsFile))["lastFile"];
+        return last?.ToObject<AirCloudBackupFileInfo>();
+    }
+
+    /// <summary>
+    /// The PC folder the device's backups go to: the one set for it, else AirCloud/serial in the user's data.
+    /// </summary>
+    public string GetAirCloudBackupPath(AirDevice dev)
+    {
+        return AirSetting.GetAirCloudBackupPath(dev) ?? Path.Combine(Folder.UserDataFolder, "AirCloud", dev.SerialNumber);
     }
 
     private static ExecuteResult Result(Func<JToken> act)

@@ -1,13 +1,7 @@
 namespace quameVik.Android
 {
 	using agtvLX92maXCoreHPXH;
-	using Callback;
-	using CoreFoundation.Service;
-	using CoreFoundation.Utilities;
-	using quameVik.CommCtrl;
-	using MessageLibEx;
 	using Microsoft.Win32;
-	using PacketLib;
 	using System;
 	using System.Collections;
 	using System.Collections.Generic;

@@ -1,6 +1,5 @@
 using System;
 using System.Collections.Generic;
-using AssistantCore.Server;
 using System.Xml;
 using System.Text;
 
