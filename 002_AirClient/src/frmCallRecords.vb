@@ -251,7 +251,7 @@ Public Class frmCallRecords
     ''' </summary>
     Private Sub LoadContact(dev As AirDevice)
         If Not mDicHasPhoto.ContainsKey(dev.SerialNumber) Then
-            Dim objModel = AirModelKey.GetModel(dev.OSVersion, dev.Model)
+            Dim objModel = AirModel.GetModel(dev.OSVersion, dev.Model)
             If objModel.HearBeatInterval = 900000 Then
 
 

@@ -177,9 +177,28 @@ public class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloudSettingF
 
     // Contacts.
 
+    /// <summary>
+    /// The phone's contacts by id, read from the phone on first use and again by GetContacts.
+    /// </summary>
+    public Dictionary<string, Contact> Contacts
+    {
+        get
+        {
+            if (mContacts == null)
+            {
+                GetContacts();
+            }
+
+            return mContacts;
+        }
+    }
+
+    private Dictionary<string, Contact> mContacts;
+
     public JArray GetContacts()
     {
         JArray contacts = (JArray)Ask("contacts");
+        ReadContacts(contacts);
         OnLoadComplete?.Invoke(this, new AirEventArgs(contacts) { Device = this });
         return contacts;
     }
@@ -212,6 +231,76 @@ public class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloudSettingF
     public bool DeleteCalls(bool isAll, string id)
     {
         return Succeeded(() => Ask("deletecall", new { all = isAll, id }));
+    }
+
+    /// <summary>
+    /// The newest calls, pageCount of them, each with its device and the contact that has its number.
+    /// </summary>
+    public CallLog GetCallLog(int pageCount)
+    {
+        return ToCallLog(GetCalls(pageCount));
+    }
+
+    /// <summary>
+    /// The calls before the given time (pageCount of them, newest first), or null when there are none.
+    /// The phone number is that of the call the caller removed; the page holds every number.
+    /// </summary>
+    public CallLog GetCallInfoById(string phone, int pageCount, DateTime before)
+    {
+        CallLog log = ToCallLog(GetCalls(pageCount, new DateTimeOffset(before).ToUnixTimeMilliseconds()));
+        return log.CallInfos.Count == 0 ? null : log;
+    }
+
+    public IEnumerable<CallInfo> GetCallInfos(CallLog log)
+    {
+        return log.CallInfos;
+    }
+
+    /// <summary>
+    /// Deletes the one call from the phone, whichever list (all or missed) showed it.
+    /// </summary>
+    public bool DeletedCallInfo(bool isAllRecord, CallInfo info)
+    {
+        return DeleteCalls(false, info.Id);
+    }
+
+    private CallLog ToCallLog(JArray calls)
+    {
+        CallLog log = CallLog.Parse(calls);
+        log.CallInfos.ForEach(FillCallInfo);
+        return log;
+    }
+
+    internal void FillCallInfo(CallInfo info)
+    {
+        info.Device = this;
+        foreach (Contact con in Contacts.Values)
+        {
+            PhoneItem item = con.Numbers.FirstOrDefault(n => n.Number == info.PhoneNumber);
+            if (item != null)
+            {
+                info.ContactId = con.Id;
+                info.Name = con.DisplayName;
+                info.PhoneContact = con as PhoneContact;
+                info.PsMngrType = item.Label;
+                return;
+            }
+        }
+    }
+
+    private void ReadContacts(JArray contacts)
+    {
+        mContacts = contacts.ToDictionary(c => (string)c["id"], c => (Contact)new PhoneContact
+        {
+            Id = (string)c["id"],
+            DisplayName = (string)c["full_name"],
+            FullName = (string)c["full_name"],
+            FirstName = (string)c["first_name"],
+            LastName = (string)c["last_name"],
+            PicPath = (string)c["pic_path"],
+            CtctInfoMain = (string)c["phone_items"]?.FirstOrDefault()?["value"],
+            PhoneItems = (c["phone_items"] ?? new JArray()).Select(i => (ContactItem)new PhoneItem { Label = (string)i["label"], Value = (string)i["value"] }).ToList()
+        });
     }
 
     // Notifications, clipboard, mirroring, input.

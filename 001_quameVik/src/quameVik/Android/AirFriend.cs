@@ -39,6 +39,25 @@ public class AirFriend
     public AirAccountType AccountType;
 
     /// <summary>
+    /// The friend's phone model and platform, as a friend row shows them.
+    /// </summary>
+    public string Model;
+
+    public string Platform;
+
+    public string Id
+    {
+        get => AccountID;
+        set => AccountID = value;
+    }
+
+    public string Name
+    {
+        get => NickName;
+        set => NickName = value;
+    }
+
+    /// <summary>
     /// Built once in the static constructor and shared by all callers.
     /// </summary>
     public static AirFriend AddFriendDummyFriend;

@@ -39,7 +39,7 @@ public class AirSocket
     public event EventHandler<AirEventArgs> DevicesChanged;
     public event EventHandler<AirEventArgs> OnCallBack;
     public event EventHandler<AirEventArgs> CallBack;
-    public event EventHandler<AirEventArgs> OnNotifi;
+    public event CEventHandler<AirEventArgs> OnNotifi;
     public event EventHandler<AirEventArgs> OnMsgCenterDeleteAllNotificationFinish;
     public event EventHandler<AirEventArgs> OnMsgCenterDeleteNotificationFinish;
     public event EventHandler<AirEventArgs> OnMsgCenterNotificationsParsed;
@@ -232,7 +232,9 @@ public class AirSocket
             return;
         }
 
-        AirEventArgs e = new AirEventArgs(type) { Device = dev, Value = data };
+        AirEventArgs e = type == "call" ? new AirPhoneEventArgs { EventName = type, CallInfo = ToCallInfo(dev, data) } : new AirEventArgs(type);
+        e.Device = dev;
+        e.Value = data;
         e.Parameters["pid"] = (string)data["id"];
         e.Parameters["groupid"] = (string)data["groupID"];
         e.Parameters["number"] = (string)data["number"];
@@ -249,7 +251,7 @@ public class AirSocket
             case "notify":
                 e.EventType = EventType.AddNotifi;
                 e.Value = data.ToObject<AirNotify>();
-                Raise(OnNotifi, dev.AirSocket, e);
+                OnNotifi?.Invoke(dev.AirSocket, e);
                 return;
             case "status":
                 dev.IsLogin = (bool)data["online"];
@@ -262,6 +264,23 @@ public class AirSocket
 
         Raise(OnCallBack, dev.AirSocket, e);
         Raise(CallBack, dev.AirSocket, e);
+    }
+
+    /// <summary>
+    /// A pushed call (ringing: incoming; missed) as the call records show it.
+    /// </summary>
+    private static CallInfo ToCallInfo(AirDevice dev, JObject data)
+    {
+        CallInfo info = new CallInfo
+        {
+            Id = (string)data["id"],
+            PhoneNumber = (string)data["number"],
+            HasPhone = true,
+            CallDate = DateTime.Now,
+            CallType = (string)data["state"] == "missed" ? CallType.CLT_MISSED_INCOMING : CallType.CLT_INCOMING
+        };
+        dev.FillCallInfo(info);
+        return info;
     }
 
     private static void Raise(EventHandler<AirEventArgs> handler, object sender, AirEventArgs e)

@@ -32,6 +32,37 @@ namespace quameVik.Android
 
         public PhoneContact PhoneContact { get; set; }
 
+        /// <summary>
+        /// The device whose call log holds the call.
+        /// </summary>
+        public AirDevice Device { get; set; }
+
+        /// <summary>
+        /// The id of the contact with this number; empty when none has it.
+        /// </summary>
+        public string ContactId { get; set; } = string.Empty;
+
+        /// <summary>
+        /// The label of the contact's number (e.g. "phone_type_0"), when a contact has it.
+        /// </summary>
+        public string PsMngrType { get; set; }
+
+        /// <summary>
+        /// The length the phone gives, in seconds; null when it gives none.
+        /// </summary>
+        public int? Duration { get; set; }
+
+        public string CTctInfoMain => PhoneNumber;
+
+        public string Phone => PhoneNumber;
+
+        public DateTime CallTime => CallDate;
+
+        /// <summary>
+        /// The record the call's details and deletion work on: this call.
+        /// </summary>
+        public CallInfo ConInfo => this;
+
         public int CompareTo(CallInfo other)
         {
             // Orders entries by CallDate, oldest first. The argument must not be null, because

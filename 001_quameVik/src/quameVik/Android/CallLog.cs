@@ -13,7 +13,7 @@ public class CallLog
     public List<CallInfo> CallInfos { get; } = new List<CallInfo>();
 
     /// <summary>
-    /// From the phone's answer: id, number, type (1 incoming, 2 outgoing, 3 missed), date (ms), duration (s).
+    /// From the phone's answer: id, number, type (1 incoming, 2 outgoing, 3 missed), date (ms), duration (s, may be missing).
     /// </summary>
     public static CallLog Parse(JArray calls)
     {
@@ -24,7 +24,8 @@ public class CallLog
             PhoneNumber = (string)c["number"],
             HasPhone = true,
             CallDate = DateTimeOffset.FromUnixTimeMilliseconds((long)c["date"]).LocalDateTime,
-            CallTimeSpan = TimeSpan.FromSeconds((int)c["duration"]),
+            Duration = (int?)c["duration"],
+            CallTimeSpan = TimeSpan.FromSeconds((int?)c["duration"] ?? 0),
             CallType = (int)c["type"] == 1 ? CallType.EnterCall : (int)c["type"] == 2 ? CallType.OutCall : CallType.MissCall
         }));
         return log;

@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Drawing;
 using System.Windows.Forms;
+using quameVik.Android;
 
 namespace quameVik.Components
 {
@@ -35,9 +36,18 @@ namespace quameVik.Components
             this.SelectionMode = DataGridViewSelectionMode.FullRowSelect;
             this.BackgroundColor = Color.White;
             this.DoubleBuffered = true;
-            mRefreshBtn.Click += (s, e) => { EventHandler handler = LoadFailedButtonClick; if (handler != null) handler(this, e); };
+            mRefreshBtn.Click += (s, e) => { EventHandler handler = LoadFailedButtonClick; if (handler != null) handler((object)DeviceInfo ?? this, e); };
             this.Controls.Add(mRefreshBtn);
         }
+
+        /// <summary>The grid of one device's records (app: the program's shell, unused here).</summary>
+        public tbDataGridViewEx(object app, AirDevice dev) : this()
+        {
+            this.DeviceInfo = dev;
+        }
+
+        /// <summary>The device whose records the grid lists; it is the sender of LoadFailedButtonClick.</summary>
+        public AirDevice DeviceInfo { get; set; }
 
         public string Filter { get; set; } = "";
 

@@ -19,6 +19,11 @@ namespace quameVik.Components
             this.IsWebBrowserContextMenuEnabled = false;
         }
 
+        /// <summary>app: the program's shell, unused here.</summary>
+        public tbWebBrowser(object app) : this()
+        {
+        }
+
         protected virtual void OnNewMessage(string message)
         {
             WebBrowserNewMessageHandler handler = NewMessage;
