@@ -60,13 +60,18 @@ public class DeviceLinkTests : IDisposable
     }
 
     [Fact]
-    public void DiallingIsLoggedAsAnOutgoingCall()
+    public void TheCallLogReadsIntoCallInfosAndDiallingAddsAnOutgoingCall()
     {
+        CallInfo missed = mDev.GetCallLog(10).CallInfos.Single(c => c.PhoneNumber == "+15550102");
+        Assert.Equal(CallType.CLT_MISSED_INCOMING, missed.CallType);
+        Assert.Equal("2", missed.ContactId);
+        Assert.Same(mDev, missed.Device);
+
         mDev.CurrentConnection.SendCommand(new CommandCall("+15550123", 0));
 
-        JToken newest = mDev.GetCalls(1)[0];
-        Assert.Equal("+15550123", (string)newest["number"]);
-        Assert.Equal(2, (int)newest["type"]);
+        CallInfo newest = mDev.GetCallLog(1).CallInfos[0];
+        Assert.Equal("+15550123", newest.PhoneNumber);
+        Assert.Equal(CallType.CLT_OUTGOING, newest.CallType);
     }
 
     [Fact]

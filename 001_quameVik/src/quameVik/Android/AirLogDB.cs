@@ -29,12 +29,17 @@ namespace quameVik.Android
 
         public static AirLogDB GetInstance()
         {
-            return m_AirLogDB;
+            lock (LockLog)
+            {
+                return m_AirLogDB ?? (m_AirLogDB = new AirLogDB());
+            }
         }
 
         private AirLogDB()
         {
-
+            m_DataTable_Log = new DataTable("Files");
+            m_DataTable_Log.Columns.Add("Content");
+            m_DataTable_Log.Columns.Add("DateTime");
         }
 
         public int GetCount()
