@@ -131,6 +131,11 @@ public class AirSocket
         return "/phone/" + Uri.EscapeDataString(Device.SerialNumber) + "/" + cmd;
     }
 
+    public void DebugLog(AirModelKey key, AirLogLevel level, string text)
+    {
+        AirLog.Log(key, level, text);
+    }
+
     public void SendCommand(CommandCall cmd)
     {
         Request("call", cmd);
