@@ -9,7 +9,7 @@ display() {
   if [ -z "${DISPLAY:-}" ]; then
     Xvfb :99 -screen 0 1280x800x24 >/dev/null 2>&1 &
     export DISPLAY=:99
-    sleep 1
+    for _ in $(seq 1 50); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.2; done
   fi
 }
 
@@ -20,10 +20,11 @@ case "${1:-test}" in
     done
     display
     runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-    mono "$runner" tests/quameVik.Tests/bin/Debug/net48/quameVik.Tests.dll tests/AirClient.Tests/bin/Debug/net48/AirClient.Tests.dll -noshadow -parallel none | tee /tmp/airclient-tests.log
+    log=$(mktemp)
+    mono "$runner" tests/quameVik.Tests/bin/Debug/net48/quameVik.Tests.dll tests/AirClient.Tests/bin/Debug/net48/AirClient.Tests.dll -noshadow -parallel none | tee "$log"
     awk '/Total:/ { gsub(/,/, ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t += $(i+1); if ($i == "Errors:") e += $(i+1); if ($i == "Failed:") f += $(i+1); if ($i == "Skipped:") s += $(i+1) } }
          END { printf "%d passed, %d failed\n", t - f - s, f + e; exit (f + e > 0 || t == 0) }' \
-      <(grep -E "^\s+\S+\s+Total: " /tmp/airclient-tests.log)
+      <(grep -E "^\s+\S+\s+Total: " "$log")
     ;;
   run)
     dotnet build 002_AirClient/src/AirClient.vbproj -c Debug -nologo -v q || exit 1
