@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # One entry point: `bash build.sh test` builds everything and runs every test;
-# `bash build.sh run` builds the program and starts it (under Xvfb when there is no display).
+# `bash build.sh run` builds the program and the phone stand-in, starts the stand-in (if it is not
+# running yet) and the program (under Xvfb when there is no display).
 set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
@@ -26,7 +27,14 @@ case "${1:-test}" in
       <(grep -E "^\s+\S+\s+Total: " /tmp/airclient-tests.log)
     ;;
   run)
-    dotnet build 002_AirClient/src/AirClient.vbproj -c Debug -nologo -v q || exit 1
+    for p in stubs/Phone/Phone.csproj 002_AirClient/src/AirClient.vbproj; do
+      dotnet build "$p" -c Debug -nologo -v q || exit 1
+    done
+    # The phone stand-in on 127.0.0.1:8730 (AirSetting.ini), with its sample data, unless it runs.
+    if ! (exec 3<>/dev/tcp/127.0.0.1/8730) 2>/dev/null; then
+      mono stubs/Phone/bin/Debug/net48/Phone.exe 8730 < <(tail -f /dev/null) >/dev/null 2>&1 &
+      sleep 2
+    fi
     display
     exec mono 002_AirClient/src/bin/Debug/net48/AirClient.exe "${@:2}"
     ;;

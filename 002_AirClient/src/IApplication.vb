@@ -27,4 +27,26 @@ Public Interface IApplication
     Event OnCloseMainForm As EventHandler(Of EventArgs)
 
     Sub ExitApp()
+
+    ''' <summary>
+    ''' The main window, the signed-in account's phones and the one chosen in the main window.
+    ''' </summary>
+    ReadOnly Property MainForm As FrmMain
+    ReadOnly Property DevMgr As AirDeviceManager
+    ReadOnly Property Devices As AirDeviceManager
+    ReadOnly Property DeviceNow As AirDevice
+    ''' <summary>The part of the main window that shows the pages.</summary>
+    ReadOnly Property MainViewArea As Control
+    ''' <summary>The licence: a free account has none (Nothing), so it has none that expired.</summary>
+    ReadOnly Property ActiveLicense As Object
+    ReadOnly Property LicenseExpired As Boolean
+
+    ''' <summary>
+    ''' The account's pushes (ApplyCallBackEvent), a contact added on a phone, the link back after
+    ''' a loss (PushRcnectChanged, once a phone), and the main window closed (OnParentClosed).
+    ''' </summary>
+    Event ApplyCallBackEvent As EventHandler(Of AirEventArgs)
+    Event ContactChanged As EventHandler(Of AirEventArgs)
+    Event PushRcnectChanged As Action(Of AirDevice)
+    Event OnParentClosed As EventHandler
 End Interface

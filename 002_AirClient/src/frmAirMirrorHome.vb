@@ -82,6 +82,11 @@ Partial Public Class frmAirMirrorHome
 
 #End Region
 
+    Public Sub New(app As IApplication)
+        MyBase.New(app)
+        InitializeComponent()
+    End Sub
+
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

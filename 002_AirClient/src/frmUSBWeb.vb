@@ -40,7 +40,7 @@ Public Class frmUSBWeb
     ''' one too.
     ''' </summary>
     Protected Overrides Sub InitControls()
-        Me.mApplication = IApplication.GetInstance()    '获取当前应用程序
+        Me.mApplication = FrmMain.GetInstance()    '获取当前应用程序
         Me.mLanguage = AirLanguageResources.GetInstance()
         StartTime = 0
         HasPostStat = False

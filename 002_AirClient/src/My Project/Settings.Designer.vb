@@ -89,6 +89,30 @@ Namespace My
                 Me("GridViewBackColor") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property LoginAccount() As String
+            Get
+                Return CType(Me("LoginAccount"),String)
+            End Get
+            Set
+                Me("LoginAccount") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property LoginPassword() As String
+            Get
+                Return CType(Me("LoginPassword"),String)
+            End Get
+            Set
+                Me("LoginPassword") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

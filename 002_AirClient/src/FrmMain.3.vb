@@ -1,0 +1,16 @@
+Partial Public Class FrmMain
+
+    ''' <summary>
+    ''' A ringing or missed call pops up its window (frmMsgBase.ShowForm); a kick-out shows frmKnockOut.
+    ''' </summary>
+    Private Sub SetHooks()
+        AddHandler Socket.OnCallBack, AddressOf frmMsgBase.ShowForm
+        AddHandler Socket.CallBack, Sub(s, e)
+                                        If e.EventName = AirMsgType.Knockout.ToString() Then Me.BeginInvoke(Sub() Call New frmKnockOut(AirKnockOutType.Kickout).Show())
+                                    End Sub
+    End Sub
+
+    Private Sub ShowSettings()
+        frmSettings.ShowSettings(Me)
+    End Sub
+End Class
