@@ -32,7 +32,7 @@ case "${1:-test}" in
     done
     # The phone stand-in on 127.0.0.1:8730 (AirSetting.ini), with its sample data, unless it runs.
     if ! (exec 3<>/dev/tcp/127.0.0.1/8730) 2>/dev/null; then
-      mono stubs/Phone/bin/Debug/net48/Phone.exe 8730 < <(tail -f /dev/null) >/dev/null 2>&1 &
+      mono stubs/Phone/bin/Debug/net48/Phone.exe 8730 </dev/null >/dev/null 2>&1 &
       sleep 2
     fi
     display
