@@ -11,4 +11,7 @@ Public Enum ActionFuncType
     Photo
     EBook
     Course
+    OpenWithCurrentApp
+    Application
+    WallpaperPicture
 End Enum

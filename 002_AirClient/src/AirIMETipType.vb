@@ -4,4 +4,5 @@
 Public Enum AirIMETipType
     AirIME
     File
+    ConnectingAndInstallingAirIme
 End Enum

@@ -8,4 +8,7 @@ Public Enum AirKnockOutType
     UNBIND_PC
     JWT_TOKEN_FAILED
     FORBIDDED
+    Text
+    SessionOut
+    Kickout
 End Enum

@@ -13,4 +13,6 @@ Public Enum AirTabControlButtonType
     AirMirror
     FileManagment
     PhoneCall
+    Mirror
+    Office
 End Enum

@@ -22,4 +22,5 @@ Public Enum CellButtonStyle
     BackupLock = 32768
     BackupUnlock = 65536
     Button = 40000
+    Remove = 131072
 End Enum

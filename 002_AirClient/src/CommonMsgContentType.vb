@@ -4,4 +4,5 @@
 Public Enum CommonMsgContentType
     Accept
     Reply
+    html
 End Enum

@@ -8,4 +8,9 @@ Public Enum DialState
     EndCall
     Skip
     Failed
+    Pause
+    [Resume]
+    [Stop]
+    Disabled
+    Enabled
 End Enum

@@ -14,4 +14,5 @@ Public Enum ModuleType
     VDS
     Camera
     PhoneCall
+    [Call]
 End Enum

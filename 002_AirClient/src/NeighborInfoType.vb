@@ -7,4 +7,8 @@ Public Enum NeighborInfoType
     NoBonjour
     NoFriend
     FailedToStartBonjour
+    BonjourNotInstalled
+    DetectingNeigherServerCompatibility
+    NeighborWindowsNeedsNewVersion
+    NeighborAndroidNeedsNewVersion
 End Enum

@@ -32,4 +32,17 @@ Public Enum PromptMessageState
     RemoteMicrophoneDenied
     AudioFailed
     AudioPermissionDenied
+    PS_LeftMessage
+    PS_PrintScreen
+    PS_SwitchIme
+    PS_NoticePrintScreen
+    PS_SwitchAirdroidTip
+    PS_CameraAccessDenied
+    PS_SBR_CameraError
+    PS_SBI_CameraSuccess0
+    PS_SBI_CameraSuccess1
+    PS_SB_NeedUpdate
+    PS_NeedRestart
+    ' A flag above every state: Xor with it toggles the exit hint and keeps the state.
+    ShowExit = &H40
 End Enum

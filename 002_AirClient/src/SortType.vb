@@ -4,4 +4,5 @@
 Public Enum SortType
     ASC
     DESC
+    File
 End Enum

@@ -19,4 +19,7 @@ Public Enum USBConnectState
     Offline
     Unauthorized
     NoDevice
+    Guide
+    Failed
+    ConnectFailed
 End Enum

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Values are explicit; 0 matches no member, so an unset state is none of these.
+''' Values are explicit; 0 is None, the value of an unset state.
 ''' </summary>
 Public Enum USBWebState
     NoDebug = -1
@@ -11,4 +11,8 @@ Public Enum USBWebState
     InstallingDriver = 4
 
     NoAirDroidBiz = -4
+    None = 0
+    Unauthorized = 5
+    Qrconnecting = 6
+    Success = 7
 End Enum

@@ -6,4 +6,5 @@ Public Enum frmDriverView
     Install
     DownloadFailure
     InstallFailure
+    Progress
 End Enum

@@ -17,4 +17,5 @@ Public Enum tbMessageBoxIcon
     Sendlog
     BatchCallVIP
     PhoneCallWanVIP
+    Message
 End Enum
