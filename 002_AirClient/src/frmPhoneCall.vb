@@ -34,7 +34,7 @@ Public Class frmPhoneCall
     Private mConnectThreadID As String
 
     Private mAirImeConnecting As ucAirImeConnecting
-    Private mAirImeConnectFailure As ucVNCHint
+    Private mAirImeConnectFailure As ucAirImeConnectedFailure
 
     Private mCameraRemotePermissionDenied As frmPhoneDataAuth
     Private mVersionTooLow As frmPhoneDataAuth
