@@ -1,0 +1,57 @@
+Imports System.IO
+Imports System.Threading
+
+''' <summary>
+''' Sends files to phones and shows each one's state: every file added is uploaded to the
+''' Download folder of its phone, one after the other, once the window shows.
+''' </summary>
+Public Class frmSendFilesPopup
+
+    Public Const RemoteFolder As String = "/Download/"
+
+    ''' <summary>
+    ''' Queues a file, or every file under a folder, for the phone with this serial number.
+    ''' </summary>
+    Public Sub AddFileToTask(ByVal serial As Object, ByVal filePath As String, ByVal blnIsFolder As Boolean)
+        Dim files As String() = If(blnIsFolder, Directory.GetFiles(filePath, "*", SearchOption.AllDirectories), New String() {filePath})
+        For Each f As String In files
+            Dim item As New ListViewItem(New String() {Path.GetFileName(f), CStr(serial), "Waiting"})
+            item.Tag = f
+            lvwTasks.Items.Add(item)
+        Next
+    End Sub
+
+    Private Sub frmSendFilesPopup_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        Dim items As ListViewItem() = lvwTasks.Items.Cast(Of ListViewItem)().ToArray()
+        Dim th As New Thread(Sub() SendAll(items))
+        th.IsBackground = True
+        th.Start()
+    End Sub
+
+    Private Sub SendAll(ByVal items As ListViewItem())
+        Dim socket As AirSocket = DesktopCachedData.Instance.AirSocket
+        For Each item In items
+            SetState(item, "Sending")
+            Dim strState As String = "Sent"
+            Try
+                Dim dev As AirDevice = If(socket Is Nothing, Nothing, socket.DeviceController.GetDevice(CStr(item.SubItems(1).Text)))
+                If dev Is Nothing Then
+                    strState = "No such phone"
+                Else
+                    dev.UploadFile(CStr(item.Tag), RemoteFolder & Path.GetFileName(CStr(item.Tag)))
+                End If
+            Catch ex As Exception
+                Logger.WriteLine(ex)
+                strState = "Failed"
+            End Try
+            SetState(item, strState)
+        Next
+    End Sub
+
+    Private Sub SetState(ByVal item As ListViewItem, ByVal strState As String)
+        If Not Me.IsDisposed Then
+            Me.BeginInvoke(Sub() item.SubItems(2).Text = strState)
+        End If
+    End Sub
+
+End Class
