@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The banner a page shows while no phone is bound to the account: a picture, a title and the
-''' guidance text, laid out in one table row; the *Colum and *Rowspan settings are the column and
-''' row spans of those three parts.
+''' guidance text, side by side in a table; each part's *Colum setting is its column's width in
+''' percent, and *Rowspan the rows it spans.
 ''' </summary>
 Public Class ucGuidanceBindingDevice
 
@@ -27,10 +27,10 @@ Public Class ucGuidanceBindingDevice
 
     Public Property GuidanceImgColum As Integer
         Get
-            Return tlpMain.GetColumnSpan(picGuidance)
+            Return CInt(tlpMain.ColumnStyles(0).Width)
         End Get
         Set(value As Integer)
-            tlpMain.SetColumnSpan(picGuidance, value)
+            SetColumnWidth(0, value)
         End Set
     End Property
 
@@ -39,16 +39,16 @@ Public Class ucGuidanceBindingDevice
             Return tlpMain.GetRowSpan(picGuidance)
         End Get
         Set(value As Integer)
-            tlpMain.SetRowSpan(picGuidance, value)
+            SetRowSpan(picGuidance, value)
         End Set
     End Property
 
     Public Property TitleTextColum As Integer
         Get
-            Return tlpMain.GetColumnSpan(lblTitle)
+            Return CInt(tlpMain.ColumnStyles(1).Width)
         End Get
         Set(value As Integer)
-            tlpMain.SetColumnSpan(lblTitle, value)
+            SetColumnWidth(1, value)
         End Set
     End Property
 
@@ -57,16 +57,16 @@ Public Class ucGuidanceBindingDevice
             Return tlpMain.GetRowSpan(lblTitle)
         End Get
         Set(value As Integer)
-            tlpMain.SetRowSpan(lblTitle, value)
+            SetRowSpan(lblTitle, value)
         End Set
     End Property
 
     Public Property GuidanceColum As Integer
         Get
-            Return tlpMain.GetColumnSpan(lblGuidance)
+            Return CInt(tlpMain.ColumnStyles(2).Width)
         End Get
         Set(value As Integer)
-            tlpMain.SetColumnSpan(lblGuidance, value)
+            SetColumnWidth(2, value)
         End Set
     End Property
 
@@ -75,9 +75,22 @@ Public Class ucGuidanceBindingDevice
             Return tlpMain.GetRowSpan(lblGuidance)
         End Get
         Set(value As Integer)
-            tlpMain.SetRowSpan(lblGuidance, value)
+            SetRowSpan(lblGuidance, value)
         End Set
     End Property
+
+    Private Sub SetColumnWidth(ByVal intColumn As Integer, ByVal intPercent As Integer)
+        tlpMain.ColumnStyles(intColumn).SizeType = SizeType.Percent
+        tlpMain.ColumnStyles(intColumn).Width = intPercent
+    End Sub
+
+    ''' <summary>
+    ''' The table gets as many rows as the tallest part spans.
+    ''' </summary>
+    Private Sub SetRowSpan(ByVal ctl As Control, ByVal intRows As Integer)
+        tlpMain.RowCount = Math.Max(tlpMain.RowCount, intRows)
+        tlpMain.SetRowSpan(ctl, intRows)
+    End Sub
 
     ''' <summary>
     ''' Names the page's module in the guidance text.
@@ -96,6 +109,10 @@ Public Class ucGuidanceBindingDevice
     ''' Scrolls the guidance text one character to the left on each tick while the banner shows.
     ''' </summary>
     Public Sub StartMarquee()
+        ' A gap keeps the end of the text apart from its start as it comes round.
+        If Not lblGuidance.Text.EndsWith("    ") Then
+            lblGuidance.Text &= "    "
+        End If
         tmrMarquee.Start()
     End Sub
 
