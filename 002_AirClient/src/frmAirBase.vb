@@ -1,14 +1,17 @@
-Imports quameVik.Android
+﻿Imports quameVik.Android
 Imports quameVik.Components
 
 ''' <summary>
-''' Base for pages. It holds the host application and a selection flag. The hooks below do nothing
-''' here and are meant for subclasses to override.
+''' Base for pages. It holds the host application, the device the page works on and a selection
+''' flag. SelecteDevice keeps the device; the other hooks below do nothing here and are meant for
+''' subclasses to override.
 ''' </summary>
 Public Class frmAirBase
     Inherits tbBaseGuiForm
 
     Public mApplication As IApplication
+    Protected mSocket As AirSocket
+    Protected mDev As AirDevice
     Private mSelected As Boolean
     Public Sub New(app As IApplication)
         MyBase.New()
@@ -21,6 +24,25 @@ Public Class frmAirBase
     Public Sub New()
 
     End Sub
+
+    Public Sub New(socket As AirSocket)
+        mSocket = socket
+    End Sub
+
+    Public ReadOnly Property Application As IApplication
+        Get
+            Return mApplication
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The device the page works on: the one last given to SelecteDevice.
+    ''' </summary>
+    Public ReadOnly Property CurrentDevice As AirDevice
+        Get
+            Return mDev
+        End Get
+    End Property
 
 
     ''' <summary>
@@ -47,6 +69,13 @@ Public Class frmAirBase
     End Sub
 
     Public Overridable Sub SelecteDevice(device As AirDevice)
+        mDev = device
+    End Sub
+
+    ''' <summary>
+    ''' Shows or hides the page's quick help on how to start; pages that have one override this.
+    ''' </summary>
+    Public Overridable Sub ShowQuickHelp(blnShow As Boolean)
 
     End Sub
 End Class

@@ -17,6 +17,12 @@ Partial Public Class frmAirCloud
 
 #Region " New "
 
+    Private ReadOnly Property m_Dev As AirDevice
+        Get
+            Return CurrentDevice
+        End Get
+    End Property
+
     Public Sub New(dev As AirDevice)
         MyBase.New()
         ' 此调用是设计器所必需的。

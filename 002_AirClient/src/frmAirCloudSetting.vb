@@ -72,7 +72,7 @@ Public Class frmAirCloudSetting
         Me.picSetting.Visible = True
         Me.picConnecting.Visible = False
         ' This repaints at once so the change shows before the caller keeps the UI thread busy.
-        Application.DoEvents()
+        Windows.Forms.Application.DoEvents()
     End Sub
 
     Private Sub OnHintLinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
@@ -92,7 +92,7 @@ Public Class frmAirCloudSetting
         Me.btnSkip.Visible = False
         Me.btnVerifySetting.Visible = False
         Me.PictureBox1.Visible = True
-        Application.DoEvents()
+        Windows.Forms.Application.DoEvents()
     End Sub
 
 

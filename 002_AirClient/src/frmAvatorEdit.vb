@@ -32,6 +32,7 @@ Public Class frmAvatorEdit
     ''' </summary>
     ''' <remarks></remarks>
     Dim strOriginAvatorPath As String
+    Private pblnExitConfirm As Boolean
 
 #Region "构造函数"
 
@@ -137,6 +138,10 @@ Public Class frmAvatorEdit
 
     Private Sub mnuDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
+    End Sub
+
+    Private Sub CancelCropPicture()
+        ResetAvatarView()
     End Sub
 
     Private Sub ResetAvatarView()

@@ -68,6 +68,12 @@ Public Class frmCallRecords
         End Get
     End Property
 
+    Private ReadOnly Property mApp As IApplication
+        Get
+            Return mApplication
+        End Get
+    End Property
+
     Public Sub New(mApplication As IApplication)
         MyBase.New(mApplication)
         InitializeComponent()

@@ -32,6 +32,13 @@ Public Class frmDeviceSelectButton
 
   End Sub
 
+  ''' <summary>
+  ''' Takes the link to the phones from the application's services; no host form, no unread count.
+  ''' </summary>
+  Sub New(app As IApplication)
+    Me.New(CType(app.GetService(GetType(AirSocket)), AirSocket), Nothing, ModuleType.None)
+  End Sub
+
 #Region "thread safely refresh list"
   Private Sub OnDeviceChanged(sender As Object, e As AirEventArgs)
     ' Device events that arrive after the form has closed are ignored.

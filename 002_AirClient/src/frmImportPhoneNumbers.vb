@@ -15,6 +15,7 @@ Public Class frmImportPhoneNumbers
     Inherits AirClient.frmPngBase
 
     Public _Numbers As List(Of String)
+    Private TitlebarVisibility As Boolean
 
     Public ReadOnly Property Numbers() As List(Of String)
         Get

@@ -41,6 +41,11 @@ Public Class frmMsgBase
 
     Protected mCanAutoClose As Boolean
 
+    ''' <summary>
+    ''' The link to the phones; the program sets it once it has signed in.
+    ''' </summary>
+    Public Shared mAirSocket As AirSocket
+
 #End Region
 
     Sub New()
@@ -49,6 +54,10 @@ Public Class frmMsgBase
 
         Me.BackColor = DEF_CONST.CLR_QUERY_FORMBACK
     End Sub
+
+    Private Shared Function GetString(strKey As String) As String
+        Return I18N.GetString(strKey)
+    End Function
 
     Protected Function IsOnlyDevice()
         Return Nothing

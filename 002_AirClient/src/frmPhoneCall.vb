@@ -40,6 +40,7 @@ Public Class frmPhoneCall
     Private mVersionTooLow As frmPhoneDataAuth
 
     Private mStats As Dictionary(Of String, AirPhoneCallInfo)
+    Private App As IApplication
     Public Sub New()
         InitializeComponent()
     End Sub

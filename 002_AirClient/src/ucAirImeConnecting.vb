@@ -1,4 +1,8 @@
 Public Class ucAirImeConnecting
+    Public Sub New()
+        Me.New(AirIMETipType.AirIME)
+    End Sub
+
     ''' <summary>
     ''' Text is set once here; any other type gets the starting message.
     ''' </summary>

@@ -53,6 +53,10 @@ Partial Public Class ucAirImeInput
 
     Private mIsManualConnect As Boolean
 
+    Public Sub New()
+        Me.New(Nothing, Nothing)
+    End Sub
+
     Public Sub New(ByVal dev As AirDevice, ByVal con As AirInputControl)
 
         ' 此调用是设计器所必需的。

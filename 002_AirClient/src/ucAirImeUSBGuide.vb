@@ -18,6 +18,10 @@ Public Class ucAirImeUSBGuide
     Public HasSuccess As Boolean
     Private mView As USBConnectState
 
+    Public Sub New()
+        Me.New(Nothing)
+    End Sub
+
     Public Sub New(ByVal dev As AirDevice)
         ' 此调用是设计器所必需的。
         InitializeComponent()
