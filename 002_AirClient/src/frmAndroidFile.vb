@@ -16,6 +16,7 @@ Partial Public Class frmAndroidFile
     Friend WithEvents btnRotateLeft As quameVik.Components.tbButton
     Friend WithEvents btnFavourite As quameVik.Components.tbButton
     Friend WithEvents btnEditor As quameVik.Components.tbButton
+    Private m_objApplication As IApplication, m_objDevice As AirDevice, m_objFileFormType As FileFormType, m_objPackageInfo As FileSharingPackageInfo
 
 #Region "Events"
 

@@ -21,8 +21,4 @@ Public Class frmPngBase
         mApplication = app
         mDevice = dev
     End Sub
-
-    Protected Sub OnSettingsChanged(e As EventArgs)
-        RaiseEvent SettingsChanged(Me, e)
-    End Sub
 End Class

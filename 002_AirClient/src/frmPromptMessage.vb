@@ -18,6 +18,21 @@ Public Class frmPromptMessage
             Return mState
         End Get
     End Property
+    Public Property PromptMessageState As PromptMessageState
+        Get
+            Return mState
+        End Get
+        Set(value As PromptMessageState)
+            mState = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Centres the prompt on pn, the middle of the full-screen picture; sz is that window's size.
+    ''' </summary>
+    Public Sub SetLocationOfFullScreen(ByVal sz As Size, ByVal pn As Point)
+        SetPromptMessage(Me.Size, pn - New Size(Me.Width \ 2, Me.Height \ 2))
+    End Sub
     Private mIngPrintScreen As String
     Private mSuccessPrintScreen As String
     Private mSuccessPrintScreenToClip As String
