@@ -42,14 +42,6 @@ namespace quameVik.CoreFoundation
         }
 
         /// <summary>
-        /// Appends the value's text between the tags; Nothing appends nothing.
-        /// </summary>
-        public static StringBuilder AppendCmdValue(this StringBuilder builder, object value)
-        {
-            return builder.Append(Convert.ToString(value));
-        }
-
-        /// <summary>
         /// The text for this key in the chosen language.
         /// </summary>
         public static string Localizated(this string key)
