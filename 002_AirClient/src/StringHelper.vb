@@ -30,6 +30,13 @@ Public Class StringHelper
         Return strNew
     End Function
 
+    ''' <summary>
+    ''' The character codes of the string's characters, one after another: a tab gives "9".
+    ''' </summary>
+    Public Shared Function StringToASC(ByVal str As String) As String
+        Return String.Concat(str.Select(Function(c) AscW(c).ToString()))
+    End Function
+
     Public Shared Function GetNoLinksString(ByVal strLink As String) As String
         Dim links = MatchWebUrls(strLink)
 

@@ -13,6 +13,10 @@ Public Class frmDeviceSelectButton
   Private mShowDeviceSelectCMSRight As Integer
 
   Private mUnreadCountType As ModuleType
+  Private mSock As AirSocket
+  Private CMS As New tbDeviceSelectContextMenuStrip(ModuleType.None)
+  Private mFrmClosed As Boolean
+  Private IsReceiving As Boolean
 
   Sub New(ByVal sock As AirSocket, frmParam As Form, uctUnreadCountType As ModuleType)
 
@@ -74,6 +78,21 @@ Public Class frmDeviceSelectButton
   ''' </summary>
   Protected Overrides Sub OnMouseEnter(e As EventArgs)
   End Sub
+
+  Public Property Sock As AirSocket
+    Get
+      Return mSock
+    End Get
+    Set(value As AirSocket)
+      mSock = value
+    End Set
+  End Property
+
+  Private ReadOnly Property IsInDesignMode As Boolean
+    Get
+      Return Me.DesignMode
+    End Get
+  End Property
 
   Public Property UnreadCountType As ModuleType
     Get

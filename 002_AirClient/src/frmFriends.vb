@@ -87,6 +87,7 @@ Public Class frmFriends
     Private mIsInFloating As Boolean
     Private mRowHeight As Integer
     Private mTextColor As Color
+    Private ResColor As FiColorTable
 
     Protected Overrides Sub InitControls()
     End Sub
