@@ -146,7 +146,6 @@ Partial Class frmContacts
         '
         'lblNoMessage
         '
-        Me.lblNoMessage.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.lblNoMessage.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lblNoMessage.Font = New System.Drawing.Font("Microsoft YaHei UI", 12.0!, System.Drawing.FontStyle.Regular)
         Me.lblNoMessage.ForeColor = System.Drawing.Color.FromArgb(CType(CType(102, Byte), Integer), CType(CType(102, Byte), Integer), CType(CType(102, Byte), Integer))

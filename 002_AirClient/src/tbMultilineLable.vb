@@ -3,7 +3,7 @@ Imports System.ComponentModel
 ''' <summary>
 ''' A Panel that draws tbText itself instead of relying on the inherited Text.
 ''' </summary>
-Public Class tbMultilineLable
+Partial Public Class tbMultilineLable
     Inherits Panel
 
     Dim mText As String = String.Empty
