@@ -256,7 +256,7 @@ Partial Public Class SMSMessageControl
         ' An exception thrown by a subscriber is logged and swallowed. It does not reach the
         ' caller.
         Try
-            RaiseEvent UpdateMessageStatusEvent(dev, Me, smsMessage)
+            RaiseEvent UpdateMessageStatusEvent(dev, smsGroup, smsMessage, smsStatus)
         Catch ex As Exception
             ' This logs through the shared Socket, so a log entry goes to whatever socket is
             ' set for all controls.
@@ -299,7 +299,7 @@ Partial Public Class SMSMessageControl
         sendSMS.Status = MessageStatus.Sending
         ' The status is set and announced before Mgr.SendSMS, so listeners see Sending while
         ' the send call runs. The event is raised on the caller's thread.
-        RaiseEvent UpdateMessageStatusEvent(Me.Device, Me, sendSMS)
+        RaiseEvent UpdateMessageStatusEvent(Me.Device, Me.Group, sendSMS, sendSMS.Status)
         '重新发送短信
         taskId = Mgr.SendSMS(Me.Group.GroupID, sendSMS.Body)
         '发送短信的任务ID，是为了跟踪短信是否发送成功
@@ -314,7 +314,7 @@ Partial Public Class SMSMessageControl
         ' add a copy.
         smsMessage.TaskId = taskId
         'SendSMSSucceed显示在界面上，重新设置界面上的ID
-        RaiseEvent UpdateMessageStatusEvent(Me.Device, Me, smsMessage)
+        RaiseEvent UpdateMessageStatusEvent(Me.Device, Me.Group, smsMessage, smsMessage.Status)
 
     End Function
 
@@ -365,12 +365,12 @@ Partial Public Class SMSMessageControl
         If Me.Group.Exists(smsMessage.Timestamp) Then
             ' A message whose timestamp is already in the group only raises a status update.
             ' It is never added a second time.
-            RaiseEvent UpdateMessageStatusEvent(Me.Device, Me, smsMessage)
+            RaiseEvent UpdateMessageStatusEvent(Me.Device, Me.Group, smsMessage, smsMessage.Status)
         Else
             ' The message joins the group before the event, so handlers already find it there.
             Me.Group.AddListSMSMessage(smsMessage)
             ' The event always takes a list. A single message is wrapped in a one-item list.
-            RaiseEvent AddAfterMessageEvent(Me.Device, Me, New List(Of SMSMessage)({smsMessage}))
+            RaiseEvent AddAfterMessageEvent(Me.Device, Me.Group, New List(Of SMSMessage)({smsMessage}), smsMessage.Timestamp)
         End If
     End Sub
 #Region "发送后，统一ID"

@@ -222,7 +222,6 @@ Partial Public Class frmAirMirrorHome
         Me.btnExport.Location = New System.Drawing.Point(44, 0)
         Me.btnExport.Name = "btnExport"
         Me.btnExport.Size = New System.Drawing.Size(60, 33)
-        Me.btnExport.Style = 1
         Me.btnExport.TabIndex = 24
         Me.btnExport.Text = "导出"
         Me.btnExport.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -244,7 +243,6 @@ Partial Public Class frmAirMirrorHome
         Me.btnSave.Location = New System.Drawing.Point(104, 0)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(60, 33)
-        Me.btnSave.Style = 1
         Me.btnSave.TabIndex = 23
         Me.btnSave.Text = "保存"
         Me.btnSave.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -266,7 +264,6 @@ Partial Public Class frmAirMirrorHome
         Me.btnDelete.Location = New System.Drawing.Point(164, 0)
         Me.btnDelete.Name = "btnDelete"
         Me.btnDelete.Size = New System.Drawing.Size(60, 33)
-        Me.btnDelete.Style = 1
         Me.btnDelete.TabIndex = 22
         Me.btnDelete.Text = "删除"
         Me.btnDelete.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -288,7 +285,6 @@ Partial Public Class frmAirMirrorHome
         Me.btnImport.Location = New System.Drawing.Point(224, 0)
         Me.btnImport.Name = "btnImport"
         Me.btnImport.Size = New System.Drawing.Size(60, 33)
-        Me.btnImport.Style = 1
         Me.btnImport.TabIndex = 21
         Me.btnImport.Text = "导入"
         Me.btnImport.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -450,7 +446,6 @@ Partial Public Class frmAirMirrorHome
         Me.btnSend.Location = New System.Drawing.Point(479, 0)
         Me.btnSend.Name = "btnSend"
         Me.btnSend.Size = New System.Drawing.Size(85, 22)
-        Me.btnSend.Style = 1
         Me.btnSend.TabIndex = 6
         Me.btnSend.Text = "发送(Enter)"
         Me.btnSend.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -462,7 +457,6 @@ Partial Public Class frmAirMirrorHome
         Me.btnRefresh.Location = New System.Drawing.Point(435, 0)
         Me.btnRefresh.Name = "btnRefresh"
         Me.btnRefresh.Size = New System.Drawing.Size(36, 22)
-        Me.btnRefresh.Style = 1
         Me.btnRefresh.TabIndex = 7
         Me.btnRefresh.Text = "刷新"
         Me.btnRefresh.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -906,7 +900,6 @@ Partial Public Class frmAirMirrorHome
         Me.btnFace.Location = New System.Drawing.Point(284, 0)
         Me.btnFace.Name = "btnFace"
         Me.btnFace.Size = New System.Drawing.Size(68, 33)
-        Me.btnFace.Style = 1
         Me.btnFace.TabIndex = 25
         Me.btnFace.Text = "人脸检测"
         Me.btnFace.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText

@@ -41,7 +41,7 @@ Public Class tbRichTextBoxMenu
         mDicFile = System.IO.Path.Combine(DependencyManager.GetHunspellDllDirectory(), "en_us.dic")
         mAFFFile = System.IO.Path.Combine(DependencyManager.GetHunspellDllDirectory(), "en_us.aff")
         mUndoer = New quameVik.Android.Undoer(Me)
-        AddHandler Settings.Instance.SettingsChanged, AddressOf OnSettingsChanged
+        AddHandler AirSetting.SettingsChanged, AddressOf OnSettingsChanged
         mCanCheckLeftAndRight = True
         mSaveUndo = True
     End Sub
