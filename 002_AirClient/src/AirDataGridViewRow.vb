@@ -7,7 +7,7 @@ Imports quameVik.Components
 ''' Hover and clicks are taken from the owning grid's mouse events, because the grid's mouse
 ''' handlers are where this row tests its own delete rectangle.
 ''' </summary>
-Public Class AirDataGridViewRow
+Partial Public Class AirDataGridViewRow
     Inherits AirDataGridViewBaseRow
 #Region "Properties"
     Private mIconCircleTop As Boolean

@@ -1,0 +1,27 @@
+Partial Public Class AirDataGridViewRow
+
+    ''' <summary>
+    ''' The delete button, mDeleteRight from the row's right edge (or from its left one): rect keeps its
+    ''' place in the grid for the mouse; it is drawn only when the row can be deleted, focused under the
+    ''' mouse and as the running animation while deleting.
+    ''' </summary>
+    Private Sub DrawDeleteButton(ByVal tg As tbGraphics, ByRef rect As Rectangle, ByVal split As tbSplitStructure, ByVal top As Integer,
+                                 ByVal canDelete As Boolean, ByVal states As MouseStates, ByVal state As ImageState)
+        Dim img As Image = If(states = MouseStates.Hover AndAlso mFocusDeleteImage IsNot Nothing, mFocusDeleteImage, mDeleteImage)
+        If img Is Nothing Then Return
+        Dim x As Integer = If(split = tbSplitStructure.Right, tg.RowBounds.Width - mDeleteRight - img.Width, mDeleteRight)
+        Dim y As Integer = top + (tg.RowBounds.Height - img.Height) \ 2
+        rect = New Rectangle(tg.RowBounds.X + x, tg.RowBounds.Y + y, img.Width, img.Height)
+        If Not canDelete Then Return
+        If mAnimateImage IsNot Nothing AndAlso mDeleteingImage IsNot Nothing AndAlso state = ImageState.Focus Then img = GetDeleteImage()
+        tg.DrawImage(img, x, y, img.Width, img.Height)
+    End Sub
+
+    ''' <summary>Hover while the point is on the rectangle, else Normal; the grid repaints it when that changes.</summary>
+    Private Sub SetMouseRectangle(ByVal pt As Point, ByVal rect As Rectangle, ByRef states As MouseStates)
+        Dim now As MouseStates = If(rect.Contains(pt), MouseStates.Hover, MouseStates.Normal)
+        If now = states Then Return
+        states = now
+        DataGridView.Invalidate(rect)
+    End Sub
+End Class
