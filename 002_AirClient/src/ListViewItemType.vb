@@ -67,3 +67,11 @@ Public Class AndroidListViewItem
 
 
 End Class
+
+''' <summary>
+''' 设备文件浏览器：列表项的类型 (what a row of the file list stands for).
+''' </summary>
+Public Enum ListViewItemType
+    File
+    Folder
+End Enum
