@@ -94,7 +94,7 @@ Public Class frmAirTabControl
     End Sub
 
     Public Sub AddButtonType(type As AirTabControlButtonType)
-        Me.atcTabControl.AddButtonType(type)
+        Me.atcTabControl.AddButton(type)
     End Sub
 
 
@@ -102,18 +102,18 @@ Public Class frmAirTabControl
         Me.atcTabControl.SelectButtonType(type)
     End Sub
     Public Sub RemoveButtonType(type As AirTabControlButtonType)
-        Me.atcTabControl.RemoveButtonType(type)
+        Me.atcTabControl.RemoveButton(type)
     End Sub
     Public Sub RefreshButtonText(type As AirTabControlButtonType, strText As String)
         Me.atcTabControl.RefreshButtonText(type, strText)
     End Sub
     Public Sub RefreshAllButton()
-        Me.atcTabControl.RefreshAllButtonText()
+        Me.atcTabControl.ResetButtons()
     End Sub
     Public Sub SetButtonText(buttonType As quameVik.Android.AirTargetType, strText As String)
         ' The text goes to the tab control itself, then every button label is recomputed.
         Me.atcTabControl.Text = strText
-        atcTabControl.RefreshAllButtonText()
+        atcTabControl.ResetButtons()
     End Sub
     Private Sub ShowSelect()
     End Sub
@@ -131,7 +131,7 @@ Public Class frmAirTabControl
 
     End Sub
     Private Sub OnAirMirrorConntecStatusChanged(sender As Object, e As quameVik.Android.AirEventArgs)
-        SetButtonText(AirTabControlButtonType.Mirror, cor.LanguageHelper.GetWord("WORD_SCREEN_MIRROR"))
+        SetButtonText(AirTabControlButtonType.Mirror, LanguageInterface.GetInstance().GetWord("WORD_SCREEN_MIRROR"))
         Dim blnShow = e.BooleanValue
         If blnShow Then
             ' The shared icon is reloaded only if it has not been loaded yet.
@@ -184,6 +184,9 @@ Public Class frmAirTabControl
     Public Shadows Sub HideTitle()
         Me.mShowTitle = False
         SetTitleVisible(mShowTitle)
+    End Sub
+    Private Sub SetTitleVisible(blnVisible As Boolean)
+        Me.pnlTop.Visible = blnVisible
     End Sub
     Private Sub atcTabControl_Remove(sender As Object, e As quameVik.Android.AirEventArgs)
 

@@ -315,12 +315,12 @@ Public Class ucAirMirrorControl
 
         ' Clicks on mTip go to mTip_OnClick.
         mTip = New frmAirMirrorTip
-        AddHandler mTip.OnClick, AddressOf mTip_OnClick
+        AddHandler mTip.OnTipClicked, AddressOf mTip_OnClick
 
         ' mPauseTip has fixed colors and the suspend text, and no click handler.
         mPauseTip = New frmAirMirrorTip
-        mPauseTip.BackColor = System.Drawing.Color.FromArgb(76, 157, 246)
-        mPauseTip.ForeColor = System.Drawing.Color.White
+        CType(mPauseTip, Form).BackColor = System.Drawing.Color.FromArgb(76, 157, 246)
+        CType(mPauseTip, Form).ForeColor = System.Drawing.Color.White
         mPauseTip.SetText(My.Resources.ml_suspend)
 
     End Sub
@@ -353,7 +353,7 @@ Public Class ucAirMirrorControl
         MoveScreenRecordingTime()
         MoveTip()
         MovePauseedTip()
-        MoveTextBox()
+        RefreshInputBoxSizeLocation()
 
     End Sub
 
@@ -904,7 +904,7 @@ Public Class ucAirMirrorControl
     Private Sub ucAirMirrorControl_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
         MoveTip()
         MovePauseedTip()
-        MoveTextBox()
+        RefreshInputBoxSizeLocation()
     End Sub
 
     ''' <summary>
@@ -913,7 +913,7 @@ Public Class ucAirMirrorControl
     Private Sub pbScreenImage_LocationChanged(sender As Object, e As EventArgs) Handles pbScreenImage.LocationChanged
         MoveTip()
         MovePauseedTip()
-        MoveTextBox()
+        RefreshInputBoxSizeLocation()
     End Sub
 
     Public Sub SetTip(strText As String, Optional args As Boolean = False)

@@ -119,14 +119,14 @@ Public Class ucVNCDeviceSelect
     ''' </summary>
     Public Sub StartMoveCloud()
         ' This is not gated by EasyMode, so the cloud animates even while the panel is hidden.
-        Me.mcpMoveCloud.StartMove()
+        Me.mcpMoveCloud.StartMoveCloud()
     End Sub
 
     ''' <summary>
     ''' 移动云停止
     ''' </summary>
     Public Sub StopMoveCloud()
-        Me.mcpMoveCloud.StopMove()
+        Me.mcpMoveCloud.StopMoveCloud()
     End Sub
 #End Region
 

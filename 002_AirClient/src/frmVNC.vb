@@ -1,0 +1,104 @@
+''' <summary>
+''' The mirroring window of one phone (also named frmInlineVNC): the phone's screen in
+''' ucAirMirrorControl, fetched again on each tick, with its back/home/menu/task keys sent to the phone.
+''' Its host places it (frmBusinessSOSHome, frmAirTabControl).
+''' </summary>
+Public Class frmVNC
+
+    Private ReadOnly mDevice As AirDevice
+    Private ReadOnly mTab As frmAirTabControl
+    Private ReadOnly mApp As IApplication
+    Private WithEvents mMirror As ucAirMirrorControl
+    Private mConnectStatus As Integer
+    Private mFetching As Boolean
+
+    ''' <summary>The host's point in the main view area that this window was last laid out for.</summary>
+    Public _ParentLocation As Point
+
+    Public Event ConnectStatusChanged As EventHandler
+    Public Event OnDeviceConnected As EventHandler
+    Public Event OnFullScreen As EventHandler
+    Public Event TipSent As EventHandler(Of AirEventArgs(Of TipInfo))
+
+    Public Sub New(dev As AirDevice, tab As frmAirTabControl, app As IApplication)
+        InitializeComponent()
+        mDevice = dev
+        mTab = tab
+        mApp = app
+        Me.TopLevel = False
+        mMirror = New ucAirMirrorControl(dev, Me) With {.Dock = DockStyle.Fill}
+        Me.Controls.Add(mMirror)
+        Me.tmrScreen.Start()
+    End Sub
+
+    ''' <summary>The form that holds this window.</summary>
+    Public Shadows Property ParentForm As Form
+
+    ''' <summary>0 until the phone's screen first arrives, then 1.</summary>
+    Public ReadOnly Property ConnectStatus As Integer
+        Get
+            Return mConnectStatus
+        End Get
+    End Property
+
+    ''' <summary>Lays the window out again for the host's point; blnForce also when it did not move.</summary>
+    Public Sub SetWidthHeight(parentLocation As Point, blnForce As Boolean)
+        If blnForce OrElse parentLocation <> _ParentLocation Then _ParentLocation = parentLocation
+        mMirror.RefreshSizeLocation(blnForce)
+    End Sub
+
+    ''' <summary>Fetches the phone's screen off the UI thread, one request at a time.</summary>
+    Private Sub tmrScreen_Tick(sender As Object, e As EventArgs) Handles tmrScreen.Tick
+        If mFetching Then Return
+        mFetching = True
+        Task.Run(Sub()
+                     Dim img As Image = Nothing
+                     Try
+                         img = mDevice.GetScreenshot()
+                     Catch ex As Exception
+                         Trace.WriteLine(ex.Message)
+                     End Try
+                     If Me.IsDisposed OrElse Not Me.IsHandleCreated Then Return
+                     Me.BeginInvoke(Sub() OnScreen(img))
+                 End Sub)
+    End Sub
+
+    Private Sub OnScreen(img As Image)
+        mFetching = False
+        Dim status As Integer = If(img Is Nothing, 0, 1)
+        If img IsNot Nothing Then mMirror.RefreshImage(img)
+        If status = mConnectStatus Then Return
+        mConnectStatus = status
+        RaiseEvent ConnectStatusChanged(Me, EventArgs.Empty)
+        If status = 1 Then RaiseEvent OnDeviceConnected(Me, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Android key codes: back 4, home 3, menu 82, recent apps 187.</summary>
+    Private Sub SendKey(code As Integer)
+        Task.Run(Sub() mDevice.SendInput("key", 0, 0, code))
+    End Sub
+
+    Private Sub mMirror_BackClick(sender As Object, e As EventArgs) Handles mMirror.BackClick
+        SendKey(4)
+    End Sub
+
+    Private Sub mMirror_HomeClick(sender As Object, e As EventArgs) Handles mMirror.HomeClick
+        SendKey(3)
+    End Sub
+
+    Private Sub mMirror_MenuClick(sender As Object, e As EventArgs) Handles mMirror.MenuClick
+        SendKey(82)
+    End Sub
+
+    Private Sub mMirror_TaskListClick(sender As Object, e As EventArgs) Handles mMirror.TaskListClick
+        SendKey(187)
+    End Sub
+
+    Private Sub mMirror_FullClick(sender As Object, e As EventArgs) Handles mMirror.FullClick
+        RaiseEvent OnFullScreen(Me, e)
+    End Sub
+
+    Private Sub frmVNC_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Me.tmrScreen.Stop()
+    End Sub
+End Class
