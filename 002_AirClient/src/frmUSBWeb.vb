@@ -147,7 +147,7 @@ Public Class frmUSBWeb
                 ' The callback forwards the page command to QRdeviceState only while the device
                 ' state is None.
                 quameVik.Android.UsbDeviceDetector.GetInstance().SetStateWithDeviceID(deviceID, quameVik.Android.AndroidDeviceState.USBDebugging, (Sub(d)
-                                                                                                                                                 If d.State = UsbDeviceState.None Then
+                                                                                                                                                 If d.State = AndroidDeviceState.None Then
                                                                                                                                                      d.QRdeviceState(deviceID, command.command)
                                                                                                                                                  End If
                                                                                                                                              End Sub))

@@ -31,7 +31,10 @@ namespace quameVik.Android
 		InstallDriver,
 		QRCodeConnection,
 		AirOK,
-		USBDebugging
+		USBDebugging,
+
+		// Not yet handled by the USB connection page.
+		None
 	}
 
 	[Flags]

@@ -12,7 +12,7 @@ namespace quameVik.Components
     /// paints its own title bar (TitleHeight high, with a close button), moves by the title bar and
     /// resizes by SizableMargin.
     /// </summary>
-    public class tbBaseGuiForm : Form
+    public partial class tbBaseGuiForm : Form
     {
         public enum tbSizeMode
         {

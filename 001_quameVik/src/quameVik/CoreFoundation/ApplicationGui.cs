@@ -3,7 +3,7 @@ namespace quameVik.CoreFoundation
     /// <summary>
     /// Another name for LanguageInterface.
     /// </summary>
-    public static class ApplicationGui
+    public static partial class ApplicationGui
     {
         public static string GetLanauageResource(string key)
         {
