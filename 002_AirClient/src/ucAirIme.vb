@@ -20,11 +20,28 @@ Public Class ucAirIme
 
     Private mConnectThreadID As String
 
+    Private AndEventDev As AirDevice
+    ''' <summary>1 once the user skipped the USB guide: later starts go straight to the input.</summary>
+    Private Shared SkipUSBGuide As Integer
+
+    Private ReadOnly Property DevIP As String
+        Get
+            Return AndEventDev?.IP
+        End Get
+    End Property
+
+    ''' <summary>USBMode while the phone is on this PC's USB (adb lists it).</summary>
+    Private ReadOnly Property AndEventType As EventType
+        Get
+            Return If(AndEventDev IsNot Nothing AndAlso UsbDeviceDetector.GetInstance().ContainsDevice(AndEventDev.SerialNumber), EventType.USBMode, EventType.Connect)
+        End Get
+    End Property
+
 
     Public Sub New(ByVal dev As AirDevice)
         ' 此调用是设计器所必需的。
         InitializeComponent()
-
+        AndEventDev = dev
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         Me.pnlTools.Visible = False
@@ -34,7 +51,7 @@ Public Class ucAirIme
         mUSBConnectGuide = New ucAirImeUSBGuide()
         mUSBConnectGuide.Dock = DockStyle.Fill
         mUSBConnectGuide.Padding = New Padding(0, 0, 0, 2)
-        AddHandler mUSBConnectGuide.OnStartAirIMESuccess, AddressOf OnUSBStartAirIMESuccess
+        AddHandler mUSBConnectGuide.OnUSBStartAirIMESuccess, AddressOf OnUSBStartAirIMESuccess
         AddHandler mUSBConnectGuide.OnSkip, AddressOf OnSkip
         mUSBConnectGuide.Visible = False
 
@@ -109,6 +126,7 @@ Public Class ucAirIme
         Me.mInputControl = New AirInputControl(pt.X + _size.Width - 110, pt.Y + 210 + _size.Height - 150, _size.Width - 2, 150)
         Me.mInputControl.BackColor = Color.FromArgb(235, 245, 250)
         Me.mInputControl.Parent = Me.Parent
+        Me.mInputControl.Device = AndEventDev
 
         AddHandler mInputControl.UseAirDroidImeResult, AddressOf mInputControl_UseAirDroidImeResult
 
@@ -256,6 +274,18 @@ Public Class ucAirIme
         Else
             UseAirDroidImeAirMode()
         End If
+    End Sub
+
+    Private Sub UseAirDroidImeUSB()
+        If SkipUSBGuide = 0 Then
+            ShowUSBConnectGuide()
+        Else
+            UseAirDroidImeAirMode()
+        End If
+    End Sub
+
+    Private Sub UseAirDroidImeAirMode()
+        mInputControl.SetUseAirDroidImeResult(AndeventAirIMEHelper.StartUseAirime(DevIP))
     End Sub
 
     Private Sub SendAirImeOpStat(ByVal code As AirErrorCode)

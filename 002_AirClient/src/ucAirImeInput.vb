@@ -9,6 +9,10 @@ Partial Public Class ucAirImeInput
 
     Private mInputControl As AirInputControl
 
+    ''' <summary>The user asks to type through the phone's AirDroid IME, or to close the input.</summary>
+    Public Event UseAirDroidIME As EventHandler
+    Public Event CloseAirIme As EventHandler
+
 
     ''' <summary>
     ''' 不再顯示從設置
@@ -96,6 +100,23 @@ Partial Public Class ucAirImeInput
     Public Sub RefreshView()
         On Error Resume Next
 
+    End Sub
+
+    ''' <summary>
+    ''' The hint button asks to switch the phone to the AirDroid IME, which is still a beta.
+    ''' </summary>
+    Private Sub HintForBetaUsers()
+        btnHint.Text = lblOpenIme.Text
+    End Sub
+
+    Private Sub btnHint_Click(sender As Object, e As EventArgs) Handles btnHint.Click
+        RaiseEvent UseAirDroidIME(Me, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>The "can't find the IME" link in its own colour, the hint as the IME is in use.</summary>
+    Private Sub RefreshUseAirControls()
+        lblNoFind.ForeColor = lblNoFind.LinkColor
+        btnHint.Visible = mInputControl IsNot Nothing AndAlso Not mInputControl.UseAirDroidIme
     End Sub
 
     Private Sub RefreshHintLocation()
@@ -191,7 +212,9 @@ Partial Public Class ucAirImeInput
     End Sub
 
     Private Sub txtInput_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtInput.KeyPress
-
+        If mInputControl IsNot Nothing AndAlso mInputControl.CanInput AndAlso mInputControl.Device IsNot Nothing Then
+            mInputControl.Device.SendInput("text", 0, 0, AscW(e.KeyChar))
+        End If
 
     End Sub
 

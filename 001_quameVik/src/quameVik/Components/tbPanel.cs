@@ -10,7 +10,7 @@ namespace quameVik.Components
     /// A panel that paints a fill (plain, rounded or a top-to-bottom gradient), a picture placed as
     /// SizeMode says, and its borders (all round or per side), and can drag its form.
     /// </summary>
-    public class tbPanel : Panel
+    public partial class tbPanel : Panel
     {
         public enum tbSizeMode
         {
