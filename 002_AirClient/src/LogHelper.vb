@@ -7,6 +7,7 @@ Imports System.Threading
 ''' OnChangeLogStateHander.
 ''' </summary>
 Public Class LogHelper
+    Private Shared ReadOnly tbLogDirectory As String = Path.Combine(Folder.UserProgamData, "AirLog")
     Private Shared OnChangeLogStateHanderEvent As EventHandler(Of LogEventArgs)
     Public Shared Custom Event OnChangeLogStateHander As EventHandler(Of LogEventArgs)
         AddHandler(ByVal value As EventHandler(Of LogEventArgs))
