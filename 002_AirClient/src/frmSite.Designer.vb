@@ -26,6 +26,7 @@ Partial Class frmSite
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSite))
         Me.lblInfo = New System.Windows.Forms.LinkLabel()
         Me.picIcon = New System.Windows.Forms.PictureBox()
+        Me.pnlMain = New quameVik.Components.tbPanel()
         CType(Me.picIcon, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -48,6 +49,8 @@ Partial Class frmSite
         '
         resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.pnlMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Controls.Add(Me.pnlMain)
         Me.Controls.Add(Me.picIcon)
         Me.Controls.Add(Me.lblInfo)
         Me.Name = "frmSite"
@@ -61,4 +64,5 @@ Partial Class frmSite
     End Sub
     Friend WithEvents lblInfo As LinkLabel
     Friend WithEvents picIcon As PictureBox
+    Friend WithEvents pnlMain As quameVik.Components.tbPanel
 End Class
