@@ -94,7 +94,7 @@ Public Class frmAvatorEdit
 #End Region
 
 
-    Private Sub WebBrowserCenter_DocumentCompleted(ByVal sender As quameVik.Components.tbWebBrowserEx) Handles WebBrowserCenter.DocumentCompleted
+    Private Sub WebBrowserCenter_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserCenter.DocumentCompleted
 
     End Sub
 

@@ -6,6 +6,7 @@ Public Class frmKnockOut
         End Get
     End Property
     Dim _ip As String = ""
+    Dim _Writer As IO.TextWriter = Console.Error
     Private mknockoutType As AirKnockOutType
 
     Public Sub New(ByVal knockoutType As AirKnockOutType)
@@ -16,6 +17,16 @@ Public Class frmKnockOut
         SetInterface()
         InitControls()
     End Sub
+
+    ''' <summary>How see-through the window is, in percent (0: opaque).</summary>
+    Public Property SkinTransparency As Integer
+        Get
+            Return CInt((1 - Me.Opacity) * 100)
+        End Get
+        Set(value As Integer)
+            Me.Opacity = (100 - value) / 100
+        End Set
+    End Property
 
 #Region "初始化"
 

@@ -5,6 +5,8 @@ Imports quameVik.Components
 Imports System
 
 Public Class frmSettings : Inherits AirClient.frmPngBase
+    Private PI As IApplicationPresentation
+
     Public Sub New(ByVal mApplication As AirClient.IApplication)
 
         ' This call is required by the designer.
@@ -21,6 +23,10 @@ Public Class frmSettings : Inherits AirClient.frmPngBase
 
     Private Sub SetStyle()
 
+    End Sub
+
+    Private Sub OnSettingsUpdate(ByVal sender As Object, ByVal e As EventArgs)
+        SetStyle()
     End Sub
 
     Protected Overrides Sub InitControls()

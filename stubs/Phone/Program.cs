@@ -457,7 +457,8 @@ public class PhoneServer
                 case "call":
                     bool missed = (string)jo["state"] == "missed";
                     int callId = AddCall(serial, number, missed ? 3 : 1);
-                    Raise(serial, "call", new JObject { ["id"] = callId.ToString(), ["number"] = number, ["state"] = missed ? "missed" : "ringing" });
+                    JToken thread = Load(serial, "sms").FirstOrDefault(m => (string)m["PhoneNumber"] == number);
+                    Raise(serial, "call", new JObject { ["id"] = callId.ToString(), ["groupID"] = thread?["GroupID"]?.ToString(), ["number"] = number, ["state"] = missed ? "missed" : "ringing" });
                     break;
                 case "notify":
                     JArray list = Load(serial, "notifications");

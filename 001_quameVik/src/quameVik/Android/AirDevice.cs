@@ -14,7 +14,7 @@ namespace quameVik.Android;
 /// phone itself through the device's AirSocket. It is also the phone's storage (IAirFileSystem)
 /// and its data service (IAirMobileDeviceData, which acts on the device it is given).
 /// </summary>
-public class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloudSettingFile
+public partial class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloudSettingFile
 {
     public string SerialNumber { get; set; }
 

@@ -13,7 +13,7 @@ namespace quameVik.Android;
 /// (a long poll on /push) and raises the pushed events with the device's own socket as sender;
 /// each phone's socket (Device set) carries that phone's requests.
 /// </summary>
-public class AirSocket
+public partial class AirSocket
 {
     private int mLastSeq;
     private Thread mPushThread;

@@ -6,7 +6,7 @@ namespace quameVik.Android;
 /// Carries one settings change; old and new values are untyped, so handlers cast them by
 /// SettingsType.
 /// </summary>
-public class SettingsChangedEventArgs : EventArgs
+public partial class SettingsChangedEventArgs : EventArgs
 {
     public SettingsType SettingsType { get; set; }
 
