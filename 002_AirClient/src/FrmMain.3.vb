@@ -9,6 +9,7 @@ Partial Public Class FrmMain
     ''' A ringing or missed call pops up its window (frmMsgBase.ShowForm); a kick-out shows frmKnockOut.
     ''' </summary>
     Private Sub SetHooks()
+        frmMsgBase.mAirSocket = Socket
         AddHandler Socket.OnCallBack, AddressOf frmMsgBase.ShowForm
         AddHandler Socket.CallBack, Sub(s, e)
                                         If e.EventName = AirMsgType.Knockout.ToString() Then Me.BeginInvoke(Sub() Call New frmKnockOut(AirKnockOutType.Kickout).Show())
