@@ -6,6 +6,9 @@ public partial class AirDevice
 {
     /// <summary>What the client keeps for this phone during the session.</summary>
     public AirDeviceSettings Settings { get; } = new AirDeviceSettings();
+
+    /// <summary>The phone's link: its socket.</summary>
+    public AirSocket Connection => AirSocket;
 }
 
 public class AirDeviceSettings
