@@ -33,10 +33,16 @@ Partial Public Class frmAirMirrorHome
     Private Sub OnCloseMainForm(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub btnAirMirror_Click(sender As Object, e As EventArgs)
+    Private Sub btnAirMirror_Click(sender As Object, e As EventArgs) Handles btnAirMirror.Click
+        ShowAirMirror()
     End Sub
 
+    ''' <summary>The chosen phone's tool window, one a phone, made on first use.</summary>
     Public Sub ShowAirMirror()
+        If mDev Is Nothing Then Return
+        If Not mTabs.ContainsKey(mDev.SerialNumber) Then mTabs(mDev.SerialNumber) = New frmAirTabControl(mApplication, mDev)
+        mTabs(mDev.SerialNumber).Show()
+        mTabs(mDev.SerialNumber).Activate()
     End Sub
 
     Public Sub InputFocus()

@@ -66,7 +66,7 @@ Partial Public Class frmAirMirrorHome
     Private mAirMirrorGuide As frmAirMirrorGuide
     Private mUSB As frmUSBWeb
 
-    Private mTabs As Dictionary(Of String, frmAirTabControl)
+    Private mTabs As New Dictionary(Of String, frmAirTabControl)
     Private mHasShowUpdate As Boolean
     ''' <summary>
     ''' Only Show AirCloud when clicked
@@ -166,6 +166,7 @@ Partial Public Class frmAirMirrorHome
         Me.pnlDevices = New quameVik.Components.tbPanel()
         Me.pnlAdvertisement = New quameVik.Components.tbPanel()
         Me.btnFace = New quameVik.Components.tbButton()
+        Me.btnAirMirror = New quameVik.Components.tbButton()
         Me.pnlControl.SuspendLayout()
         Me.tlpMain.SuspendLayout()
         Me.pnlContainer.SuspendLayout()
@@ -833,9 +834,17 @@ Partial Public Class frmAirMirrorHome
         Me.Label1.TabIndex = 0
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
+        'btnAirMirror
+        '
+        Me.btnAirMirror.Location = New System.Drawing.Point(10, 10)
+        Me.btnAirMirror.Name = "btnAirMirror"
+        Me.btnAirMirror.Size = New System.Drawing.Size(180, 32)
+        Me.btnAirMirror.Text = "Device tools"
+        '
         'pnlTab
         '
         Me.pnlTab.Controls.Add(Me.pnlGuide)
+        Me.pnlTab.Controls.Add(Me.btnAirMirror)
         Me.pnlTab.Location = New System.Drawing.Point(33, 33)
         Me.pnlTab.Name = "pnlTab"
         Me.pnlTab.Size = New System.Drawing.Size(207, 92)
@@ -1046,4 +1055,5 @@ Partial Public Class frmAirMirrorHome
     Friend WithEvents pnlDevices As tbPanel
     Friend WithEvents pnlAdvertisement As tbPanel
     Friend WithEvents btnFace As tbButton
+    Friend WithEvents btnAirMirror As tbButton
 End Class

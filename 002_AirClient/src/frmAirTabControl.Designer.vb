@@ -113,6 +113,9 @@ Partial Class frmAirTabControl
         '
         'frmAirTabControl
         '
+        Me.pnlMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.ClientSize = New System.Drawing.Size(800, 600)
+        Me.Controls.Add(Me.pnlMain)
         Me.Name = "frmAirTabControl"
         Me.ResumeLayout(False)
     End Sub

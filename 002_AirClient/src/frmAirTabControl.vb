@@ -16,7 +16,7 @@ Public Class frmAirTabControl
         ' The icon is shared by every window, so it is read from disk only once; FromFile throws
         ' if the file is missing, which fails construction.
         If imgTarget Is Nothing Then
-            imgTarget = Drawing.Bitmap.FromFile(String.Format("{0}\img\tab\window_icon_mirror.png", quameVik.Properties.Settings.LocalDirectory))
+            imgTarget = Drawing.Bitmap.FromFile(IO.Path.Combine(quameVik.Properties.Settings.LocalDirectory, "img", "tab", "window_icon_mirror.png"))
         End If
         RefreshDeviceStatus()
 
@@ -29,6 +29,8 @@ Public Class frmAirTabControl
 
         ' A device with no name gets an empty header rather than Nothing.
         Title = If(dev.Name, "")
+        mApp = application
+        mDev = dev
         Me.mShowTitle = blnShowTitle
         ' The title is only touched when it must be hidden; otherwise the base form's default
         ' stays.
@@ -44,6 +46,7 @@ Public Class frmAirTabControl
 
         Me.SuspendLayout()
         Me.ResumeLayout()
+        ShowSelect()
     End Sub
     Private Sub RefreshDeviceStatus()
     End Sub
@@ -77,6 +80,7 @@ Public Class frmAirTabControl
         RaiseEvent OnSelectionChanged(sender, e)
     End Sub
     Private mApp As IApplication
+    Private mDev As quameVik.Android.AirDevice
     Private mPhoneCall As frmPhoneCall
     Public Sub ShowPhoneCall(contact As quameVik.CoreFoundation.Contact, strPhone As String)
     End Sub
@@ -115,10 +119,18 @@ Public Class frmAirTabControl
         Me.atcTabControl.Text = strText
         atcTabControl.ResetButtons()
     End Sub
+    ''' <summary>The choice of the device's tools: the input method or mirroring.</summary>
     Private Sub ShowSelect()
+        If mSelectControl Is Nothing Then
+            mSelectControl = New ucImeMirrorSelect() With {.Dock = DockStyle.Fill}
+            AddHandler mSelectControl.SelectedChanged, AddressOf mSelectControl_SelectedChanged
+            Me.pnlMain.Controls.Add(mSelectControl)
+        End If
+        mSelectControl.BringToFront()
     End Sub
 
     Private Sub mSelectControl_SelectedChanged(sender As Object, e As EventArgs)
+        If mSelectControl.SelectedType = ImeMirrorSelectType.AirMirror Then ShowAirMirror() Else ShowAirIme()
     End Sub
 
     Public Sub ShowAirIme()
@@ -127,8 +139,14 @@ Public Class frmAirTabControl
     Public Sub CloseAirIme()
     End Sub
 
+    ''' <summary>The phone's screen in this window, made once and then brought to the front.</summary>
     Private Sub ShowAirMirror()
-
+        If mInlineVNC Is Nothing Then
+            mInlineVNC = New frmInlineVNC(mDev, Me, mApp) With {.Dock = DockStyle.Fill}
+            Me.pnlMain.Controls.Add(mInlineVNC)
+            mInlineVNC.Show()
+        End If
+        mInlineVNC.BringToFront()
     End Sub
     Private Sub OnAirMirrorConntecStatusChanged(sender As Object, e As quameVik.Android.AirEventArgs)
         SetButtonText(AirTabControlButtonType.Mirror, LanguageInterface.GetInstance().GetWord("WORD_SCREEN_MIRROR"))
