@@ -844,7 +844,6 @@ Partial Public Class frmAirMirrorHome
         'pnlTab
         '
         Me.pnlTab.Controls.Add(Me.pnlGuide)
-        Me.pnlTab.Controls.Add(Me.btnAirMirror)
         Me.pnlTab.Location = New System.Drawing.Point(33, 33)
         Me.pnlTab.Name = "pnlTab"
         Me.pnlTab.Size = New System.Drawing.Size(207, 92)
@@ -873,6 +872,7 @@ Partial Public Class frmAirMirrorHome
         '
         'pnlDevices
         '
+        Me.pnlDevices.Controls.Add(Me.btnAirMirror)
         Me.pnlDevices.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.pnlDevices.BackColor = System.Drawing.SystemColors.Control
         Me.pnlDevices.Dock = System.Windows.Forms.DockStyle.Fill
