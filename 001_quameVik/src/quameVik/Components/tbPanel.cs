@@ -50,7 +50,8 @@ namespace quameVik.Components
         public Color BottomBorderColor { get; set; }
         public Color LeftBorderColor { get; set; }
         public Color RightBorderColor { get; set; }
-        public Image Image { get; set; }
+        private Image mImage;
+        public Image Image { get { return mImage; } set { mImage = value; Invalidate(); } }
         public int Image_Alpha { get; set; } = 255;
         public tbSizeMode SizeMode { get; set; }
         public int tbImageLeft { get; set; }
