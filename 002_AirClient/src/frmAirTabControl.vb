@@ -83,6 +83,7 @@ Public Class frmAirTabControl
     Private mDev As quameVik.Android.AirDevice
     Private mPhoneCall As frmPhoneCall
     Public Sub ShowPhoneCall(contact As quameVik.CoreFoundation.Contact, strPhone As String)
+        OpenPhoneCall(strPhone)
     End Sub
     ''' <summary>
     ''' Removing the Mirror tab tears down mirroring; removing Office needs no cleanup.
@@ -134,6 +135,14 @@ Public Class frmAirTabControl
     End Sub
 
     Public Sub ShowAirIme()
+        OpenAirIme()
+    End Sub
+
+    ''' <summary>The input method and the dial pad in this window: frmAirTabControl.2.vb, built once ucAirIme and frmPhoneCall are.</summary>
+    Partial Private Sub OpenAirIme()
+    End Sub
+
+    Partial Private Sub OpenPhoneCall(strPhone As String)
     End Sub
 
     Public Sub CloseAirIme()
