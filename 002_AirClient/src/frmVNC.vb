@@ -26,7 +26,7 @@ Public Class frmVNC
         mTab = tab
         mApp = app
         Me.TopLevel = False
-        mMirror = New ucAirMirrorControl(dev, Me) With {.Dock = DockStyle.Fill, .Screen = Screen.PrimaryScreen}
+        mMirror = New ucAirMirrorControl(dev, Me) With {.Dock = DockStyle.Fill}
         Me.Controls.Add(mMirror)
         Me.tmrScreen.Start()
     End Sub
