@@ -3,7 +3,7 @@ Imports System.Net.Sockets
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>Mirroring's job: the mirroring window shows the phone's screen, fetched from the phone stand-in.</summary>
+''' <summary>Mirroring's job: chosen in the phone's tool window, the mirroring window shows the phone's screen, fetched from the phone stand-in.</summary>
 Public Class MirrorTests
     <Fact>
     Public Sub TheMirrorWindowShowsThePhonesScreen()
@@ -17,11 +17,11 @@ Public Class MirrorTests
         Try
             socket.Login("demo@example.com", "demo123")
             Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
-            Using host As New Form()
-                Dim vnc As New AirClient.frmVNC(dev, Nothing, Nothing)
-                host.Controls.Add(vnc)
+            Using host As New AirClient.frmAirTabControl(Nothing, dev)
                 host.Show()
-                vnc.Show()
+                Dim pnlMain As Control = host.Controls("pnlMain")
+                CType(pnlMain.Controls.OfType(Of AirClient.ucImeMirrorSelect)().Single().Controls("btnAirMirror"), Button).PerformClick()
+                Dim vnc As AirClient.frmVNC = pnlMain.Controls.OfType(Of AirClient.frmVNC)().Single()
                 Dim sw As Stopwatch = Stopwatch.StartNew()
                 While vnc.ConnectStatus = 0 AndAlso sw.ElapsedMilliseconds < 10000
                     Application.DoEvents()
