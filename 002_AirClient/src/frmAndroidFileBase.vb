@@ -1,4 +1,5 @@
 Imports quameVik.Components
+Imports quameVik.CoreFoundation
 
 ''' <summary>
 ''' Base of the phone's file pages. The pages fill in InitControls and SetInterface; RefreshControls
@@ -10,5 +11,22 @@ Public Class frmAndroidFileBase
     Public Sub RefreshControls()
         InitControls()
         SetInterface()
+    End Sub
+
+    ' The transfer list's buttons act on the download manager's task.
+    Protected Sub RetryTransfer(e As DataTransferEventArgs)
+        MultiThreadDownload.GetInstance().Add(e)
+    End Sub
+
+    Protected Sub RemoveTransfer(e As DataTransferEventArgs)
+        MultiThreadDownload.GetInstance().Cancel(e)
+    End Sub
+
+    Protected Sub CancelTransfer(e As DataTransferEventArgs)
+        MultiThreadDownload.GetInstance().Cancel(e)
+    End Sub
+
+    Protected Sub OnRefreshCurrentTreeNode(sender As Object)
+        RefreshControls()
     End Sub
 End Class

@@ -58,6 +58,7 @@ Public Class frmDownloading
     Private mLstSoftID As List(Of Long)
     Private mIconSize As Size
     Private mApp As IApplication
+    Private mDevice As AirDevice
 #End Region
 
 #Region "Constructors"
@@ -65,7 +66,7 @@ Public Class frmDownloading
 
         MyBase.New()
 
-        _Device = device
+        mDevice = device
         'This call is required by the designer.
         InitializeComponent()
         mDownManager = MultiThreadDownload.GetInstance()
@@ -364,7 +365,7 @@ Public Class frmDownloading
 
 
     Private Sub tsmiJoinQQ_Click(sender As Object, e As EventArgs) Handles tsmiJoinQQ.Click
-        Process.Start(Resources.AirDroidWebSiteHK & "/tuwen/qq_group_connect.html")
+        Process.Start(My.Resources.AirDroidWebSiteHK & "/tuwen/qq_group_connect.html")
     End Sub
 
     Private Sub timiTunesDowmload_Click(sender As Object, e As EventArgs) Handles timiTunesDowmload.Click

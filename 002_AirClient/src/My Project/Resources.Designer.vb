@@ -320,6 +320,15 @@ Namespace My.Resources
         End Property
         
         '''<summary>
+        '''  Looks up a localized string similar to .
+        '''</summary>
+        Friend ReadOnly Property AirDroidWebSiteHK() As String
+            Get
+                Return ResourceManager.GetString("AirDroidWebSiteHK", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
         '''  Looks up a localized string similar to Downloads.
         '''</summary>
         Friend ReadOnly Property DownloadMain() As String

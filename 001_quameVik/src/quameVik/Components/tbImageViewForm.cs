@@ -1,0 +1,11 @@
+using System.Windows.Forms;
+
+namespace quameVik.Components
+{
+    /// <summary>
+    /// The window in which the phone's file pages show a picture.
+    /// </summary>
+    public class tbImageViewForm : Form
+    {
+    }
+}
