@@ -13,6 +13,22 @@ Partial Class frmAndroidFile
     '可以使用 Windows 窗体设计器修改它。  
     '不要使用代码编辑器修改它。
     Private Sub InitializeComponent()
+        Me.tvwLeft = New tbTreeViewEx()
+        Me.pnl_Container = New quameVik.Components.tbPanel()
+        Me.pnlTransferList = New quameVik.Components.tbPanel()
+        Me.SuspendLayout()
+        Me.tvwLeft.Dock = DockStyle.Left
+        Me.tvwLeft.Width = 220
+        Me.tvwLeft.HideSelection = False
+        Me.pnl_Container.Dock = DockStyle.Fill
+        Me.pnlTransferList.Dock = DockStyle.Bottom
+        Me.pnlTransferList.Height = 200
+        Me.Controls.Add(Me.pnl_Container)
+        Me.Controls.Add(Me.tvwLeft)
+        Me.Controls.Add(Me.pnlTransferList)
+        Me.ClientSize = New System.Drawing.Size(900, 600)
+        Me.Name = "frmAndroidFile"
+        Me.ResumeLayout(False)
     End Sub
     Friend WithEvents tlpMain As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents Spliter2 As System.Windows.Forms.Panel
@@ -100,6 +116,7 @@ Partial Class frmAndroidFile
     Private mDicBrowserFolderThreads As Dictionary(Of String, System.Threading.Thread)
     Private mSearchThread As System.Threading.Thread
     Private mListViewSearch As quameVik.Components.tbListView
+    Private mListView As quameVik.Components.tbListView
     Private mListViewFavorite As quameVik.Components.tbListView
     Private mCurrentView As System.Windows.Forms.View
     Private mPhotoView As System.Windows.Forms.View

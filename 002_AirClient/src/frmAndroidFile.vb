@@ -79,6 +79,8 @@ Partial Public Class frmAndroidFile
     ''' </summary>
     ''' <remarks></remarks>
     Protected Overrides Sub InitControls()
+        If Not mHasInit Then InitForm()
+        RefreshTreeViewForFileSystem()
     End Sub
 
     Private Sub RefreshTitle()
@@ -117,6 +119,15 @@ Partial Public Class frmAndroidFile
     ''' </summary>
     ''' <remarks></remarks> 
     Private Sub InitForm()
+        mHasInit = True
+        mCacheFolder = Path.Combine(Folder.UserTempDataPath, "Files", m_objDevice.SerialNumber)
+        mListView = CreateListView(TreeNodeType.FileSystem, imlSmall, imlLarge)
+        pnl_Container.Controls.Add(mListView)
+        mTransferListForm = New frmDownloading(m_objDevice) With {.TopLevel = False, .FormBorderStyle = FormBorderStyle.None, .Dock = DockStyle.Fill, .mApplication = m_objApplication}
+        pnlTransferList.Controls.Add(mTransferListForm)
+        mTransferListForm.Show()
+        mTransferListForm.LoadDownloadData()
+        InitEvent(True)
     End Sub
 
     Private Sub OnRetryTransfer(sender As Object, e As DataTransferEventArgs)
@@ -160,6 +171,19 @@ Partial Public Class frmAndroidFile
     End Property
 
     Private Sub InitEvent(blnConnect As Boolean)
+        If blnConnect Then
+            AddHandler tvwLeft.AfterExpand, AddressOf tvwLeft_AfterExpand
+            AddHandler tvwLeft.AfterSelect, AddressOf tvwLeft_AfterSelect
+            AddHandler mTransferListForm.OnStart, AddressOf OnRetryTransfer
+            AddHandler mTransferListForm.OnStop, AddressOf OnStopTransfer
+            AddHandler mTransferListForm.OnCancel, AddressOf OnCancelTransfer
+        Else
+            RemoveHandler tvwLeft.AfterExpand, AddressOf tvwLeft_AfterExpand
+            RemoveHandler tvwLeft.AfterSelect, AddressOf tvwLeft_AfterSelect
+            RemoveHandler mTransferListForm.OnStart, AddressOf OnRetryTransfer
+            RemoveHandler mTransferListForm.OnStop, AddressOf OnStopTransfer
+            RemoveHandler mTransferListForm.OnCancel, AddressOf OnCancelTransfer
+        End If
     End Sub
 
 
@@ -170,9 +194,18 @@ Partial Public Class frmAndroidFile
     End Sub
 
     Private Sub InitTreeViewForFileSystem()
+        tvwLeft.Nodes.Clear()
+        Dim root As TreeNode = CreateTreeNode("/", m_objDevice.Name, TreeNodeType.FileSystem)
+        tvwLeft.Nodes.Add(root)
+        tvwLeft.SelectedNode = root
     End Sub
 
     Private Sub RefreshTreeViewForFileSystem()
+        If mCurrentSelectedTreeNode Is Nothing Then
+            InitTreeViewForFileSystem()
+        Else
+            UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
+        End If
     End Sub
 
 
@@ -225,11 +258,16 @@ Partial Public Class frmAndroidFile
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function CreateTreeNode(strPath As String, strName As String, nodeType As TreeNodeType, info As AndroidFileEntry) As Object
+        ' The node's Name and Tag are its path; an empty child shows it can be expanded.
+        Dim node As New TreeNode(strName) With {.Name = strPath, .Tag = strPath}
+        node.Nodes.Add("")
+        Return node
     End Function
     ''' <summary>
     ''' Same as the four-argument form but without an AndroidFileEntry.
     ''' </summary>
     Public Function CreateTreeNode(strPath As String, strName As String, nodeType As TreeNodeType) As Object
+        Return CreateTreeNode(strPath, strName, nodeType, Nothing)
     End Function
 
 #End Region
@@ -241,6 +279,19 @@ Partial Public Class frmAndroidFile
     ''' <param name="node"></param>
     ''' <remarks></remarks> 
     Private Sub UpdateTreeNode(node As TreeNode, blnLoadDetail As Boolean, blnLoadTreeNode As Boolean, Optional bisRefresh As Boolean = False)
+        Dim strPath As String = node.Tag
+        Dim lstFiles As List(Of AndroidFileEntry) = (From jo In m_objDevice.GetFolder(strPath) Select New AndroidFileEntry(strPath, jo)).ToList()
+        If blnLoadTreeNode Then
+            ClearTreeNode(node)
+            AddTreeNodeList(node, (From f In lstFiles Where f.IsDirectory Select CType(CreateTreeNode(f.FullName, f.Name, TreeNodeType.FileSystem, f), TreeNode)).ToList())
+        End If
+        If blnLoadDetail Then
+            mListView.Items.Clear()
+            For Each f As AndroidFileEntry In lstFiles.OrderBy(Function(x) Not x.IsDirectory)
+                Dim strTime As String = DateTimeOffset.FromUnixTimeMilliseconds(f.ModifyTime).LocalDateTime.ToString("yyyy-MM-dd HH:mm")
+                mListView.Items.Add(New ListViewItem({f.Name, If(f.IsDirectory, "", f.Length.ToString()), strTime}) With {.Tag = f})
+            Next
+        End If
     End Sub
 
     ''' <summary>
@@ -286,6 +337,7 @@ Partial Public Class frmAndroidFile
 #Region "TreeView Event"
 
     Private Sub tvwLeft_AfterExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+        If e.Node IsNot mCurrentSelectedTreeNode Then UpdateTreeNode(e.Node, False, True)
     End Sub
 
 #Region " AfterSelect "
@@ -296,6 +348,8 @@ Partial Public Class frmAndroidFile
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub tvwLeft_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+        mCurrentSelectedTreeNode = e.Node
+        UpdateTreeNode(e.Node, True, True)
     End Sub
 
 #End Region
@@ -325,14 +379,14 @@ Partial Public Class frmAndroidFile
     ''' <param name="subNodeList"></param>
     ''' <remarks></remarks>
     Public Sub AddTreeNodeList(node As TreeNode, subNodeList As List(Of TreeNode))
-
+        node.Nodes.AddRange(subNodeList.ToArray())
     End Sub
 
 #End Region
 #End Region
 
     Private Sub ClearTreeNode(node As TreeNode)
-
+        node.Nodes.Clear()
     End Sub
 
     Private Sub ExpandTreeNode(node As TreeNode)
@@ -360,7 +414,22 @@ Partial Public Class frmAndroidFile
 
 #Region "CreateListView"
     Private Function CreateListView(nodeType As TreeNodeType, imlSmall As ImageList, imlLarge As ImageList, Optional lvw As tbListView = Nothing, Optional allowDrag As Boolean = True) As tbListView
-
+        If lvw Is Nothing Then lvw = New tbListView()
+        lvw.View = View.Details
+        lvw.Dock = DockStyle.Fill
+        lvw.FullRowSelect = True
+        lvw.LabelEdit = True
+        lvw.AllowDrop = allowDrag
+        lvw.SmallImageList = imlSmall
+        lvw.LargeImageList = imlLarge
+        lvw.Columns.Add(GetTranslation("Name"), 320)
+        lvw.Columns.Add(GetTranslation("Size"), 100, HorizontalAlignment.Right)
+        lvw.Columns.Add(GetTranslation("Modified"), 140)
+        AddHandler lvw.DoubleClick, Sub(sender, e) OpenItem(lvw)
+        AddHandler lvw.AfterLabelEdit, AddressOf lvw_AfterLabelEdit
+        AddHandler lvw.DragEnter, Sub(sender, e) e.Effect = If(e.Data.GetDataPresent(DataFormats.FileDrop), DragDropEffects.Copy, DragDropEffects.None)
+        AddHandler lvw.DragDrop, AddressOf lvw_DragDrop
+        Return lvw
     End Function
 
 #Region " Draw Item "
@@ -382,8 +451,17 @@ Partial Public Class frmAndroidFile
 
     End Sub
 
+    ''' <summary>
+    ''' A folder is opened in the tree; a file is downloaded to the PC through the transfer list.
+    ''' </summary>
     Private Sub OpenItem(lvw As ListView)
-
+        If lvw.SelectedItems.Count = 0 Then Return
+        Dim f As AndroidFileEntry = lvw.SelectedItems(0).Tag
+        If f.IsDirectory Then
+            tvwLeft.SelectedNode = mCurrentSelectedTreeNode.Nodes(f.FullName)
+        Else
+            MultiThreadDownload.GetInstance().Add(New List(Of MultiThreadDownloadItemInfo) From {New MultiThreadDownloadItemInfo(m_objDevice.GetFileUrl(f.FullName), Path.Combine(mCacheFolder, f.Name))})
+        End If
     End Sub
 
     ''' <summary>
@@ -456,7 +534,7 @@ Partial Public Class frmAndroidFile
 #Region "LabelEdit"
 
     Private Function ContainSpecialChar(strName As String) As Boolean
-        Return True
+        Return strName.IndexOfAny("\/:*?""<>|".ToCharArray()) >= 0
     End Function
 
     ''' <summary>
@@ -476,7 +554,14 @@ Partial Public Class frmAndroidFile
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub lvw_AfterLabelEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LabelEditEventArgs)
-
+        Dim f As AndroidFileEntry = CType(sender, ListView).Items(e.Item).Tag
+        If String.IsNullOrEmpty(e.Label) OrElse e.Label = f.Name OrElse ContainSpecialChar(e.Label) Then
+            e.CancelEdit = True
+            Return
+        End If
+        m_objDevice.RenameFile(f.FullName, e.Label)
+        e.CancelEdit = True
+        UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
     End Sub
 
     ''' <summary>
@@ -532,13 +617,21 @@ Partial Public Class frmAndroidFile
 #End Region
 
     Private Function GetUploadTargetPath() As String
+        Return If(mCurrentSelectedTreeNode Is Nothing, "/", CStr(mCurrentSelectedTreeNode.Tag))
     End Function
 
 #Region " Drag Drop "
 
 
+    ''' <summary>
+    ''' Files dropped from the PC are uploaded into the folder that is shown.
+    ''' </summary>
     Private Sub lvw_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
-
+        Dim strTarget As String = GetUploadTargetPath().TrimEnd("/"c)
+        For Each strFile As String In CType(e.Data.GetData(DataFormats.FileDrop), String()).Where(AddressOf File.Exists)
+            m_objDevice.UploadFile(strFile, strTarget & "/" & Path.GetFileName(strFile))
+        Next
+        UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
     End Sub
 
 #End Region

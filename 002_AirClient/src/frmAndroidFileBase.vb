@@ -18,8 +18,9 @@ Public Class frmAndroidFileBase
         MultiThreadDownload.GetInstance().Add(e)
     End Sub
 
+    ' A stopped task stays in the manager's queue; the manager stops it when it reads Paused.
     Protected Sub RemoveTransfer(e As DataTransferEventArgs)
-        MultiThreadDownload.GetInstance().Cancel(e)
+        e.Status = TaskState.Paused
     End Sub
 
     Protected Sub CancelTransfer(e As DataTransferEventArgs)

@@ -431,7 +431,15 @@ Public Class frmDownloading
     Private Sub AddDownloadTaskByItem(item As DataTransferEventArgs, Optional index As Integer = -1, Optional blnLoadFronDB As Boolean = False)
 
         Dim blnUpdateHandle As Boolean = GetRowByInstallArgs(item.InstallArgs) IsNot Nothing
-
+        If blnUpdateHandle Then Return
+        Dim row As DataGridViewRow = dgvTask.Rows(dgvTask.Rows.Add(GetTaskName(item.Value), Nothing, TranslationService.Translate(item.Status), item.Destination))
+        row.Tag = item
+        If index >= 0 Then
+            dgvTask.Rows.Remove(row)
+            dgvTask.Rows.Insert(index, row)
+        End If
+        AddHandler item.OnProgress, AddressOf OnTaskUpdate
+        AddHandler item.OnStatusChanged, AddressOf OnTaskUpdate
     End Sub
 
 
@@ -455,11 +463,16 @@ Public Class frmDownloading
     End Sub
 
     Private Sub OnTaskAdd(sender As Object, item As DataTransferEventArgs)
-
+        BeginInvoke(CType(Sub() AddDownloadTaskByItem(item), MethodInvoker))
     End Sub
 
     Public Sub OnTaskUpdate(sender As Object, item As DataTransferEventArgs)
-
+        BeginInvoke(CType(Sub()
+                              Dim row As DataGridViewRow = GetRowByInstallArgs(item.InstallArgs)
+                              If row Is Nothing Then Return
+                              row.Cells("Status").Value = TranslationService.Translate(item.Status)
+                              If File.Exists(item.Destination) Then row.Cells("Download").Value = New FileInfo(item.Destination).Length & " B"
+                          End Sub, MethodInvoker))
     End Sub
 
     Private Sub OnTaskDelete(sender As Object, item As MultiThreadDownloadItem)
@@ -471,7 +484,9 @@ Public Class frmDownloading
     End Sub
 
     Public Sub OnDownloaded(sender As Object, e As DataTransferEventArgs)
-
+        BeginInvoke(CType(Sub()
+                              If GetRowByInstallArgs(e.InstallArgs) IsNot Nothing Then RemoveOneRow(e)
+                          End Sub, MethodInvoker))
     End Sub
 
     '停止
@@ -553,7 +568,7 @@ Public Class frmDownloading
     End Sub
 
     Private Function GetTaskName(info As MultiThreadDownloadItemInfo) As String
-        Return Nothing
+        Return Path.GetFileName(info.DestinationPath)
     End Function
 
     Private Function GetGroupTemplate() As Object()
@@ -564,13 +579,13 @@ Public Class frmDownloading
     '记录当前表里有几个下载中的任务,返回Datagridview
     Private Function GetDownloadRows() As List(Of DataGridViewRow)
 
-        Return Nothing
+        Return dgvTask.Rows.Cast(Of DataGridViewRow).ToList()
     End Function
 
     '建立当前表里的Row与任务项的 对应关系 返回对应Row
     Private Function GetRowByInstallArgs(args As InstallArgs) As Object
 
-        Return Nothing
+        Return dgvTask.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(row) TryCast(row.Tag, DataTransferEventArgs)?.InstallArgs Is args)
     End Function
 
 

@@ -9,6 +9,14 @@ public partial class AirDevice
     /// The device's transfer tasks, as the download manager holds them.
     /// </summary>
     public AirTaskManager TaskManager { get; } = new AirTaskManager();
+
+    /// <summary>
+    /// The address the download manager fetches a file of the phone's storage from.
+    /// </summary>
+    public string GetFileUrl(string path)
+    {
+        return AirSocket.ServerUrl + AirSocket.PhonePath("file") + "?path=" + System.Uri.EscapeDataString(path);
+    }
 }
 
 public class AirTaskManager

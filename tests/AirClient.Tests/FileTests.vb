@@ -1,0 +1,44 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports quameVik.Android
+
+''' <summary>The phone files' job: the browser lists the phone's folders and downloads a file through the transfer list.</summary>
+Public Class FileTests
+    <Fact>
+    Public Sub TheFileBrowserListsAFolderAndDownloadsAFile()
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Dim data As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data")
+        Dim server As New PhoneServer(port, data)
+        server.Start()
+        Dim socket As New AirSocket("http://127.0.0.1:" & port)
+        Try
+            socket.Login("demo@example.com", "demo123")
+            Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
+            Using frm As New AirClient.frmAndroidFile(Nothing, dev)
+                frm.Show()
+                Dim tree As TreeView = frm.Controls.OfType(Of TreeView)().First()
+                Dim lvw As ListView = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of ListView)()).First()
+                Assert.Contains("Download", tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                tree.SelectedNode = tree.Nodes(0).Nodes("/Download")
+                Dim item As ListViewItem = lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "readme.txt")
+                item.Selected = True
+                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lvw, {EventArgs.Empty})
+                Dim target As String = IO.Path.Combine(quameVik.CoreFoundation.Folder.UserTempDataPath, "Files", dev.SerialNumber, "readme.txt")
+                Dim sw As Stopwatch = Stopwatch.StartNew()
+                While Not (IO.File.Exists(target) AndAlso New IO.FileInfo(target).Length > 0) AndAlso sw.ElapsedMilliseconds < 10000
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(20)
+                End While
+                Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(data, "phones", dev.SerialNumber, "sdcard", "Download", "readme.txt")), IO.File.ReadAllBytes(target))
+            End Using
+        Finally
+            socket.Close()
+            server.Stop()
+        End Try
+    End Sub
+End Class
