@@ -49,4 +49,11 @@ Public Interface IApplication
     Event ContactChanged As EventHandler(Of AirEventArgs)
     Event PushRcnectChanged As Action(Of AirDevice)
     Event OnParentClosed As EventHandler
+
+    ''' <summary>The signed-in account, a cache of values by key, and the statistics reports.</summary>
+    ReadOnly Property AccountManager As AccountManager
+    ReadOnly Property Cache As Hashtable
+    ReadOnly Property LoginedAccount As AccountManageResult
+    ReadOnly Property Web As AirWebReport
+    Function AuthorizeAccount(account As String, password As String) As AuthResult
 End Interface

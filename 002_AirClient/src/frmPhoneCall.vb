@@ -57,11 +57,12 @@ Public Class frmPhoneCall
 
         ' Handlers are wired here and not in the parameterless constructor. A designer-made
         ' instance has no handlers and no queue.
-        AddHandler Me.ucBatchCall.SelectBatchCallNumber, AddressOf OnSelectBatchCallNumber
-        AddHandler Me.ucBatchCall.ImportBatchCallNumber, AddressOf OnImportBatchCallNumber
+        AddHandler Me.ucBatchCall.SelectNumber, AddressOf OnSelectBatchCallNumber
+        AddHandler Me.ucBatchCall.ImportNumbers, AddressOf OnImportBatchCallNumber
 
-        AddHandler Me.mDialPad.Call, AddressOf Me.OnCall
-        AddHandler Me.mDialPad.KeyEnter, AddressOf Me.OnKeyEnter
+        AddHandler Me.mDialPad.OnCall, AddressOf Me.OnCall
+        AddHandler Me.mDialPad.OnPress, AddressOf Me.OnDial
+        AddHandler Me.ucHistory.Enter, AddressOf Me.OnKeyEnter
 
         ' BatchCall replaces this queue each time a run starts.
         Me.mPhoneQueue = New Queue(Of Tuple(Of Integer, String))()
@@ -77,14 +78,14 @@ Public Class frmPhoneCall
 
     End Sub
     Private Sub OnCallBack(sender As Object, e As AirEventArgs)
-        If (e.Data Is Nothing) Then
+        If (e.Value Is Nothing) Then
             Return
         End If
 
 
-        Dim strNumber As String = TryCast(e.Data, String)
+        Dim strNumber As String = TryCast(e.Value, String)
 
-        Me.mDialPad.InputPhoneNumber(strNumber)
+        Me.ucHistory.PhoneNumber = strNumber
 
     End Sub
 
@@ -122,7 +123,7 @@ Public Class frmPhoneCall
         Call CallOut()
     End Sub
     Private Sub OnKeyEnter(sender As Object, e As EventArgs)
-        Dim mNumber As String = Me.mDialPad.PhoneNumber
+        Dim mNumber As String = Me.ucHistory.PhoneNumber
 
         ' An empty number is ignored and nothing is sent.
         If (String.IsNullOrEmpty(mNumber)) Then
@@ -131,7 +132,7 @@ Public Class frmPhoneCall
         Call Me.CallOut(mNumber)
     End Sub
     Private Sub CallOut()
-        Dim mNumber As String = Me.mDialPad.PhoneNumber
+        Dim mNumber As String = Me.ucHistory.PhoneNumber
 
         If (String.IsNullOrEmpty(mNumber)) Then
             Return
@@ -233,10 +234,7 @@ Public Class frmPhoneCall
 
     End Sub
     Private Sub OnDial(sender As Object, e As AirEventArgs(Of Keys))
-        ' Keys.ToString gives the enum name, e.g. "D1" for the 1 key, not just the digit.
-        Dim phoneNo As String = Me.mDialPad.PhoneNumber & e.Data.ToString()
-
-        Me.mDialPad.PhoneNumber = phoneNo
+        Me.ucHistory.AppendPhoneNumber(e.Data)
     End Sub
 
     Protected Overrides Sub SetInterface()
@@ -259,15 +257,15 @@ Public Class frmPhoneCall
     End Sub
 
     Private Sub ShowPhoneNumber(strPhoneNumber As String)
-        Me.mDialPad.InputPhoneNumber(strPhoneNumber)
+        Me.ucHistory.PhoneNumber = strPhoneNumber
 
     End Sub
 
     Private Sub ShowCallTip(strTip As String)
-        Me.ucCalling.Message = strTip
+        Me.ucCalling.Tip = strTip
     End Sub
     Private Sub ShowCalling()
-        Me.ucCalling.Message = "Calling..."
+        Me.ucCalling.Tip = "Calling..."
 
 
         ' ucCalling is added again only if it was removed. BringToFront puts it above pnlDial,
@@ -283,7 +281,7 @@ Public Class frmPhoneCall
 
             mSuccessNumber = Me.ucBatchCall.SuccessNumber
 
-            Dim lst As List(Of Tuple(Of Integer, String)) = ucBatchCall.NumberList()
+            Dim lst As List(Of Tuple(Of Integer, String)) = ucBatchCall.Numbers
             If (lst Is Nothing OrElse lst.Count <= 0) Then
                 Return
 
@@ -375,7 +373,7 @@ Public Class frmPhoneCall
 
 
     Public Sub AddExternalPhoneNumber(strPhoneNumber As String)
-        Me.ucHistory.AddNumberFromExternal(strPhoneNumber)
+        Me.ucHistory.AddPhoneNumber(strPhoneNumber)
         Me.ShowCallHistory()
 
         Me.ShowPhoneNumber(strPhoneNumber)

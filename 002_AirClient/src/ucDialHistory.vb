@@ -43,7 +43,15 @@ Public Class ucDialHistory
 
 
     Public Sub AppendPhoneNumber(ByVal key As Keys)
-
+        ' The pad reports star as Multiply and hash as Divide.
+        Select Case key
+            Case Keys.D0 To Keys.D9
+                txtCurrent.Text &= ChrW(AscW("0"c) + key - Keys.D0)
+            Case Keys.Multiply
+                txtCurrent.Text &= "*"
+            Case Keys.Divide
+                txtCurrent.Text &= "#"
+        End Select
     End Sub
 
     Public Sub AddPhoneNumber(strPhoneNumber As String)
