@@ -716,11 +716,11 @@ Public Class frmCommonMsg
             Me.pnlButtonMore.Visible = True
             Me.btnMoreAction2.Visible = True
             Me.btnMoreAction1.Visible = True
-            Me.btnMoreActionMore.MoreState = tbButtonSeparateMore.MoreState.Default
+            Me.btnMoreActionMore.tbMoreImageState = tbButtonSeparateMore.MoreState.Open
         Else
             Me.btnMoreAction2.Visible = False
             Me.btnMoreAction1.Visible = False
-            Me.btnMoreActionMore.MoreState = tbButtonSeparateMore.MoreState.Mini
+            Me.btnMoreActionMore.tbMoreImageState = tbButtonSeparateMore.MoreState.Close
         End If
         RefreshButton()
     End Sub

@@ -41,6 +41,10 @@ Public Class frmMsgBase
 
     Protected mCanAutoClose As Boolean
 
+    Protected blnFormClosing As Boolean
+
+    Protected mInit As Boolean
+
     ''' <summary>
     ''' The link to the phones; the program sets it once it has signed in.
     ''' </summary>
