@@ -83,6 +83,14 @@ Public Class frmMsgBase
     End Sub
 
     Public Shared Sub UpdatePosition(Optional ByVal blnActive As Boolean = False)
+        ' The pop-ups stand one above the other from the bottom right of the working area.
+        Dim intBottom As Integer = My.Vars.WorkingArea.Bottom
+        SyncLock (mLock)
+            For Each frm In mDicCallRingingFrm.Values.Concat(mDicCallMissFrm.Values)
+                intBottom -= frm.Height
+                frm.Location = New Point(My.Vars.WorkingArea.Right - frm.Width, intBottom)
+            Next
+        End SyncLock
     End Sub
 
     Public Shared Sub AddNotifyForm(strKey As String, frm As frmMsgBase)
@@ -174,6 +182,23 @@ Public Class frmMsgBase
         strUser = objGroup.user_name
         imgUser = objGroup.user_avatar
         strPhoneNo = objGroup.mobile_number
+
+        Application.OpenForms(0).BeginInvoke(New MethodInvoker(
+            Sub()
+                Dim frm As New frmCommonMsg With {.Device = dev, .Title = If(String.IsNullOrEmpty(strUser), strPhoneNo, strUser),
+                                                  .IconImage = imgUser, .ContentMaxRowCount = 1, .Time = Date.Now}
+                frm.Content = GetString(If(callState = AirCallState.Ringing, "IncomingCall", "MissedCall")) & " " & strPhoneNo
+                AddHandler frm.ClickClose, Sub() frm.Close()
+                AddHandler frm.AutoClose, Sub() frm.Close()
+                AddHandler frm.FormClosed, Sub()
+                                               If callState = AirCallState.Ringing Then RemoveCallRingingForm(dev) Else RemoveCallMissForm(dev)
+                                               UpdatePosition()
+                                           End Sub
+                If callState = AirCallState.Ringing Then AddCallRingingForm(dev, frm) Else AddCallMissForm(dev, frm)
+                frm.CloseTime = 30000
+                UpdatePosition()
+                frm.Show()
+            End Sub))
     End Sub
 
 
