@@ -241,4 +241,23 @@ Public Class ucAirImeUSBGuide
 
     End Sub
 
+    ''' <summary>The phones on this PC's USB, as adb lists them, each with its Android API level.</summary>
+    Private ReadOnly Property Plugins As List(Of UsbDevice)
+        Get
+            Dim list = UsbDeviceDetector.GetInstance().AdbDevices.Values.ToList()
+            For Each dev In list.Where(Function(d) d.SDK = 0)
+                Integer.TryParse(Status.ADB.Execute(dev.ID, "shell getprop ro.build.version.sdk").Trim(), dev.SDK)
+            Next
+            Return list
+        End Get
+    End Property
+
+    Private Function StartADBAirMirror(id As String) As Task
+        Return AirMirrorController.Manager.Start(id)
+    End Function
+
+    Private Sub UIDispatcher(action As Action)
+        If Me.InvokeRequired Then Me.Invoke(action) Else action()
+    End Sub
+
 End Class

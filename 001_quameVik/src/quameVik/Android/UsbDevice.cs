@@ -3,7 +3,7 @@ namespace quameVik.Android;
 /// <summary>
 /// A phone on USB, as adb lists it.
 /// </summary>
-public class UsbDevice
+public partial class UsbDevice
 {
     public string DeviceID { get; set; }
 

@@ -4,7 +4,7 @@ using System.Net;
 
 namespace quameVik.CoreFoundation
 {
-    public static class Helper
+    public static partial class Helper
     {
         /// <summary>
         /// Downloads the image at the URL into the stream (a file, closed afterwards); the callback
