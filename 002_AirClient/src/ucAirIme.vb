@@ -48,14 +48,16 @@ Public Class ucAirIme
     End Sub
 
     Private Sub InitControl()
-        mUSBConnectGuide = New ucAirImeUSBGuide()
+        mUSBConnectGuide = New ucAirImeUSBGuide(AndEventDev)
         mUSBConnectGuide.Dock = DockStyle.Fill
         mUSBConnectGuide.Padding = New Padding(0, 0, 0, 2)
         AddHandler mUSBConnectGuide.OnUSBStartAirIMESuccess, AddressOf OnUSBStartAirIMESuccess
         AddHandler mUSBConnectGuide.OnSkip, AddressOf OnSkip
         mUSBConnectGuide.Visible = False
 
-        mAirImeInput = New ucAirImeInput()
+        mAirImeInput = New ucAirImeInput(AndEventDev, mInputControl)
+        AddHandler mAirImeInput.UseAirDroidIME, AddressOf UseAirDroidIme
+        AddHandler mAirImeInput.CloseAirIme, AddressOf CloseAirIme
         mAirImeInput.Dock = DockStyle.Fill
         mAirImeInput.Padding = New Padding(0, 0, 0, 2)
 
@@ -113,9 +115,6 @@ Public Class ucAirIme
 
     ' 显示用于输入的ime
     Private Sub InitInputControl()
-
-        AddHandler mAirImeInput.UseAirDroidIME, AddressOf UseAirDroidIme
-        AddHandler mAirImeInput.CloseAirIme, AddressOf CloseAirIme
 
         ' Me.Parent must already be set when this runs, so the panel has to be hosted before
         ' StartAirIme is called.
@@ -185,8 +184,8 @@ Public Class ucAirIme
 
 
         Me.pnlTools.BindToDev(AndEventDev)
-        InitControl()
         InitInputControl()
+        InitControl()
         mIsAutoSwitch = True
 
         ' A device on another subnet is not contacted; the result is the different-LAN error code.
