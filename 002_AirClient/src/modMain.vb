@@ -14,4 +14,8 @@ Public Module modMain
         Return LanguageInterface.Instance()
     End Function
 
+    ''' <summary>The analytics report (a stand-in: no analytics server is had, nothing is sent).</summary>
+    Public Sub SendLogToUmengServer(ByVal strScript As String)
+    End Sub
+
 End Module
