@@ -272,6 +272,10 @@ Public Class frmCommonMsg
 
 #End Region
 
+    Sub New()
+        InitializeComponent()
+        mMaxHeight = Me.Height
+    End Sub
     Protected Overrides ReadOnly Property CreateParams As System.Windows.Forms.CreateParams
         Get
             Dim blnShowHandle As Boolean = False
