@@ -14,7 +14,7 @@ Public Class frmCommonMsg
 
 #Region "Property"
     Private mTdClickAction As Thread
-    Private lnkContent As LinkLabel
+    Private lnkContent As New LinkLabel
     ''' <summary>
     ''' 当前窗口被展示的次数 （如果展示只清掉一次的，则这个值一直等于1）
     ''' </summary>
