@@ -14,7 +14,7 @@ Public Class frmCommonMsg
 
 #Region "Property"
     Private mTdClickAction As Thread
-    Private lnkContent As LinkLabel
+    Private lnkContent As New LinkLabel
     ''' <summary>
     ''' 当前窗口被展示的次数 （如果展示只清掉一次的，则这个值一直等于1）
     ''' </summary>
@@ -272,6 +272,10 @@ Public Class frmCommonMsg
 
 #End Region
 
+    Sub New()
+        InitializeComponent()
+        mMaxHeight = Me.Height
+    End Sub
     Protected Overrides ReadOnly Property CreateParams As System.Windows.Forms.CreateParams
         Get
             Dim blnShowHandle As Boolean = False
