@@ -186,8 +186,9 @@ Public Class frmMsgBase
         Application.OpenForms(0).BeginInvoke(New MethodInvoker(
             Sub()
                 Dim frm As New frmCommonMsg With {.Device = dev, .Title = If(String.IsNullOrEmpty(strUser), strPhoneNo, strUser),
-                                                  .IconImage = imgUser, .ContentMaxRowCount = 1, .Time = Date.Now}
+                                                  .IconImage = imgUser, .ContentMaxRowCount = 1}
                 frm.Content = GetString(If(callState = AirCallState.Ringing, "IncomingCall", "MissedCall")) & " " & strPhoneNo
+                frm.Time = Date.Now
                 AddHandler frm.ClickClose, Sub() frm.Close()
                 AddHandler frm.AutoClose, Sub() frm.Close()
                 AddHandler frm.FormClosed, Sub()
