@@ -235,7 +235,7 @@ Partial Class frmNotify
         Me.lblLoadingFailure.Size = New System.Drawing.Size(124, 74)
         Me.lblLoadingFailure.TabIndex = 3
         Me.lblLoadingFailure.Text = "Loading Failure"
-        Me.lblLoadingFailure.TextAlignment = System.Windows.Forms.HorizontalAlignment.Center
+        Me.lblLoadingFailure.tbTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'picLoading
         '

@@ -37,6 +37,9 @@ namespace quameVik.Components
         public object Args { get; set; }
         public bool IsMainItem { get; set; }
         public Type[] ItemTypes { get; set; }
+        private Size mDefaultSize;
+        /// <summary>The size the button is laid out with; setting it sizes the button.</summary>
+        public new Size DefaultSize { get { return mDefaultSize; } set { mDefaultSize = value; Size = value; } }
 
         [System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Content)]
         public tbStyle Style { get; } = new tbStyle();
