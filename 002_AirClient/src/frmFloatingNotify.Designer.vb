@@ -18,7 +18,17 @@ Partial Class frmFloatingNotify
     Private Sub InitializeComponent()
         Me.pnlNoNotify = New quameVik.Components.tbPanel()
         Me.pnlNotify = New quameVik.Components.tbPanel()
+        Me.igPnlMain = New quameVik.Components.tbPanel()
+        Me.igPnlMain.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'igPnlMain
+        '
+        Me.igPnlMain.Controls.Add(Me.pnlNotify)
+        Me.igPnlMain.Controls.Add(Me.pnlNoNotify)
+        Me.igPnlMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.igPnlMain.Name = "igPnlMain"
+        Me.igPnlMain.Size = New System.Drawing.Size(287, 534)
         '
         'pnlNoNotify
         '
@@ -41,13 +51,16 @@ Partial Class frmFloatingNotify
         'frmFloatingNotify
         '
         Me.ClientSize = New System.Drawing.Size(287, 534)
+        Me.Controls.Add(Me.igPnlMain)
         Me.Name = "frmFloatingNotify"
-        Me.Controls.SetChildIndex(Me.pnlNotify, 0)
-        Me.Controls.SetChildIndex(Me.pnlNoNotify, 0)
+        Me.igPnlMain.Controls.SetChildIndex(Me.pnlNotify, 0)
+        Me.igPnlMain.Controls.SetChildIndex(Me.pnlNoNotify, 0)
+        Me.igPnlMain.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub
 
     Friend WithEvents pnlNoNotify As quameVik.Components.tbPanel
     Friend WithEvents pnlNotify As quameVik.Components.tbPanel
+    Friend WithEvents igPnlMain As quameVik.Components.tbPanel
 End Class

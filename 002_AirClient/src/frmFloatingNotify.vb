@@ -30,11 +30,11 @@ Public Class frmFloatingNotify
 
     Private Sub HandleMsgCenterEvent()
         ' handle events from msgcenter
-        AddHandler mWebSocket.OnMsgCenterDeleteAllNotificationFinish, AddressOf OnCallBack
+        AddHandler mSocket.OnMsgCenterDeleteAllNotificationFinish, AddressOf OnCallBack
 
-        AddHandler mWebSocket.OnMsgCenterDeleteNotificationFinish, AddressOf OnCallBack
-        AddHandler mWebSocket.OnMsgCenterNotificationsParsed, AddressOf OnCallBack
-        AddHandler mWebSocket.OnMsgCenterImageDownloaded, AddressOf OnImageDownloadCallBack
+        AddHandler mSocket.OnMsgCenterDeleteNotificationFinish, AddressOf OnCallBack
+        AddHandler mSocket.OnMsgCenterNotificationsParsed, AddressOf OnCallBack
+        AddHandler mSocket.OnMsgCenterImageDownloaded, AddressOf OnImageDownloadCallBack
     End Sub
 
     Protected Overrides Sub BeforeFormClose(ByRef pblnCancelClose As Boolean)
@@ -51,7 +51,7 @@ Public Class frmFloatingNotify
         pnlNoNotify.Controls.Add(mEmptyInfo)
         mEmptyInfo.Dock = DockStyle.Fill
 
-        AddHandler mWebSocket.OnNotifi, New CEventHandler(Of quameVik.Android.AirEventArgs)(AddressOf OnCallBack)
+        AddHandler mSocket.OnNotifi, New CEventHandler(Of quameVik.Android.AirEventArgs)(AddressOf OnCallBack)
 
         mEmptyInfo.SetEmptyType(AirEmptyType.Loading)
     End Sub
