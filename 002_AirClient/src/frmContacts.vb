@@ -114,7 +114,7 @@ Partial Public Class frmContacts : Inherits frmAirBase
         ' handler.
         If mDeviceSelectButton Is Nothing Then
             mDeviceSelectButton = New frmDeviceSelectButton(Me.Application)
-            AddHandler mDeviceSelectButton.OnDeviceSelectionChange, AddressOf mDeviceSelectButton_OnDeviceSelectionChange
+            AddHandler mDeviceSelectButton.OnDeviceSelectedChange, AddressOf mDeviceSelectButton_OnDeviceSelectionChange
         End If
 
     End Sub
@@ -443,12 +443,12 @@ Partial Public Class frmContacts : Inherits frmAirBase
 
     End Sub
 
-    Private Sub ContactContact_AddControlEvent(dev As AirDevice, con As CoreFoundation.Contact, inIndex As Integer)
+    Private Sub ContactContact_AddControlEvent(sender As Object, e As AirEventArgs)
 
 
     End Sub
 
-    Private Sub ContactControl_AddGroupEvent(dev As AirDevice, strFirstChar As String, inIndex As Integer)
+    Private Sub ContactControl_AddGroupEvent(sender As Object, e As AirEventArgs)
 
 
     End Sub
