@@ -21,6 +21,7 @@ Partial Class frmNeighborInfo
         Me.lblSubInfo = New System.Windows.Forms.LinkLabel()
         Me.btnInstall = New quameVik.Components.tbButton()
         Me.lnkHowToStart = New System.Windows.Forms.LinkLabel()
+        Me.pnlContainer = New System.Windows.Forms.Panel()
         CType(Me.picIcon, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -100,6 +101,9 @@ Partial Class frmNeighborInfo
         Me.Controls.Add(Me.lblMainInfo)
         Me.Controls.Add(Me.picIcon)
         Me.Controls.Add(Me.btnInstall)
+        Me.pnlContainer.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlContainer.Name = "pnlContainer"
+        Me.Controls.Add(Me.pnlContainer)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmNeighborInfo"
@@ -115,4 +119,5 @@ Partial Class frmNeighborInfo
     Friend WithEvents lblSubInfo As LinkLabel
     Friend WithEvents btnInstall As quameVik.Components.tbButton
     Friend WithEvents lnkHowToStart As LinkLabel
+    Friend WithEvents pnlContainer As Panel
 End Class
