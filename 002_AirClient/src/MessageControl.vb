@@ -1,6 +1,6 @@
 Imports quameVik.Android
 
-Public Class MessageControl
+Partial Public Class MessageControl
     ''' <summary>
     ''' Keyed by serial number, one entry per phone.
     ''' </summary>

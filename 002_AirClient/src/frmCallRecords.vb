@@ -47,6 +47,21 @@ Public Class frmCallRecords
     Private mNoDevice As ucNoBindingDevice
 
     Private blnAllChecked As Boolean
+    Private mPageCount As Integer = 50
+    Private mResourceManager As Resources.ResourceManager = My.Resources.ResourceManager
+    Private mPnlCallInfo As Panel
+    Private mWbCallInfo As tbWebBrowser
+    Private WithEvents wbChatRecords As tbWebBrowser
+    Private mConInfo As CallInfo
+    Private mAllCollection As New List(Of tbDataGridViewEx)
+    Private aborgetPhot As Boolean
+    Private index As Integer
+
+    Private ReadOnly Property mPnlCallInfoContent As Panel
+        Get
+            Return mPnlCallInfo
+        End Get
+    End Property
 
 
 #Region "MessageControl"
@@ -145,7 +160,7 @@ Public Class frmCallRecords
         End If
         mViewStyleNow = view
 
-        Dim pnlControl As Panel = Nothing
+        Dim pnlControl As Control = Nothing
         Select Case view
 
             Case ViewStyle.Loading
@@ -344,7 +359,7 @@ Public Class frmCallRecords
     Public Overrides Sub OnSelectedChanged()
         MyBase.OnSelectedChanged()
 
-        If IsSelected Then
+        If tbSelected Then
             OnSelectDevice(Me.pnlShowAllDevice, EventArgs.Empty)
             InitUnreadCount()
         End If
@@ -364,7 +379,7 @@ Public Class frmCallRecords
         Me.tlpTitle.Visible = False
         mDeviceSelectButton.InitControl(Me.pnlDevice)
 
-        AddHandler mDeviceSelectButton.OnDeviceSelect, AddressOf OnSelectDevice
+        AddHandler mDeviceSelectButton.OnSelectDevice, AddressOf OnSelectDevice
         AddHandler mDeviceSelectButton.OnDeviceSelectedChange, AddressOf OnDeviceSelectedChange
 
     End Sub
@@ -1095,14 +1110,14 @@ Public Class frmCallRecords
 
         mMessageControl = New MessageControl(mApp)
         AddHandler mMessageControl.ShowMessageEvent, AddressOf mMessageControl_ShowMessageEvent
-        AddHandler mMessageControl.HideMesageEvent, AddressOf mMessageControl_HideMessageEvent
+        AddHandler mMessageControl.HideMessageEvent, AddressOf mMessageControl_HideMessageEvent
     End Sub
 
-    Private Sub mMessageControl_ShowMessageEvent(dev As AirDevice, strMessage As String, blnLoading As Boolean)
+    Private Sub mMessageControl_ShowMessageEvent(sender As Object, e As MessageInfo)
 
     End Sub
 
-    Private Sub mMessageControl_HideMessageEvent(dev As AirDevice)
+    Private Sub mMessageControl_HideMessageEvent(sender As Object, e As MessageInfo)
     End Sub
 
     Private Sub ShowLoading(dev As AirDevice)

@@ -1,7 +1,7 @@
 Imports quameVik.Android
 Imports quameVik.Components
 Imports quameVik.Device
-Public Class frmDeviceSelectButton
+Partial Public Class frmDeviceSelectButton
   Private mFormParam As Form
   Event OnSelectDevice As EventHandler
   Event OnDeviceSelectedChange As EventHandler(Of AirEventArgs)
@@ -128,6 +128,7 @@ Public Class frmDeviceSelectButton
   End Sub
 
   Private Sub smsDeviceSelect_OnDeviceSelectedChange(sender As Object, e As AirEventArgs)
+    Me.Device = e.Device
     ' Re-raised with this strip as sender; the picker's arguments pass through unchanged.
     RaiseEvent OnDeviceSelectedChange(Me, e)
   End Sub
@@ -153,6 +154,7 @@ Public Class frmDeviceSelectButton
   End Sub
 
   Public Sub SelectDevice(dev As AirDevice)
+    Me.Device = dev
     RefreshDeviceIcon()
   End Sub
 

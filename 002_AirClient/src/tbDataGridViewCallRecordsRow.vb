@@ -5,7 +5,7 @@ Imports quameVik.Components
 ''' Call log row that paints every element itself, assuming a row height of 80 pixels, and raises
 ''' DeleteEvent when the delete area is clicked.
 ''' </summary>
-Public Class tbDataGridViewCallRecordsRow
+Partial Public Class tbDataGridViewCallRecordsRow
     Inherits DataGridViewRow
 
     ''' <summary>
