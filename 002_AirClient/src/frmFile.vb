@@ -73,7 +73,7 @@ Public Class frmFile
     Protected Overrides Sub InitControls()
         MyBase.InitControls()
 
-        mDeviceControl = New AirDeviceControl(Application.ActiveLicense, AirDeviceControl.DeviceWorkType.FileAndPhoto)
+        mDeviceControl = New AirDeviceControl(Application.ActiveLicense, DeviceWorkType.FileAndPhoto)
         mDeviceControl.Top = 0
         mDeviceControl.Left = 0
         mDeviceControl.Width = pnlScrollPanel.Width
