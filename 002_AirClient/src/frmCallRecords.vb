@@ -660,7 +660,7 @@ Public Class frmCallRecords
         strJson = String.Concat(strJson, "type:'", GetPhonType(ciConInfo.PsMngrType), "',")
         strJson = String.Concat(strJson, "number:'", ciConInfo.CTctInfoMain, "',")
         strJson = String.Concat(strJson, "timespan:'", GetCallTimeSpan(ciConInfo.CallTime.ToLocalTime()), "',")
-        strJson = String.Concat(strJson, "duration:'", If(ciConInfo.CallType = CallType.CLT_MISSED_INCOMING, "Missed", GetCallTimeSpan(ciConInfo.CallTimeSpan)), "',")
+        strJson = String.Concat(strJson, "duration:'", If(ciConInfo.CallType = CallType.CLT_MISSED_INCOMING, "Missed", ciConInfo.CallTimeSpan.ToString()), "',")
         Return strJson.TrimEnd(","c) + " }"
     End Function
 
@@ -683,7 +683,7 @@ Public Class frmCallRecords
     ''' Compares the string forms of today's midnight and the given value. It returns format "t"
     ''' when the value is on or after midnight, and "d" otherwise.
     ''' </summary>
-    Private Function GetCallTimeSpan(ByVal callTimeSpan As TimeSpan) As String
+    Private Function GetCallTimeSpan(ByVal callTimeSpan As Date) As String
         Dim strSystemNow As String = DateTime.Now.ToString("yyyy-MM-dd")
         strSystemNow += " 00:00:00"
         Dim strNow As String = DateTime.Parse(strSystemNow).ToString

@@ -9,7 +9,7 @@ namespace quameVik.Components
     /// The program's browser. A page talks to the program by calling window.external.NewMessage(text),
     /// which raises NewMessage with that text.
     /// </summary>
-    public class tbWebBrowser : WebBrowser
+    public partial class tbWebBrowser : WebBrowser
     {
         public event WebBrowserNewMessageHandler NewMessage;
 
