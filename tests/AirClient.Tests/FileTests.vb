@@ -27,14 +27,16 @@ Public Class FileTests
                 tree.SelectedNode = tree.Nodes(0).Nodes("/Download")
                 Dim item As ListViewItem = lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "readme.txt")
                 item.Selected = True
-                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lvw, {EventArgs.Empty})
                 Dim target As String = IO.Path.Combine(quameVik.CoreFoundation.Folder.UserTempDataPath, "Files", dev.SerialNumber, "readme.txt")
+                IO.File.Delete(target)
+                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lvw, {EventArgs.Empty})
+                Dim expected As Byte() = IO.File.ReadAllBytes(IO.Path.Combine(data, "phones", dev.SerialNumber, "sdcard", "Download", "readme.txt"))
                 Dim sw As Stopwatch = Stopwatch.StartNew()
-                While Not (IO.File.Exists(target) AndAlso New IO.FileInfo(target).Length > 0) AndAlso sw.ElapsedMilliseconds < 10000
+                While Not (IO.File.Exists(target) AndAlso New IO.FileInfo(target).Length = expected.Length) AndAlso sw.ElapsedMilliseconds < 10000
                     Application.DoEvents()
                     Threading.Thread.Sleep(20)
                 End While
-                Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(data, "phones", dev.SerialNumber, "sdcard", "Download", "readme.txt")), IO.File.ReadAllBytes(target))
+                Assert.Equal(expected, IO.File.ReadAllBytes(target))
             End Using
         Finally
             socket.Close()
