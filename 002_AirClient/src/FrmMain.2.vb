@@ -8,5 +8,6 @@ Partial Public Class FrmMain
         Me.pnlMainView.Controls.Add(mHome)
         mHome.Show()
         AddHandler OnDeviceChanged, Sub(s, e) mHome.SelecteDevice(e.Device)
+        Me.rdoHome.Checked = True
     End Sub
 End Class

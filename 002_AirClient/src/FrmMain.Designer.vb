@@ -20,6 +20,12 @@ Partial Class FrmMain
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.lvDevices = New System.Windows.Forms.ListView()
+        Me.pnlModules = New System.Windows.Forms.FlowLayoutPanel()
+        Me.rdoHome = New quameVik.Components.tbRadioButton()
+        Me.rdoSMS = New quameVik.Components.tbRadioButton()
+        Me.rdoContacts = New quameVik.Components.tbRadioButton()
+        Me.rdoCallRecords = New quameVik.Components.tbRadioButton()
+        Me.btnNotify = New quameVik.Components.tbButton()
         Me.colName = New System.Windows.Forms.ColumnHeader()
         Me.colModel = New System.Windows.Forms.ColumnHeader()
         Me.colOSVersion = New System.Windows.Forms.ColumnHeader()
@@ -39,6 +45,51 @@ Partial Class FrmMain
         Me.lvDevices.Size = New System.Drawing.Size(300, 729)
         Me.lvDevices.TabIndex = 0
         Me.lvDevices.View = System.Windows.Forms.View.Details
+        '
+        'pnlModules
+        '
+        Me.pnlModules.Controls.AddRange(New System.Windows.Forms.Control() {Me.rdoHome, Me.rdoSMS, Me.rdoContacts, Me.rdoCallRecords, Me.btnNotify})
+        Me.pnlModules.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlModules.Name = "pnlModules"
+        Me.pnlModules.Size = New System.Drawing.Size(922, 32)
+        '
+        'rdoHome
+        '
+        Me.rdoHome.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoHome.Name = "rdoHome"
+        Me.rdoHome.Size = New System.Drawing.Size(110, 26)
+        Me.rdoHome.Text = "Home"
+        Me.rdoHome.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'rdoSMS
+        '
+        Me.rdoSMS.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoSMS.Name = "rdoSMS"
+        Me.rdoSMS.Size = New System.Drawing.Size(110, 26)
+        Me.rdoSMS.Text = "Messages"
+        Me.rdoSMS.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'rdoContacts
+        '
+        Me.rdoContacts.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoContacts.Name = "rdoContacts"
+        Me.rdoContacts.Size = New System.Drawing.Size(110, 26)
+        Me.rdoContacts.Text = "Contacts"
+        Me.rdoContacts.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'rdoCallRecords
+        '
+        Me.rdoCallRecords.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoCallRecords.Name = "rdoCallRecords"
+        Me.rdoCallRecords.Size = New System.Drawing.Size(110, 26)
+        Me.rdoCallRecords.Text = "Call records"
+        Me.rdoCallRecords.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'btnNotify
+        '
+        Me.btnNotify.Name = "btnNotify"
+        Me.btnNotify.Size = New System.Drawing.Size(110, 26)
+        Me.btnNotify.Text = "Notifications"
         '
         'colName
         '
@@ -73,6 +124,7 @@ Partial Class FrmMain
         Me.BorderStyle = quameVik.Components.tbBorderStyle.FixedSingle
         Me.ClientSize = New System.Drawing.Size(1225, 760)
         Me.Controls.Add(Me.pnlMainView)
+        Me.Controls.Add(Me.pnlModules)
         Me.Controls.Add(Me.splDevices)
         Me.Controls.Add(Me.lvDevices)
         Me.Name = "FrmMain"
@@ -85,6 +137,12 @@ Partial Class FrmMain
 
     End Sub
     Friend WithEvents lvDevices As System.Windows.Forms.ListView
+    Friend WithEvents pnlModules As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents rdoHome As quameVik.Components.tbRadioButton
+    Friend WithEvents rdoSMS As quameVik.Components.tbRadioButton
+    Friend WithEvents rdoContacts As quameVik.Components.tbRadioButton
+    Friend WithEvents rdoCallRecords As quameVik.Components.tbRadioButton
+    Friend WithEvents btnNotify As quameVik.Components.tbButton
     Friend WithEvents colName As System.Windows.Forms.ColumnHeader
     Friend WithEvents colModel As System.Windows.Forms.ColumnHeader
     Friend WithEvents colOSVersion As System.Windows.Forms.ColumnHeader

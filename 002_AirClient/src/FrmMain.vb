@@ -93,13 +93,13 @@ Public Class FrmMain
         End Get
     End Property
 
-    ''' <summary>The main window has no menu of radio buttons, so no item was clicked.</summary>
+    ''' <summary>The menu's radio button of the page now shown (FrmMain.6.vb).</summary>
     Public Function GetClickedItem() As tbRadioButton Implements IApplication.GetClickedItem
-        Return Nothing
+        Return mClickedItem
     End Function
 
     Public Function GetClickedItemName() As String Implements IApplication.GetClickedItemName
-        Return ""
+        Return If(mClickedItem?.Name, "")
     End Function
 
     Public Sub GotoSettings() Implements IApplication.GotoSettings
@@ -147,6 +147,7 @@ Public Class FrmMain
     ''' The page, the global hooks (pop-ups on calls, kick-out, clipboard) and the account's events.
     ''' </summary>
     Protected Overrides Sub InitControls()
+        mServices.AddService(GetType(AirSocket), Socket)
         ShowHome()
         SetHooks()
         ' The clipboard's hidden window: reading its handle creates it.

@@ -37,10 +37,12 @@ Partial Public Class frmDeviceSelectButton
   End Sub
 
   ''' <summary>
-  ''' Takes the link to the phones from the application's services; no host form, no unread count.
+  ''' Takes the link to the phones from the application's services and starts on the phone chosen
+  ''' in the main window; no host form, no unread count.
   ''' </summary>
   Sub New(app As IApplication)
     Me.New(CType(app.GetService(GetType(AirSocket)), AirSocket), Nothing, ModuleType.None)
+    Me.Device = app.DeviceNow
   End Sub
 
 #Region "thread safely refresh list"

@@ -13,6 +13,7 @@ Public Class frmMsgCenter
     Private mDictDGVPanel As New Dictionary(Of String, Panel)
     Private mDictAllApps As New Dictionary(Of String, Boolean)
     Private mLastState As FormWindowState
+    Private mNotify As frmNotify
 
     Public Sub New()
         InitializeComponent()
@@ -24,6 +25,21 @@ Public Class frmMsgCenter
             RaiseEvent OnMiniToNormal(Me, EventArgs.Empty)
         End If
         mLastState = WindowState
+    End Sub
+
+    ''' <summary>Shows the centre with the notification page over its content; the page is a window the centre owns, as it needs.</summary>
+    Public Sub ShowNotify(app As IApplication)
+        Me.Show()
+        If mNotify Is Nothing OrElse mNotify.IsDisposed Then
+            mNotify = New frmNotify(app) With {.FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.Manual, .ShowInTaskbar = False}
+            mNotify.Show(Me)
+        End If
+        PlaceNotify(Me, EventArgs.Empty)
+        Me.Activate()
+    End Sub
+
+    Private Sub PlaceNotify(sender As Object, e As EventArgs) Handles Me.Move, pnlContent.Resize
+        If mNotify IsNot Nothing AndAlso Not mNotify.IsDisposed Then mNotify.Bounds = Me.pnlContent.RectangleToScreen(Me.pnlContent.ClientRectangle)
     End Sub
 
     Public Sub ShowPushTitle()

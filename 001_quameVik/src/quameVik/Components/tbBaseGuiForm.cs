@@ -35,6 +35,8 @@ namespace quameVik.Components
         {
             this.FormBorderStyle = FormBorderStyle.None;
             this.DoubleBuffered = true;
+            // The forms' designers give them a transparent back colour.
+            this.SetStyle(ControlStyles.SupportsTransparentBackColor, true);
             mBtnClose.FlatStyle = FlatStyle.Flat;
             mBtnClose.FlatAppearance.BorderSize = 0;
             mBtnClose.Text = "×";
