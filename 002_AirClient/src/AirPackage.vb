@@ -10,6 +10,12 @@ Partial Public Class AirPackage
 
     Private selectedFiles As String()
 
+    Private ReadOnly Property Devices As AirDeviceManager
+        Get
+            Return Program.Framework.Devices
+        End Get
+    End Property
+
     Private Sub butSend_Click(sender As Object, e As EventArgs)
         Dim dlg As New OpenFileDialog()
         dlg.Multiselect = True

@@ -24,7 +24,7 @@ Partial Class FrmMain
         Me.colModel = New System.Windows.Forms.ColumnHeader()
         Me.colOSVersion = New System.Windows.Forms.ColumnHeader()
         Me.splDevices = New System.Windows.Forms.Splitter()
-        Me.pnlMainView = New quameVik.Components.tbPanel()
+        Me.pnlMainView = New AirClient.AirViewArea()
         Me.SuspendLayout()
         '
         'lvDevices
@@ -89,5 +89,5 @@ Partial Class FrmMain
     Friend WithEvents colModel As System.Windows.Forms.ColumnHeader
     Friend WithEvents colOSVersion As System.Windows.Forms.ColumnHeader
     Friend WithEvents splDevices As System.Windows.Forms.Splitter
-    Friend WithEvents pnlMainView As quameVik.Components.tbPanel
+    Friend WithEvents pnlMainView As AirClient.AirViewArea
 End Class

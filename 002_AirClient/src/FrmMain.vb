@@ -69,7 +69,7 @@ Public Class FrmMain
         End Get
     End Property
 
-    Public ReadOnly Property MainViewArea As Control Implements IApplication.MainViewArea
+    Public ReadOnly Property MainViewArea As AirViewArea Implements IApplication.MainViewArea
         Get
             Return Me.pnlMainView
         End Get

@@ -36,7 +36,7 @@ Public Interface IApplication
     ReadOnly Property Devices As AirDeviceManager
     ReadOnly Property DeviceNow As AirDevice
     ''' <summary>The part of the main window that shows the pages.</summary>
-    ReadOnly Property MainViewArea As Control
+    ReadOnly Property MainViewArea As AirViewArea
     ''' <summary>The licence: a free account has none (Nothing), so it has none that expired.</summary>
     ReadOnly Property ActiveLicense As Object
     ReadOnly Property LicenseExpired As Boolean

@@ -177,6 +177,7 @@ Partial Public Class frmBusinessSOSChat
     ''' </summary>
     Private Shared mPlayingVoiceList As Queue(Of MultiThreadDownloadItemInfo)
     Private Shared mPlayingVoiceThread As Threading.Thread
+    Private Shared mVoiceToPlayList As Dictionary(Of AirDevice, List(Of String))
 
     ''' <summary>
     ''' Shared events with no access modifier default to Public. Their handlers sit in a type-level

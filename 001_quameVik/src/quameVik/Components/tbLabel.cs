@@ -9,7 +9,7 @@ namespace quameVik.Components
     /// or, when disabled, TextColorDisabled; wraps when IsTextWrap and keeps RightSpacing free.
     /// Clicking it focuses the text box it is bound to.
     /// </summary>
-    public class tbLabel : Label
+    public partial class tbLabel : Label
     {
         public tbLabel()
         {
