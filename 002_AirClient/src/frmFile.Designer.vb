@@ -58,6 +58,11 @@ Partial Class frmFile
         Me.lblNoSearch = New System.Windows.Forms.Label()
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuFilter = New AirClient.AirContactContextMenuStrip()
+        Me.pnlScrollPanel = New quameVik.Components.tbPanel()
+        Me.pnlTitle = New quameVik.Components.tbPanel()
+        Me.pnlResize = New System.Windows.Forms.Panel()
+        Me.panelStore = New quameVik.Components.tbPanel()
+        Me.tbDataGridContacts = New quameVik.Components.tbDataGridViewEx()
         Me.pnlMain.SuspendLayout()
         Me.pnlLoadingFail.SuspendLayout()
         CType(Me.picLoadingFailure, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -394,6 +399,13 @@ Partial Class frmFile
         Me.tlpMain.SetRowSpan(Me.pnlDevice, 2)
         Me.pnlDevice.Size = New System.Drawing.Size(316, 370)
         Me.pnlDevice.TabIndex = 27
+        Me.pnlDevice.Controls.Add(Me.pnlScrollPanel)
+        '
+        'pnlScrollPanel
+        '
+        Me.pnlScrollPanel.AutoScroll = True
+        Me.pnlScrollPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlScrollPanel.Name = "pnlScrollPanel"
         '
         'pnlFileEmpty
         '
@@ -441,6 +453,36 @@ Partial Class frmFile
         Me.pnlContainer.ShowBorder = True
         Me.pnlContainer.Size = New System.Drawing.Size(553, 370)
         Me.pnlContainer.TabIndex = 22
+        Me.pnlContainer.Controls.Add(Me.panelStore)
+        Me.pnlContainer.Controls.Add(Me.pnlTitle)
+        Me.pnlContainer.Controls.Add(Me.pnlResize)
+        '
+        'pnlTitle
+        '
+        Me.pnlTitle.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlTitle.Name = "pnlTitle"
+        Me.pnlTitle.Size = New System.Drawing.Size(553, 33)
+        Me.pnlTitle.Visible = False
+        '
+        'pnlResize
+        '
+        Me.pnlResize.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.pnlResize.Name = "pnlResize"
+        Me.pnlResize.Size = New System.Drawing.Size(553, 4)
+        Me.pnlResize.Visible = False
+        '
+        'panelStore
+        '
+        Me.panelStore.Controls.Add(Me.tbDataGridContacts)
+        Me.panelStore.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.panelStore.Name = "panelStore"
+        Me.panelStore.Visible = False
+        '
+        'tbDataGridContacts
+        '
+        Me.tbDataGridContacts.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tbDataGridContacts.Name = "tbDataGridContacts"
+        Me.tbDataGridContacts.Visible = False
         '
         'pnlSplit
         '
@@ -656,5 +698,10 @@ Partial Class frmFile
     Friend WithEvents lblNoSearch As System.Windows.Forms.Label
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuFilter As AirContactContextMenuStrip
+    Friend WithEvents pnlScrollPanel As quameVik.Components.tbPanel
+    Friend WithEvents pnlTitle As quameVik.Components.tbPanel
+    Friend WithEvents pnlResize As System.Windows.Forms.Panel
+    Friend WithEvents panelStore As quameVik.Components.tbPanel
+    Friend WithEvents tbDataGridContacts As quameVik.Components.tbDataGridViewEx
 
 End Class
