@@ -417,7 +417,16 @@ Public Class frmFile
     End Sub
 
     Private Sub SeletedDevice(ByVal dev As quameVik.Android.AirDevice)
-
+        ShowSelectDevice(dev)
+        If dev Is Nothing Then Return
+        Dim filemanagerForm As frmAndroidFile = Nothing
+        If Not mdicFileManagermentForms.TryGetValue(dev.ID, filemanagerForm) OrElse filemanagerForm Is Nothing Then
+            filemanagerForm = New frmAndroidFile(Application, dev) With {.TopLevel = False, .Dock = DockStyle.Fill}
+            mdicFileManagermentForms(dev.ID) = filemanagerForm
+            panelStore.Controls.Add(filemanagerForm)
+        End If
+        filemanagerForm.Show()
+        filemanagerForm.BringToFront()
     End Sub
 
     Private Sub RefreshFileNoPhone(ByVal dev As AirDevice)
