@@ -8,13 +8,13 @@ Partial Public Class FrmMain
     Private ReadOnly mPages As New Dictionary(Of tbRadioButton, frmAirBase)
     Private mClickedItem As tbRadioButton
 
-    Private Sub rdoModule_CheckedChanged(sender As Object, e As EventArgs) Handles rdoHome.CheckedChanged, rdoSMS.CheckedChanged, rdoContacts.CheckedChanged, rdoCallRecords.CheckedChanged
+    Private Sub rdoModule_CheckedChanged(sender As Object, e As EventArgs) Handles rdoHome.CheckedChanged, rdoSMS.CheckedChanged, rdoContacts.CheckedChanged, rdoCallRecords.CheckedChanged, rdoFile.CheckedChanged
         Dim rdo As tbRadioButton = CType(sender, tbRadioButton)
         If Not rdo.Checked Then Return
         mClickedItem = rdo
         Dim page As frmAirBase = Nothing
         If Not mPages.TryGetValue(rdo, page) Then
-            page = If(rdo Is rdoHome, CType(mHome, frmAirBase), If(rdo Is rdoSMS, New frmAndroidSMS(Me), If(rdo Is rdoContacts, CType(New frmContacts(Me), frmAirBase), New frmCallRecords(Me))))
+            page = If(rdo Is rdoHome, CType(mHome, frmAirBase), If(rdo Is rdoSMS, New frmAndroidSMS(Me), If(rdo Is rdoContacts, CType(New frmContacts(Me), frmAirBase), If(rdo Is rdoFile, CType(New frmFile(Me), frmAirBase), New frmCallRecords(Me)))))
             mPages(rdo) = page
             If page IsNot mHome Then
                 page.TopLevel = False

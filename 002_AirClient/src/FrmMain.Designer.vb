@@ -25,6 +25,7 @@ Partial Class FrmMain
         Me.rdoSMS = New quameVik.Components.tbRadioButton()
         Me.rdoContacts = New quameVik.Components.tbRadioButton()
         Me.rdoCallRecords = New quameVik.Components.tbRadioButton()
+        Me.rdoFile = New quameVik.Components.tbRadioButton()
         Me.btnNotify = New quameVik.Components.tbButton()
         Me.colName = New System.Windows.Forms.ColumnHeader()
         Me.colModel = New System.Windows.Forms.ColumnHeader()
@@ -48,7 +49,7 @@ Partial Class FrmMain
         '
         'pnlModules
         '
-        Me.pnlModules.Controls.AddRange(New System.Windows.Forms.Control() {Me.rdoHome, Me.rdoSMS, Me.rdoContacts, Me.rdoCallRecords, Me.btnNotify})
+        Me.pnlModules.Controls.AddRange(New System.Windows.Forms.Control() {Me.rdoHome, Me.rdoSMS, Me.rdoContacts, Me.rdoCallRecords, Me.rdoFile, Me.btnNotify})
         Me.pnlModules.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlModules.Name = "pnlModules"
         Me.pnlModules.Size = New System.Drawing.Size(922, 32)
@@ -84,6 +85,14 @@ Partial Class FrmMain
         Me.rdoCallRecords.Size = New System.Drawing.Size(110, 26)
         Me.rdoCallRecords.Text = "Call records"
         Me.rdoCallRecords.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'rdoFile
+        '
+        Me.rdoFile.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoFile.Name = "rdoFile"
+        Me.rdoFile.Size = New System.Drawing.Size(110, 26)
+        Me.rdoFile.Text = "Files"
+        Me.rdoFile.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'btnNotify
         '
@@ -142,6 +151,7 @@ Partial Class FrmMain
     Friend WithEvents rdoSMS As quameVik.Components.tbRadioButton
     Friend WithEvents rdoContacts As quameVik.Components.tbRadioButton
     Friend WithEvents rdoCallRecords As quameVik.Components.tbRadioButton
+    Friend WithEvents rdoFile As quameVik.Components.tbRadioButton
     Friend WithEvents btnNotify As quameVik.Components.tbButton
     Friend WithEvents colName As System.Windows.Forms.ColumnHeader
     Friend WithEvents colModel As System.Windows.Forms.ColumnHeader
