@@ -170,6 +170,13 @@ End Class
 
 Public Class RegistryHelper
 
+    ''' <summary>The PC folder that files from phones are saved in: the program's folder in the user's documents.</summary>
+    Public Shared ReadOnly Property PCDownloadPath As String
+        Get
+            Return Folder.DocumentFolderEx
+        End Get
+    End Property
+
     Public Shared Sub RefreshGroupMenu(ByVal reg As Microsoft.Win32.RegistryKey, ByVal strName As String, ByVal strIcon As String, ByVal strMUIVerb As String, ByVal strSubCommands As String)
     End Sub
 

@@ -194,6 +194,13 @@ Public Class frmDeviceListViewBase
         Return lvw
     End Function
 
+    ''' <summary>
+    ''' The list's column headers are drawn the standard way.
+    ''' </summary>
+    Private Sub HeaderOwnerDrawer(sender As Object, e As DrawListViewColumnHeaderEventArgs)
+        e.DrawDefault = True
+    End Sub
+
     Private Sub lvw_OnPaint(sender As Object, e As PaintEventArgs)
 
     End Sub

@@ -14,5 +14,10 @@ Partial Class frmFloatingMyDevices
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.tlpFloatMenu = New System.Windows.Forms.TabControl()
+        Me.tlpFloatMenu.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tlpFloatMenu.Name = "tlpFloatMenu"
+        Me.Controls.Add(Me.tlpFloatMenu)
     End Sub
+    Friend WithEvents tlpFloatMenu As System.Windows.Forms.TabControl
 End Class

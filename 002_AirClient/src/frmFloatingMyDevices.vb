@@ -142,7 +142,7 @@ Partial Public Class frmFloatingMyDevices
             ' When dev.Model is Nothing, the cloud switch and the request card are skipped,
             ' but the pay panel still expands.
             If dev.Model IsNot Nothing Then
-                Me.mDeviceControl.CloudPage.SwitchCloud(Me.mDeviceControl.SelectedDeviceInfo.Model.CloudID)
+                Me.mDeviceControl.CloudPage.SwitchCloud(Me.mDeviceControl.DeviceInfo.Model.CloudID)
 
                 Me.mDeviceControl.CloudPage.PreRequestCard = dev.Model.Request.GetRequestCard(3)
             End If

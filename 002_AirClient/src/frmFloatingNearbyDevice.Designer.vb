@@ -23,5 +23,9 @@ Partial Class frmFloatingNearbyDevice
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         components = New System.ComponentModel.Container()
+        Me.tbSplash = New quameVik.Components.tbSplash()
+        Me.tbSplash.Name = "tbSplash"
+        Me.Controls.Add(Me.tbSplash)
     End Sub
+    Friend WithEvents tbSplash As quameVik.Components.tbSplash
 End Class

@@ -10,6 +10,10 @@ Public Class frmFloatingNearbyDevice : Inherits frmAirBase
     Private mDownManager As MultiThreadDownload '下载管理器
     Private mTaskPaths As Dictionary(Of String, MultiThreadDownloadItemInfo) '保存下载出去文件的目链接录
     Private mHasCancelTasks As Dictionary(Of String, String) '已经取消的任务
+    Private mCtrlSplash As tbSplash '拖放文件时的提示层
+
+    ''' <summary>Files were dropped to be sent: to dev (Nothing: the one the receiver chooses); blnIsFolder: they are folders.</summary>
+    Public Event FilterEditor(files As String(), dev As AirDevice, blnIsFolder As Boolean)
 
     Public Sub New(ByVal socket As AirSocket)
         ' 此调用是设计器所必需的。
@@ -67,6 +71,14 @@ Public Class frmFloatingNearbyDevice : Inherits frmAirBase
     '提醒用户不能通过相册发送文件,需要通过文件管理
     Protected Sub ShowGoUnlock(ByVal strText As String, ByVal dev As AirDevice, ByVal blnIsFolder As Boolean)
         ShowMessage(strText, Me, 0, False)
+    End Sub
+
+    Private Sub RaiseFilterEditorEvent(files As String(), dev As AirDevice, blnIsFolder As Boolean)
+        RaiseEvent FilterEditor(files, dev, blnIsFolder)
+    End Sub
+
+    Private Sub ShowMessage(strText As String, owner As Form, intIcon As Integer, blnTopMost As Boolean)
+        tbMessageBox.ShowDialog(owner, owner.Text, strText, MessageBoxButtons.OK)
     End Sub
 
     '自动登录

@@ -6,7 +6,7 @@ namespace quameVik.CoreFoundation
     /// <summary>
     /// The running program's edition.
     /// </summary>
-    public static class AppConfig
+    public static partial class AppConfig
     {
         /// <summary>
         /// The program's name: its file name without the extension (e.g. "AirClient").

@@ -1,0 +1,18 @@
+Imports System.IO
+
+''' <summary>
+''' Sends the files under dropped folders to the phone chosen in the main window, in the window
+''' that sends files (frmSendFilesPopup).
+''' </summary>
+Public NotInheritable Class DirectoryUploadTask
+
+    Public Shared Sub Start(paths As String())
+        Dim dev As AirDevice = FrmMain.Instance.DeviceNow
+        If dev Is Nothing Then Return
+        Dim popup As New frmSendFilesPopup()
+        For Each strPath As String In paths
+            popup.AddFileToTask(dev.SerialNumber, strPath, Directory.Exists(strPath))
+        Next
+        popup.Show()
+    End Sub
+End Class
