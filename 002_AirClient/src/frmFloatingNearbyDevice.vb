@@ -10,9 +10,9 @@ Public Class frmFloatingNearbyDevice : Inherits frmAirBase
     Private mDownManager As MultiThreadDownload '下载管理器
     Private mTaskPaths As Dictionary(Of String, MultiThreadDownloadItemInfo) '保存下载出去文件的目链接录
     Private mHasCancelTasks As Dictionary(Of String, String) '已经取消的任务
-    Private mCtrlSplash As tbSplash '拖放文件时的提示层
+    Private mCtrlSplash As tbSplash 'the layer shown while files are dragged over
 
-    ''' <summary>Files were dropped to be sent: to dev (Nothing: the one the receiver chooses); blnIsFolder: they are folders.</summary>
+    ''' <summary>Files were dropped to be sent (to dev; blnIsFolder: they are folders).</summary>
     Public Event FilterEditor(files As String(), dev As AirDevice, blnIsFolder As Boolean)
 
     Public Sub New(ByVal socket As AirSocket)
@@ -77,7 +77,8 @@ Public Class frmFloatingNearbyDevice : Inherits frmAirBase
         RaiseEvent FilterEditor(files, dev, blnIsFolder)
     End Sub
 
-    Private Sub ShowMessage(strText As String, owner As Form, intIcon As Integer, blnTopMost As Boolean)
+    ''' <summary>Shows strText in a message box over owner; the kind and the flag change nothing here.</summary>
+    Private Sub ShowMessage(strText As String, owner As Form, intKind As Integer, blnFlag As Boolean)
         tbMessageBox.ShowDialog(owner, owner.Text, strText, MessageBoxButtons.OK)
     End Sub
 
