@@ -28,6 +28,9 @@ Partial Public Class frmAirMirrorHome
     End Sub
 
     Public Sub ToSystemNotify()
+        If mSystemNotification Is Nothing OrElse mSystemNotification.IsDisposed Then mSystemNotification = New frmSystemNotify()
+        mSystemNotification.Show()
+        mSystemNotification.Activate()
     End Sub
 
     Private Sub OnCloseMainForm(sender As Object, e As EventArgs)

@@ -5,7 +5,7 @@ Imports quameVik.Components
 Imports System.Reflection
 Imports System.Runtime.InteropServices
 
-Public Class frmMsgBase
+Partial Public Class frmMsgBase
     Inherits tbBaseGuiForm
 
     Private Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Boolean

@@ -44,6 +44,8 @@ Public Class frmScreenRecordingTime : Inherits TransparencyForm
 
     Private mText As String
 
+    Private mDevice As AirDevice
+
 #End Region
 
 #Region "Windows API"

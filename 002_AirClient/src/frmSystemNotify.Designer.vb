@@ -24,6 +24,8 @@ Partial Class frmSystemNotify
         Me.picNoSystemNotify = New System.Windows.Forms.PictureBox()
         Me.picLoading = New System.Windows.Forms.PictureBox()
         Me.timGetSystemNotify = New System.Windows.Forms.Timer(Me.components)
+        Me.wbsSystemDetail = New quameVik.Components.tbWebBrowser()
+        Me.lblTitle = New quameVik.Components.tbLabel()
         Me.pnlNoSystemNotify.SuspendLayout()
         CType(Me.picNoSystemNotify, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picLoading, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -74,6 +76,19 @@ Partial Class frmSystemNotify
         '
         Me.timGetSystemNotify.Interval = 1000
         '
+        'wbsSystemDetail
+        '
+        Me.wbsSystemDetail.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.wbsSystemDetail.Name = "wbsSystemDetail"
+        Me.wbsSystemDetail.Visible = False
+        '
+        'lblTitle
+        '
+        Me.lblTitle.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Size = New System.Drawing.Size(375, 30)
+        Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
         'frmSystemNotify
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
@@ -81,6 +96,8 @@ Partial Class frmSystemNotify
         Me.ClientSize = New System.Drawing.Size(375, 440)
         Me.Controls.Add(Me.picLoading)
         Me.Controls.Add(Me.pnlNoSystemNotify)
+        Me.Controls.Add(Me.wbsSystemDetail)
+        Me.Controls.Add(Me.lblTitle)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmSystemNotify"
         Me.Text = "消息通知"
@@ -95,4 +112,6 @@ Partial Class frmSystemNotify
     Friend WithEvents picNoSystemNotify As System.Windows.Forms.PictureBox
     Friend WithEvents picLoading As System.Windows.Forms.PictureBox
     Friend WithEvents timGetSystemNotify As System.Windows.Forms.Timer
+    Friend WithEvents wbsSystemDetail As quameVik.Components.tbWebBrowser
+    Friend WithEvents lblTitle As quameVik.Components.tbLabel
 End Class

@@ -11,7 +11,7 @@ public partial class AirDevice
     public AirSocket Connection => AirSocket;
 }
 
-public class AirDeviceSettings
+public partial class AirDeviceSettings
 {
     /// <summary>The last answer of the phone to each input-method command (start, close).</summary>
     public Dictionary<AirIMECmdType, AirErrorCode> AirImeSharedInfo { get; } = new Dictionary<AirIMECmdType, AirErrorCode>();
