@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The running program's shared parts, for controls that have no IApplication at hand.
 ''' </summary>
-Public NotInheritable Class App
+Partial Public NotInheritable Class App
     ''' <summary>The texts of the chosen language.</summary>
     Public Shared ReadOnly Property Language As LanguageInterface
         Get

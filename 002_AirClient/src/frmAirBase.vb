@@ -6,7 +6,7 @@ Imports quameVik.Components
 ''' flag. SelecteDevice keeps the device; the other hooks below do nothing here and are meant for
 ''' subclasses to override.
 ''' </summary>
-Public Class frmAirBase
+Partial Public Class frmAirBase
     Inherits tbBaseGuiForm
 
     Public mApplication As IApplication

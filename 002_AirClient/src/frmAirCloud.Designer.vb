@@ -22,6 +22,74 @@ Partial Class frmAirCloud
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.pnlMain = New quameVik.Components.tbPanel()
+        Me.picGuide = New quameVik.Components.tbPictureBox()
+        Me.lnkProgress = New System.Windows.Forms.LinkLabel()
+        Me.btnOpenFolder = New quameVik.Components.tbButton()
+        Me.btnStartBackup = New quameVik.Components.tbButton()
+        Me.lblTitle = New System.Windows.Forms.LinkLabel()
+        Me.btnHint = New quameVik.Components.tbButton()
+        Me.picConnecting = New quameVik.Components.tbPictureBox()
+        Me.lblInfo = New System.Windows.Forms.LinkLabel()
+        Me.lnkVideoGuide = New System.Windows.Forms.LinkLabel()
+        Me.btnHintWithLink = New quameVik.Components.tbButtonWithLink()
+        Me.cmHint = New System.Windows.Forms.Label()
+        Me.cmHintBackupSuccesss = New System.Windows.Forms.Label()
+        Me.cmHint_NO_FILE_BACKUP = New System.Windows.Forms.Label()
+        Me.SuspendLayout()
+        '
+        'btnHint
+        '
+        Me.btnHint.Location = New System.Drawing.Point(100, 160)
+        Me.btnHint.Size = New System.Drawing.Size(200, 40)
+        '
+        'lnkProgress
+        '
+        Me.lnkProgress.AutoSize = True
+        Me.lnkProgress.Text = "Backing up"
+        Me.lnkProgress.Visible = False
+        '
+        'btnOpenFolder
+        '
+        Me.btnOpenFolder.Size = New System.Drawing.Size(150, 30)
+        Me.btnOpenFolder.Text = "Open folder"
+        Me.btnOpenFolder.Visible = False
+        '
+        'btnStartBackup
+        '
+        Me.btnStartBackup.Location = New System.Drawing.Point(125, 220)
+        Me.btnStartBackup.Size = New System.Drawing.Size(150, 30)
+        Me.btnStartBackup.Text = "Back up"
+        '
+        'picConnecting, lnkVideoGuide, btnHintWithLink
+        '
+        Me.picConnecting.Size = New System.Drawing.Size(32, 32)
+        Me.picConnecting.Visible = False
+        Me.lnkVideoGuide.AutoSize = True
+        Me.lnkVideoGuide.Visible = False
+        Me.btnHintWithLink.Visible = False
+        '
+        'cmHint, cmHintBackupSuccesss, cmHint_NO_FILE_BACKUP: the hints shown in btnHint
+        '
+        Me.cmHint.Text = "Backing up your phone to this computer..."
+        Me.cmHintBackupSuccesss.Text = "Your phone is backed up to this computer."
+        Me.cmHint_NO_FILE_BACKUP.Text = "There are no new files to back up."
+        '
+        'frmAirCloud
+        '
+        Me.ClientSize = New System.Drawing.Size(400, 400)
+        Me.Controls.Add(Me.btnHint)
+        Me.Controls.Add(Me.lnkProgress)
+        Me.Controls.Add(Me.btnOpenFolder)
+        Me.Controls.Add(Me.btnStartBackup)
+        Me.Controls.Add(Me.picGuide)
+        Me.Controls.Add(Me.picConnecting)
+        Me.Controls.Add(Me.lnkVideoGuide)
+        Me.Controls.Add(Me.btnHintWithLink)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Name = "frmAirCloud"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
     End Sub
     Friend WithEvents pnlMain As quameVik.Components.tbPanel
     Friend WithEvents picGuide As quameVik.Components.tbPictureBox
@@ -34,4 +102,7 @@ Partial Class frmAirCloud
     Friend WithEvents lblInfo As System.Windows.Forms.LinkLabel
     Friend WithEvents lnkVideoGuide As System.Windows.Forms.LinkLabel
     Friend WithEvents btnHintWithLink As quameVik.Components.tbButtonWithLink
+    Friend WithEvents cmHint As System.Windows.Forms.Label
+    Friend WithEvents cmHintBackupSuccesss As System.Windows.Forms.Label
+    Friend WithEvents cmHint_NO_FILE_BACKUP As System.Windows.Forms.Label
 End Class

@@ -23,6 +23,27 @@ Partial Public Class frmAirCloud
         End Get
     End Property
 
+    ''' <summary>The tool window of the device that holds this page.</summary>
+    Private ReadOnly Property m_MainUI As frmAirTabControl
+        Get
+            Return CType(Me.ParentForm, frmAirTabControl)
+        End Get
+    End Property
+
+    Private ReadOnly Property lang As LanguageInterface
+        Get
+            Return App.Language
+        End Get
+    End Property
+
+    ''' <summary>The client language that has no video guide of the backup, and the client's own.</summary>
+    Private Const Msg_Name_AirCloud As String = "zh-cn"
+    Private ReadOnly Property _ClientLanguage As String
+        Get
+            Return Me.lang.InternationalLanguage
+        End Get
+    End Property
+
     Public Sub New(dev As AirDevice)
         MyBase.New()
         ' 此调用是设计器所必需的。
@@ -88,7 +109,7 @@ Partial Public Class frmAirCloud
         MyBase.SetInterface()
 
         'Hint
-        Me.btnHint.Left = (Me.m_Dev.Width - btnHint.Width) \ 2
+        Me.btnHint.Left = (Me.Width - btnHint.Width) \ 2
 
         ' A recover request from the device goes through the same send path as a manual backup.
         AddHandler Me.m_Dev.CloudRecover, Sub(evtArgs As AirBackupEventArgs)
@@ -192,7 +213,7 @@ Partial Public Class frmAirCloud
         Me.btnStartBackup.Hide()
 
         'Progress link
-        Me.lnkProgress.Left = (Me.m_Dev.Width - Me.lnkProgress.Width) \ 2
+        Me.lnkProgress.Left = (Me.Width - Me.lnkProgress.Width) \ 2
         ' Centering uses integer division: width 400 and link width 121 give Left 139.
         Me.lnkProgress.Top = Me.btnHint.Bottom + 20
         Me.lnkProgress.Show()
@@ -206,7 +227,7 @@ Partial Public Class frmAirCloud
         Me.btnHint.AccessibleName = "Recovery"
         Me.btnHint.Height = 100
         Me.ShowLoading()
-        Me.btnStartBackup.Left = (Me.m_Dev.Width - Me.btnStartBackup.Width) \ 2
+        Me.btnStartBackup.Left = (Me.Width - Me.btnStartBackup.Width) \ 2
         Me.btnStartBackup.Top = Me.btnHint.Bottom + 20
         Me.btnStartBackup.Show()
         Me.btnStartBackup.BringToFront()
@@ -218,9 +239,9 @@ Partial Public Class frmAirCloud
         Me.picGuide.Hide()
         Me.lnkVideoGuide.Hide()
 
-        Me.picConnecting.Image = Resources.LOADING_GIF
+        Me.picConnecting.Image = My.Resources.LOADING_GIF
         Me.picConnecting.SizeMode = PictureBoxSizeMode.CenterImage
-        Me.picConnecting.Left = (Me.m_Dev.Width - Me.picConnecting.Width) \ 2
+        Me.picConnecting.Left = (Me.Width - Me.picConnecting.Width) \ 2
         ' The loading picture sits below the progress link's slot. With hint bottom 200 and link
         ' height 15, the link is at 220 and the picture at 235.
         Me.picConnecting.Top = Me.btnHint.Bottom + 20 + Me.lnkProgress.Height
@@ -243,7 +264,7 @@ Partial Public Class frmAirCloud
         Me.btnOpenFolder.Hide()
         Me.btnStartBackup.Hide()
 
-        Me.lnkProgress.Left = (Me.m_Dev.Width - Me.lnkProgress.Width) \ 2
+        Me.lnkProgress.Left = (Me.Width - Me.lnkProgress.Width) \ 2
         Me.lnkProgress.Top = Me.btnHint.Bottom + 20
         Me.lnkProgress.Show()
         Me.lnkProgress.BringToFront()
@@ -264,14 +285,14 @@ Partial Public Class frmAirCloud
             Me.lnkVideoGuide.Show()
         End If
         Me.btnStartBackup.Top = Me.btnHint.Bottom + 20
-        Me.btnStartBackup.Left = (Me.m_Dev.Width - Me.btnStartBackup.Width) \ 2
+        Me.btnStartBackup.Left = (Me.Width - Me.btnStartBackup.Width) \ 2
         Me.btnOpenFolder.Top = Me.btnHint.Bottom + 20
-        Me.btnOpenFolder.Left = (Me.m_Dev.Width - Me.btnOpenFolder.Width) \ 2
+        Me.btnOpenFolder.Left = (Me.Width - Me.btnOpenFolder.Width) \ 2
 
         ' Leaves room for two button heights plus 20. With top 220 and height 30 the link goes to
         ' 300.
         Me.lnkVideoGuide.Top = Me.btnOpenFolder.Top + Me.btnStartBackup.Height + 20 + Me.btnStartBackup.Height
-        Me.lnkVideoGuide.Left = (Me.m_Dev.Width - Me.lnkVideoGuide.Width) \ 2
+        Me.lnkVideoGuide.Left = (Me.Width - Me.lnkVideoGuide.Width) \ 2
 
         Me.m_MainUI.ShowFadeOutNotifier(Me.lang.AC_BACKUP_SUCCESS)
 
@@ -286,7 +307,7 @@ Partial Public Class frmAirCloud
         Me.btnOpenFolder.Hide()
         Me.btnStartBackup.Hide()
 
-        Me.lnkProgress.Left = (Me.m_Dev.Width - Me.lnkProgress.Width) \ 2
+        Me.lnkProgress.Left = (Me.Width - Me.lnkProgress.Width) \ 2
         Me.lnkProgress.Top = Me.btnHint.Bottom + 20
         Me.lnkProgress.Show()
         Me.lnkProgress.BringToFront()
@@ -317,7 +338,7 @@ Partial Public Class frmAirCloud
         UIHelper.OpenFolderAndSelectItems(pstrFolder, True)
     End Sub
 
-    Private Sub btnStartBackup_Click(sender As Object, e As EventArgs)
+    Private Sub btnStartBackup_Click(sender As Object, e As EventArgs) Handles btnStartBackup.Click
         Me.ShowBackuping()
         Me.OnBackup(m_Dev, AirCloudType.Backup, New AirCloud)
     End Sub

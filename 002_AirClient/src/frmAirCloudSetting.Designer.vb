@@ -28,6 +28,7 @@ Partial Class frmAirCloudSetting
         Me.picConnecting = New quameVik.Components.tbPictureBox
         Me.lblStep2 = New System.Windows.Forms.LinkLabel
         Me.btnHintWithLink = New quameVik.Components.tbButtonWithLink
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
         CType(Me.picSetting, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picConnecting, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -139,6 +140,14 @@ Partial Class frmAirCloudSetting
         Me.btnHintWithLink.Size = New System.Drawing.Size(234, 24)
         Me.btnHintWithLink.TabIndex = 15
         '
+        'PictureBox1
+        '
+        Me.PictureBox1.Image = Global.AirClient.My.Resources.Resources.LOADING_GIF
+        Me.PictureBox1.Location = New System.Drawing.Point(259, 129)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(32, 32)
+        Me.PictureBox1.Visible = False
+        '
         'frmAirCloudSetting
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
@@ -153,6 +162,7 @@ Partial Class frmAirCloudSetting
         Me.Controls.Add(Me.picConnecting)
         Me.Controls.Add(Me.lblStep2)
         Me.Controls.Add(Me.btnHintWithLink)
+        Me.Controls.Add(Me.PictureBox1)
         Me.Name = "frmAirCloudSetting"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Controls.SetChildIndex(Me.btnHintWithLink, 0)
@@ -179,4 +189,5 @@ Partial Class frmAirCloudSetting
     Friend WithEvents picConnecting As quameVik.Components.tbPictureBox
     Friend WithEvents lblStep2 As System.Windows.Forms.LinkLabel
     Friend WithEvents btnHintWithLink As quameVik.Components.tbButtonWithLink
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
 End Class

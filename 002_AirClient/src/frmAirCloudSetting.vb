@@ -6,9 +6,12 @@ Public Class frmAirCloudSetting
 
     Public Event OnSkip()
 
-    Sub New(dev As AirDevice)
+    Private device As AirDevice
+
+    Sub New(dev As AirDevice, onSkip As OnSkipEventHandler)
         InitializeComponent()
         Me.device = dev
+        AddHandler Me.OnSkip, onSkip
     End Sub
 
     Private Sub btnSkip_Click(sender As System.Object, e As System.EventArgs) Handles btnSkip.Click
@@ -82,6 +85,15 @@ Public Class frmAirCloudSetting
             Dim strTitle As String = ""
             ShowWebpage(Me.web, strUrl, strTitle)
         End If
+    End Sub
+
+    Private web As frmSite
+
+    ''' <summary>Shows the page in the form's web window, made again once it has been closed.</summary>
+    Private Sub ShowWebpage(ByRef frm As frmSite, strUrl As String, strTitle As String)
+        If frm Is Nothing OrElse frm.IsDisposed Then frm = New frmSite(Me.Application, strUrl)
+        frm.Text = strTitle
+        frm.Show()
     End Sub
 
     Private Sub ShowLoading()

@@ -9,7 +9,7 @@ namespace quameVik.CoreFoundation
     /// Language\&lt;name&gt;.ini beside the program: one "key=value" a line, lines starting with
     /// ';' or '[' skipped. A key the file lacks gives the key itself.
     /// </summary>
-    public class LanguageInterface
+    public partial class LanguageInterface
     {
         private static readonly object m_Lock = new object();
         private static LanguageInterface m_Instance;
