@@ -24,6 +24,7 @@ Public Class frmAirTabControl
         Me.pnlTop.BackColor = quameVik.Components.tbGUISettings.BackColor
         Me.pnlDialog.BackColor = quameVik.Components.tbGUISettings.BackColor
         Me.pnlAirCloud.BackColor = quameVik.Components.tbGUISettings.BackColor
+        Me.pnlAirCloud.Controls.Add(New frmAirCloud(dev) With {.TopLevel = False, .Dock = DockStyle.Fill, .Visible = True})
         Me.ControlBox = False
         Me.MinimizeBox = False
 
