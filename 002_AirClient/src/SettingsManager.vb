@@ -15,4 +15,13 @@ Public Class SettingsManager
         End SyncLock
     End Sub
 
+    ''' <summary>The value kept under the name; Nothing when none was saved.</summary>
+    Public Shared Function GetSettings(ByVal name As ConfigNames) As String
+        SyncLock mSettings
+            Dim strValue As String = Nothing
+            mSettings.TryGetValue(name, strValue)
+            Return strValue
+        End SyncLock
+    End Function
+
 End Class

@@ -148,6 +148,7 @@ Partial Public Class frmAirMirrorHome
         Me.pnlDatagridview = New System.Windows.Forms.Panel()
         Me.picWebLoading = New System.Windows.Forms.PictureBox()
         Me.pnlWeb = New quameVik.Components.tbPanel()
+        Me.tbWeb = New quameVik.Components.tbWebBrowserEx()
         Me.pnlLoading = New System.Windows.Forms.Panel()
         Me.lblLoading = New System.Windows.Forms.Label()
         Me.pbLoading = New System.Windows.Forms.PictureBox()
@@ -712,10 +713,16 @@ Partial Public Class frmAirMirrorHome
         '
         'pnlWeb
         '
+        Me.pnlWeb.Controls.Add(Me.tbWeb)
         Me.pnlWeb.Location = New System.Drawing.Point(197, 200)
         Me.pnlWeb.Name = "pnlWeb"
         Me.pnlWeb.Size = New System.Drawing.Size(10, 10)
         Me.pnlWeb.TabIndex = 45
+        '
+        'tbWeb
+        '
+        Me.tbWeb.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tbWeb.Name = "tbWeb"
         '
         'pnlLoading
         '
@@ -1023,6 +1030,7 @@ Partial Public Class frmAirMirrorHome
     Friend WithEvents pnlDatagridview As Panel
     Friend WithEvents picWebLoading As PictureBox
     Friend WithEvents pnlWeb As tbPanel
+    Friend WithEvents tbWeb As tbWebBrowserEx
     Friend WithEvents pnlLoading As Panel
     Friend WithEvents lblLoading As Label
     Friend WithEvents pbLoading As PictureBox

@@ -22,7 +22,7 @@ Public Class frmSendFileByEmail
         Success = 1
     End Enum
 
-    Public Sub New(application As IApplication, parent As frmFileTransferWebPage)
+    Public Sub New(application As IApplication, parent As frmAirMirrorHome)
         MyBase.New(application)
 
         InitializeComponent()
@@ -39,7 +39,7 @@ Public Class frmSendFileByEmail
     Private pnlDragDrop As TransparentPanel
     Private mGuide As frmSendMailGuide
     Private mStateMgr As ContactStateMgr
-    Private mParent As frmFileTransferWebPage
+    Private mParent As frmAirMirrorHome
     Private mCanChangeToEmail As Boolean
     Private mMaxAttachmentCount As Integer
     Private mCurrentAttachmentCount As Integer
@@ -209,6 +209,7 @@ Public Class frmSendFileByEmail
         For Each item In itemInfos
             ' The returned key is passed to SaveFile when the destination path changes.
             Dim strKey As String = Me.Application.PhoneFileMgr.SaveFileItem(item, New Uri("mailto:"))
+            mFileKey = strKey
 
             Dim filePath As String = item.File.FullName
 
@@ -301,6 +302,12 @@ Public Class frmSendFileByEmail
                 Dim strPath As String = Me.Application.PhoneFileMgr.GetFileKey(key)
                 mMsg.Attachments.Add(New Attachment(strPath))
             Next
+            ' The server is the one of the program's settings (system.net/mailSettings).
+            Using smtp As New SmtpClient()
+                smtp.Send(mMsg)
+            End Using
+            OnSuccess()
+            OnUpLoadInfo(AirUploadInternetErrorCode.Succeed)
 
         Catch ex As Exception
             ' Every failure, including a bad address or an unreadable file, is reported with the

@@ -3,7 +3,7 @@ namespace quameVik.Android;
 /// <summary>
 /// The signed-in account as the call page reads it: its name and its details from the sign-in.
 /// </summary>
-public class AccountManager
+public partial class AccountManager
 {
     private readonly AirSocket mSocket;
 

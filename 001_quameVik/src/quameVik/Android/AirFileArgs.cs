@@ -1,4 +1,5 @@
 using System.Collections.Generic;
+using quameVik.CoreFoundation;
 
 namespace quameVik.Android;
 
@@ -13,7 +14,7 @@ public class AirFileArgs : AirEventArgs
 
     public List<string> Paths { get; set; } = new List<string>();
 
-    public List<string> Updates { get; set; } = new List<string>();
+    public List<MultiThreadDownloadItemInfo> Updates { get; set; } = new List<MultiThreadDownloadItemInfo>();
 
     public object Data { get; set; }
 }

@@ -7,7 +7,7 @@ namespace quameVik.CoreFoundation
 	/// <summary>
 	/// A contact of the phone's address book.
 	/// </summary>
-	public class Contact
+	public partial class Contact
 	{
 		public string Id { get; set; }
 
