@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' The rest of the email page: its limits, the attachment keys and list, and the messages it shows.
 ''' </summary>
@@ -19,10 +17,10 @@ Partial Class frmSendFileByEmail
     End Property
 
     Private Function GetAttachmentInfo(strPath As String) As MultiThreadDownloadItemInfo
-        Return New MultiThreadDownloadItemInfo() With {.File = New FileInfo(strPath)}
+        Return New MultiThreadDownloadItemInfo() With {.File = New IO.FileInfo(strPath)}
     End Function
 
-    Private Function GetFileKey(f As FileInfo) As String
+    Private Function GetFileKey(f As IO.FileInfo) As String
         Return f.FullName
     End Function
 
