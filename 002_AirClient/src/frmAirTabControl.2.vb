@@ -8,13 +8,15 @@ Partial Public Class frmAirTabControl
             mAirIme.StartAirIme()
         End If
         mAirIme.BringToFront()
+        AddButtonType(AirTabControlButtonType.AirIME)
+        SelectButtonType(AirTabControlButtonType.AirIME)
     End Sub
 
     ''' <summary>The dial pad in this window, with the number to call added when one is given.</summary>
     Private Sub OpenPhoneCall(strPhone As String)
         If mPhoneCall Is Nothing Then
             mPhoneCall = New frmPhoneCall(mApp, mDev) With {.TopLevel = False, .Dock = DockStyle.Fill}
-            Me.pnlMain.Controls.Add(mPhoneCall)
+            Me.pnlPhoneCall.Controls.Add(mPhoneCall)
             mPhoneCall.Show()
         End If
         mPhoneCall.BringToFront()

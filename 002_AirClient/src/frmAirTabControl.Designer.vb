@@ -114,8 +114,24 @@ Partial Class frmAirTabControl
         'frmAirTabControl
         '
         Me.pnlMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlFileManagement.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlAirCloud.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlPhoneCall.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlDialog.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.atcTabControl.Dock = System.Windows.Forms.DockStyle.Top
+        Me.atcTabControl.Height = 34
+        Me.pnlTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlTop.Height = 36
+        Me.lblUserName.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlTop.Controls.Add(Me.lblUserName)
         Me.ClientSize = New System.Drawing.Size(800, 600)
         Me.Controls.Add(Me.pnlMain)
+        Me.Controls.Add(Me.pnlFileManagement)
+        Me.Controls.Add(Me.pnlAirCloud)
+        Me.Controls.Add(Me.pnlPhoneCall)
+        Me.Controls.Add(Me.pnlDialog)
+        Me.Controls.Add(Me.atcTabControl)
+        Me.Controls.Add(Me.pnlTop)
         Me.Name = "frmAirTabControl"
         Me.ResumeLayout(False)
     End Sub

@@ -48,6 +48,7 @@ Public Class frmAirTabControl
         Me.SuspendLayout()
         Me.ResumeLayout()
         ShowSelect()
+        InitTabs()
     End Sub
     Private Sub RefreshDeviceStatus()
     End Sub
@@ -76,6 +77,8 @@ Public Class frmAirTabControl
         End Select
     End Sub
     Private Sub atcTabControl_SelectedChanged(sender As Object, e As EventArgs)
+        mSelectedType = atcTabControl.SelectedButtonType
+        ShowTab(mSelectedType)
 
         ' Listeners receive the tab control as sender, not this form.
         RaiseEvent OnSelectionChanged(sender, e)
@@ -85,6 +88,7 @@ Public Class frmAirTabControl
     Private mPhoneCall As frmPhoneCall
     Public Sub ShowPhoneCall(contact As quameVik.CoreFoundation.Contact, strPhone As String)
         OpenPhoneCall(strPhone)
+        SelectButtonType(AirTabControlButtonType.PhoneCall)
     End Sub
     ''' <summary>
     ''' Removing the Mirror tab tears down mirroring; removing Office needs no cleanup.
@@ -96,6 +100,8 @@ Public Class frmAirTabControl
 
             Case AirTabControlButtonType.Mirror
                 CloseAirMirror()
+            Case AirTabControlButtonType.AirIME
+                CloseAirIme()
         End Select
     End Sub
 
@@ -147,6 +153,10 @@ Public Class frmAirTabControl
     End Sub
 
     Public Sub CloseAirIme()
+        If mAirIme Is Nothing Then Return
+        mAirIme.CloseAirIme()
+        mAirIme.Dispose()
+        mAirIme = Nothing
     End Sub
 
     ''' <summary>The phone's screen in this window, made once and then brought to the front.</summary>
@@ -157,6 +167,8 @@ Public Class frmAirTabControl
             mInlineVNC.Show()
         End If
         mInlineVNC.BringToFront()
+        AddButtonType(AirTabControlButtonType.Mirror)
+        SelectButtonType(AirTabControlButtonType.Mirror)
     End Sub
     Private Sub OnAirMirrorConntecStatusChanged(sender As Object, e As quameVik.Android.AirEventArgs)
         SetButtonText(AirTabControlButtonType.Mirror, LanguageInterface.GetInstance().GetWord("WORD_SCREEN_MIRROR"))
@@ -176,6 +188,9 @@ Public Class frmAirTabControl
     Private Sub mAirIMEVNC_Close(sender As Object, e As EventArgs)
     End Sub
     Private Sub CloseAirMirror()
+        If mInlineVNC Is Nothing Then Return
+        mInlineVNC.Dispose()
+        mInlineVNC = Nothing
     End Sub
 
 
@@ -259,6 +274,7 @@ Public Class frmAirTabControl
 
     Public ReadOnly Property SelectedTabType As AirTabControlButtonType
         Get
+            Return mSelectedType
 
         End Get
     End Property
