@@ -26,6 +26,7 @@ Partial Class SMSGroupControl
         '
         Me.lstGroups.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.lstGroups.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lstGroups.FormattingEnabled = True
         Me.lstGroups.IntegralHeight = False
         Me.lstGroups.ItemHeight = 24
         Me.lstGroups.Name = "lstGroups"

@@ -95,9 +95,10 @@ Partial Public Class SMSMessageControl
 
     Public Property Group As AirSMSGroup
         Get
-            Return Nothing
+            Return mGroup
         End Get
         Set(ByVal value As AirSMSGroup)
+            mGroup = value
         End Set
     End Property
 
@@ -171,10 +172,15 @@ Partial Public Class SMSMessageControl
     ''' this class.
     ''' </summary>
     Private Sub New(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+        Me.Device = dev
+        mGroup = smsGroup
     End Sub
 
     Public Shared Function GetSMSMessageControl(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup) As SMSMessageControl
-        Return Nothing
+        If Not mDicSMSMessageControl.ContainsKey(dev.SerialNumber) Then mDicSMSMessageControl(dev.SerialNumber) = New Dictionary(Of String, SMSMessageControl)
+        Dim dicGroup = mDicSMSMessageControl(dev.SerialNumber)
+        If Not dicGroup.ContainsKey(smsGroup.uuid) Then dicGroup(smsGroup.uuid) = New SMSMessageControl(dev, smsGroup)
+        Return dicGroup(smsGroup.uuid)
     End Function
 
     Private Shared Function GetSMSMessageControlFromContact(ByVal dev As AirDevice, ByVal strContactName As String, ByVal inContactGroupId As Integer, ByVal strContactPhone As String, ByVal strContent As String) As SMSMessageControl
@@ -274,13 +280,23 @@ Partial Public Class SMSMessageControl
     End Sub
 
     Public Sub GetShowSMSMessage()
+        If Me.Group.ListSMSMessageInfo.Count > 0 Then
+            RaiseEvent AddBeforeMessageEvent(Me.Device, Me.Group, Me.Group.ListSMSMessageInfo, Me.Group.MaxTimestamp)
+            Return
+        End If
+        Try
+            AddListSMSMessageBefore(AirSMSMessageResult.ParseSMSMessageResult(Mgr.GetSMSMessages(Me.Group.GroupID)).ListSMSMessage)
+        Catch ex As Exception
+            Logger.WriteLine(ex)
+            RaiseEvent FailureGetSMSMessageEvent(Me.Device, Me.Group)
+        End Try
     End Sub
 
 #End Region
 
 #Region "发送新消息,考虑到可以发送图片，所以发送短信，表情"
     Public Function SendNewMessage(ByVal strContent As String) As Boolean
-        Return True
+        Return If(mIsNewMessage, SendSMSMessageNewGroup(strContent), SendSMSMessageUnNewGroup(strContent))
     End Function
 
 
@@ -347,6 +363,11 @@ Partial Public Class SMSMessageControl
     End Function
 
     Public Function SendSMSMessageUnNewGroup(ByVal strContent As String) As Boolean
+        Dim sms As New SMSMessage With {.MsgID = -Me.Group.ListSMSMessageInfo.Count - 1, .GroupID = Me.Group.GroupID, .Body = strContent,
+            .SMSType = SMSType.Sent, .Status = MessageStatus.Sending, .PhoneNumber = Me.Group.ContactPhoneNumber, .SendDate = Now,
+            .Timestamp = DateTimeOffset.Now.ToUnixTimeMilliseconds()}
+        AddOneMessage(sms)
+        SendSMS(Me, sms)
         Return True
     End Function
 
@@ -421,6 +442,8 @@ Partial Public Class SMSMessageControl
 #End Region
 
     Private Sub AddListSMSMessageBefore(ByVal addList As List(Of SMSMessage))
+        Me.Group.ListSMSMessageInfo.InsertRange(0, addList)
+        RaiseEvent AddBeforeMessageEvent(Me.Device, Me.Group, addList, Me.Group.MaxTimestamp)
     End Sub
 
     Private Sub AddListSMSMessageAfter(ByVal longMin As Long, ByVal addList As List(Of SMSMessage))
@@ -472,6 +495,21 @@ Partial Public Class SMSMessageControl
     End Sub
 
     Private Shared Sub QueueSendSMS()
+        Do
+            Dim item As Object()
+            SyncLock mQuSendSMS
+                If mQuSendSMS.Count = 0 Then
+                    mThrSendSMS = Nothing
+                    Return
+                End If
+                item = mQuSendSMS.Dequeue()
+            End SyncLock
+            Try
+                CType(item(0), SMSMessageControl).ThreadSendSMS(CType(item(1), SMSMessage))
+            Catch ex As Exception
+                Logger.WriteLine(ex)
+            End Try
+        Loop
     End Sub
 
     ''' <summary>

@@ -139,16 +139,20 @@ Partial Public Class frmAndroidSMS
     End Sub
 
     Private Sub AddSMSMessageBefore(smsGroup As quameVik.Android.AirSMSGroup, listSMSMessage As List(Of quameVik.CoreFoundation.SMSMessage), strTime As String)
-
+        AddSMSMessage(smsGroup, listSMSMessage, strTime, "before", Me.CurrentDevice)
     End Sub
 
     Private Sub AddSMSMessageAfter(smsGroup As quameVik.Android.AirSMSGroup, listSMSMessage As List(Of quameVik.CoreFoundation.SMSMessage), strTime As String, dev As quameVik.Android.AirDevice)
-
+        AddSMSMessage(smsGroup, listSMSMessage, strTime, "after", dev)
     End Sub
 #End Region
 
     Private Sub AddSMSMessage(smsGroup As quameVik.Android.AirSMSGroup, listSMSMessage As List(Of quameVik.CoreFoundation.SMSMessage), strTime As String, strOrder As String, dev As quameVik.Android.AirDevice)
-
+        Dim index As Integer = If(strOrder = "before", 0, lstSMSMessage.Items.Count)
+        For Each sms In listSMSMessage
+            lstSMSMessage.Items.Insert(index, sms)
+            index += 1
+        Next
     End Sub
     ''' <summary>
     ''' 更新MessageStatus

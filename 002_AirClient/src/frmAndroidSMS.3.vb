@@ -297,6 +297,9 @@ Partial Public Class frmAndroidSMS
 
 
     Private Sub SelectedDevice(ByVal dev As AirDevice)
+        mSgcSMSGroupControl = SetSMSGroupControl(dev)
+        SetSMSMessageControl(Nothing)
+        mSgcSMSGroupControl.LoadSMSGroups()
     End Sub
 
 #End Region
@@ -524,9 +527,11 @@ Partial Public Class frmAndroidSMS
 
 
     Private Sub mSmcSMSMessageControl_AddBeforeMessageEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal listSMSMessage As List(Of SMSMessage), ByVal lonMaxTimestamp As Long)
+        AddSMSMessageBefore(smsGroup, listSMSMessage, lonMaxTimestamp.ToString())
     End Sub
 
     Private Sub mSmcSMSMessageControl_AddAfterMessageEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal listSmsMessage As List(Of SMSMessage), ByVal lonMinTimestamp As Long)
+        AddSMSMessageAfter(smsGroup, listSmsMessage, lonMinTimestamp.ToString(), dev)
     End Sub
 
     Private Sub mSmcSMSMessageControl_UpdateMessageStatusEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal smsMessage As SMSMessage, ByVal smsStatus As MessageStatus)
@@ -554,6 +559,16 @@ Partial Public Class frmAndroidSMS
 
 
     Private Sub SetSMSMessageControl(ByVal smsGroup As AirSMSGroup)
+        If mSmcSMSMessageControl IsNot Nothing Then
+            RemoveHandler mSmcSMSMessageControl.AddBeforeMessageEvent, AddressOf mSmcSMSMessageControl_AddBeforeMessageEvent
+            RemoveHandler mSmcSMSMessageControl.AddAfterMessageEvent, AddressOf mSmcSMSMessageControl_AddAfterMessageEvent
+        End If
+        lstSMSMessage.Items.Clear()
+        mSmcSMSMessageControl = If(smsGroup Is Nothing, Nothing, SMSMessageControl.GetSMSMessageControl(Me.CurrentDevice, smsGroup))
+        If mSmcSMSMessageControl Is Nothing Then Return
+        AddHandler mSmcSMSMessageControl.AddBeforeMessageEvent, AddressOf mSmcSMSMessageControl_AddBeforeMessageEvent
+        AddHandler mSmcSMSMessageControl.AddAfterMessageEvent, AddressOf mSmcSMSMessageControl_AddAfterMessageEvent
+        mSmcSMSMessageControl.GetShowSMSMessage()
     End Sub
 
 
@@ -638,12 +653,19 @@ Partial Public Class frmAndroidSMS
 
 
     Private Sub mSgcSMSGroupControl_GroupSelectedEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
-
+        mCurrentSMSGroup = smsGroup
+        SetSMSMessageControl(smsGroup)
     End Sub
 
 
     Private Function SetSMSGroupControl(ByVal dev As AirDevice) As SMSGroupControl
-        Return Nothing
+        Dim sgc As New SMSGroupControl(dev)
+        sgc.Dock = DockStyle.Fill
+        AddHandler sgc.GroupSelectedEvent, AddressOf mSgcSMSGroupControl_GroupSelectedEvent
+        AddHandler sgc.GetSMSGroupFailureEvent, AddressOf mSgcSMSGroupControl_GetSMSGroupFailureEvent
+        If mSgcSMSGroupControl IsNot Nothing Then mSgcSMSGroupControl.Dispose()
+        pnlGroups.Controls.Add(sgc)
+        Return sgc
     End Function
 
 #End Region

@@ -75,6 +75,7 @@ Partial Class frmAndroidSMS
         Me.btnSearchFailureReply = New quameVik.Components.tbButton()
         Me.btnRetry = New quameVik.Components.tbButton()
         Me.btnSend = New quameVik.Components.tbButton()
+        Me.lstSMSMessage = New System.Windows.Forms.ListBox()
         Me.munSearch.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiSearchCurrentGroup, Me.tsmiSearchAll, Me.tsmiSearchContact})
         Me.munExport.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiExportToTxt, Me.tsmiExportToExcel})
         Me.tsmiExportToTxt.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiExportToTxtSelected, Me.tsmiExportToTxtAll})
@@ -136,6 +137,13 @@ Partial Class frmAndroidSMS
         Me.btnSearchFailureReply.Name = "btnSearchFailureReply"
         Me.btnRetry.Name = "btnRetry"
         Me.btnSend.Name = "btnSend"
+        Me.lstSMSMessage.Name = "lstSMSMessage"
+        Me.lstSMSMessage.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lstSMSMessage.FormattingEnabled = True
+        Me.lstSMSMessage.IntegralHeight = False
+        Me.lstSMSMessage.ItemHeight = 24
+        Me.btnSend.Dock = System.Windows.Forms.DockStyle.Right
+        Me.btnSend.Text = "Send"
         Me.tlpMain.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlContainer.Dock = System.Windows.Forms.DockStyle.Fill
         Me.rtxtSMSMessage.Dock = System.Windows.Forms.DockStyle.Fill
@@ -166,7 +174,7 @@ Partial Class frmAndroidSMS
         Me.tlpMain.Controls.Add(Me.pnlContainer, 0, 2)
         Me.tlpMain.Controls.Add(Me.pnlPushTitle, 0, 1)
         Me.tlpMain.Controls.Add(Me.tlpTitle, 0, 0)
-        Me.pnlDgv.Controls.AddRange(New System.Windows.Forms.Control() {Me.pnlLoadingFail, Me.pnlSearchFailure, Me.pnlNoSearchSMS, Me.pnlHasRowLoading, Me.pnlNewMessage, Me.pnlSendMessage})
+        Me.pnlDgv.Controls.AddRange(New System.Windows.Forms.Control() {Me.lstSMSMessage, Me.pnlLoadingFail, Me.pnlSearchFailure, Me.pnlNoSearchSMS, Me.pnlHasRowLoading, Me.pnlNewMessage, Me.pnlSendMessage})
         Me.pnlSendMessage.Controls.AddRange(New System.Windows.Forms.Control() {Me.rtxtSMSMessage, Me.btnSend, Me.btnFace, Me.lblSendHotkey, Me.lblTextLenght})
         Me.pnlContainer.Controls.AddRange(New System.Windows.Forms.Control() {Me.pnlDgv, Me.pnlDevice, Me.pnlDelete, Me.pnlSplit, Me.pnlShowAllDevice, Me.pnlGroups})
         Me.pnlNewMessage.Controls.AddRange(New System.Windows.Forms.Control() {Me.picStep1, Me.picStep4, Me.btnOk})
@@ -187,4 +195,6 @@ Partial Class frmAndroidSMS
         Me.Name = "frmAndroidSMS"
         Me.Text = "SMS"
     End Sub
+
+    Friend WithEvents lstSMSMessage As System.Windows.Forms.ListBox
 End Class

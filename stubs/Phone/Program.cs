@@ -302,7 +302,7 @@ public class PhoneServer
                 return new JObject
                 {
                     ["GroupID"] = req["groupID"], ["Order"] = 0, ["Total"] = msgs.Count, ["Count"] = msgs.Count,
-                    ["MinTimestamp"] = msgs.Count > 0 ? msgs[0]["SendDate"] : 0, ["SelectTimestamp"] = 0, ["SelectMessageID"] = 0, ["SMSMessages"] = new JArray(msgs)
+                    ["MinTimestamp"] = msgs.Count > 0 ? msgs[0]["SendDate"] : 0, ["SelectTimestamp"] = 0, ["SelectMessageID"] = 0, ["SMSMessages"] = new JArray(msgs.Select(SmsForClient))
                 };
             case "sendsms":
                 JArray all = Load(serial, "sms");
@@ -382,6 +382,16 @@ public class PhoneServer
             ["contactName"] = contact?["full_name"] ?? number, ["contactPhoneNumber"] = number, ["summary"] = last["Content"],
             ["lastSMSType"] = last["SMSType"], ["maxDate"] = DateTimeOffset.FromUnixTimeMilliseconds((long)last["SendDate"]).LocalDateTime, ["maxDateTimestamp"] = last["SendDate"]
         };
+    }
+
+    /// <summary>
+    /// A stored message as the client reads it: its SendDate a date, not milliseconds.
+    /// </summary>
+    private static JToken SmsForClient(JToken m)
+    {
+        JToken copy = m.DeepClone();
+        copy["SendDate"] = DateTimeOffset.FromUnixTimeMilliseconds((long)m["SendDate"]).LocalDateTime;
+        return copy;
     }
 
     /// <summary>

@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Linq;
 using quameVik.CoreFoundation;
 
 namespace quameVik.Android;
@@ -133,7 +134,7 @@ public class AirSMSMessageResult
             result.MinTimestamp = joSMSMessageResult["MinTimestamp"].AsLong;
             result.SelectTimestamp = joSMSMessageResult["SelectTimestamp"].AsLong;
             result.SelectMessageId = joSMSMessageResult["SelectMessageID"].IntValue;
-            result.ListSMSMessage = joSMSMessageResult["SMSMessages"].Value as List<SMSMessage>;
+            result.ListSMSMessage = (joSMSMessageResult["SMSMessages"].Value as JsonArray)?.Token.Select(jo => ConvertJsonToMessage(new JsonObject((Newtonsoft.Json.Linq.JObject)jo))).Where(sms => sms != null).ToList();
             return result;
         }
 
