@@ -91,6 +91,7 @@ Partial Class frmAndroidSMS
         Me.picStep1.Name = "picStep1"
         Me.btnNewMessage.Name = "btnNewMessage"
         Me.pnlShowAllDevice.Name = "pnlShowAllDevice"
+        Me.pnlShowAllDevice.Visible = False
         Me.pnlHasRowLoading.Name = "pnlHasRowLoading"
         Me.lblHasRowLoading.Name = "lblHasRowLoading"
         Me.picHasRowLoading.Name = "picHasRowLoading"
