@@ -138,6 +138,13 @@ Public Class frmDownloading
         RemoveHandler mDownManager.OnDownloading, AddressOf OnDownloading
         RemoveHandler mDownManager.OnDownloaded, AddressOf OnDownloaded
     End Sub
+
+    ''' <summary>A list disposed with its page, without closing, leaves the shared manager too.</summary>
+    Private Sub frmDownloading_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        BeforeFormClose(False)
+        RemoveHandler mDownManager.OnTaskAdd, AddressOf OnTaskAdd
+        RemoveHandler mDownManager.OnTaskStart, AddressOf OnTaskStart
+    End Sub
     Private Sub btnStart_SizeChanged(sender As Object, e As EventArgs) Handles btnStart.SizeChanged
         ' The button is pinned 5 pixels from the grid's right edge; with a 941-wide grid and a
         ' 65-wide button, X becomes 871.
