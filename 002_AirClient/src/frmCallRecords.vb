@@ -578,13 +578,13 @@ Public Class frmCallRecords
 
     End Sub
     ''' <summary>
-    ''' Runs on the background thread started in StartGetCallLog, so EndGetCallLog also runs on that
-    ''' thread.
+    ''' Runs on the background thread started in StartGetCallLog; EndGetCallLog fills the grids on
+    ''' the form's thread.
     ''' </summary>
     Private Sub GetCallLog(obObject As Object)
         Dim dev As AirDevice = CType(obObject, AirDevice)
         Dim log = dev.GetCallLog(mPageCount)
-        EndGetCallLog(dev, log)
+        Me.Invoke(Sub() EndGetCallLog(dev, log))
 
     End Sub
 

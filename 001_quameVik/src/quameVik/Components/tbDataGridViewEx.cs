@@ -40,10 +40,12 @@ namespace quameVik.Components
             this.Controls.Add(mRefreshBtn);
         }
 
-        /// <summary>The grid of one device's records (app: the program's shell, unused here).</summary>
+        /// <summary>The grid of one device's records (app: the program's shell, unused here): one column, its rows paint themselves.</summary>
         public tbDataGridViewEx(object app, AirDevice dev) : this()
         {
             this.DeviceInfo = dev;
+            this.ColumnHeadersVisible = false;
+            this.Columns.Add(new DataGridViewTextBoxColumn { AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill });
         }
 
         /// <summary>The device whose records the grid lists; it is the sender of LoadFailedButtonClick.</summary>

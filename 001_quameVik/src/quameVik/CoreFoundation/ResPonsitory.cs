@@ -18,7 +18,7 @@ namespace quameVik.CoreFoundation
             string path = Path.Combine(Folder.UserTempDataPath, name + ".png");
             if (!File.Exists(path))
             {
-                Image img = new ResourceManager("AirClient.Resources", Assembly.GetEntryAssembly()).GetObject(name) as Image;
+                Image img = new ResourceManager("AirClient.Resources", Assembly.Load("AirClient")).GetObject(name) as Image;
                 if (img == null) return null;
                 Directory.CreateDirectory(Folder.UserTempDataPath);
                 img.Save(path, ImageFormat.Png);
