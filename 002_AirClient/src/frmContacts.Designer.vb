@@ -417,7 +417,6 @@ Partial Class frmContacts
         '
         'mnuFilter
         '
-        Me.mnuFilter.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2})
         Me.mnuFilter.Name = "mnuFilter"
         Me.mnuFilter.OwnerItem = Me.ToolStripMenuItem2
         Me.mnuFilter.Size = New System.Drawing.Size(300, 454)

@@ -16,6 +16,12 @@ Partial Public Class frmFile
         AddHandler Application.DeviceLicenseList.OnDeviceSummaryChanged, AddressOf OnDeviceSummaryChanged
     End Sub
 
+    ''' <summary>The phone chosen in the main window: its files are shown.</summary>
+    Public Overrides Sub SelecteDevice(device As AirDevice)
+        MyBase.SelecteDevice(device)
+        SeletedDevice(device)
+    End Sub
+
     Private Sub UpdateColumn()
         tbDataGridContacts.AutoResizeColumns()
     End Sub
