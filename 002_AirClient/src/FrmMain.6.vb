@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The main window's menu of module pages: a radio button a page. A page is made on its first
 ''' click, fills the view area, follows the phone chosen in the list and is told when it becomes
-''' the selected one. The notifications open in the message centre, which owns that page.
+''' the selected one. The notifications open in the message centre, which owns that page; the settings open their window.
 ''' </summary>
 Partial Public Class FrmMain
 
@@ -38,5 +38,9 @@ Partial Public Class FrmMain
     Private Sub btnNotify_Click(sender As Object, e As EventArgs) Handles btnNotify.Click
         If frmMsgCenter.Instance Is Nothing OrElse frmMsgCenter.Instance.IsDisposed Then frmMsgCenter.Instance = New frmMsgCenter()
         frmMsgCenter.Instance.ShowNotify(Me)
+    End Sub
+
+    Private Sub btnSettings_Click(sender As Object, e As EventArgs) Handles btnSettings.Click
+        GotoSettings()
     End Sub
 End Class

@@ -27,6 +27,7 @@ Partial Class FrmMain
         Me.rdoCallRecords = New quameVik.Components.tbRadioButton()
         Me.rdoFile = New quameVik.Components.tbRadioButton()
         Me.btnNotify = New quameVik.Components.tbButton()
+        Me.btnSettings = New quameVik.Components.tbButton()
         Me.colName = New System.Windows.Forms.ColumnHeader()
         Me.colModel = New System.Windows.Forms.ColumnHeader()
         Me.colOSVersion = New System.Windows.Forms.ColumnHeader()
@@ -49,7 +50,7 @@ Partial Class FrmMain
         '
         'pnlModules
         '
-        Me.pnlModules.Controls.AddRange(New System.Windows.Forms.Control() {Me.rdoHome, Me.rdoSMS, Me.rdoContacts, Me.rdoCallRecords, Me.rdoFile, Me.btnNotify})
+        Me.pnlModules.Controls.AddRange(New System.Windows.Forms.Control() {Me.rdoHome, Me.rdoSMS, Me.rdoContacts, Me.rdoCallRecords, Me.rdoFile, Me.btnNotify, Me.btnSettings})
         Me.pnlModules.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlModules.Name = "pnlModules"
         Me.pnlModules.Size = New System.Drawing.Size(922, 32)
@@ -99,6 +100,12 @@ Partial Class FrmMain
         Me.btnNotify.Name = "btnNotify"
         Me.btnNotify.Size = New System.Drawing.Size(110, 26)
         Me.btnNotify.Text = "Notifications"
+        '
+        'btnSettings
+        '
+        Me.btnSettings.Name = "btnSettings"
+        Me.btnSettings.Size = New System.Drawing.Size(110, 26)
+        Me.btnSettings.Text = "Settings"
         '
         'colName
         '
@@ -153,6 +160,7 @@ Partial Class FrmMain
     Friend WithEvents rdoCallRecords As quameVik.Components.tbRadioButton
     Friend WithEvents rdoFile As quameVik.Components.tbRadioButton
     Friend WithEvents btnNotify As quameVik.Components.tbButton
+    Friend WithEvents btnSettings As quameVik.Components.tbButton
     Friend WithEvents colName As System.Windows.Forms.ColumnHeader
     Friend WithEvents colModel As System.Windows.Forms.ColumnHeader
     Friend WithEvents colOSVersion As System.Windows.Forms.ColumnHeader
