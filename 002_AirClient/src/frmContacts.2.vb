@@ -3,6 +3,12 @@ Imports quameVik.Components
 Partial Public Class frmContacts
     Private mWbsContact As tbWebBrowserEx
 
+    ''' <summary>The page follows the phone chosen in the main window.</summary>
+    Public Overrides Sub SelecteDevice(device As quameVik.Android.AirDevice)
+        MyBase.SelecteDevice(device)
+        SeletedDevice(device)
+    End Sub
+
     ''' <summary>The contacts page's browser, made by SetContactsJsCallback.</summary>
     Private ReadOnly Property GetAirViewWebBrowserEx As tbWebBrowserEx
         Get
@@ -17,6 +23,8 @@ Partial Public Class frmContacts
     Private Sub SetContactsJsCallback()
         mWbsContact = New tbWebBrowserEx With {.Dock = DockStyle.Fill}
         pnlContainer.Controls.Add(mWbsContact)
+        pnlGroups.Dock = DockStyle.Left
+        mWbsContact.BringToFront()
     End Sub
 
     ''' <summary>Puts the module title and the reconnect strip into tlpTitle.</summary>

@@ -305,12 +305,19 @@ Partial Public Class frmContacts : Inherits frmAirBase
 
 
     Private Sub ShowContact(con As CoreFoundation.Contact)
-
+        mContact = con
+        GetAirViewWebBrowserEx.DocumentText = "<html><body><script>var contact = " & Newtonsoft.Json.JsonConvert.SerializeObject(GetContactJson(con)) & ";</script>" &
+            Net.WebUtility.HtmlEncode(ContactHelper.GetShowFullName(con) & " " & String.Join(", ", con.Numbers.Select(Function(n) n.Value))) & "</body></html>"
     End Sub
 
 
     Private Function InitGridView(ByVal dev As AirDevice) As tbDataGridViewEx
-        Return Nothing
+        Dim dgv As New tbDataGridViewEx(Me.Application, dev) With {.Dock = DockStyle.Fill}
+        pnlGroups.Controls.Add(dgv)
+        AddHandler dgv.MouseEnter, AddressOf dgv_MouseEnter
+        AddHandler dgv.SelectionChanged, AddressOf mDgvContact_SelectionChanged
+        AddHandler dev.OnLoadComplete, AddressOf mDeviceControl_OnLoadComplete
+        Return dgv
     End Function
 
 
@@ -318,10 +325,11 @@ Partial Public Class frmContacts : Inherits frmAirBase
     End Sub
 
     Public Sub mDgvContact_SelectionChanged(sender As Object, e As EventArgs)
+        ShowSelectDevice(DirectCast(sender, tbDataGridViewEx).DeviceInfo)
     End Sub
 
     Private Function GetDeviceGridView(ByVal dev As AirDevice) As tbDataGridViewEx
-        Return Nothing
+        Return If(pnlGroups.Controls.OfType(Of tbDataGridViewEx)().FirstOrDefault(Function(g) g.DeviceInfo Is dev), InitGridView(dev))
     End Function
 
 
@@ -329,17 +337,22 @@ Partial Public Class frmContacts : Inherits frmAirBase
     End Sub
 
     Private Sub AddContact(ByVal dev As AirDevice, ByVal dgv As tbDataGridViewEx, ByVal item As CoreFoundation.Contact, ByVal inInsertIndex As Integer)
+        Dim row As New DataGridViewRow With {.Tag = item}
+        row.CreateCells(dgv, ContactHelper.GetShowFullName(item) & "   " & item.CtctInfoMain)
+        dgv.InsertRow(row, If(inInsertIndex < 0, dgv.Rows.Count, inInsertIndex))
     End Sub
 
     Private Sub AddGroup(ByVal dgv As tbDataGridViewEx, ByVal groupText As String, ByVal inInsertIndex As Integer)
     End Sub
 
     Private Sub RefreshContact(dev As AirDevice)
+        LoadContact(dev, True)
     End Sub
 
 
     Private Function GetSelectedContact(ByVal dgv As tbDataGridViewEx, ByRef hasSelectedRow As Boolean) As CoreFoundation.Contact
-        Return Nothing
+        hasSelectedRow = dgv.SelectedRows.Count > 0
+        Return If(hasSelectedRow, TryCast(dgv.SelectedRows(0).Tag, CoreFoundation.Contact), Nothing)
     End Function
 
 
@@ -352,6 +365,13 @@ Partial Public Class frmContacts : Inherits frmAirBase
     End Sub
 
     Private Sub SwitchView(ByVal view As ViewStyle, ByVal blnRefresh As Boolean)
+        UcGuidanceBindingDevice1.Visible = (view = ViewStyle.NoDevice)
+        picLoading.Visible = (view = ViewStyle.Loading)
+        pnlLoadingFail.Visible = (view = ViewStyle.LoadingFailure)
+        pnlNoContacts.Visible = (view = ViewStyle.NoRow)
+        pnlGroups.Visible = (view = ViewStyle.NoSelectedRow OrElse view = ViewStyle.SelectedRow)
+        GetAirViewWebBrowserEx.Visible = (view = ViewStyle.SelectedRow)
+        mViewStyleNow = view
     End Sub
 
     Private Sub ShowTitle()
@@ -385,7 +405,12 @@ Partial Public Class frmContacts : Inherits frmAirBase
 
 
     Private Sub SeletedDevice(dev As quameVik.Android.AirDevice)
-
+        ShowDataGridView(dev)
+        If dev Is Nothing Then
+            ShowSelectDevice(dev)
+        Else
+            LoadContact(dev, False)
+        End If
     End Sub
 
     Private Sub RefreshFileNoPhone(dev As quameVik.Android.AirDevice)
@@ -393,9 +418,26 @@ Partial Public Class frmContacts : Inherits frmAirBase
     End Sub
 
     Private Sub ShowSelectDevice(dev As quameVik.Android.AirDevice)
+        Dim hasSelectedRow As Boolean
+        If dev Is Nothing Then
+            SwitchView(ViewStyle.NoDevice)
+        ElseIf GetDeviceGridView(dev).Rows.Count = 0 Then
+            SwitchView(ViewStyle.NoRow)
+        Else
+            Dim con = GetSelectedContact(GetDeviceGridView(dev), hasSelectedRow)
+            If con Is Nothing Then
+                SwitchView(ViewStyle.NoSelectedRow)
+            Else
+                SwitchView(ViewStyle.SelectedRow)
+                ShowContact(con)
+            End If
+        End If
     End Sub
 
     Private Sub ShowDataGridView(dev As quameVik.Android.AirDevice)
+        For Each dgv In pnlGroups.Controls.OfType(Of tbDataGridViewEx)()
+            dgv.Visible = dgv.DeviceInfo Is dev
+        Next
     End Sub
 
 
@@ -418,17 +460,31 @@ Partial Public Class frmContacts : Inherits frmAirBase
 
     End Sub
 
+    ''' <summary>
+    ''' Reads the phone's contacts off the UI thread; the device's OnLoadComplete then lists them.
+    ''' </summary>
     Private Sub LoadContact(dev As AirDevice, blnRefresh As Boolean)
+        GetDeviceGridView(dev)
+        SwitchView(ViewStyle.Loading)
+        Dim thr As New Threading.Thread(Sub()
+                                            Try
+                                                dev.GetContacts()
+                                            Catch ex As Exception
+                                                Me.BeginInvoke(Sub() LoadContactFail(dev))
+                                            End Try
+                                        End Sub) With {.IsBackground = True}
+        thr.Start()
     End Sub
 
     Private Sub mDeviceControl_OnLoadComplete(sender As Object, e As quameVik.Android.AirEventArgs)
-
+        If Me.IsHandleCreated AndAlso e.Device Is CurrentDevice Then Me.BeginInvoke(Sub() LoadContactList(e.Device))
     End Sub
 
     Private Sub ShowNoPermission(e As quameVik.Android.AirEventArgs)
     End Sub
 
     Private Sub LoadContactFail(dev As quameVik.Android.AirDevice)
+        If dev Is CurrentDevice Then SwitchView(ViewStyle.LoadingFailure)
     End Sub
 
 
@@ -436,16 +492,20 @@ Partial Public Class frmContacts : Inherits frmAirBase
     End Sub
 
     Private Sub LoadContactList(dev As AirDevice)
-
-
+        Dim dgv = GetDeviceGridView(dev)
+        dgv.Rows.Clear()
+        For Each item In dev.Contacts.Values.OrderBy(Function(c) ContactHelper.GetSortFullName(c))
+            AddContact(dev, dgv, item, -1)
+        Next
+        dgv.ClearSelection()
+        If dev Is CurrentDevice Then ShowSelectDevice(dev)
     End Sub
     Private Sub InirContactControl()
 
     End Sub
 
     Private Sub ContactContact_AddControlEvent(sender As Object, e As AirEventArgs)
-
-
+        If Me.IsHandleCreated AndAlso e.Device Is CurrentDevice Then Me.BeginInvoke(Sub() RefreshContact(e.Device))
     End Sub
 
     Private Sub ContactControl_AddGroupEvent(sender As Object, e As AirEventArgs)
@@ -453,9 +513,8 @@ Partial Public Class frmContacts : Inherits frmAirBase
 
     End Sub
 
-    Private Sub btnRetry_Click(sender As Object, e As EventArgs)
-
-
+    Private Sub btnRetry_Click(sender As Object, e As EventArgs) Handles btnRetry.Click
+        If CurrentDevice IsNot Nothing Then RefreshContact(CurrentDevice)
     End Sub
 
     Private Sub btnFilter_Click(sender As Object, e As EventArgs)
