@@ -9,6 +9,7 @@ Public Class frmAbout
     ''' </summary>
     Public Sub New(mApplication As IApplication)
         InitializeComponent()
+        Me.mApplication = mApplication
     End Sub
 
     Private mApplication As IApplication
@@ -16,7 +17,7 @@ Public Class frmAbout
     End Sub
 
     Protected Overrides Sub BeforeFormShow()
-
+        lblVersion.Text = "Version " & My.Application.Info.Version.ToString()
     End Sub
 
     Private Sub InitFont()
@@ -33,7 +34,11 @@ Public Class frmAbout
     ''' <remarks></remarks>
     Private Shared mAboutFrom As frmAbout = Nothing
     Public Shared Sub ShowAbout(mApplication As IApplication)
-        
+        If mAboutFrom Is Nothing OrElse mAboutFrom.IsDisposed Then
+            mAboutFrom = New frmAbout(mApplication)
+        End If
+        mAboutFrom.Show()
+        mAboutFrom.Activate()
     End Sub
 
     Private Sub InitMouseMove(conParan As System.Windows.Forms.Control)
@@ -70,18 +75,18 @@ Public Class frmAbout
          
     End Sub
     Private Sub btnOfficialWebsite_Click(sender As System.Object, e As System.EventArgs) Handles btnOfficialWebsite.Click
-        
+        Process.Start(WebConfig.WEBSITE_BASE_PATH)
     End Sub
 
     Private Sub btnPrivacyPolicy_Click(sender As System.Object, e As System.EventArgs) Handles btnPrivacyPolicy.Click
-        
+        Process.Start(WebConfig.WEBSITE_BASE_PATH & "/privacy")
     End Sub
     Private Sub btnHelp_Click(sender As System.Object, e As System.EventArgs) Handles btnHelp.Click
-       
+        Process.Start(WebConfig.WEBSITE_BASE_PATH & "/help")
     End Sub
 
     Private Sub btnUpdate_Click(sender As System.Object, e As System.EventArgs) Handles btnUpdate.Click
-        
+        Process.Start(WebConfig.WEBSITE_BASE_PATH & "/download")
     End Sub
 
     

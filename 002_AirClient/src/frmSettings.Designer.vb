@@ -74,7 +74,7 @@ Partial Class frmSettings
         '
         'btnMini
         '
-        Me.btnMini.Enabled = False
+        Me.btnMini.Enabled = True
         Me.btnMini.Location = New System.Drawing.Point(349, 23)
         Me.btnMini.Name = "btnMini"
         Me.btnMini.ShowFocusRect = True
@@ -87,7 +87,7 @@ Partial Class frmSettings
         '
         'btnClose
         '
-        Me.btnClose.Enabled = False
+        Me.btnClose.Enabled = True
         Me.btnClose.Location = New System.Drawing.Point(367, 23)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.ShowFocusRect = True
@@ -126,8 +126,10 @@ Partial Class frmSettings
         'cbxFileSendFailure
         '
         Me.cbxFileSendFailure.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbxFileSendFailure.Location = New System.Drawing.Point(10, 146)
+        Me.cbxFileSendFailure.Location = New System.Drawing.Point(461, 193)
         Me.cbxFileSendFailure.Name = "cbxFileSendFailure"
+        Me.cbxFileSendFailure.Items.AddRange(New Object() {"Ask me", "Send it offline", "Don't send it offline"})
+        Me.cbxFileSendFailure.Tag = "cbxFileSendFailure"
         Me.cbxFileSendFailure.Size = New System.Drawing.Size(150, 20)
         Me.cbxFileSendFailure.TabIndex = 7
         '
@@ -144,7 +146,7 @@ Partial Class frmSettings
         'lblFilePath
         '
         Me.lblFilePath.Font = New System.Drawing.Font("Microsoft YaHei", 11.0!)
-        Me.lblFilePath.Location = New System.Drawing.Point(10, 67)
+        Me.lblFilePath.Location = New System.Drawing.Point(461, 105)
         Me.lblFilePath.Name = "lblFilePath"
         Me.lblFilePath.Size = New System.Drawing.Size(100, 24)
         Me.lblFilePath.TabIndex = 9
@@ -154,7 +156,7 @@ Partial Class frmSettings
         'lblImagePath
         '
         Me.lblImagePath.Font = New System.Drawing.Font("Microsoft YaHei", 11.0!)
-        Me.lblImagePath.Location = New System.Drawing.Point(10, 17)
+        Me.lblImagePath.Location = New System.Drawing.Point(461, 47)
         Me.lblImagePath.Name = "lblImagePath"
         Me.lblImagePath.Size = New System.Drawing.Size(100, 24)
         Me.lblImagePath.TabIndex = 10
@@ -174,7 +176,7 @@ Partial Class frmSettings
         'lblFileSendFailure
         '
         Me.lblFileSendFailure.Font = New System.Drawing.Font("Microsoft YaHei", 11.0!)
-        Me.lblFileSendFailure.Location = New System.Drawing.Point(10, 115)
+        Me.lblFileSendFailure.Location = New System.Drawing.Point(461, 165)
         Me.lblFileSendFailure.Name = "lblFileSendFailure"
         Me.lblFileSendFailure.Size = New System.Drawing.Size(150, 24)
         Me.lblFileSendFailure.TabIndex = 12
@@ -184,7 +186,7 @@ Partial Class frmSettings
         'lblShowOrder
         '
         Me.lblShowOrder.Font = New System.Drawing.Font("Microsoft YaHei", 11.0!)
-        Me.lblShowOrder.Location = New System.Drawing.Point(200, 67)
+        Me.lblShowOrder.Location = New System.Drawing.Point(461, 225)
         Me.lblShowOrder.Name = "lblShowOrder"
         Me.lblShowOrder.Size = New System.Drawing.Size(95, 24)
         Me.lblShowOrder.TabIndex = 13
@@ -194,7 +196,7 @@ Partial Class frmSettings
         'lblSortOrder
         '
         Me.lblSortOrder.Font = New System.Drawing.Font("Microsoft YaHei", 11.0!)
-        Me.lblSortOrder.Location = New System.Drawing.Point(10, 17)
+        Me.lblSortOrder.Location = New System.Drawing.Point(661, 225)
         Me.lblSortOrder.Name = "lblSortOrder"
         Me.lblSortOrder.Size = New System.Drawing.Size(100, 24)
         Me.lblSortOrder.TabIndex = 14
@@ -204,23 +206,27 @@ Partial Class frmSettings
         'cbxShowOrder
         '
         Me.cbxShowOrder.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbxShowOrder.Location = New System.Drawing.Point(200, 98)
+        Me.cbxShowOrder.Location = New System.Drawing.Point(461, 253)
         Me.cbxShowOrder.Name = "cbxShowOrder"
+        Me.cbxShowOrder.Items.AddRange(New Object() {"Name Surname", "Surname Name"})
+        Me.cbxShowOrder.Tag = "cbxShowOrder"
         Me.cbxShowOrder.Size = New System.Drawing.Size(120, 20)
         Me.cbxShowOrder.TabIndex = 15
         '
         'cbxSortOrder
         '
         Me.cbxSortOrder.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbxSortOrder.Location = New System.Drawing.Point(10, 48)
+        Me.cbxSortOrder.Location = New System.Drawing.Point(661, 253)
         Me.cbxSortOrder.Name = "cbxSortOrder"
+        Me.cbxSortOrder.Items.AddRange(New Object() {"Name Surname", "Surname Name"})
+        Me.cbxSortOrder.Tag = "cbxSortOrder"
         Me.cbxSortOrder.Size = New System.Drawing.Size(150, 20)
         Me.cbxSortOrder.TabIndex = 16
         '
         'btnImagePath
         '
         Me.btnImagePath.Font = New System.Drawing.Font("Microsoft YaHei", 8.25!)
-        Me.btnImagePath.Location = New System.Drawing.Point(282, 17)
+        Me.btnImagePath.Location = New System.Drawing.Point(733, 75)
         Me.btnImagePath.Name = "btnImagePath"
         Me.btnImagePath.ShowFocusRect = True
         Me.btnImagePath.Size = New System.Drawing.Size(39, 23)
@@ -235,7 +241,7 @@ Partial Class frmSettings
         'btnFilePath
         '
         Me.btnFilePath.Font = New System.Drawing.Font("Microsoft YaHei", 8.25!)
-        Me.btnFilePath.Location = New System.Drawing.Point(282, 67)
+        Me.btnFilePath.Location = New System.Drawing.Point(733, 133)
         Me.btnFilePath.Name = "btnFilePath"
         Me.btnFilePath.ShowFocusRect = True
         Me.btnFilePath.Size = New System.Drawing.Size(39, 23)
@@ -250,8 +256,9 @@ Partial Class frmSettings
         'txtImagePath
         '
         Me.txtImagePath.BackColor = System.Drawing.Color.White
-        Me.txtImagePath.Location = New System.Drawing.Point(10, 45)
+        Me.txtImagePath.Location = New System.Drawing.Point(461, 75)
         Me.txtImagePath.Name = "txtImagePath"
+        Me.txtImagePath.Tag = quameVik.Android.AirModelKey.ImageDownloadPath
         Me.txtImagePath.ReadOnly = quameVik.Components.tbTextBox.ReadOnlyType.NotReadOnly
         Me.txtImagePath.Size = New System.Drawing.Size(265, 22)
         Me.txtImagePath.PasswordChar = ""
@@ -260,8 +267,9 @@ Partial Class frmSettings
         'txtFilePath
         '
         Me.txtFilePath.BackColor = System.Drawing.Color.White
-        Me.txtFilePath.Location = New System.Drawing.Point(10, 95)
+        Me.txtFilePath.Location = New System.Drawing.Point(461, 133)
         Me.txtFilePath.Name = "txtFilePath"
+        Me.txtFilePath.Tag = quameVik.Android.AirModelKey.FileDownloadPath
         Me.txtFilePath.ReadOnly = quameVik.Components.tbTextBox.ReadOnlyType.NotReadOnly
         Me.txtFilePath.Size = New System.Drawing.Size(265, 22)
         Me.txtFilePath.PasswordChar = ""
@@ -300,6 +308,7 @@ Partial Class frmSettings
         Me.btnSettings.CheckedInitImage = Nothing
         Me.btnSettings.Location = New System.Drawing.Point(294, 51)
         Me.btnSettings.Name = "btnSettings"
+        Me.btnSettings.Text = "Settings"
         Me.btnSettings.ShowFocusRect = True
         Me.btnSettings.Size = New System.Drawing.Size(100, 100)
         Me.btnSettings.Style.BackImage = Global.AirClient.My.Resources.Resources.btn_settings_normal
@@ -316,6 +325,7 @@ Partial Class frmSettings
         Me.btnTrust.CheckedInitImage = Nothing
         Me.btnTrust.Location = New System.Drawing.Point(17, 51)
         Me.btnTrust.Name = "btnTrust"
+        Me.btnTrust.Text = "Trusted phones"
         Me.btnTrust.ShowFocusRect = True
         Me.btnTrust.Size = New System.Drawing.Size(100, 100)
         Me.btnTrust.Style.BackImage = Global.AirClient.My.Resources.Resources.btn_trust_normal
@@ -336,8 +346,10 @@ Partial Class frmSettings
         'cbCloseAirMirror
         '
         Me.cbCloseAirMirror.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbCloseAirMirror.Location = New System.Drawing.Point(10, 98)
+        Me.cbCloseAirMirror.Location = New System.Drawing.Point(461, 313)
         Me.cbCloseAirMirror.Name = "cbCloseAirMirror"
+        Me.cbCloseAirMirror.Items.AddRange(New Object() {"Ask me", "Close AirMirror", "Keep AirMirror open"})
+        Me.cbCloseAirMirror.Tag = "cbCloseAirMirror"
         Me.cbCloseAirMirror.Size = New System.Drawing.Size(332, 20)
         Me.cbCloseAirMirror.TabIndex = 23
         '
@@ -345,7 +357,7 @@ Partial Class frmSettings
         '
         Me.lblCloseAirMirror.Font = New System.Drawing.Font("Microsoft YaHei", 11.0!)
         Me.lblCloseAirMirror.ForeColor = System.Drawing.Color.Black
-        Me.lblCloseAirMirror.Location = New System.Drawing.Point(10, 67)
+        Me.lblCloseAirMirror.Location = New System.Drawing.Point(461, 285)
         Me.lblCloseAirMirror.Name = "lblCloseAirMirror"
         Me.lblCloseAirMirror.Size = New System.Drawing.Size(144, 24)
         Me.lblCloseAirMirror.Style.ForeColor = System.Drawing.Color.Black
@@ -360,6 +372,7 @@ Partial Class frmSettings
         Me.btnNotifySetting.CheckedInitImage = Nothing
         Me.btnNotifySetting.Location = New System.Drawing.Point(156, 51)
         Me.btnNotifySetting.Name = "btnNotifySetting"
+        Me.btnNotifySetting.Text = "Notifications"
         Me.btnNotifySetting.ShowFocusRect = True
         Me.btnNotifySetting.Size = New System.Drawing.Size(100, 100)
         Me.btnNotifySetting.Style.BackImage = Global.AirClient.My.Resources.Resources.btn_notify_normal
@@ -375,10 +388,6 @@ Partial Class frmSettings
         Me.pnlNotifySetting.BackColor_MouseOver = System.Drawing.Color.Empty
         Me.pnlNotifySetting.Controls.Add(Me.cbNoShowSMSContent)
         Me.pnlNotifySetting.Controls.Add(Me.cbFullScreen)
-        Me.pnlNotifySetting.Controls.Add(Me.lblSMSCloseTime)
-        Me.pnlNotifySetting.Controls.Add(Me.cbxSMSCloseTime)
-        Me.pnlNotifySetting.Controls.Add(Me.lblNotifyCloseTime)
-        Me.pnlNotifySetting.Controls.Add(Me.cbxNotifyCloseTime)
         Me.pnlNotifySetting.Controls.Add(Me.cbClickNotifyOpenVNC)
         Me.pnlNotifySetting.Controls.Add(Me.lblNoDisturbance)
         Me.pnlNotifySetting.Controls.Add(Me.cbNoDisturbance)
@@ -426,7 +435,7 @@ Partial Class frmSettings
         '
         Me.lblSMSCloseTime.Font = New System.Drawing.Font("Microsoft YaHei", 11.0!)
         Me.lblSMSCloseTime.ForeColor = System.Drawing.Color.Black
-        Me.lblSMSCloseTime.Location = New System.Drawing.Point(10, 359)
+        Me.lblSMSCloseTime.Location = New System.Drawing.Point(661, 345)
         Me.lblSMSCloseTime.Name = "lblSMSCloseTime"
         Me.lblSMSCloseTime.Size = New System.Drawing.Size(180, 27)
         Me.lblSMSCloseTime.Style.ForeColor = System.Drawing.Color.Black
@@ -437,8 +446,10 @@ Partial Class frmSettings
         'cbxSMSCloseTime
         '
         Me.cbxSMSCloseTime.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbxSMSCloseTime.Location = New System.Drawing.Point(10, 389)
+        Me.cbxSMSCloseTime.Location = New System.Drawing.Point(661, 373)
         Me.cbxSMSCloseTime.Name = "cbxSMSCloseTime"
+        Me.cbxSMSCloseTime.Items.AddRange(New Object() {"5 seconds", "10 seconds", "30 seconds", "Never"})
+        Me.cbxSMSCloseTime.Tag = "cbxSMSCloseTime"
         Me.cbxSMSCloseTime.Size = New System.Drawing.Size(120, 20)
         Me.cbxSMSCloseTime.TabIndex = 16
         '
@@ -446,7 +457,7 @@ Partial Class frmSettings
         '
         Me.lblNotifyCloseTime.Font = New System.Drawing.Font("Microsoft YaHei", 11.0!)
         Me.lblNotifyCloseTime.ForeColor = System.Drawing.Color.Black
-        Me.lblNotifyCloseTime.Location = New System.Drawing.Point(10, 290)
+        Me.lblNotifyCloseTime.Location = New System.Drawing.Point(461, 345)
         Me.lblNotifyCloseTime.Name = "lblNotifyCloseTime"
         Me.lblNotifyCloseTime.Size = New System.Drawing.Size(165, 27)
         Me.lblNotifyCloseTime.Style.ForeColor = System.Drawing.Color.Black
@@ -457,8 +468,10 @@ Partial Class frmSettings
         'cbxNotifyCloseTime
         '
         Me.cbxNotifyCloseTime.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbxNotifyCloseTime.Location = New System.Drawing.Point(10, 320)
+        Me.cbxNotifyCloseTime.Location = New System.Drawing.Point(461, 373)
         Me.cbxNotifyCloseTime.Name = "cbxNotifyCloseTime"
+        Me.cbxNotifyCloseTime.Items.AddRange(New Object() {"5 seconds", "10 seconds", "30 seconds", "Never"})
+        Me.cbxNotifyCloseTime.Tag = "cbxNotifyCloseTime"
         Me.cbxNotifyCloseTime.Size = New System.Drawing.Size(120, 20)
         Me.cbxNotifyCloseTime.TabIndex = 14
         '
@@ -576,9 +589,10 @@ Partial Class frmSettings
         '
         'uctTrust
         '
-        Me.uctTrust.Location = New System.Drawing.Point(151, 27)
+        Me.uctTrust.Location = New System.Drawing.Point(451, 37)
         Me.uctTrust.Name = "uctTrust"
-        Me.uctTrust.Size = New System.Drawing.Size(735, 565)
+        Me.uctTrust.Visible = False
+        Me.uctTrust.Size = New System.Drawing.Size(400, 370)
         Me.uctTrust.TabIndex = 24
         '
         'TbLabel2
@@ -674,15 +688,33 @@ Partial Class frmSettings
         '
         'frmSettings
         '
-        Me.BackColor = System.Drawing.Color.Crimson
+        Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(890, 628)
+        Me.Controls.Add(Me.uctTrust)
+        Me.Controls.Add(Me.lblImagePath)
+        Me.Controls.Add(Me.txtImagePath)
+        Me.Controls.Add(Me.btnImagePath)
+        Me.Controls.Add(Me.lblFilePath)
+        Me.Controls.Add(Me.txtFilePath)
+        Me.Controls.Add(Me.btnFilePath)
+        Me.Controls.Add(Me.lblFileSendFailure)
+        Me.Controls.Add(Me.cbxFileSendFailure)
+        Me.Controls.Add(Me.lblShowOrder)
+        Me.Controls.Add(Me.cbxShowOrder)
+        Me.Controls.Add(Me.lblSortOrder)
+        Me.Controls.Add(Me.cbxSortOrder)
+        Me.Controls.Add(Me.lblCloseAirMirror)
+        Me.Controls.Add(Me.cbCloseAirMirror)
+        Me.Controls.Add(Me.lblNotifyCloseTime)
+        Me.Controls.Add(Me.cbxNotifyCloseTime)
+        Me.Controls.Add(Me.lblSMSCloseTime)
+        Me.Controls.Add(Me.cbxSMSCloseTime)
         Me.Controls.Add(Me.pnlSettings)
         Me.Controls.Add(Me.btnMini)
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.btnAbout)
         Me.Controls.Add(Me.pnlAbout)
         Me.Controls.Add(Me.chkSpellCheck)
-        Me.Controls.Add(Me.uctTrust)
         Me.Name = "frmSettings"
         Me.Text = "Settings"
         Me.pnlSettings.ResumeLayout(False)

@@ -12,6 +12,7 @@ Public Class frmSettings : Inherits AirClient.frmPngBase
         ' This call is required by the designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
+        Me.mApplication = mApplication
 
     End Sub
 
@@ -32,6 +33,53 @@ Public Class frmSettings : Inherits AirClient.frmPngBase
     Protected Overrides Sub InitControls()
         MyBase.InitControls()
         SetStyle()
+    End Sub
+
+    Protected Overrides Sub BeforeFormShow()
+        txtImagePath.Text = My.Settings.ImagePath
+        txtFilePath.Text = My.Settings.FilePath
+        cbxFileSendFailure.SelectedIndex = My.Settings.FileSendFailure
+        cbxShowOrder.SelectedIndex = My.Settings.ShowOrder
+        cbxSortOrder.SelectedIndex = My.Settings.SortOrder
+        cbCloseAirMirror.SelectedIndex = My.Settings.CloseAirMirror
+        cbxSMSCloseTime.SelectedIndex = My.Settings.SMSCloseTime
+        cbxNotifyCloseTime.SelectedIndex = My.Settings.NotifyCloseTime
+    End Sub
+
+    Protected Overrides Sub BeforeFormClose(ByRef pblnCancelClose As Boolean)
+        My.Settings.ImagePath = _imagePath
+        My.Settings.FilePath = _filePath
+        My.Settings.FileSendFailure = _FileSendFailure
+        My.Settings.ShowOrder = _ShowOrder
+        My.Settings.SortOrder = _SortOrder
+        My.Settings.CloseAirMirror = _CloseAirMirror
+        My.Settings.SMSCloseTime = _SMSCloseTime
+        My.Settings.NotifyCloseTime = _NotifyCloseTime
+        My.Settings.Save()
+    End Sub
+
+    Private Sub btnMini_Click(sender As Object, e As EventArgs) Handles btnMini.Click
+        Me.WindowState = FormWindowState.Minimized
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnTrust_CheckedChanged(sender As Object, e As EventArgs) Handles btnTrust.CheckedChanged
+        uctTrust.Visible = btnTrust.Checked
+    End Sub
+
+    Private Sub btnAbout_Click(sender As Object, e As EventArgs) Handles btnAbout.Click
+        frmAbout.ShowAbout(mApplication)
+    End Sub
+
+    Private Sub btnPath_Click(sender As Object, e As EventArgs) Handles btnImagePath.Click, btnFilePath.Click
+        Dim txt As Control = If(sender Is btnImagePath, txtImagePath, txtFilePath)
+        Using dlg As New FolderBrowserDialog()
+            dlg.SelectedPath = txt.Text
+            If dlg.ShowDialog(Me) = DialogResult.OK Then txt.Text = dlg.SelectedPath
+        End Using
     End Sub
 
     Private Sub RestoreMouseMove(ByVal c As Control)
@@ -68,7 +116,7 @@ Public Class frmSettings : Inherits AirClient.frmPngBase
     Private _SMSCloseTime As Integer
     Private _NotifyCloseTime As Integer
 
-    Private Sub SelectedValueChange(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub SelectedValueChange(ByVal c As Object, ByVal e As EventArgs) Handles cbxFileSendFailure.SelectedIndexChanged, cbxShowOrder.SelectedIndexChanged, cbxSortOrder.SelectedIndexChanged, cbCloseAirMirror.SelectedIndexChanged, cbxSMSCloseTime.SelectedIndexChanged, cbxNotifyCloseTime.SelectedIndexChanged
         ' Dispatch goes by the control's Tag, not its Name; a combo box whose Tag is not one of
         ' these strings changes nothing.
         Dim whatSelected As String = CType(CType(c, Control).Tag, String)
@@ -91,7 +139,8 @@ Public Class frmSettings : Inherits AirClient.frmPngBase
         End Select
     End Sub
 
-    Private Sub TextChanged(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub TextChanged(ByVal c As Object, ByVal e As EventArgs) Handles txtImagePath.TextChanged, txtFilePath.TextChanged
+        PathChanged(c, New SettingsChangedEventArgs With {.Key = CType(c, Control).Tag, .NewValue = CType(c, Control).Text})
     End Sub
 
     Private Sub PathChanged(ByVal sender As Object, _

@@ -113,6 +113,102 @@ Namespace My
                 Me("LoginPassword") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property ImagePath() As String
+            Get
+                Return CType(Me("ImagePath"),String)
+            End Get
+            Set
+                Me("ImagePath") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property FilePath() As String
+            Get
+                Return CType(Me("FilePath"),String)
+            End Get
+            Set
+                Me("FilePath") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property FileSendFailure() As Integer
+            Get
+                Return CType(Me("FileSendFailure"),Integer)
+            End Get
+            Set
+                Me("FileSendFailure") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property ShowOrder() As Integer
+            Get
+                Return CType(Me("ShowOrder"),Integer)
+            End Get
+            Set
+                Me("ShowOrder") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property SortOrder() As Integer
+            Get
+                Return CType(Me("SortOrder"),Integer)
+            End Get
+            Set
+                Me("SortOrder") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property CloseAirMirror() As Integer
+            Get
+                Return CType(Me("CloseAirMirror"),Integer)
+            End Get
+            Set
+                Me("CloseAirMirror") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property SMSCloseTime() As Integer
+            Get
+                Return CType(Me("SMSCloseTime"),Integer)
+            End Get
+            Set
+                Me("SMSCloseTime") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property NotifyCloseTime() As Integer
+            Get
+                Return CType(Me("NotifyCloseTime"),Integer)
+            End Get
+            Set
+                Me("NotifyCloseTime") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
