@@ -103,7 +103,15 @@ public class PhoneServer
         byte[] body;
         using (MemoryStream ms = new MemoryStream())
         {
-            ctx.Request.InputStream.CopyTo(ms);
+            try
+            {
+                ctx.Request.InputStream.CopyTo(ms);
+            }
+            catch (IOException)
+            {
+                return; // Stop dropped the connection while the request came in.
+            }
+
             body = ms.ToArray();
         }
 

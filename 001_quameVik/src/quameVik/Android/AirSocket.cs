@@ -207,7 +207,7 @@ public partial class AirSocket
                     Dispatch(ev);
                 }
             }
-            catch (Exception ex) when (ex is WebException || ex is IOException)
+            catch (Exception ex) when (ex is WebException || ex is IOException || ex is JsonException)
             {
                 if (IsConnected)
                 {
