@@ -1,5 +1,21 @@
 Partial Public Class AirDataGridViewRow
 
+    ''' <summary>An app's row, 70 high: icon at the left, title and time over the content, the badge at the right.</summary>
+    Public Sub New()
+        Me.Height = 70
+        mTitleFont = New Font("Arial", 10, FontStyle.Bold)
+        mTimeFont = New Font("Arial", 8)
+        mContentFont = New Font("Arial", 9)
+        mBadgeFont = New Font("Arial", 8)
+        mTitleColor = Color.FromArgb(51, 51, 51)
+        mTimeColor = Color.FromArgb(153, 153, 153)
+        mContentColor = Color.FromArgb(102, 102, 102)
+        mTitleLeft = 75 : mTitleTop = 8 : mTitleRight = 380
+        mTimeTop = 8 : mTimeRight = 520
+        mContentLeft = 75 : mContentRight = 440 : mContentBotton = 62
+        mBadgeRight = 470
+    End Sub
+
     ''' <summary>
     ''' The delete button, mDeleteRight from the row's right edge (or from its left one): rect keeps its
     ''' place in the grid for the mouse; it is drawn only when the row can be deleted, focused under the

@@ -163,9 +163,9 @@ Partial Public Class AirDataGridViewRow
         End If
         tgraphics.FillRectangle(backColor, tgraphics.RowBounds)
         tgraphics.DrawImage(mIcon, 15, 11, 48, 48)
-        CoreFoundation.DrawText(tgraphics.Graphics, mTitle, mTitleFont, mTitleColor, New Rectangle(mTitleLeft, mTitleTop, mTitleRight - mTitleLeft, mTitleTop - mTitleTop), ContentAlignment.MiddleLeft)
-        CoreFoundation.DrawText(tgraphics.Graphics, mTime, mTimeFont, mTimeColor, New Rectangle(0, mTimeTop, mTimeRight, mTimeTop - mTimeTop), ContentAlignment.MiddleRight)
-        CoreFoundation.DrawText(tgraphics.Graphics, mContent, mContentFont, mContentColor, New Rectangle(mContentLeft, 0, mContentRight - mContentLeft, mContentBotton), ContentAlignment.MiddleLeft)
+        CoreFoundation.DrawText(tgraphics.Graphics, mTitle, mTitleFont, mTitleColor, New Rectangle(rowBounds.X + mTitleLeft, rowBounds.Y + mTitleTop, mTitleRight - mTitleLeft, rowBounds.Height \ 2 - mTitleTop), ContentAlignment.MiddleLeft)
+        CoreFoundation.DrawText(tgraphics.Graphics, mTime, mTimeFont, mTimeColor, New Rectangle(rowBounds.X, rowBounds.Y + mTimeTop, mTimeRight, rowBounds.Height \ 2 - mTimeTop), ContentAlignment.MiddleRight)
+        CoreFoundation.DrawText(tgraphics.Graphics, mContent, mContentFont, mContentColor, New Rectangle(rowBounds.X + mContentLeft, rowBounds.Y + rowBounds.Height \ 2, mContentRight - mContentLeft, mContentBotton - rowBounds.Height \ 2), ContentAlignment.MiddleLeft)
         ' The badge is drawn only for a positive count. The number is centred on the same 26x26
         ' area as the badge image.
         If mBadgeNumber > 0 Then

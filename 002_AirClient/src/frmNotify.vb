@@ -122,6 +122,8 @@ Public Class frmNotify : Inherits frmAirBase
         ' frmMsgCenter.Instance must already be set when SetInterface runs, because reading an
         ' event from Nothing throws.
         AddHandler frmMsgCenter.Instance.OnMiniToNormal, AddressOf frmMsgCenter_OnMiniToNormal
+        AddHandler mDeviceSelectButton.Sock.OnNotifi, New CEventHandler(Of AirEventArgs)(AddressOf OnCallBack)
+        InitDeviceSelectButton()
     End Sub
 
     Private Sub InitFont()
@@ -355,8 +357,24 @@ Public Class frmNotify : Inherits frmAirBase
 
 #Region "选择设备"
 
+    ''' <summary>The picker at the top of the device column and the account's phones under it; a phone picked raises the picker's selection.</summary>
     Private Sub InitDeviceSelectButton()
+        mDeviceSelectButton.InitControl(Me.pnlDevice)
+        mDeviceSelectButton.lstDevice.Dock = DockStyle.Fill
+        Me.pnlDevice.Controls.Add(mDeviceSelectButton.lstDevice)
+        mDeviceSelectButton.lstDevice.BringToFront()
+        AddHandler mDeviceSelectButton.lstDevice.SelectedIndexChanged, AddressOf lstDevice_SelectedIndexChanged
+        InitDevices()
+    End Sub
 
+    Private Sub lstDevice_SelectedIndexChanged(sender As Object, e As EventArgs)
+        Dim dev As AirDevice = mDeviceSelectButton.lstDevice.SelectedItem
+        If dev Is Nothing Then Return
+        mDeviceSelectButton.cbSelect.Checked = False
+        mDeviceSelectButton.SelectDevice(dev)
+        Dim args As New AirEventArgs With {.Device = dev}
+        mDeviceSelectButton_OnDeviceSelectedChange(mDeviceSelectButton, args)
+        OnDeviceSelectedChange(mDeviceSelectButton, args)
     End Sub
 
     Private Sub OnSelectDevice(sender As Object, e As EventArgs)
@@ -421,6 +439,11 @@ Public Class frmNotify : Inherits frmAirBase
     Private Sub InitDevice(dev As AirDevice)
 
         InitDataGridTop(dev)
+        If Not mListDeviceLoaded.Contains(dev.MModelKey) Then
+            mListDeviceLoaded.Add(dev.MModelKey)
+            mDictThreadGetNotify(dev.MModelKey) = New Threading.Thread(Sub() ThreadGetNotify(dev)) With {.IsBackground = True}
+            mDictThreadGetNotify(dev.MModelKey).Start()
+        End If
         InitUnreadCount()
         CType(Me.Owner, frmMsgCenter).InitUnreadCount()
     End Sub
@@ -566,11 +589,12 @@ Public Class frmNotify : Inherits frmAirBase
     End Sub
 
     Public Sub AddAppRow(appInfo As AirAppInfo)
-
+        Dim row As New AirDataGridViewRow With {.tbKey = appInfo.AppName, .tbTitle = appInfo.AppName, .Tag = appInfo}
+        GetDataGridViewByDev(appInfo.Device, True).InsertRow(row, 0)
     End Sub
 
     Public Function GetAppRow(appInfo As AirAppInfo) As AirDataGridViewRow
-        Return Nothing
+        Return GetDataGridViewByDev(appInfo.Device, True).Rows.OfType(Of AirDataGridViewRow).FirstOrDefault(Function(row) row.tbKey = appInfo.AppName)
     End Function
 
     Public Function UpAppRow(appRow As AirDataGridViewRow)
@@ -578,7 +602,7 @@ Public Class frmNotify : Inherits frmAirBase
     End Function
 
     Public Sub RefreshAppRow(appRow As AirDataGridViewRow)
-
+        appRow.DataGridView.InvalidateRow(appRow.Index)
     End Sub
 
     Public Sub RefreshAllAppRow(dgvData As tbDataGridViewEx)
@@ -589,8 +613,27 @@ Public Class frmNotify : Inherits frmAirBase
 
     End Sub
 
+    ''' <summary>A notification joins the row of its app (made on its app's first one) as that row's newest unread.</summary>
     Public Sub ReceiveNotify(dev As AirDevice, msg As AirNotify)
+        Dim appInfo As New AirAppInfo With {.AppName = msg.AppName, .Device = dev}
+        If GetAppRow(appInfo) Is Nothing Then AddAppRow(appInfo)
+        Dim row As AirDataGridViewRow = GetAppRow(appInfo)
+        CType(row.Tag, AirAppInfo).Notifies.Add(msg)
+        row.tbContent = msg.Title & " " & msg.Content
+        row.tbTime = DateTimeOffset.FromUnixTimeMilliseconds(msg.Time).LocalDateTime.ToString("g")
+        row.tbBadgeNumber += 1
+        RefreshAppRow(row)
+        CType(frmMsgCenter.Instance, frmMsgCenter).UpdateDeviceUnGroupUnreadCount(dev)
+        CType(frmMsgCenter.Instance, frmMsgCenter).InitUnreadCount()
+    End Sub
 
+    Private Sub ThreadGetNotify(dev As AirDevice)
+        Try
+            Dim lst As List(Of AirNotify) = dev.GetNotifications()
+            Me.BeginInvoke(Sub() lst.ForEach(Sub(msg) ReceiveNotify(dev, msg)))
+        Catch ex As Net.WebException
+            Me.BeginInvoke(Sub() mListDeviceLoaded.Remove(dev.MModelKey))
+        End Try
     End Sub
     Private Sub SelectRow(dgvContact As tbDataGridViewEx)
 
@@ -819,8 +862,10 @@ Public Class frmNotify : Inherits frmAirBase
 
 #Region "Event callback"
 
+    ''' <summary>A notification pushed by a phone whose list is loaded joins it; the others get it with their list.</summary>
     Private Sub OnCallBack(sender As Object, e As AirEventArgs)
-
+        If e.EventType <> EventType.AddNotifi OrElse Not TypeOf e.Value Is AirNotify Then Exit Sub
+        Me.BeginInvoke(Sub() If mListDeviceLoaded.Contains(e.Device.MModelKey) Then ReceiveNotify(e.Device, e.Value))
     End Sub
 
     Private Sub OnDeviceChanged(sender As Object, e As AirEventArgs)

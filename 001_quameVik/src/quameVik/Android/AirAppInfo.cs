@@ -9,5 +9,7 @@ public class AirAppInfo
 {
     public string AppName { get; set; }
 
+    public AirDevice Device { get; set; }
+
     public List<AirNotify> Notifies { get; } = new List<AirNotify>();
 }
