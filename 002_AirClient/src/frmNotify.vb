@@ -338,6 +338,7 @@ Public Class frmNotify : Inherits frmAirBase
         RemoveHandler mDeviceControl.OnDeviceAdd, AddressOf OnDeviceChanged
         RemoveHandler mDeviceControl.OnDeviceRemove, AddressOf OnDeviceChanged
         RemoveHandler mDeviceControl.OnConnectStateChanged, AddressOf OnDeviceChanged
+        RemoveHandler mDeviceSelectButton.Sock.OnNotifi, New CEventHandler(Of AirEventArgs)(AddressOf OnCallBack)
 
         MyBase.BeforeFormClose(pblnCancelClose)
 
