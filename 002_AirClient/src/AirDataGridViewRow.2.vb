@@ -1,6 +1,6 @@
 Partial Public Class AirDataGridViewRow
 
-    ''' <summary>An app's row, 70 high: icon at the left, title and time over the content, the badge at the right.</summary>
+    ''' <summary>An app's row, 70 high: icon at the left, title and time over the content, the red unread badge at the right; the Right values are distances from the row's right edge.</summary>
     Public Sub New()
         Me.Height = 70
         mTitleFont = New Font("Arial", 10, FontStyle.Bold)
@@ -10,10 +10,15 @@ Partial Public Class AirDataGridViewRow
         mTitleColor = Color.FromArgb(51, 51, 51)
         mTimeColor = Color.FromArgb(153, 153, 153)
         mContentColor = Color.FromArgb(102, 102, 102)
-        mTitleLeft = 75 : mTitleTop = 8 : mTitleRight = 380
-        mTimeTop = 8 : mTimeRight = 520
-        mContentLeft = 75 : mContentRight = 440 : mContentBotton = 62
-        mBadgeRight = 470
+        mTitleLeft = 75 : mTitleTop = 8 : mTitleRight = 130
+        mTimeTop = 8 : mTimeRight = 55
+        mContentLeft = 75 : mContentRight = 60 : mContentBotton = 62
+        mBadgeRight = 45
+        mBadgeImage = New Bitmap(26, 26)
+        Using g As Graphics = Graphics.FromImage(mBadgeImage)
+            g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+            g.FillEllipse(Brushes.Red, 1, 1, 24, 24)
+        End Using
     End Sub
 
     ''' <summary>

@@ -163,14 +163,14 @@ Partial Public Class AirDataGridViewRow
         End If
         tgraphics.FillRectangle(backColor, tgraphics.RowBounds)
         tgraphics.DrawImage(mIcon, 15, 11, 48, 48)
-        CoreFoundation.DrawText(tgraphics.Graphics, mTitle, mTitleFont, mTitleColor, New Rectangle(rowBounds.X + mTitleLeft, rowBounds.Y + mTitleTop, mTitleRight - mTitleLeft, rowBounds.Height \ 2 - mTitleTop), ContentAlignment.MiddleLeft)
-        CoreFoundation.DrawText(tgraphics.Graphics, mTime, mTimeFont, mTimeColor, New Rectangle(rowBounds.X, rowBounds.Y + mTimeTop, mTimeRight, rowBounds.Height \ 2 - mTimeTop), ContentAlignment.MiddleRight)
-        CoreFoundation.DrawText(tgraphics.Graphics, mContent, mContentFont, mContentColor, New Rectangle(rowBounds.X + mContentLeft, rowBounds.Y + rowBounds.Height \ 2, mContentRight - mContentLeft, mContentBotton - rowBounds.Height \ 2), ContentAlignment.MiddleLeft)
+        CoreFoundation.DrawText(tgraphics.Graphics, mTitle, mTitleFont, mTitleColor, New Rectangle(rowBounds.X + mTitleLeft, rowBounds.Y + mTitleTop, rowBounds.Width - mTitleRight - mTitleLeft, rowBounds.Height \ 2 - mTitleTop), ContentAlignment.MiddleLeft)
+        CoreFoundation.DrawText(tgraphics.Graphics, mTime, mTimeFont, mTimeColor, New Rectangle(rowBounds.X, rowBounds.Y + mTimeTop, rowBounds.Width - mTimeRight, rowBounds.Height \ 2 - mTimeTop), ContentAlignment.MiddleRight)
+        CoreFoundation.DrawText(tgraphics.Graphics, mContent, mContentFont, mContentColor, New Rectangle(rowBounds.X + mContentLeft, rowBounds.Y + rowBounds.Height \ 2, rowBounds.Width - mContentRight - mContentLeft, mContentBotton - rowBounds.Height \ 2), ContentAlignment.MiddleLeft)
         ' The badge is drawn only for a positive count. The number is centred on the same 26x26
         ' area as the badge image.
         If mBadgeNumber > 0 Then
-            tgraphics.DrawImage(mBadgeImage, mBadgeRight, 15, 26, 26)
-            CoreFoundation.DrawText(tgraphics.Graphics, CStr(mBadgeNumber), mBadgeFont, Color.White, New Rectangle(mBadgeRight, 15, 26, 26), ContentAlignment.MiddleCenter)
+            tgraphics.DrawImage(mBadgeImage, rowBounds.Width - mBadgeRight, 15, 26, 26)
+            CoreFoundation.DrawText(tgraphics.Graphics, CStr(mBadgeNumber), mBadgeFont, Color.White, New Rectangle(rowBounds.Right - mBadgeRight, rowBounds.Y + 15, 26, 26), ContentAlignment.MiddleCenter)
         End If
         tgraphics.DrawImage(mSelectBackListImage, mBackListRight, 23, 48, 32)
         DrawDeleteButton(tgraphics, mDeleteRectangle, tbSplitStructure.Right, 0, mCanDelete, mDeleteMouseStates, mDeleteState)

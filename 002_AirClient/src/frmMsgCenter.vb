@@ -31,7 +31,7 @@ Public Class frmMsgCenter
     Public Sub ShowNotify(app As IApplication)
         Me.Show()
         If mNotify Is Nothing OrElse mNotify.IsDisposed Then
-            mNotify = New frmNotify(app) With {.FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.Manual, .ShowInTaskbar = False}
+            mNotify = New frmNotify(app) With {.FormBorderStyle = FormBorderStyle.None, .AutoSize = False, .StartPosition = FormStartPosition.Manual, .ShowInTaskbar = False}
             mNotify.Show(Me)
         End If
         PlaceNotify(Me, EventArgs.Empty)
