@@ -161,6 +161,8 @@ Public Class FrmMain
     End Sub
 
     Private Sub OnSocketCallBack(sender As Object, e As AirEventArgs)
+        ' A push still on its way when the window has closed goes nowhere.
+        If Not Me.IsHandleCreated Then Return
         Me.BeginInvoke(Sub()
                            RaiseEvent ApplyCallBackEvent(sender, e)
                            If e.EventType = AirEvent.UPDATE_DEVICES_SUCCESS Then
@@ -174,6 +176,7 @@ Public Class FrmMain
     ''' Lists the account's phones again; the chosen one stays chosen, else the first is.
     ''' </summary>
     Public Sub RefreshDevices()
+        If Not Me.IsHandleCreated Then Return
         If Me.InvokeRequired Then
             Me.BeginInvoke(New MethodInvoker(AddressOf RefreshDevices))
             Return
