@@ -5,6 +5,7 @@ Public Class ucDialHistory
     Private mIsLoading As Boolean
     Public Event Enter As EventHandler
     Dim mCurrentPhoneNumber As String
+    Private mGrid As DataGridView
 
     ''' <summary>
     ''' InitializeComponent creates the controls, so it must run before InitDataGrid.
@@ -22,7 +23,9 @@ Public Class ucDialHistory
     ''' 初始化历史记录的DataGridView
     ''' </summary>
     Private Sub InitDataGrid()
-
+        mGrid = New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False, .ColumnHeadersVisible = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+        mGrid.Columns.Add("colNumber", "")
+        Me.pnlHistory.Controls.Add(mGrid)
     End Sub
 
     Private Sub OnSelectionChanged(sender As Object, e As EventArgs)
@@ -55,16 +58,21 @@ Public Class ucDialHistory
     End Sub
 
     Public Sub AddPhoneNumber(strPhoneNumber As String)
+        If String.IsNullOrEmpty(strPhoneNumber) Then Return
+        Me.AddRow(strPhoneNumber)
     End Sub
 
     Private Sub AddRow(ByVal strPhoneNumber As String)
+        mGrid.Rows.Insert(0, strPhoneNumber)
     End Sub
 
-    Private Sub btnBackspace_Click(sender As Object, e As EventArgs)
+    Private Sub btnBackspace_Click(sender As Object, e As EventArgs) Handles btnBackspace.Click
+        If txtCurrent.Text.Length > 0 Then txtCurrent.Text = txtCurrent.Text.Substring(0, txtCurrent.Text.Length - 1)
     End Sub
 
 
-    Private Sub txtAlterNickname_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtAlterNickname_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCurrent.KeyPress
+        If e.KeyChar = ChrW(Keys.Enter) Then RaiseEvent Enter(Me, EventArgs.Empty)
     End Sub
 
     Private Sub txtAlterNickname_TextChanged(sender As Object, e As EventArgs)

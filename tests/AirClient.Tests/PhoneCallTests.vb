@@ -1,0 +1,37 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Windows.Forms
+Imports quameVik.Android
+
+''' <summary>The tool window's phone call job: a number typed on the dial pad and Call reaches the phone.</summary>
+Public Class PhoneCallTests
+    <Fact>
+    Public Sub ANumberDialledReachesThePhoneAndIsListed()
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data"), data)
+        Dim server As New PhoneServer(port, data)
+        server.Start()
+        DesktopCachedData.Instance.AirSocket = New AirSocket("http://127.0.0.1:" & port)
+        Try
+            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
+            Dim dev As AirDevice = DesktopCachedData.Instance.AirSocket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
+            Using host As New AirClient.frmAirTabControl(AirClient.FrmMain.Instance, dev)
+                host.Show()
+                host.ShowPhoneCall(Nothing, Nothing)
+                Dim page = host.Controls("pnlPhoneCall").Controls.OfType(Of AirClient.frmPhoneCall)().Single()
+                For Each name In {"btn5", "btn5", "btn0", "btn1", "btnCall"}
+                    CType(page.Controls.Find(name, True)(0), Button).PerformClick()
+                Next
+                Dim calls = IO.File.ReadAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "calls.json"))
+                Assert.Contains("""number"": ""5501""", calls)
+            End Using
+        Finally
+            server.Stop()
+            IO.Directory.Delete(data, True)
+        End Try
+    End Sub
+End Class
