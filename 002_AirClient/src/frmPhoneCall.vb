@@ -59,6 +59,10 @@ Public Class frmPhoneCall
         ' instance has no handlers and no queue.
         AddHandler Me.ucBatchCall.SelectNumber, AddressOf OnSelectBatchCallNumber
         AddHandler Me.ucBatchCall.ImportNumbers, AddressOf OnImportBatchCallNumber
+        AddHandler Me.ucBatchCall.StartCall, AddressOf OnStartBatchCall
+        AddHandler Me.ucBatchCall.PauseCall, AddressOf OnPauseBatchCall
+        AddHandler Me.ucBatchCall.ResumeCall, AddressOf OnResumeBatchCall
+        AddHandler Me.ucBatchCall.EndCall, AddressOf OnEndBatchCall
 
         AddHandler Me.mDialPad.OnCall, AddressOf Me.OnCall
         AddHandler Me.mDialPad.OnPress, AddressOf Me.OnDial
@@ -74,7 +78,9 @@ Public Class frmPhoneCall
     End Sub
     Private Sub OnImportBatchCallNumber(sender As Object, e As EventArgs)
         '从另外一个进程传回的电话号码
-        Me.ucHistory.ImportNumber()
+        Using frm As New frmImportPhoneNumbers(Me.App, Me.mDev)
+            If frm.ShowDialog(Me) = DialogResult.OK Then frm.Numbers.ForEach(Sub(n) Me.ucBatchCall.AddNumber(n))
+        End Using
 
     End Sub
     Private Sub OnCallBack(sender As Object, e As AirEventArgs)
@@ -403,6 +409,8 @@ Public Class frmPhoneCall
 
         Dim cmd As New CommandCall(strPhoneNumber, lngID)
         Me.mDev.CurrentConnection.SendCommand(cmd)
+        Me.mCallResult = New ExecuteResult()
+        Me.mWaitBlock.Set()
 
         Return
 

@@ -18,6 +18,10 @@ Partial Class ucBatchCall
 
     ''' <summary>The row being dialled (index -1: the run has ended).</summary>
     Public Sub SetGreenIndex(index As Integer, lngID As Long)
+        If Me.InvokeRequired Then
+            Me.Invoke(Sub() Me.SetGreenIndex(index, lngID))
+            Return
+        End If
         If index < 0 Then
             Me.Finish()
             Return
@@ -27,6 +31,10 @@ Partial Class ucBatchCall
     End Sub
 
     Public Sub SetRedIndex(index As Integer, lngID As Long)
+        If Me.InvokeRequired Then
+            Me.Invoke(Sub() Me.SetRedIndex(index, lngID))
+            Return
+        End If
         Me.SetRowStatus(lngID, DialState.Failed, Nothing)
     End Sub
 

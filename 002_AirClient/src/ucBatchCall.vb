@@ -23,6 +23,7 @@ Public Class ucBatchCall
     Private mHasClose As Boolean
     Public mIsNewBatch As Boolean
     Private mSetting As frmDialPadSetting
+    Private mGrid As DataGridView
 
     ''' <summary>
     ''' Only two states, so both a pause and an end map to Ended.
@@ -39,11 +40,16 @@ Public Class ucBatchCall
         InitializeComponent()
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
+        InitDataGrid()
 
     End Sub
 
     Private Sub InitDataGrid()
-
+        mNumbers = New List(Of Tuple(Of Integer, String))
+        mGrid = New DataGridView With {.Dock = DockStyle.Bottom, .Height = 150, .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False, .ColumnHeadersVisible = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+        mGrid.Columns.Add("colNumber", "")
+        mGrid.Columns.Add("colStatus", "")
+        Me.pnlMain.Controls.Add(mGrid)
     End Sub
 
     Private Sub OnSelectionChanged(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
@@ -60,7 +66,9 @@ Public Class ucBatchCall
     End Sub
 
     Public Function AddNumber(ByVal number As String) As Integer
-
+        Dim index As Integer = mGrid.Rows.Add(number, "")
+        mNumbers.Add(Tuple.Create(index, number))
+        Return index
     End Function
 
     Private Sub ShowGoPremium(ByVal dev As AirDevice)
@@ -99,8 +107,7 @@ Public Class ucBatchCall
     End Sub
 
     Public Sub SetRowID(ByVal index As Integer, ByVal lngID As Long)
-
-
+        mGrid.Rows(index).Tag = lngID
     End Sub
 
 
@@ -119,12 +126,15 @@ Public Class ucBatchCall
     End Sub
 
     Public Sub ClearRowStatus()
-
+        For Each row As DataGridViewRow In mGrid.Rows
+            row.Cells(1).Value = ""
+        Next
     End Sub
 
     Public Sub SetRowStatus(ByVal lngID As Long, ByVal state As DialState, ByVal strMsg As String)
-
-
+        For Each row As DataGridViewRow In mGrid.Rows
+            If lngID.Equals(row.Tag) Then row.Cells(1).Value = If(strMsg, state.ToString())
+        Next
     End Sub
 
     Private Sub btnPause_Click(sender As Object, e As EventArgs) Handles btnPause.Click

@@ -6,7 +6,7 @@ Imports quameVik.Android
 ''' <summary>The tool window's phone call job: a number typed on the dial pad and Call reaches the phone.</summary>
 Public Class PhoneCallTests
     <Fact>
-    Public Sub ANumberDialledReachesThePhoneAndIsListed()
+    Public Sub ANumberDialledReachesThePhoneAndIsListedAndABatchDialsItsQueue()
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
         Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
@@ -26,8 +26,19 @@ Public Class PhoneCallTests
                 For Each name In {"btn5", "btn5", "btn0", "btn1", "btnCall"}
                     CType(page.Controls.Find(name, True)(0), Button).PerformClick()
                 Next
-                Dim calls = IO.File.ReadAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "calls.json"))
-                Assert.Contains("""number"": ""5501""", calls)
+                Dim calls = Function() IO.File.ReadAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "calls.json"))
+                Assert.Contains("""number"": ""5501""", calls())
+                Assert.Equal("5501", page.Controls.Find("pnlHistory", True)(0).Controls.OfType(Of DataGridView)().Single().Rows(0).Cells(0).Value)
+
+                Dim batch = CType(page.Controls.Find("ucBatchCall", True)(0), AirClient.ucBatchCall)
+                batch.AddNumber("5502")
+                batch.AddNumber("5503")
+                CType(batch.Controls.Find("btnStart", True)(0), Button).PerformClick()
+                Dim sw As Stopwatch = Stopwatch.StartNew()
+                While Not calls().Contains("5502") AndAlso sw.ElapsedMilliseconds < 5000
+                    Application.DoEvents()
+                End While
+                Assert.Contains("""number"": ""5502""", calls())
             End Using
         Finally
             server.Stop()
