@@ -75,6 +75,7 @@ Partial Class ucBatchCall
         Me.btnImport.ImageState = quameVik.Components.ImageState.None
         Me.btnImport.Location = New System.Drawing.Point(423, 96)
         Me.btnImport.Name = "btnImport"
+        Me.btnImport.Text = "Import"
         Me.btnImport.Size = New System.Drawing.Size(120, 45)
         Me.btnImport.TabIndex = 41
         Me.btnImport.TextColor = System.Drawing.Color.FromArgb(CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer))
@@ -88,6 +89,7 @@ Partial Class ucBatchCall
         Me.btnStart.ImageState = quameVik.Components.ImageState.None
         Me.btnStart.Location = New System.Drawing.Point(56, 96)
         Me.btnStart.Name = "btnStart"
+        Me.btnStart.Text = "Start"
         Me.btnStart.Size = New System.Drawing.Size(120, 45)
         Me.btnStart.TabIndex = 37
         Me.btnStart.TextColor = System.Drawing.Color.FromArgb(CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer))
@@ -114,6 +116,7 @@ Partial Class ucBatchCall
         Me.btnClear.ImageState = quameVik.Components.ImageState.None
         Me.btnClear.Location = New System.Drawing.Point(310, 170)
         Me.btnClear.Name = "btnClear"
+        Me.btnClear.Text = "Clear"
         Me.btnClear.Size = New System.Drawing.Size(120, 45)
         Me.btnClear.TabIndex = 39
         Me.btnClear.TextColor = System.Drawing.Color.FromArgb(CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer))
@@ -140,6 +143,7 @@ Partial Class ucBatchCall
         Me.btnPause.ImageState = quameVik.Components.ImageState.None
         Me.btnPause.Location = New System.Drawing.Point(56, 170)
         Me.btnPause.Name = "btnPause"
+        Me.btnPause.Text = "Pause"
         Me.btnPause.Size = New System.Drawing.Size(120, 45)
         Me.btnPause.TabIndex = 36
         Me.btnPause.TextColor = System.Drawing.Color.FromArgb(CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer))

@@ -104,6 +104,8 @@ Public Class ucBatchCall
 
 
     Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
+        mNumbers.Clear()
+        mGrid.Rows.Clear()
     End Sub
 
     Public Sub SetRowID(ByVal index As Integer, ByVal lngID As Long)
