@@ -35,10 +35,10 @@ Public Class PhoneCallTests
                 batch.AddNumber("5503")
                 CType(batch.Controls.Find("btnStart", True)(0), Button).PerformClick()
                 Dim sw As Stopwatch = Stopwatch.StartNew()
-                While Not calls().Contains("5502") AndAlso sw.ElapsedMilliseconds < 5000
+                While Not (calls().Contains("5503") AndAlso batch.Controls.Find("btnStart", True)(0).Visible) AndAlso sw.ElapsedMilliseconds < 5000
                     Application.DoEvents()
                 End While
-                Assert.Contains("""number"": ""5502""", calls())
+                Assert.Contains("""number"": ""5503""", calls())
             End Using
         Finally
             server.Stop()
