@@ -64,11 +64,12 @@ Partial Class ucDialPad
         Me.tlpMain.Controls.Add(Me.btn4, 0, 1)
         Me.tlpMain.Controls.Add(Me.btn3, 2, 0)
         Me.tlpMain.Controls.Add(Me.btn2, 1, 0)
-        Me.tlpMain.Controls.Add(Me.btnCall, 1, 3)
+        Me.tlpMain.Controls.Add(Me.btnCall, 1, 4)
         Me.tlpMain.Location = New System.Drawing.Point(0, 0)
         Me.tlpMain.Name = "tlpMain"
         Me.tlpMain.Padding = New System.Windows.Forms.Padding(5, 5, 5, 40)
-        Me.tlpMain.RowCount = 4
+        Me.tlpMain.RowCount = 5
+        Me.tlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
         Me.tlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
         Me.tlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
         Me.tlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
@@ -343,6 +344,7 @@ Partial Class ucDialPad
         Me.btnCall.ImageNormalVisible = False
         Me.btnCall.ImagePressedVisible = False
         Me.btnCall.Name = "btnCall"
+        Me.btnCall.Text = "Call"
         Me.tlpMain.SetRowSpan(Me.btnCall, 2)
         Me.btnCall.Size = New System.Drawing.Size(86, 138)
         Me.btnCall.TabIndex = 9
