@@ -67,7 +67,7 @@ Public Class frmSystemNotify
     ''' <param name="sender"></param>
     ''' <param name="strMessage"></param>
     Private Sub mWbsSystemDetail_NewMessage(sender As tbWebBrowser, strMessage As String)
-
+        If strMessage.StartsWith(FriendRequestMessage) Then HandlerFriendRequest(strMessage)
     End Sub
 
     ''' <summary>
@@ -83,7 +83,17 @@ Public Class frmSystemNotify
     End Sub
 
     Private Sub AddSystemNotifyToWeb(ByVal addSystem As List(Of AirServerNotify))
-
+        Dim html As New Text.StringBuilder("<html><body><script>var notices = " & Newtonsoft.Json.JsonConvert.SerializeObject(addSystem) & ";</script>")
+        For Each n As AirServerNotify In addSystem
+            html.Append("<div><b>" & Net.WebUtility.HtmlEncode(n.Title) & "</b> " & Net.WebUtility.HtmlEncode(n.Text))
+            If n.FriendId IsNot Nothing AndAlso n.Operation Is Nothing Then
+                For Each answer As String In {"1", "0"}
+                    html.Append(" <button onclick=""window.external.NewMessage('" & FriendRequestMessage & n.FriendId & "|" & answer & "')"">" & If(answer = "1", "Accept", "Refuse") & "</button>")
+                Next
+            End If
+            html.Append("</div>")
+        Next
+        wbsSystemDetail.DocumentText = html.Append("</body></html>").ToString()
     End Sub
 
     'Initialize-----------------------------------------------------------------------------------
@@ -98,13 +108,22 @@ Public Class frmSystemNotify
     '取服务端数据线程
     Private mThrGetSystemNotify As Thread
     Private mblnAddFromServer As Boolean
+    '页面发来的好友申请答复: 前缀, 36位好友ID, 分隔符, 1 同意 / 0 拒绝
+    Private Const FriendRequestMessage As String = "FriendApply"
 
     ''' <summary>
     ''' 窗体加载
     ''' </summary>
     ''' <param name="e"></param>
     Protected Overrides Sub OnLoad(e As EventArgs)
-
+        MyBase.OnLoad(e)
+        mListSystemNotifyID = New List(Of String)
+        mListSystemNotify = New List(Of AirServerNotify)
+        Me.RefreshView()
+        Me.InitWebInfoSystem()
+        Me.SwitchView(ViewStyle.LoadingSystemNotify)
+        mThrGetSystemNotify = New Thread(AddressOf ThreadGetSystemNotifyFromServer) With {.IsBackground = True}
+        mThrGetSystemNotify.Start()
     End Sub
 
     ''' <summary>
@@ -145,7 +164,10 @@ Public Class frmSystemNotify
     ''' <param name="fir"></param>
     ''' <param name="blnResult"></param>
     Private Sub FriendRequestResult(ByVal fir As AirFriend, ByVal blnResult As Boolean)
-
+        fir.Operation = If(blnResult, "accept", "refuse")
+        Me.OperationSystemNotify(fir.AirServerNotifyID, fir.Operation)
+        mListSystemNotify.First(Function(n) n.Id = fir.AirServerNotifyID).Operation = fir.Operation
+        Me.ShowSystemNotify()
     End Sub
 
     ''' <summary>
@@ -174,7 +196,8 @@ Public Class frmSystemNotify
     ''' 显示系统消息
     ''' </summary>
     Public Sub ShowSystemNotify()
-
+        Me.AddSystemNotifyToWeb(mListSystemNotify)
+        Me.SwitchView(If(mListSystemNotify.Count > 0, ViewStyle.HaveSystemNotify, ViewStyle.NoSystemNotify))
     End Sub
     ''' <summary>
     ''' 从数据库加载系统消息
@@ -195,6 +218,16 @@ Public Class frmSystemNotify
     ''' </summary>
     ''' <returns></returns>
     Private Function GetSystemNotifyFromServer() As Boolean
+        Try
+            For Each n As AirServerNotify In gManager.AirServerCtl.GetAccountData("notices").ToObject(Of List(Of AirServerNotify))()
+                If Not mListSystemNotifyID.Contains(n.Id) Then
+                    mListSystemNotifyID.Add(n.Id)
+                    mListSystemNotify.Add(n)
+                End If
+            Next
+        Catch ex As Net.WebException
+            Return False
+        End Try
         Return True
     End Function
 
@@ -203,7 +236,11 @@ Public Class frmSystemNotify
     ''' 从服务器加载系统消息
     ''' </summary>
     Private Sub ThreadGetSystemNotifyFromServer()
-
+        If Me.GetSystemNotifyFromServer() Then
+            Me.BeginInvoke(New MethodInvoker(AddressOf ShowSystemNotify))
+        Else
+            Me.BeginInvoke(New MethodInvoker(Sub() Me.SwitchView(ViewStyle.NoSystemNotify)))
+        End If
     End Sub
 
     '回调

@@ -165,7 +165,8 @@ public class PhoneServer
 
     private object Account(string what, JObject req)
     {
-        JObject acc = JArray.Parse(File.ReadAllText(Path.Combine(mRoot, "accounts.json"))).Cast<JObject>()
+        JArray accounts = JArray.Parse(File.ReadAllText(Path.Combine(mRoot, "accounts.json")));
+        JObject acc = accounts.Cast<JObject>()
             .FirstOrDefault(a => (string)a["account"] == (string)req["account"] && (string)a["password"] == (string)req["password"]);
         if (acc == null)
         {
@@ -186,6 +187,22 @@ public class PhoneServer
                 return devices;
             case "vip":
                 return new JObject { ["vip"] = Paid };
+            case "answer":
+                // A friend request answered: the notice keeps the answer; the friend stays when accepted.
+                JObject notice = acc["notices"].Cast<JObject>().FirstOrDefault(n => (string)n["id"] == (string)req["id"]) ?? throw new ArgumentException("unknown notice");
+                notice["operation"] = req["operation"];
+                JObject asking = acc["friends"].Cast<JObject>().FirstOrDefault(f => (string)f["id"] == (string)notice["friendId"]) ?? throw new ArgumentException("not a friend request");
+                if ((string)req["operation"] == "accept")
+                {
+                    asking.Remove("verifying");
+                }
+                else
+                {
+                    asking.Remove();
+                }
+
+                File.WriteAllText(Path.Combine(mRoot, "accounts.json"), accounts.ToString());
+                return new JObject { ["code"] = 1 };
             default:
                 return acc[what] ?? throw new ArgumentException("unknown request " + what);
         }

@@ -7,11 +7,12 @@ public partial class AirSocket
 {
     /// <summary>
     /// The account's friend with this id, as the server lists the account's friends; null when it lists none.
+    /// A friend still asking (verifying) carries the id of the notice of its request.
     /// </summary>
     public AirFriend DoLoadFriendById(string id)
     {
         JToken f = GetAccountData("friends").FirstOrDefault(j => (string)j["id"] == id);
-        return f == null ? null : new AirFriend { AccountID = id, NickName = (string)f["nick"], Mail = (string)f["mail"] };
+        return f == null ? null : new AirFriend { AccountID = id, NickName = (string)f["nick"], Mail = (string)f["mail"], AirServerNotifyID = (string)f["notice"] };
     }
 
     /// <summary>
