@@ -108,7 +108,7 @@ Public Class frmSystemNotify
     '取服务端数据线程
     Private mThrGetSystemNotify As Thread
     Private mblnAddFromServer As Boolean
-    '页面发来的好友申请答复: 前缀, 36位好友ID, 分隔符, 1 同意 / 0 拒绝
+    ' A friend request answered on the page: this prefix, the friend's 36-character id, a separator, then 1 (accept) or 0 (refuse).
     Private Const FriendRequestMessage As String = "FriendApply"
 
     ''' <summary>
@@ -236,7 +236,9 @@ Public Class frmSystemNotify
     ''' 从服务器加载系统消息
     ''' </summary>
     Private Sub ThreadGetSystemNotifyFromServer()
-        If Me.GetSystemNotifyFromServer() Then
+        Dim blnLoaded As Boolean = Me.GetSystemNotifyFromServer()
+        If Not Me.IsHandleCreated Then Return ' closed while loading
+        If blnLoaded Then
             Me.BeginInvoke(New MethodInvoker(AddressOf ShowSystemNotify))
         Else
             Me.BeginInvoke(New MethodInvoker(Sub() Me.SwitchView(ViewStyle.NoSystemNotify)))
