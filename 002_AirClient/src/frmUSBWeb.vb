@@ -46,6 +46,7 @@ Public Class frmUSBWeb
         HasPostStat = False
 
         Me.mStatDevices = New Dictionary(Of String, USBWebState)
+        Me.mConnectedDevice = New Dictionary(Of String, String)
         Me.btnBack.ImageDisabled = My.Resources.web_left_d
         Me.btnRefresh.ImageDisabled = My.Resources.web_reload_d
 
@@ -62,6 +63,7 @@ Public Class frmUSBWeb
         Me.btnRefresh.Enabled = True
         AddHandler Me.SizeChanged, AddressOf frmHomepage_SizeChanged
         AddHandler Me.lblInfo.LinkClicked, AddressOf Me.lblInfo_LinkClicked
+        AddHandler Me.Shown, AddressOf frmFeedback_Shown
         _installingDeviceDriver = New Dictionary(Of String, Integer)
         Me.BackColor = Color.FromArgb(50, 50, 50)
         '添加Web控件
@@ -144,6 +146,7 @@ Public Class frmUSBWeb
                 Dim deviceID As String = command.parameters("deviceID")
 
                 LoggingService.Info("get the deviceID" & deviceID + command.command)
+                Me.mConnectedDevice(deviceID) = command.command
                 ' The callback forwards the page command to QRdeviceState only while the device
                 ' state is None.
                 quameVik.Android.UsbDeviceDetector.GetInstance().SetStateWithDeviceID(deviceID, quameVik.Android.AndroidDeviceState.USBDebugging, (Sub(d)
@@ -295,7 +298,7 @@ Public Class frmUSBWeb
         Return Nothing
     End Function
 
-    Private Sub ReconnectedAdbDevices(obj As Object)
+    Private Sub ReconnectedAdbDevices(sender As Object, e As UsbDeviceEventArgs)
         Try
             ' Invoke throws without a window handle, so early calls return instead.
             If Not Me.IsHandleCreated Then
@@ -397,7 +400,10 @@ Public Class frmUSBWeb
     End Sub
 
     Private Sub frmFeedback_Shown(sender As Object, e As EventArgs)
-
+        AddHandler UsbDeviceDetector.GetInstance().OnUsbChanged, AddressOf Me.ReconnectedAdbDevices
+        AddHandler UsbDeviceDetector.GetInstance().OnUsbStateChanged, AddressOf Me.OnUsbChangedInvoke
+        AddHandler UsbDeviceDetector.GetInstance().OnDoDriverDownloadInstall, AddressOf Me.OnDoDriverDownloadInstall
+        Me.TryFristDeviceWebsocketAirMirror()
     End Sub
 
     ''' <summary>
@@ -617,6 +623,8 @@ Public Class frmUSBWeb
     End Sub
 
     Private Sub InstallDriver(objDev As Object)
+        ' No driver installer runs on this system: the page is told the install failed.
+        Me.Invoke(Sub() Me.ChangeState(CType(objDev, quameVik.Android.UsbDevice).DeviceID, USBWebState.InstallDriverFailed))
         Exit Sub
 
     End Sub
@@ -635,6 +643,7 @@ Public Class frmUSBWeb
 
                                      Select Case e.DriverOperationAction
                                          Case quameVik.Android.UsbDriverOperationType.StartInstall
+                                             Me.ChangeState(e.UsbDeviceId, USBWebState.InstallingDriver)
 
                                          Case quameVik.Android.UsbDriverOperationType.FinishInstall
 
@@ -647,6 +656,9 @@ Public Class frmUSBWeb
 
     Private Sub frmBusinessUSBWeb_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Try
+            RemoveHandler UsbDeviceDetector.GetInstance().OnUsbChanged, AddressOf Me.ReconnectedAdbDevices
+            RemoveHandler UsbDeviceDetector.GetInstance().OnUsbStateChanged, AddressOf Me.OnUsbChangedInvoke
+            RemoveHandler UsbDeviceDetector.GetInstance().OnDoDriverDownloadInstall, AddressOf Me.OnDoDriverDownloadInstall
             If Not Me.mthdInstallDriver Is Nothing AndAlso Me.mthdInstallDriver.IsAlive Then
 
                 ' Abort raises ThreadAbortException inside the install thread.

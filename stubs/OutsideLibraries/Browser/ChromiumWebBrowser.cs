@@ -101,8 +101,14 @@ namespace quameVik_CefSharp.WinForms
 			}
 		}
 
+		/// <summary>
+		/// The scripts the program ran in the page, in order (no page runs them here).
+		/// </summary>
+		public List<string> ExecutedScripts { get; } = new List<string>();
+
 		public void ExecuteJavaScriptAsync(string script)
 		{
+			ExecutedScripts.Add(script);
 		}
 
 		public void ExecuteScriptAsync(string script)
