@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Windows.Forms
 Imports quameVik.Android
 Imports quameVik.Components
@@ -8,13 +6,9 @@ Imports quameVik.Components
 Public Class ContactsTests
     <Fact>
     Public Sub TheContactsPageListsShowsAndFollowsTheMainPhonesContacts()
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Dim server As New PhoneServer(port, IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data"))
-        server.Start()
-        DesktopCachedData.Instance.AirSocket = New AirSocket("http://127.0.0.1:" & port)
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server)
+        DesktopCachedData.Instance.AirSocket = New AirSocket(url)
         Dim id As String = Nothing
         Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
         Try
@@ -36,13 +30,5 @@ Public Class ContactsTests
             main.Close()
             server.Stop()
         End Try
-    End Sub
-
-    Private Sub WaitFor(cond As Func(Of Boolean))
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        While Not cond() AndAlso sw.ElapsedMilliseconds < 10000
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
     End Sub
 End Class

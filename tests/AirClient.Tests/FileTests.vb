@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
@@ -8,14 +6,10 @@ Imports quameVik.Android
 Public Class FileTests
     <Fact>
     Public Sub TheFileBrowserListsAFolderAndDownloadsAFile()
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Dim data As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data")
-        Dim server As New PhoneServer(port, data)
-        server.Start()
-        Dim socket As New AirSocket("http://127.0.0.1:" & port)
+        Dim data As String = SampleData
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server, data)
+        Dim socket As New AirSocket(url)
         Try
             socket.Login("demo@example.com", "demo123")
             Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
@@ -31,11 +25,7 @@ Public Class FileTests
                 IO.File.Delete(target)
                 GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lvw, {EventArgs.Empty})
                 Dim expected As Byte() = IO.File.ReadAllBytes(IO.Path.Combine(data, "phones", dev.SerialNumber, "sdcard", "Download", "readme.txt"))
-                Dim sw As Stopwatch = Stopwatch.StartNew()
-                While Not (IO.File.Exists(target) AndAlso New IO.FileInfo(target).Length = expected.Length) AndAlso sw.ElapsedMilliseconds < 10000
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(20)
-                End While
+                WaitFor(Function() IO.File.Exists(target) AndAlso New IO.FileInfo(target).Length = expected.Length)
                 Assert.Equal(expected, IO.File.ReadAllBytes(target))
             End Using
         Finally

@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
@@ -8,14 +6,10 @@ Imports quameVik.Android
 Public Class ImeTests
     <Fact>
     Public Sub ATypedKeyReachesThePhone()
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Dim data As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data")
-        Dim server As New PhoneServer(port, data)
-        server.Start()
-        DesktopCachedData.Instance.AirSocket = New AirSocket("http://127.0.0.1:" & port)
+        Dim data As String = SampleData
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server, data)
+        DesktopCachedData.Instance.AirSocket = New AirSocket(url)
         Try
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
             Dim dev As AirDevice = DesktopCachedData.Instance.AirSocket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")

@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Windows.Forms
 Imports quameVik.Android
 
@@ -7,13 +5,9 @@ Imports quameVik.Android
 Public Class MirrorTests
     <Fact>
     Public Sub TheMirrorWindowShowsThePhonesScreen()
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Dim server As New PhoneServer(port, IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data"))
-        server.Start()
-        Dim socket As New AirSocket("http://127.0.0.1:" & port)
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server)
+        Dim socket As New AirSocket(url)
         Try
             socket.Login("demo@example.com", "demo123")
             Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
@@ -22,11 +16,7 @@ Public Class MirrorTests
                 Dim pnlMain As Control = host.Controls("pnlMain")
                 CType(pnlMain.Controls.OfType(Of AirClient.ucImeMirrorSelect)().Single().Controls("btnAirMirror"), Button).PerformClick()
                 Dim vnc As AirClient.frmVNC = pnlMain.Controls.OfType(Of AirClient.frmVNC)().Single()
-                Dim sw As Stopwatch = Stopwatch.StartNew()
-                While vnc.ConnectStatus = 0 AndAlso sw.ElapsedMilliseconds < 10000
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(20)
-                End While
+                WaitFor(Function() vnc.ConnectStatus <> 0)
                 Assert.Equal(1, vnc.ConnectStatus)
             End Using
         Finally

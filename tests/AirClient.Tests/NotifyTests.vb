@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Windows.Forms
 Imports quameVik.Android
 Imports quameVik.Components
@@ -8,15 +6,11 @@ Imports quameVik.Components
 Public Class NotifyTests
     <Fact>
     Public Sub TheMessageCentreShowsAPhonesNotificationsByAppAndAPushedOne()
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
         Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data"), data)
-        Dim server As New PhoneServer(port, data)
-        server.Start()
-        DesktopCachedData.Instance.AirSocket = New AirSocket("http://127.0.0.1:" & port)
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server, data)
+        DesktopCachedData.Instance.AirSocket = New AirSocket(url)
         Try
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
             Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
@@ -37,13 +31,5 @@ Public Class NotifyTests
             server.Stop()
             IO.Directory.Delete(data, True)
         End Try
-    End Sub
-
-    Private Shared Sub WaitFor(done As Func(Of Boolean))
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        While Not done() AndAlso sw.ElapsedMilliseconds < 10000
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
     End Sub
 End Class

@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Windows.Forms
 Imports quameVik.Android
 Imports quameVik.Components
@@ -8,26 +6,18 @@ Imports quameVik.Components
 Public Class SystemNotifyTests
     <Fact>
     Public Sub TheWindowListsTheNoticesAndAnswersAFriendRequest()
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
         Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         IO.Directory.CreateDirectory(IO.Path.Combine(data, "phones"))
         IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data", "accounts.json"), IO.Path.Combine(data, "accounts.json"))
-        Dim server As New PhoneServer(port, data)
-        server.Start()
-        DesktopCachedData.Instance.AirSocket = New AirSocket("http://127.0.0.1:" & port)
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server, data)
+        DesktopCachedData.Instance.AirSocket = New AirSocket(url)
         Dim frm As New AirClient.frmSystemNotify()
         Try
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
             frm.Show()
             Dim wb = CType(frm.Controls.Find("wbsSystemDetail", True)(0), tbWebBrowser)
-            Dim sw As Stopwatch = Stopwatch.StartNew()
-            While Not wb.Visible AndAlso sw.ElapsedMilliseconds < 10000
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            End While
+            WaitFor(Function() wb.Visible)
             Assert.True(wb.Visible)
             CType(wb.ObjectForScripting, tbWebBrowser.ScriptBridge).NewMessage("FriendApply5f0c6a2e-3b1d-4c7e-9a8f-1d2e3f4a5b6c|1")
             Assert.Equal("accept", CStr(DesktopCachedData.Instance.AirSocket.GetAccountData("notices")(1)("operation")))

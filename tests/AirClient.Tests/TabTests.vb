@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
@@ -8,13 +6,9 @@ Imports quameVik.Android
 Public Class TabTests
     <Fact>
     Public Sub ATabClickedShowsItsToolAndClosingItTakesItAway()
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Dim server As New PhoneServer(port, IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data"))
-        server.Start()
-        Dim socket As New AirSocket("http://127.0.0.1:" & port)
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server)
+        Dim socket As New AirSocket(url)
         Try
             socket.Login("demo@example.com", "demo123")
             Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")

@@ -18,16 +18,17 @@ Public Class UsbTests
         Environment.SetEnvironmentVariable("PHONE_DATA", data)
         AirSetting.AdbPath = IO.Path.Combine(dir, "stubs", "adb")
         Try
+            UsbDeviceDetector.GetInstance().IsTimingEnabled = False
             UsbDeviceDetector.GetInstance().Detect()
             Using frm As New AirClient.frmUSBWeb("about:blank")
                 frm.Show()
                 Application.DoEvents()
-                UsbDeviceDetector.GetInstance().IsTimingEnabled = False
                 Dim wb = CType(GetType(AirClient.frmUSBWeb).GetField("_wbFeedback", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), quameVik_CefSharp.WinForms.BrowserTabUserControl)
                 Dim scripts As List(Of String) = wb.GetMainBrowser().ExecutedScripts
                 Assert.Equal({"addDevice(""R58M12ABCDE"",""Pixel_7"",""None"")"}, scripts)
                 IO.File.WriteAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "device.json"), "{""serial"": ""9A271FFAZ00"", ""model"": ""Pixel 7"", ""usb"": true}")
                 UsbDeviceDetector.GetInstance().Detect()
+                WaitFor(Function() scripts.Count = 2)
                 Assert.Contains("addDevice(""9A271FFAZ00"",""Pixel_7"",""None"")", scripts)
             End Using
         Finally

@@ -1,0 +1,27 @@
+Imports System.Net
+Imports System.Net.Sockets
+
+''' <summary>The phone stand-in for a test: on a free local port, with the sample data beside the tests or a given folder.</summary>
+Friend Module PhoneStandIn
+    Friend ReadOnly SampleData As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data")
+
+    ''' <summary>Starts the stand-in and gives back its address.</summary>
+    Friend Function StartPhone(ByRef server As PhoneServer, Optional data As String = Nothing) As String
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        server = New PhoneServer(port, If(data, SampleData))
+        server.Start()
+        Return "http://127.0.0.1:" & port
+    End Function
+
+    ''' <summary>Lets the window's messages run until done holds, for 10 s at most.</summary>
+    Friend Sub WaitFor(done As Func(Of Boolean))
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While Not done() AndAlso sw.ElapsedMilliseconds < 10000
+            Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+End Module
