@@ -303,7 +303,7 @@ Public Class frmDeviceListViewBase
     End Function
 
     Private Sub lvw_DrawItem(sender As Object, e As DrawListViewItemEventArgs)
-
+        e.DrawDefault = True
     End Sub
 
     ''' <summary>
@@ -359,7 +359,8 @@ Public Class frmDeviceListViewBase
     End Sub
 
     Private Sub AddItem(lvw As ObjectListView, item As OLVListItem, info As quameVik.Android.AirDevice)
-
+        item.Name = info.SerialNumber
+        item.Text = info.NickName
     End Sub
 
     ''' <summary>

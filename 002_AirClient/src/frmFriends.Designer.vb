@@ -15,7 +15,20 @@ Partial Class frmFriends
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-
+        Me.pnlDgv = New quameVik.Components.tbPanel()
+        Me.SuspendLayout()
+        '
+        'pnlDgv
+        '
+        Me.pnlDgv.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlDgv.Name = "pnlDgv"
+        '
+        'frmFriends
+        '
+        Me.ClientSize = New System.Drawing.Size(260, 500)
+        Me.Controls.Add(Me.pnlDgv)
+        Me.Name = "frmFriends"
+        Me.ResumeLayout(False)
     End Sub
     Friend WithEvents btnAddFriends As quameVik.Components.tbButton
     Friend WithEvents pnlDgv As quameVik.Components.tbPanel

@@ -6,6 +6,7 @@ Public Class frmFriends
 
 #Region " 成员变量/事件等 "
     Private mIsAddRow As Boolean
+    Private mDgvContact As tbDataGridViewEx
 
     ''' <summary>
     ''' 空的好友，用于界面设置状态
@@ -77,7 +78,7 @@ Public Class frmFriends
         mCurrentState = -1
         ResColor = FiColorTable.LightColor
         mTextColor = ColorTranslator.FromHtml("#000000")
-        InitGridView()
+        mDgvContact = InitGridView()
         InitControls()
     End Sub
 #End Region
@@ -105,6 +106,8 @@ Public Class frmFriends
     End Sub
 
     Protected Overrides Sub OnShown(e As EventArgs)
+        MyBase.OnShown(e)
+        RefreshFriend()
     End Sub
 
     Private Sub InitSpecialRow()
@@ -257,7 +260,7 @@ Public Class frmFriends
     End Sub
 
     Public Sub AddRowToBottom(item As AirFriend, intUpdateCount As Integer)
-
+        AddFriend(mDgvContact, item, mDgvContact.Rows.Count)
     End Sub
 
     Public Sub AddRowToBottom(item As AirDevice)
@@ -265,7 +268,7 @@ Public Class frmFriends
     End Sub
 
     Private Function GetRowFromFriend(targetFriend As AirFriend) As tbDataGridViewContactRow
-        Return Nothing
+        Return mDgvContact.Rows.OfType(Of tbDataGridViewContactRow)().FirstOrDefault(Function(r) r.PhoneFriend IsNot Nothing AndAlso r.PhoneFriend.AccountID = targetFriend.AccountID)
     End Function
 
     Private Function GetRowFromDevice(targetFriend As AirDevice) As tbDataGridViewContactRow
@@ -428,7 +431,9 @@ Public Class frmFriends
 
 
     Public Sub RefreshFriend()
-
+        For Each item As AirFriend In DesktopCachedData.Instance.AirSocket.LoadFriends()
+            AddRowToBottom(item)
+        Next
     End Sub
     Private Sub OnChangeDevice(sender As Object, e As AirEventArgs)
     End Sub

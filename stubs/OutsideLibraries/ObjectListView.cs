@@ -11,6 +11,15 @@ namespace BrightIdeasSoftware
 {
 	public class ObjectListView : ListView
 	{
+		/// <summary>
+		/// Like the real list, it takes a transparent background: the list keeps the colour it has.
+		/// </summary>
+		public override System.Drawing.Color BackColor
+		{
+			get { return base.BackColor; }
+			set { if (value.A == 255) base.BackColor = value; }
+		}
+
 		public event EventHandler<BeforeSortingEventArgs> BeforeSorting;
 
 		public event EventHandler<CellEditEventArgs> CellEditStarting;

@@ -1,0 +1,57 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Windows.Forms
+Imports quameVik.Android
+Imports quameVik.Components
+
+''' <summary>Nearby devices and friends: the home page's nearby list and the friends list fill from the server.</summary>
+Public Class NearbyTests
+    Private Shared Sub WithServer(job As Action)
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Dim server As New PhoneServer(port, IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data"))
+        server.Start()
+        AirSetting.ServerUrl = "http://127.0.0.1:" & port
+        DesktopCachedData.Instance.AirSocket = New AirSocket(AirSetting.ServerUrl)
+        Try
+            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
+            job()
+        Finally
+            server.Stop()
+        End Try
+    End Sub
+
+    Private Shared Sub WaitFor(done As Func(Of Boolean))
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While Not done() AndAlso sw.ElapsedMilliseconds < 10000
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    <Fact>
+    Public Sub TheNearbyListShowsTheDevicesThatAnnounceThemselves()
+        WithServer(Sub()
+                       Dim page As New AirClient.frmNearbyDeviceListview(DesktopCachedData.Instance.AirSocket.User)
+                       page.Show()
+                       Dim lvw = page.Controls.Find("pnlContainer", True)(0).Controls.OfType(Of ListView)().First()
+                       WaitFor(Function() lvw.Items.Count > 0)
+                       Assert.Equal({"9A271FFAZ00"}, lvw.Items.Cast(Of ListViewItem)().Select(Function(i) i.Name).ToArray())
+                       page.Close()
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheFriendsListShowsTheAccountsFriends()
+        WithServer(Sub()
+                       Dim page As New AirClient.frmFriends(DesktopCachedData.Instance.AirSocket.User, True, True, False)
+                       page.Show()
+                       Dim dgv = page.Controls.Find("pnlDgv", True)(0).Controls.OfType(Of tbDataGridViewEx)().First()
+                       WaitFor(Function() dgv.Rows.Count > 0)
+                       Assert.Equal({"Ann"}, dgv.Rows.OfType(Of tbDataGridViewContactRow)().Select(Function(r) r.Value1).ToArray())
+                       page.Close()
+                   End Sub)
+    End Sub
+End Class
