@@ -9,6 +9,7 @@ Public Class frmNearbyDeviceListview
 
     Private WithEvents mFindNebourDevices As New AirNearbyDevices
     Private lvwDevices As ObjectListView
+    Private mFailStartBonjour As frmNeighborInfo 'Nearby-初始化服务失败
 
     Sub New(user As AirUser)
         MyBase.New(user)
@@ -32,9 +33,25 @@ Public Class frmNearbyDeviceListview
         BeginInvoke(New Action(Sub()
                                    If e.Type = AirNearbyDevicesChangedEventType.Add Then
                                        AddListViewItem(lvwDevices, New List(Of ListViewItem) From {CreateListViewItem(e.Device)})
+                                       mFailStartBonjour?.Hide()
                                    Else
                                        lvwDevices.Items.RemoveByKey(e.Device.SerialNumber)
                                    End If
+                               End Sub))
+    End Sub
+
+    ''' <summary>
+    ''' A search that fails shows the Bonjour state over the list until a device is found.
+    ''' </summary>
+    Private Sub mFindNebourDevices_AirNearbyDeviceErrorEvent(sender As Object, e As AirNearbyDevicesErrorEventArgs) Handles mFindNebourDevices.AirNearbyDeviceErrorEvent
+        If IsDisposed Then Return
+        BeginInvoke(New Action(Sub()
+                                   If mFailStartBonjour Is Nothing Then
+                                       mFailStartBonjour = New frmNeighborInfo(If(e.Type = AirNearbyDevicesErrorEventType.NoExistBonjourSetup, NeighborInfoType.BonjourNotInstalled, NeighborInfoType.FailedToStartBonjour), False) With {.TopLevel = False, .FormBorderStyle = FormBorderStyle.None, .Dock = DockStyle.Fill}
+                                       pnlContainer.Controls.Add(mFailStartBonjour)
+                                   End If
+                                   mFailStartBonjour.Show()
+                                   mFailStartBonjour.BringToFront()
                                End Sub))
     End Sub
 End Class

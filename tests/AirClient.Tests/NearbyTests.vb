@@ -19,6 +19,7 @@ Public Class NearbyTests
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
             job()
         Finally
+            AirSetting.ServerUrl = Nothing
             server.Stop()
         End Try
     End Sub
@@ -39,6 +40,19 @@ Public Class NearbyTests
                        Dim lvw = page.Controls.Find("pnlContainer", True)(0).Controls.OfType(Of ListView)().First()
                        WaitFor(Function() lvw.Items.Count > 0)
                        Assert.Equal({"9A271FFAZ00"}, lvw.Items.Cast(Of ListViewItem)().Select(Function(i) i.Name).ToArray())
+                       page.Close()
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheNearbyListShowsTheBonjourStateWhenTheSearchFails()
+        WithServer(Sub()
+                       AirSetting.ServerUrl = "http://127.0.0.1:1"
+                       Dim page As New AirClient.frmNearbyDeviceListview(DesktopCachedData.Instance.AirSocket.User)
+                       page.Show()
+                       Dim pnl = page.Controls.Find("pnlContainer", True)(0)
+                       WaitFor(Function() pnl.Controls.OfType(Of AirClient.frmNeighborInfo)().Any(Function(f) f.Visible))
+                       Assert.True(pnl.Controls.OfType(Of AirClient.frmNeighborInfo)().Single().Visible)
                        page.Close()
                    End Sub)
     End Sub
