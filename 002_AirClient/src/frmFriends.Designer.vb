@@ -4,7 +4,7 @@ Partial Class frmFriends
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-
+        MyBase.Dispose(disposing)
     End Sub
 
     'Windows 窗体设计器所必需的

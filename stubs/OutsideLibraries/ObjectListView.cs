@@ -11,13 +11,28 @@ namespace BrightIdeasSoftware
 {
 	public class ObjectListView : ListView
 	{
+		private bool mTransparent;
+
 		/// <summary>
-		/// Like the real list, it takes a transparent background: the list keeps the colour it has.
+		/// Like the real list, it takes a transparent background: it then shows the colour of the first opaque parent.
 		/// </summary>
 		public override System.Drawing.Color BackColor
 		{
 			get { return base.BackColor; }
-			set { if (value.A == 255) base.BackColor = value; }
+			set { mTransparent = value.A < 255; if (!mTransparent) base.BackColor = value; else TakeParentColor(); }
+		}
+
+		protected override void OnParentChanged(EventArgs e)
+		{
+			base.OnParentChanged(e);
+			TakeParentColor();
+		}
+
+		private void TakeParentColor()
+		{
+			Control c = Parent;
+			while (c != null && c.BackColor.A < 255) c = c.Parent;
+			if (mTransparent && c != null) base.BackColor = c.BackColor;
 		}
 
 		public event EventHandler<BeforeSortingEventArgs> BeforeSorting;
