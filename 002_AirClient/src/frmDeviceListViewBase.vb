@@ -446,11 +446,17 @@ Public Class frmDeviceListViewBase
     End Sub
 
     Protected Overridable Sub Panel_DragEnter(sender As Object, e As DragEventArgs)
-
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
     End Sub
 
+    ''' <summary>
+    ''' The files go to the device of the item they are dropped on.
+    ''' </summary>
     Protected Sub Panel_DragDrop(sender As Object, e As DragEventArgs)
-
+        Dim lvw As ObjectListView = sender
+        Dim pt As Point = lvw.PointToClient(New Point(e.X, e.Y))
+        Dim item As OLVListItem = TryCast(lvw.GetItemAt(pt.X, pt.Y), OLVListItem)
+        If item IsNot Nothing AndAlso e.Data.GetDataPresent(DataFormats.FileDrop) Then SendFiles(item.RowObject, e.Data.GetData(DataFormats.FileDrop))
     End Sub
 
     Private Sub Panel_DragOver(sender As Object, e As DragEventArgs)
@@ -458,7 +464,11 @@ Public Class frmDeviceListViewBase
     End Sub
 
     Public Sub SendFiles(dev As AirDevice, strFiles As String())
-
+        Dim popup As New frmSendFilesPopup()
+        For Each strFile As String In strFiles
+            popup.AddFileToTask(dev.SerialNumber, strFile, IO.Directory.Exists(strFile))
+        Next
+        popup.Show()
     End Sub
 
     Protected Sub ShowGoUnlock(strText As String, dev As AirDevice, blnIsFolder As Boolean)

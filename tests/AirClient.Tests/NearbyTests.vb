@@ -33,13 +33,23 @@ Public Class NearbyTests
     End Sub
 
     <Fact>
-    Public Sub TheNearbyListShowsTheDevicesThatAnnounceThemselves()
+    Public Sub TheNearbyListShowsTheDevicesThatAnnounceThemselvesAndSendsFilesDroppedOnThem()
         WithServer(Sub()
                        Dim page As New AirClient.frmNearbyDeviceListview(DesktopCachedData.Instance.AirSocket.User)
                        page.Show()
                        Dim lvw = page.Controls.Find("pnlContainer", True)(0).Controls.OfType(Of ListView)().First()
                        WaitFor(Function() lvw.Items.Count > 0)
                        Assert.Equal({"9A271FFAZ00"}, lvw.Items.Cast(Of ListViewItem)().Select(Function(i) i.Name).ToArray())
+                       Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+                       IO.File.WriteAllText(file, "hello")
+                       Dim pt As Drawing.Point = lvw.PointToScreen(lvw.Items(0).Position + New Drawing.Size(2, 2))
+                       GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lvw, {New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, pt.X, pt.Y, DragDropEffects.Copy, DragDropEffects.Copy)})
+                       Dim sent As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data", "phones", "9A271FFAZ00", "sdcard", "Download", IO.Path.GetFileName(file))
+                       WaitFor(Function() IO.File.Exists(sent))
+                       Assert.Equal("hello", IO.File.ReadAllText(sent))
+                       IO.File.Delete(sent)
+                       IO.File.Delete(file)
+                       Application.OpenForms.OfType(Of AirClient.frmSendFilesPopup)().ToList().ForEach(Sub(f) f.Close())
                        page.Close()
                    End Sub)
     End Sub
