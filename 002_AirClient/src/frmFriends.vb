@@ -431,9 +431,13 @@ Public Class frmFriends
 
 
     Public Sub RefreshFriend()
-        For Each item As AirFriend In DesktopCachedData.Instance.AirSocket.LoadFriends()
-            AddRowToBottom(item)
-        Next
+        Try
+            For Each item As AirFriend In DesktopCachedData.Instance.AirSocket.LoadFriends()
+                AddRowToBottom(item)
+            Next
+        Catch ex As Net.WebException
+            Logger.WriteLine(ex)
+        End Try
     End Sub
     Private Sub OnChangeDevice(sender As Object, e As AirEventArgs)
     End Sub
