@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Windows.Forms
 Imports quameVik.Android
 Imports quameVik.Components
@@ -7,13 +5,8 @@ Imports quameVik.Components
 ''' <summary>Nearby devices and friends: the home page's nearby list and the friends list fill from the server.</summary>
 Public Class NearbyTests
     Private Shared Sub WithServer(job As Action)
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Dim server As New PhoneServer(port, IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data"))
-        server.Start()
-        AirSetting.ServerUrl = "http://127.0.0.1:" & port
+        Dim server As PhoneServer = Nothing
+        AirSetting.ServerUrl = StartPhone(server)
         DesktopCachedData.Instance.AirSocket = New AirSocket(AirSetting.ServerUrl)
         Try
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
@@ -22,14 +15,6 @@ Public Class NearbyTests
             AirSetting.ServerUrl = Nothing
             server.Stop()
         End Try
-    End Sub
-
-    Private Shared Sub WaitFor(done As Func(Of Boolean))
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        While Not done() AndAlso sw.ElapsedMilliseconds < 10000
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
     End Sub
 
     <Fact>
@@ -74,7 +59,7 @@ Public Class NearbyTests
                        page.Show()
                        Dim dgv = page.Controls.Find("pnlDgv", True)(0).Controls.OfType(Of tbDataGridViewEx)().First()
                        WaitFor(Function() dgv.Rows.Count > 0)
-                       Assert.Equal({"Ann"}, dgv.Rows.OfType(Of tbDataGridViewContactRow)().Select(Function(r) r.Value1).ToArray())
+                       Assert.Equal({"Ann", "Bob"}, dgv.Rows.OfType(Of tbDataGridViewContactRow)().Select(Function(r) r.Value1).ToArray())
                        page.Close()
                    End Sub)
     End Sub
