@@ -121,7 +121,7 @@ Public Class AirDeviceControl
 #Region "Public E&M"
     Public ReadOnly Property State As AirDeviceControlState
         Get
-
+            Return mState
         End Get
     End Property
 
@@ -186,7 +186,8 @@ Public Class AirDeviceControl
     Public Sub InitNew(user As AirUser, strModelName As String, blnIsAirMirror As Boolean)
 
         InitializeComponent()
-
+        mIsAirMirror = blnIsAirMirror
+        If mIsAirMirror Then InitDataGridTop()
     End Sub
 
     Private Sub AddFriend(dgv As tbDataGridViewEx, item As AirFriend, inInsertIndex As Integer)
@@ -257,13 +258,22 @@ Public Class AirDeviceControl
 #Region "Device"
 
     Private Function InitDeviceGridView(strName As String) As tbDataGridViewEx
-
-        Return Nothing
+        Dim dgv As New tbDataGridViewEx(Nothing, Nothing) With {.Name = strName, .Dock = DockStyle.Fill, .MultiSelect = False, .ReadOnly = True}
+        AddHandler dgv.RowEnter, AddressOf mDgvDevice_CurrentCellChanged
+        Return dgv
     End Function
 
 
     Private Sub InitDataGridTop()
-
+        mDgvDevice = InitDeviceGridView("dgvDevice")
+        Me.Controls.Add(mDgvDevice)
+        InitSpecialRow()
+        Dim mgr As AirDeviceManager = DesktopCachedData.Instance.AirSocket.DeviceController
+        AddHandler mgr.OnAirDeviceAdded, Sub(dev) If Me.IsHandleCreated Then Me.BeginInvoke(Sub() AddDev(mDgvDevice, dev, mDgvDevice.RowCount))
+        AddHandler mgr.OnAirDeviceRemoved, Sub(dev) If Me.IsHandleCreated Then Me.BeginInvoke(Sub() RemoveDev(mDgvDevice, dev, 0))
+        For Each dev As AirDevice In mgr.GetDevices()
+            AddDev(mDgvDevice, dev, mDgvDevice.RowCount)
+        Next
     End Sub
 
 #Region "Switch device/Nearby/Friends button-1"
@@ -323,11 +333,16 @@ Public Class AirDeviceControl
 #Region "Select device"
 
     Private Sub InitSpecialRow()
-
+        For Each strView As String In {"HomePage", "SendbyEmail", "Nearby", "Friends", "SystemNotification", "USB"}
+            Dim row As New DataGridViewRow With {.Tag = strView}
+            row.CreateCells(mDgvDevice, strView)
+            mDgvDevice.InsertRow(row, mDgvDevice.RowCount)
+        Next
     End Sub
 
     Public Sub SelectDevice(index As Integer)
-
+        Dim rows As List(Of tbDataGridViewContactRow) = If(mDgvDevice?.Rows.OfType(Of tbDataGridViewContactRow).ToList(), New List(Of tbDataGridViewContactRow))
+        If index >= 0 AndAlso index < rows.Count Then mDgvDevice.CurrentCell = rows(index).Cells(0)
     End Sub
 
     Public Sub SelectDeviceInFileTransfer(index As Integer)
@@ -343,12 +358,13 @@ Public Class AirDeviceControl
 
     Public Function GetSelectedDevice() As AirDevice
 
-        Return Nothing
+        Return TryCast(mDgvDevice?.CurrentRow, tbDataGridViewContactRow)?.Device
 
     End Function
 
     Public Sub SelectDevice(device As AirDevice)
-
+        Dim row As tbDataGridViewContactRow = mDgvDevice?.Rows.OfType(Of tbDataGridViewContactRow).FirstOrDefault(Function(r) r.Device.SerialNumber = device?.SerialNumber)
+        If row IsNot Nothing AndAlso row IsNot mDgvDevice.CurrentRow Then mDgvDevice.CurrentCell = row.Cells(0)
     End Sub
 
     ''' <summary>
@@ -414,12 +430,14 @@ Public Class AirDeviceControl
     End Sub
 
     Private Sub AddDev(dgv As tbDataGridViewEx, dev As quameVik.Android.AirDevice, ByVal intGroupIndex As Integer)
-
-
+        If dgv.Rows.OfType(Of tbDataGridViewContactRow).Any(Function(r) r.Device.SerialNumber = dev.SerialNumber) Then Return
+        Dim row As New tbDataGridViewContactRow(dev)
+        row.CreateCells(dgv, row.Value1)
+        dgv.InsertRow(row, intGroupIndex)
     End Sub
 
     Private Sub RemoveDev(dgv As tbDataGridViewEx, dev As AirDevice, intGroupIndex As Integer)
-
+        dgv.RemoveRow(dgv.Rows.OfType(Of tbDataGridViewContactRow).FirstOrDefault(Function(r) r.Device.SerialNumber = dev.SerialNumber))
     End Sub
 
 #End Region
@@ -427,7 +445,13 @@ Public Class AirDeviceControl
 #Region "Device seletion"
 
     Private Sub mDgvDevice_CurrentCellChanged(sender As Object, e As DataGridViewCellEventArgs)
-
+        If Not EnableSelectDevice OrElse e.RowIndex < 0 Then Return
+        Dim row As DataGridViewRow = mDgvDevice.Rows(e.RowIndex)
+        If TypeOf row Is tbDataGridViewContactRow Then
+            RaiseEvent OnDeviceChange(Me, New AirEventArgs() With {.Device = CType(row, tbDataGridViewContactRow).Device})
+        Else
+            RaiseEvent OnDeviceChange(Me, New AirEventArgs(row.Tag))
+        End If
     End Sub
 
     Private Sub OnChangeDevice(sender As Object, e As AirEventArgs)
@@ -652,17 +676,20 @@ Public Class AirDeviceControl
 #Region "设置上下箭头"
 
     Public Sub GoToSystemNotification()
+        SelectSpecialRow("SystemNotification")
     End Sub
 
 
     Public Sub GoToHomePage()
+        SelectSpecialRow("HomePage")
     End Sub
 
     Public Sub GoToNearby()
+        SelectSpecialRow("Nearby")
     End Sub
 
     Public Sub GoToUSB()
-
+        SelectSpecialRow("USB")
     End Sub
 
 #End Region

@@ -28,9 +28,7 @@ Partial Public Class frmAirMirrorHome
     End Sub
 
     Public Sub ToSystemNotify()
-        If mSystemNotification Is Nothing OrElse mSystemNotification.IsDisposed Then mSystemNotification = New frmSystemNotify()
-        mSystemNotification.Show()
-        mSystemNotification.Activate()
+        mDeviceControl.GoToSystemNotification()
     End Sub
 
     Private Sub OnCloseMainForm(sender As Object, e As EventArgs)
@@ -79,6 +77,7 @@ Partial Public Class frmAirMirrorHome
     End Sub
 
     Public Sub GotoUSB(device As AirDevice)
+        If mUSB Is Nothing OrElse mUSB.IsDisposed Then mUSB = New frmUSBWeb(WebConfig.WEBSITE_BASE_PATH)
     End Sub
 
 End Class

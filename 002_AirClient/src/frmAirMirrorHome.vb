@@ -502,6 +502,7 @@ Partial Public Class frmAirMirrorHome
         Me.rtxtSMSMessage.Name = "rtxtSMSMessage"
         Me.rtxtSMSMessage.Size = New System.Drawing.Size(254, 78)
         Me.rtxtSMSMessage.TabIndex = 1
+        Me.rtxtSMSMessage.Visible = False
         Me.rtxtSMSMessage.Text = ""
         '
         'pnlGroups
@@ -511,6 +512,7 @@ Partial Public Class frmAirMirrorHome
         Me.pnlGroups.Name = "pnlGroups"
         Me.pnlGroups.Size = New System.Drawing.Size(190, 24)
         Me.pnlGroups.TabIndex = 0
+        Me.pnlGroups.Visible = False
         '
         'pnlCloseiCloud
         '
@@ -533,6 +535,7 @@ Partial Public Class frmAirMirrorHome
         Me.pnlCloseiCloud.Padding = New System.Windows.Forms.Padding(36, 0, 36, 40)
         Me.pnlCloseiCloud.Size = New System.Drawing.Size(646, 625)
         Me.pnlCloseiCloud.TabIndex = 6
+        Me.pnlCloseiCloud.Visible = False
         '
         'lblStep4
         '
@@ -671,6 +674,7 @@ Partial Public Class frmAirMirrorHome
         Me.pnlDelete.Name = "pnlDelete"
         Me.pnlDelete.Size = New System.Drawing.Size(646, 625)
         Me.pnlDelete.TabIndex = 5
+        Me.pnlDelete.Visible = False
         '
         'lblDeleteInfo
         '
@@ -718,6 +722,7 @@ Partial Public Class frmAirMirrorHome
         Me.pnlWeb.Name = "pnlWeb"
         Me.pnlWeb.Size = New System.Drawing.Size(10, 10)
         Me.pnlWeb.TabIndex = 45
+        Me.pnlWeb.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'tbWeb
         '
@@ -847,6 +852,7 @@ Partial Public Class frmAirMirrorHome
         Me.btnAirMirror.Name = "btnAirMirror"
         Me.btnAirMirror.Size = New System.Drawing.Size(180, 32)
         Me.btnAirMirror.Text = "Device tools"
+        Me.btnAirMirror.Dock = System.Windows.Forms.DockStyle.Top
         '
         'pnlTab
         '

@@ -1,0 +1,12 @@
+''' <summary>
+''' The side panel as the home page holds it: the home page's entries and the account's phones in one list.
+''' </summary>
+Partial Public Class AirDeviceControl
+    Private mDgvDevice As tbDataGridViewEx
+
+    ''' <summary>Makes the entry of the home page's view current; its row raises OnDeviceChange with the view's name.</summary>
+    Private Sub SelectSpecialRow(strView As String)
+        Dim row As DataGridViewRow = mDgvDevice?.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) strView.Equals(r.Tag))
+        If row IsNot Nothing Then mDgvDevice.CurrentCell = row.Cells(0)
+    End Sub
+End Class
