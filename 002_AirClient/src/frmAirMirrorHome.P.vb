@@ -8,7 +8,7 @@ Partial Public Class frmAirMirrorHome
         MyBase.InitControls()
         mDeviceControl = New AirDeviceControl(CurrentUser, "", True, True, True, True) With {.Dock = DockStyle.Fill}
         pnlDevices.Controls.Add(mDeviceControl)
-        mDeviceControl.SendToBack()
+        mDeviceControl.BringToFront()
         AddHandler mDeviceControl.OnDeviceChange, AddressOf OnDeviceSelectionChange
         mAd = New ucAdvertisement(ComService.Instance.quameVik_Advertisements) With {.Dock = DockStyle.Fill}
         pnlAdvertisement.Controls.Add(mAd)
