@@ -342,7 +342,7 @@ Public Class AirDeviceControl
 
     Public Sub SelectDevice(index As Integer)
         Dim rows As List(Of tbDataGridViewContactRow) = If(mDgvDevice?.Rows.OfType(Of tbDataGridViewContactRow).ToList(), New List(Of tbDataGridViewContactRow))
-        If index >= 0 AndAlso index < rows.Count Then mDgvDevice.CurrentCell = rows(index).Cells(0)
+        If index >= 0 AndAlso index < rows.Count Then SelectRow(rows(index))
     End Sub
 
     Public Sub SelectDeviceInFileTransfer(index As Integer)
@@ -363,8 +363,7 @@ Public Class AirDeviceControl
     End Function
 
     Public Sub SelectDevice(device As AirDevice)
-        Dim row As tbDataGridViewContactRow = mDgvDevice?.Rows.OfType(Of tbDataGridViewContactRow).FirstOrDefault(Function(r) r.Device.SerialNumber = device?.SerialNumber)
-        If row IsNot Nothing AndAlso row IsNot mDgvDevice.CurrentRow Then mDgvDevice.CurrentCell = row.Cells(0)
+        SelectRow(mDgvDevice?.Rows.OfType(Of tbDataGridViewContactRow).FirstOrDefault(Function(r) r.Device.SerialNumber = device?.SerialNumber))
     End Sub
 
     ''' <summary>
