@@ -436,7 +436,8 @@ Public Class AirDeviceControl
     End Sub
 
     Private Sub RemoveDev(dgv As tbDataGridViewEx, dev As AirDevice, intGroupIndex As Integer)
-        dgv.RemoveRow(dgv.Rows.OfType(Of tbDataGridViewContactRow).FirstOrDefault(Function(r) r.Device.SerialNumber = dev.SerialNumber))
+        Dim row As tbDataGridViewContactRow = dgv.Rows.OfType(Of tbDataGridViewContactRow).FirstOrDefault(Function(r) r.Device.SerialNumber = dev.SerialNumber)
+        If row IsNot Nothing Then dgv.RemoveRow(row)
     End Sub
 
 #End Region
