@@ -43,7 +43,7 @@ Partial Public Class frmAirMirrorHome
                 If mSend Is Nothing Then mSend = New frmSendFileByEmail(mApplication, Me)
                 page = mSend
             Case ViewStyle.Nearby
-                If mNearby Is Nothing Then mNearby = New frmNearbyDeviceListview()
+                If mNearby Is Nothing Then mNearby = New frmNearbyDeviceListview(CurrentUser)
                 page = mNearby
             Case ViewStyle.Friends
                 If mFriends Is Nothing Then mFriends = New frmDeviceListViewBase(CurrentUser)

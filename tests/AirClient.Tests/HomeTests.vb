@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Windows.Forms
 Imports quameVik.Android
 
@@ -7,13 +5,9 @@ Imports quameVik.Android
 Public Class HomeTests
     <Fact>
     Public Sub TheListsChoiceShowsItsView()
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Dim server As New PhoneServer(port, IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data"))
-        server.Start()
-        DesktopCachedData.Instance.AirSocket = New AirSocket("http://127.0.0.1:" & port)
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server)
+        DesktopCachedData.Instance.AirSocket = New AirSocket(url)
         Try
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
             Using home As New AirClient.frmAirMirrorHome(AirClient.FrmMain.Instance)
