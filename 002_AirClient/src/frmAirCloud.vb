@@ -51,6 +51,7 @@ Partial Public Class frmAirCloud
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         Me.SelecteDevice(dev)
         Me.mCloudItem = m_Dev.CloudItem
+        Me.ShowDownload()
 
         ' Starts each screen at zero so progress from an earlier run is not shown.
         m_Dev.BackupProgress = 0
@@ -141,8 +142,27 @@ Partial Public Class frmAirCloud
         Me.ShowBackuping()
         If dev.AirSocket IsNot Nothing Then
             dev.AirSocket.SendCloudMsg()
+            dev.CloudItem.IsCancel = False
+            Dim t As New Thread(Sub()
+                                    Try
+                                        dev.PullBackup(AddressOf BackupFolderOf, Sub(p) Me.BeginInvoke(Sub() Me.lnkProgress.Text = p & "%"))
+                                        Me.BeginInvoke(New Action(AddressOf ShowBackupResult))
+                                    Catch ex As Exception When TypeOf ex Is Net.WebException OrElse TypeOf ex Is IOException
+                                        Me.BeginInvoke(New Action(AddressOf ShowFailed))
+                                    End Try
+                                End Sub) With {.IsBackground = True}
+            t.Start()
         End If
     End Sub
+
+    ''' <summary>The backup folder of a file on the phone by its kind; none for other files.</summary>
+    Private Function BackupFolderOf(path As String) As String
+        If path.EndsWith(".apk", StringComparison.OrdinalIgnoreCase) Then Return App.tempUser.FolderAPPBackup
+        If path.StartsWith("/DCIM/") Then Return App.tempUser.FolderPhotoBackup
+        If path.StartsWith("/Movies/") Then Return App.tempUser.FolderVideoBackup
+        If path.StartsWith("/Music/") Then Return App.tempUser.FolderMusicBackup
+        Return Nothing
+    End Function
 
     Private mCheckSetting As frmAirCloudSetting
 

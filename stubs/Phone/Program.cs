@@ -373,7 +373,8 @@ public class PhoneServer
             case "uts":
                 return new JObject { ["photo"] = Newest(Sd(serial, "DCIM")), ["video"] = Newest(Sd(serial, "Movies")) };
             case "asklist":
-                return new JArray(Newer(serial, "DCIM", (long)req["photo"]).Concat(Newer(serial, "Movies", (long)req["video"])));
+                return new JArray(Newer(serial, "DCIM", (long)req["photo"]).Concat(Newer(serial, "Movies", (long)req["video"]))
+                    .Concat(Newer(serial, "Music", Math.Min((long)req["photo"], (long)req["video"]))));
             case "updatelts":
                 if ((bool)req["success"]) File.WriteAllText(Path.Combine(Dir(serial), "lts.txt"), Now.ToString());
                 break;
@@ -469,7 +470,7 @@ public class PhoneServer
     {
         string dir = Sd(serial, folder);
         return !Directory.Exists(dir) ? Enumerable.Empty<JObject>() : new DirectoryInfo(dir).GetFiles("*", SearchOption.AllDirectories).Where(f => Time(f) > lts)
-            .Select(f => new JObject { ["path"] = f.FullName.Substring(Sd(serial, "").Length - 1).Replace('\\', '/'), ["size"] = f.Length, ["time"] = Time(f) });
+            .Select(f => new JObject { ["path"] = f.FullName.Substring(Sd(serial, "").Length).Replace('\\', '/'), ["size"] = f.Length, ["time"] = Time(f) });
     }
 
     /// <summary>

@@ -9,7 +9,7 @@ public partial class AirDevice
     /// <summary>
     /// The phone as the backup records know it: its id, and the database of those records once one is opened.
     /// </summary>
-    public AirCloudPhone Phone => mPhone ??= new AirCloudPhone { uid = SerialNumber };
+    public AirCloudPhone Phone => mPhone ??= new AirCloudPhone { uid = SerialNumber, db = OpenRecords() };
 }
 
 /// <summary>
