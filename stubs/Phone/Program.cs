@@ -380,7 +380,7 @@ public class PhoneServer
                 break;
             case "albums":
                 return new JArray(new[] { "DCIM", "Pictures" }.Select(a => Sd(serial, a)).Where(Directory.Exists).SelectMany(Directory.GetDirectories)
-                    .Select(d => new JObject { ["name"] = Path.GetFileName(d), ["path"] = d.Substring(Sd(serial, "").Length - 1).Replace('\\', '/'), ["count"] = Directory.GetFiles(d).Length }));
+                    .Select(d => new JObject { ["name"] = Path.GetFileName(d), ["path"] = d.Substring(Sd(serial, "").Length).Replace('\\', '/'), ["count"] = Directory.GetFiles(d).Length }));
             case "input":
             case "link":
             case "cloud":
