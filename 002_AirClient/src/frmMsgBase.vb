@@ -86,7 +86,7 @@ Partial Public Class frmMsgBase
         ' The pop-ups stand one above the other from the bottom right of the working area.
         Dim intBottom As Integer = My.Vars.WorkingArea.Bottom
         SyncLock (mLock)
-            For Each frm In mDicCallRingingFrm.Values.Concat(mDicCallMissFrm.Values)
+            For Each frm In mDicCallRingingFrm.Values.Concat(mDicCallMissFrm.Values).Concat(mListFormKey.Select(Function(k) mDictForm(k)))
                 intBottom -= frm.Height
                 frm.Location = New Point(My.Vars.WorkingArea.Right - frm.Width, intBottom)
             Next
@@ -94,9 +94,22 @@ Partial Public Class frmMsgBase
     End Sub
 
     Public Shared Sub AddNotifyForm(strKey As String, frm As frmMsgBase)
+        SyncLock (mLock)
+            RemoveNotifyForm(strKey)
+            mDictForm(strKey) = frm
+            mListFormKey.Add(strKey)
+        End SyncLock
     End Sub
 
     Public Shared Sub RemoveNotifyForm(strKey As String)
+        SyncLock (mLock)
+            Dim frm As frmMsgBase = Nothing
+            If mDictForm.TryGetValue(strKey, frm) Then
+                mDictForm.Remove(strKey)
+                mListFormKey.Remove(strKey)
+                frm.Close()
+            End If
+        End SyncLock
     End Sub
 
     Public Shared Sub ClearFrom()
@@ -179,9 +192,10 @@ Partial Public Class frmMsgBase
 
         Dim dev = mAirSocket.DeviceController.GetDevBySck(sck)
         Dim objGroup = SelecteGroup(dev, e.Parameters!groupid)
-        strUser = objGroup.user_name
-        imgUser = objGroup.user_avatar
-        strPhoneNo = objGroup.mobile_number
+        strUser = objGroup?.user_name
+        imgUser = objGroup?.user_avatar
+        strPhoneNo = If(objGroup?.mobile_number, e.Parameters!number)
+        Dim contact = If(TryCast(e, AirPhoneEventArgs)?.CallInfo.PhoneContact, New PhoneContact With {.PhoneItems = New List(Of ContactItem) From {New PhoneItem With {.Value = strPhoneNo}}})
 
         Application.OpenForms(0).BeginInvoke(New MethodInvoker(
             Sub()
@@ -189,12 +203,27 @@ Partial Public Class frmMsgBase
                                                   .IconImage = imgUser, .ContentMaxRowCount = 1}
                 frm.Content = GetString(If(callState = AirCallState.Ringing, "IncomingCall", "MissedCall")) & " " & strPhoneNo
                 frm.Time = Date.Now
+                ' Reply opens the reply box; sending puts the text into the caller's conversation on the phone.
+                If objGroup IsNot Nothing Then frm.Action = New List(Of CommonMsgButton) From {New CommonMsgButton("Reply", GetString("Reply"))}
+                AddHandler frm.ClickAction, Sub()
+                                                If frm.ViewStyle = frmCommonMsg.MsgViewStyle.Receive Then
+                                                    frm.ViewStyle = frmCommonMsg.MsgViewStyle.Reply
+                                                Else
+                                                    dev.SendSMS(objGroup.GroupId, frm.SendContent)
+                                                    frm.Close()
+                                                End If
+                                            End Sub
+                AddHandler frm.ClickReply, Sub() frm.Close()
+                ' A click on the pop-up opens the caller's contact card.
+                AddHandler frm.ClickForm, Sub() Call New frmCallInfo(contact, dev, sck).Show()
                 AddHandler frm.ClickClose, Sub() frm.Close()
                 AddHandler frm.AutoClose, Sub() frm.Close()
                 AddHandler frm.FormClosed, Sub()
                                                If callState = AirCallState.Ringing Then RemoveCallRingingForm(dev) Else RemoveCallMissForm(dev)
                                                UpdatePosition()
                                            End Sub
+                Dim frmOld As frmMsgBase = Nothing
+                If If(callState = AirCallState.Ringing, mDicCallRingingFrm, mDicCallMissFrm).TryGetValue(dev.Key, frmOld) Then frmOld.Close()
                 If callState = AirCallState.Ringing Then AddCallRingingForm(dev, frm) Else AddCallMissForm(dev, frm)
                 frm.CloseTime = 30000
                 UpdatePosition()

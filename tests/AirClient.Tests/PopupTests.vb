@@ -1,0 +1,41 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports quameVik.Android
+
+''' <summary>The pop-ups' job: a missed call pops up per phone, stacked; Reply sends an SMS to the caller, a click opens the contact card.</summary>
+Public Class PopupTests
+    <Fact>
+    Public Sub MissedCallsPopUpStackedAndReplyAndContactCardWork()
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server, data)
+        DesktopCachedData.Instance.AirSocket = New AirSocket(url)
+        Try
+            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
+            Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
+            main.Show()
+            For Each serial In {"9A271FFAZ00", "R58M12ABCDE"}
+                IO.File.WriteAllText(IO.Directory.CreateDirectory(IO.Path.Combine(data, "phones", serial, "incoming")).FullName & "/c.json", "{""type"":""call"",""number"":""+15550102"",""state"":""missed""}")
+            Next
+            WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 2)
+            Dim pops = AirClient.frmMsgBase.mDicCallMissFrm.Values.Cast(Of AirClient.frmCommonMsg)().ToList()
+            Assert.Equal(pops(1).Bottom, pops(0).Top)
+            Dim pop = pops(0)
+            Dim click = Sub(name As String) GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pop.Controls.Find(name, True)(0), {EventArgs.Empty})
+            click("lblTitle")
+            click("lblTitle")
+            Assert.Equal("Bob Jones", Application.OpenForms.OfType(Of AirClient.frmCallInfo)().Single().Controls.Find("lblTitle", True)(0).Text)
+            click("btnMoreAction1")
+            pop.SendContent = "Call you later"
+            click("btnSend")
+            Assert.Contains("Call you later", pop.Device.GetSMSMessages(2))
+            WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 1)
+            Assert.Equal(My.Computer.Screen.WorkingArea.Bottom, pops(1).Bottom)
+            main.Close()
+        Finally
+            server.Stop()
+            IO.Directory.Delete(data, True)
+        End Try
+    End Sub
+End Class
