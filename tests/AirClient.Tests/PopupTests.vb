@@ -32,6 +32,7 @@ Public Class PopupTests
             Assert.Contains("Call you later", pop.Device.GetSMSMessages(2))
             WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 1)
             Assert.Equal(My.Computer.Screen.WorkingArea.Bottom, pops(1).Bottom)
+            Application.OpenForms.OfType(Of AirClient.frmMsgBase)().ToList().ForEach(Sub(f) f.Close())
             main.Close()
         Finally
             server.Stop()
