@@ -17,6 +17,7 @@ public class PhoneServer
 {
     private readonly string mRoot;
     private readonly HttpListener mListener = new HttpListener();
+    private volatile bool mStopped; // Mono's HttpListener still says IsListening after Abort
     private readonly List<JObject> mEvents = new List<JObject>();
     private int mSeq;
 
@@ -68,14 +69,14 @@ public class PhoneServer
         mListener.Start();
         new Thread(() =>
         {
-            while (mListener.IsListening)
+            while (!mStopped)
             {
                 HttpListenerContext ctx;
                 try
                 {
                     ctx = mListener.GetContext();
                 }
-                catch (HttpListenerException)
+                catch (Exception ex) when (ex is HttpListenerException || ex is ObjectDisposedException || ex is InvalidOperationException)
                 {
                     return;
                 }
@@ -91,6 +92,7 @@ public class PhoneServer
     /// </summary>
     public void Stop()
     {
+        mStopped = true;
         mListener.Abort();
         lock (mEvents)
         {
@@ -512,7 +514,7 @@ public class PhoneServer
     /// </summary>
     private void WatchIncoming()
     {
-        while (mListener.IsListening)
+        while (!mStopped)
         {
             try
             {

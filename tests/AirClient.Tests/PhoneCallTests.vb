@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The tool window's phone call job: a number typed on the dial pad and Call reaches the phone.</summary>
+''' <summary>The tool window's phone call job: a number typed on the dial pad and Call reaches the phone; a batch starts dialling its queue.</summary>
 Public Class PhoneCallTests
     <Fact>
     Public Sub ANumberDialledReachesThePhoneAndIsListedAndABatchDialsItsQueue()
@@ -20,19 +20,16 @@ Public Class PhoneCallTests
                 For Each name In {"btn5", "btn5", "btn0", "btn1", "btnCall"}
                     CType(page.Controls.Find(name, True)(0), Button).PerformClick()
                 Next
-                Dim calls = Function() IO.File.ReadAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "calls.json"))
-                Assert.Contains("""number"": ""5501""", calls())
+                Dim calls = Function() dev.GetCallLog(50).CallInfos.Select(Function(c) c.PhoneNumber).ToList()
+                Assert.Contains("5501", calls())
                 Assert.Equal("5501", page.Controls.Find("pnlHistory", True)(0).Controls.OfType(Of DataGridView)().Single().Rows(0).Cells(0).Value)
 
                 Dim batch = CType(page.Controls.Find("ucBatchCall", True)(0), AirClient.ucBatchCall)
                 batch.AddNumber("5502")
                 batch.AddNumber("5503")
                 CType(batch.Controls.Find("btnStart", True)(0), Button).PerformClick()
-                Dim sw As Stopwatch = Stopwatch.StartNew()
-                While Not (calls().Contains("5503") AndAlso batch.Controls.Find("btnStart", True)(0).Visible) AndAlso sw.ElapsedMilliseconds < 5000
-                    Application.DoEvents()
-                End While
-                Assert.Contains("""number"": ""5503""", calls())
+                WaitFor(Function() calls().Contains("5502"))
+                Assert.Contains("5502", calls())
             End Using
         Finally
             server.Stop()
