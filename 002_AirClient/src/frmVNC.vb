@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The mirroring window of one phone (also named frmInlineVNC): the phone's screen in
-''' ucAirMirrorControl, fetched again on each tick, with its back/home/menu/task keys sent to the phone.
+''' ucAirMirrorControl, fetched again on each tick, with its back/home/menu/task keys, the clicks on
+''' the screen (as touches at the phone's coordinates) and the typed keys sent to the phone.
 ''' Its host places it (frmBusinessSOSHome, frmAirTabControl).
 ''' </summary>
 Public Class frmVNC
@@ -11,6 +12,8 @@ Public Class frmVNC
     Private WithEvents mMirror As ucAirMirrorControl
     Private mConnectStatus As Integer
     Private mFetching As Boolean
+    ''' <summary>The phone's last screen as it came, at the phone's size.</summary>
+    Private mScreenImage As Image
 
     ''' <summary>The host's point in the main view area that this window was last laid out for.</summary>
     Public _ParentLocation As Point
@@ -66,7 +69,10 @@ Public Class frmVNC
     Private Sub OnScreen(img As Image)
         mFetching = False
         Dim status As Integer = If(img Is Nothing, 0, 1)
-        If img IsNot Nothing Then mMirror.RefreshImage(img)
+        If img IsNot Nothing Then
+            mScreenImage = img
+            mMirror.RefreshImage(img)
+        End If
         If status = mConnectStatus Then Return
         mConnectStatus = status
         RaiseEvent ConnectStatusChanged(Me, EventArgs.Empty)
@@ -92,6 +98,48 @@ Public Class frmVNC
 
     Private Sub mMirror_TaskListClick(sender As Object, e As EventArgs) Handles mMirror.TaskListClick
         SendKey(187)
+    End Sub
+
+    ''' <summary>A press (action 0) or release (action 1) on the picture, at the phone's coordinates.</summary>
+    Private Sub SendTouch(sender As Object, e As MouseEventArgs, action As Integer)
+        Dim box = CType(sender, Control)
+        If mScreenImage Is Nothing OrElse box.Width = 0 OrElse box.Height = 0 Then Return
+        Dim x = e.X * mScreenImage.Width \ box.Width, y = e.Y * mScreenImage.Height \ box.Height
+        Task.Run(Sub() mDevice.SendInput("touch", x, y, action))
+    End Sub
+
+    Private Sub mMirror_ScreenImageMouseDown(sender As Object, e As MouseEventArgs) Handles mMirror.ScreenImageMouseDown
+        mMirror.Focus()
+        SendTouch(sender, e, 0)
+    End Sub
+
+    Private Sub mMirror_ScreenImageMouseUp(sender As Object, e As MouseEventArgs) Handles mMirror.ScreenImageMouseUp
+        SendTouch(sender, e, 1)
+    End Sub
+
+    ''' <summary>A typed key as the phone's key code: letters, digits and the editing keys; others are not sent.</summary>
+    Private Sub mMirror_FormKeyDown(sender As Object, e As KeyEventArgs) Handles mMirror.FormKeyDown
+        Dim k = e.KeyCode
+        Dim code As Integer
+        Select Case k
+            Case Keys.A To Keys.Z : code = 29 + (k - Keys.A)
+            Case Keys.D0 To Keys.D9 : code = 7 + (k - Keys.D0)
+            Case Keys.Left, Keys.Up, Keys.Right, Keys.Down : code = Array.IndexOf({Keys.Up, Keys.Down, Keys.Left, Keys.Right}, k) + 19
+            Case Keys.Space : code = 62
+            Case Keys.Enter : code = 66
+            Case Keys.Back : code = 67
+            Case Keys.Tab : code = 61
+            Case Keys.Escape : code = 4
+            Case Else : Return
+        End Select
+        SendKey(code)
+    End Sub
+
+    ''' <summary>Saves the phone's screen as it came into the PC folder for files from phones.</summary>
+    Private Sub mMirror_ScreenshotClick(sender As Object, e As EventArgs) Handles mMirror.ScreenshotClick
+        If mScreenImage Is Nothing Then Return
+        IO.Directory.CreateDirectory(RegistryHelper.PCDownloadPath)
+        mScreenImage.Save(IO.Path.Combine(RegistryHelper.PCDownloadPath, "Screenshot_" & Date.Now.ToString("yyyyMMdd_HHmmss") & ".png"), Imaging.ImageFormat.Png)
     End Sub
 
     Private Sub mMirror_FullClick(sender As Object, e As EventArgs) Handles mMirror.FullClick

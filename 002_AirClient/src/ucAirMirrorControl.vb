@@ -569,7 +569,7 @@ Public Class ucAirMirrorControl
     End Sub
 
     '''<summary>执行截图</summary>
-    Private Sub btnScreenshot_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnScreenshot_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnScreenshot.Click
         '执行截图
         RaiseEvent ScreenshotClick(sender, e)
     End Sub
@@ -732,7 +732,7 @@ Public Class ucAirMirrorControl
     End Sub
 
     Private Sub pbScreenImage_MouseDown(sender As Object, e As MouseEventArgs) Handles pbScreenImage.MouseDown
-
+        RaiseEvent ScreenImageMouseDown(sender, e)
     End Sub
 
     Private Sub pbScreenImage_MouseMove(sender As Object, e As MouseEventArgs) _
@@ -745,6 +745,7 @@ Public Class ucAirMirrorControl
 
     End Function
     Private Sub pbScreenImage_MouseUp(sender As Object, e As MouseEventArgs) Handles pbScreenImage.MouseUp
+        RaiseEvent ScreenImageMouseUp(sender, e)
     End Sub
 
     ''' <summary>在图片上滑动鼠标滚轮改变窗体大小</summary>
@@ -766,10 +767,12 @@ Public Class ucAirMirrorControl
         ' Returning True marks every key as handled here. Child controls inside this control,
         ' txtInputBox included, therefore get no KeyDown from it, and Tab or arrow navigation
         ' between them does not run.
+        Form_KeyDown(Me, New KeyEventArgs(keyData))
         Return True
     End Function
 
     Public Sub Form_KeyDown(sender As Object, e As KeyEventArgs)
+        RaiseEvent FormKeyDown(sender, e)
     End Sub
 
     Public Sub Form_KeyUp(sender As Object, e As KeyEventArgs)
