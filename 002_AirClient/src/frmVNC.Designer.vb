@@ -31,6 +31,7 @@ Partial Class frmVNC
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(360, 640)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
         Me.Name = "frmVNC"
         Me.ShowInTaskbar = False
         Me.Text = "frmVNC"

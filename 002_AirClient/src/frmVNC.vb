@@ -14,6 +14,8 @@ Public Class frmVNC
     Private mFetching As Boolean
     ''' <summary>The phone's last screen as it came, at the phone's size.</summary>
     Private mScreenImage As Image
+    ''' <summary>The last input sent: each next one waits for it, so the phone gets them in order.</summary>
+    Private mInput As Task = Task.FromResult(0)
 
     ''' <summary>The host's point in the main view area that this window was last laid out for.</summary>
     Public _ParentLocation As Point
@@ -81,7 +83,7 @@ Public Class frmVNC
 
     ''' <summary>Android key codes: back 4, home 3, menu 82, recent apps 187.</summary>
     Private Sub SendKey(code As Integer)
-        Task.Run(Sub() mDevice.SendInput("key", 0, 0, code))
+        SendInput("key", 0, 0, code)
     End Sub
 
     Private Sub mMirror_BackClick(sender As Object, e As EventArgs) Handles mMirror.BackClick
@@ -105,11 +107,15 @@ Public Class frmVNC
         Dim box = CType(sender, Control)
         If mScreenImage Is Nothing OrElse box.Width = 0 OrElse box.Height = 0 Then Return
         Dim x = e.X * mScreenImage.Width \ box.Width, y = e.Y * mScreenImage.Height \ box.Height
-        Task.Run(Sub() mDevice.SendInput("touch", x, y, action))
+        SendInput("touch", x, y, action)
+    End Sub
+
+    Private Sub SendInput(kind As String, x As Integer, y As Integer, code As Integer)
+        mInput = mInput.ContinueWith(Sub(t) mDevice.SendInput(kind, x, y, code))
     End Sub
 
     Private Sub mMirror_ScreenImageMouseDown(sender As Object, e As MouseEventArgs) Handles mMirror.ScreenImageMouseDown
-        mMirror.Focus()
+        Me.ActiveControl = mMirror
         SendTouch(sender, e, 0)
     End Sub
 
@@ -118,6 +124,11 @@ Public Class frmVNC
     End Sub
 
     ''' <summary>A typed key as the phone's key code: letters, digits and the editing keys; others are not sent.</summary>
+    ''' <summary>Keys typed while this window, not the mirror, has the focus go the same way.</summary>
+    Private Sub frmVNC_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        mMirror.Form_KeyDown(sender, e)
+    End Sub
+
     Private Sub mMirror_FormKeyDown(sender As Object, e As KeyEventArgs) Handles mMirror.FormKeyDown
         Dim k = e.KeyCode
         Dim code As Integer

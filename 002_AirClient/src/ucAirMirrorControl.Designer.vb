@@ -322,6 +322,7 @@ Partial Class ucAirMirrorControl
         Me.pnlAnnotation.Name = "pnlAnnotation"
         Me.pnlAnnotation.Size = New System.Drawing.Size(422, 179)
         Me.pnlAnnotation.TabIndex = 1
+        Me.pnlAnnotation.Visible = False
         '
         'pnlContainer
         '
