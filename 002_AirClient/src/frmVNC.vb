@@ -31,7 +31,7 @@ Public Class frmVNC
         mTab = tab
         mApp = app
         Me.TopLevel = False
-        mMirror = New ucAirMirrorControl(dev, Me) With {.Dock = DockStyle.Fill}
+        mMirror = New ucAirMirrorControl(dev, Me) With {.Dock = DockStyle.Fill, .Screen = Screen.PrimaryScreen}
         Me.Controls.Add(mMirror)
         Me.tmrScreen.Start()
     End Sub
