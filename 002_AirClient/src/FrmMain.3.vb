@@ -6,14 +6,11 @@ Partial Public Class FrmMain
     Friend ReadOnly lblFullScreen As New tbLabel()
 
     ''' <summary>
-    ''' A ringing or missed call pops up its window (frmMsgBase.ShowForm); a kick-out shows frmKnockOut.
+    ''' A ringing or missed call pops up its window (frmMsgBase.ShowForm); a kick-out shows frmKnockOut (OnSocketCallBack).
     ''' </summary>
     Private Sub SetHooks()
         frmMsgBase.mAirSocket = Socket
         AddHandler Socket.OnCallBack, AddressOf frmMsgBase.ShowForm
-        AddHandler Socket.CallBack, Sub(s, e)
-                                        If e.EventName = AirMsgType.Knockout.ToString() Then Me.BeginInvoke(Sub() Call New frmKnockOut(AirKnockOutType.Kickout).Show())
-                                    End Sub
     End Sub
 
     Private Sub ShowSettings()

@@ -14,17 +14,15 @@ Partial Public Class FrmMain
         mClickedItem = rdo
         Dim page As frmAirBase = Nothing
         If Not mPages.TryGetValue(rdo, page) Then
-            page = If(rdo Is rdoHome, CType(mHome, frmAirBase), If(rdo Is rdoSMS, New frmAndroidSMS(Me), If(rdo Is rdoContacts, CType(New frmContacts(Me), frmAirBase), If(rdo Is rdoFile, CType(New frmFile(Me), frmAirBase), New frmCallRecords(Me)))))
+            page = NewPage(rdo)
             mPages(rdo) = page
-            If page IsNot mHome Then
-                page.TopLevel = False
-                page.FormBorderStyle = FormBorderStyle.None
-                page.Dock = DockStyle.Fill
-                Me.pnlMainView.Controls.Add(page)
-                page.Show()
-                If mDeviceNow IsNot Nothing Then page.SelecteDevice(mDeviceNow)
-                AddHandler OnDeviceChanged, Sub(s, ev) page.SelecteDevice(ev.Device)
-            End If
+            page.TopLevel = False
+            page.FormBorderStyle = FormBorderStyle.None
+            page.Dock = DockStyle.Fill
+            Me.pnlMainView.Controls.Add(page)
+            page.Show()
+            If mDeviceNow IsNot Nothing Then page.SelecteDevice(mDeviceNow)
+            AddHandler OnDeviceChanged, Sub(s, ev) page.SelecteDevice(ev.Device)
         End If
         For Each p As frmAirBase In mPages.Values
             If p.tbSelected <> (p Is page) Then
@@ -34,6 +32,14 @@ Partial Public Class FrmMain
         Next
         page.BringToFront()
     End Sub
+
+    Private Function NewPage(rdo As tbRadioButton) As frmAirBase
+        If rdo Is rdoHome Then Return New frmAirMirrorHome(Me)
+        If rdo Is rdoSMS Then Return New frmAndroidSMS(Me)
+        If rdo Is rdoContacts Then Return New frmContacts(Me)
+        If rdo Is rdoFile Then Return New frmFile(Me)
+        Return New frmCallRecords(Me)
+    End Function
 
     Private Sub btnNotify_Click(sender As Object, e As EventArgs) Handles btnNotify.Click
         If frmMsgCenter.Instance Is Nothing OrElse frmMsgCenter.Instance.IsDisposed Then frmMsgCenter.Instance = New frmMsgCenter()

@@ -165,6 +165,7 @@ Public Class FrmMain
         If Not Me.IsHandleCreated Then Return
         Me.BeginInvoke(Sub()
                            RaiseEvent ApplyCallBackEvent(sender, e)
+                           If e.EventName = AirMsgType.Knockout.ToString() Then Call New frmKnockOut(AirKnockOutType.Kickout).Show()
                            If e.EventType = AirEvent.UPDATE_DEVICES_SUCCESS Then
                                RefreshDevices()
                                DevMgr.HandleAllDevices(Sub(dev) RaiseEvent PushRcnectChanged(dev))

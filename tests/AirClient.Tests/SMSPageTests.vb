@@ -23,10 +23,7 @@ Public Class SMSPageTests
                 frm.Controls.Find("rtxtSMSMessage", True)(0).Text = "On my way"
                 GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.Controls.Find("btnSend", True)(0), {EventArgs.Empty})
                 Assert.Equal("On my way", messages.GetItemText(messages.Items(count)).Split({"  "}, StringSplitOptions.None).Last())
-                Dim sw As Stopwatch = Stopwatch.StartNew()
-                While Newtonsoft.Json.Linq.JObject.Parse(dev.GetSMSMessages(1))("SMSMessages").Count() = count AndAlso sw.ElapsedMilliseconds < 10000
-                    Threading.Thread.Sleep(20)
-                End While
+                WaitFor(Function() Newtonsoft.Json.Linq.JObject.Parse(dev.GetSMSMessages(1))("SMSMessages").Count() > count)
                 Assert.Equal("On my way", CStr(Newtonsoft.Json.Linq.JObject.Parse(dev.GetSMSMessages(1))("SMSMessages").Last()("Content")))
             End Using
         Finally

@@ -1,5 +1,4 @@
 using System.Linq;
-using Newtonsoft.Json.Linq;
 
 namespace quameVik.Android;
 
@@ -11,8 +10,7 @@ public partial class AirSocket
     /// </summary>
     public AirFriend DoLoadFriendById(string id)
     {
-        JToken f = GetAccountData("friends").FirstOrDefault(j => (string)j["id"] == id);
-        return f == null ? null : new AirFriend { AccountID = id, NickName = (string)f["nick"], Mail = (string)f["mail"], AirServerNotifyID = (string)f["notice"] };
+        return LoadFriends().FirstOrDefault(f => f.AccountID == id);
     }
 
     /// <summary>
