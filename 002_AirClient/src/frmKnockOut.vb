@@ -10,12 +10,11 @@ Public Class frmKnockOut
     Private mknockoutType As AirKnockOutType
 
     Public Sub New(ByVal knockoutType As AirKnockOutType)
-        ' InitializeComponent must run before SetInterface and InitControls, because both of those
-        ' use the controls it creates.
+        ' InitializeComponent must run before SetInterface, because it uses the controls it creates;
+        ' InitControls runs once, when the form loads (tbBaseGuiForm).
         mknockoutType = knockoutType
         InitializeComponent()
         SetInterface()
-        InitControls()
     End Sub
 
     ''' <summary>How see-through the window is, in percent (0: opaque).</summary>

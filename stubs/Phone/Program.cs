@@ -20,6 +20,8 @@ public class PhoneServer
     private volatile bool mStopped; // Mono's HttpListener still says IsListening after Abort
     private readonly List<JObject> mEvents = new List<JObject>();
     private int mSeq;
+    private readonly Dictionary<string, string> mSessions = new Dictionary<string, string>(); // account: its newest sign-in
+    private string mPhones; // the phones' details as last pushed
 
     /// <summary>
     /// A premium account; the stand-in answers unpaid unless a test sets it.
@@ -132,7 +134,7 @@ public class PhoneServer
             }
             else if (parts[0] == "push")
             {
-                answer = Push((string)req["account"], (int)req["since"]);
+                answer = Push((string)req["account"], (string)req["session"], (int)req["since"]);
             }
             else if (parts[0] == "nearby")
             {
@@ -162,7 +164,7 @@ public class PhoneServer
 
     private IEnumerable<JObject> Devices()
     {
-        return Directory.GetDirectories(Path.Combine(mRoot, "phones")).Select(d => JObject.Parse(File.ReadAllText(Path.Combine(d, "device.json"))));
+        return Directory.GetDirectories(Path.Combine(mRoot, "phones")).Select(d => Path.Combine(d, "device.json")).Where(File.Exists).Select(f => JObject.Parse(File.ReadAllText(f)));
     }
 
     private object Account(string what, JObject req)
@@ -179,9 +181,22 @@ public class PhoneServer
         switch (what)
         {
             case "login":
+                // A sign-in kicks out the account's older session.
+                string session = Guid.NewGuid().ToString("N");
+                lock (mSessions)
+                {
+                    if (mSessions.TryGetValue((string)acc["account"], out string older))
+                    {
+                        Raise(new JObject { ["account"] = acc["account"], ["session"] = older, ["type"] = "Knockout" });
+                    }
+
+                    mSessions[(string)acc["account"]] = session;
+                }
+
                 return new JObject
                 {
                     ["code"] = 1,
+                    ["session"] = session,
                     ["user"] = new JObject { ["account"] = acc["account"], ["id"] = acc["id"], ["nick"] = acc["nick"], ["vip"] = Paid },
                     ["devices"] = devices
                 };
@@ -211,9 +226,9 @@ public class PhoneServer
     }
 
     /// <summary>
-    /// Waits up to 25 s for events of the account newer than since.
+    /// Waits up to 25 s for events of the account (and of this session) newer than since.
     /// </summary>
-    private object Push(string account, int since)
+    private object Push(string account, string session, int since)
     {
         lock (mEvents)
         {
@@ -225,7 +240,7 @@ public class PhoneServer
             return new JObject
             {
                 ["seq"] = mSeq,
-                ["events"] = new JArray(mEvents.Where(e => (int)e["seq"] > since && (string)e["account"] == account))
+                ["events"] = new JArray(mEvents.Where(e => (int)e["seq"] > since && (string)e["account"] == account && (e["session"] == null || (string)e["session"] == session)))
             };
         }
     }
@@ -233,9 +248,15 @@ public class PhoneServer
     private void Raise(string serial, string type, JObject data)
     {
         string account = (string)Devices().First(d => (string)d["serial"] == serial)["account"];
+        Raise(new JObject { ["account"] = account, ["serial"] = serial, ["type"] = type, ["data"] = data });
+    }
+
+    private void Raise(JObject ev)
+    {
         lock (mEvents)
         {
-            mEvents.Add(new JObject { ["seq"] = ++mSeq, ["account"] = account, ["serial"] = serial, ["type"] = type, ["data"] = data });
+            ev["seq"] = ++mSeq;
+            mEvents.Add(ev);
             Monitor.PulseAll(mEvents);
         }
     }
@@ -510,7 +531,8 @@ public class PhoneServer
     }
 
     /// <summary>
-    /// Reads the files dropped into phones/*/incoming/ twice a second.
+    /// Reads the files dropped into phones/*/incoming/ twice a second; when the phones change (a folder
+    /// added or removed, a device.json changed), pushes each account its phones.
     /// </summary>
     private void WatchIncoming()
     {
@@ -523,6 +545,17 @@ public class PhoneServer
                     Incoming(Path.GetFileName(Path.GetDirectoryName(Path.GetDirectoryName(file))), JObject.Parse(File.ReadAllText(file)));
                     File.Delete(file);
                 }
+
+                string phones = string.Join("\n", Devices().Select(d => d.ToString(Formatting.None)));
+                if (mPhones != null && phones != mPhones)
+                {
+                    foreach (JToken acc in JArray.Parse(File.ReadAllText(Path.Combine(mRoot, "accounts.json"))))
+                    {
+                        Raise(new JObject { ["account"] = acc["account"], ["type"] = "devices", ["data"] = new JObject { ["devices"] = new JArray(Devices().Where(d => (string)d["account"] == (string)acc["account"])) } });
+                    }
+                }
+
+                mPhones = phones;
             }
             catch (Exception ex) when (ex is IOException || ex is JsonException)
             {

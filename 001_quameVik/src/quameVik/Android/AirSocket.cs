@@ -16,6 +16,7 @@ namespace quameVik.Android;
 public partial class AirSocket
 {
     private int mLastSeq;
+    private string mSession;
     private Thread mPushThread;
     private volatile bool mRunning;
 
@@ -70,16 +71,27 @@ public partial class AirSocket
 
     /// <summary>
     /// Signs in; on success the account's phones fill DeviceController and the push channel starts.
-    /// Returns null when the server refuses the account.
+    /// Returns null when the server refuses the account or is out of reach. A sign-in again
+    /// replaces the push channel of the last one.
     /// </summary>
     public AirUser Login(string account, string password)
     {
-        JObject jo = (JObject)Post("/account/login", new { account, password });
+        JObject jo;
+        try
+        {
+            jo = (JObject)Post("/account/login", new { account, password });
+        }
+        catch (WebException)
+        {
+            return null;
+        }
+
         if ((int)jo["code"] != 1)
         {
             return null;
         }
 
+        mSession = (string)jo["session"];
         User = jo["user"].ToObject<AirUser>();
         User.Password = password;
         DeviceController.Update((JArray)jo["devices"]);
@@ -186,14 +198,20 @@ public partial class AirSocket
     /// <summary>
     /// Waits for pushes. A failed poll marks the link down (CallBack AUTO_CONNECT_FAILED) and
     /// retries every second; the first poll that answers again reloads the phones (UPDATE_DEVICES_SUCCESS).
+    /// The loop of an older sign-in ends with its poll.
     /// </summary>
     private void PushLoop()
     {
-        while (mRunning)
+        while (mRunning && mPushThread == Thread.CurrentThread)
         {
             try
             {
-                JObject jo = (JObject)Post("/push", new { account = User.Account, since = mLastSeq });
+                JObject jo = (JObject)Post("/push", new { account = User.Account, session = mSession, since = mLastSeq });
+                if (mPushThread != Thread.CurrentThread)
+                {
+                    return;
+                }
+
                 if (!IsConnected)
                 {
                     IsConnected = true;
@@ -228,6 +246,14 @@ public partial class AirSocket
         {
             DeviceController.Update((JArray)data["devices"]);
             Raise(DevicesChanged, this, new AirEventArgs(EventType.Connect));
+            return;
+        }
+
+        if (type == AirMsgType.Knockout.ToString())
+        {
+            // Signed in elsewhere: this session's pushes end until a sign-in again.
+            Close();
+            Raise(CallBack, this, new AirEventArgs(type));
             return;
         }
 
