@@ -22,7 +22,7 @@ Public Class frmSendMailGuide
         Me.Close()
     End Sub
 
-    Private Sub frmSendMailGuide_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmSendMailGuide_Resize(sender As Object, e As EventArgs) Handles Me.Resize, Me.Load
 
         ' Keeps Try now 20 pixels from the right edge, e.g. 616 - 90 - 20 = 506; Cancel takes the
         ' same Left so both stay aligned.
