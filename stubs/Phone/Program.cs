@@ -36,6 +36,7 @@ public class PhoneServer
     {
         PhoneServer server = new PhoneServer(int.Parse(args[0]), args.Length > 1 ? args[1] : Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data"));
         server.Start();
+        new MailServer(args.Length > 2 ? int.Parse(args[2]) : 2525, Path.Combine(server.mRoot, "mail")).Start();
         Console.WriteLine("phones on http://127.0.0.1:" + args[0] + "/ ; type: <serial> sms <number> <text> | call <number> [missed] | notify <title> <text>");
         string line;
         while ((line = Console.ReadLine()) != null)
