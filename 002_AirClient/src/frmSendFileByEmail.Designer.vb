@@ -257,7 +257,7 @@ Partial Class frmSendFileByEmail
         'pnlSuccess
         '
         Me.pnlSuccess.BackColor = System.Drawing.Color.Transparent
-        Me.pnlSuccess.Controls.Add(Me.btnSend)
+        Me.pnlMain.Controls.Add(Me.btnSend)
         Me.pnlSuccess.Controls.Add(Me.lblSendInfo)
         Me.pnlSuccess.Controls.Add(Me.btnNew)
         Me.pnlSuccess.Controls.Add(Me.picSuccess)

@@ -60,6 +60,8 @@ Public Class frmSendFileByEmail
         AddHandler btnSend.Click, AddressOf Me.btnSend_Click
         AddHandler picAttachment.Click, AddressOf Me.BrowseFile
         AddHandler lblAttachment.Click, AddressOf Me.BrowseFile
+        AddHandler pnlMain.DragEnter, AddressOf Me.Panel_DragEnter
+        AddHandler pnlMain.DragDrop, AddressOf Me.Panel_DragDrop
         GesturesMgr.AddHover(btnRemove, picUploading, lblFileName, lblSize, lblSpeed)
         SetPanelShadow(Me.pnlContent)
         SetPanelShadow(Me.rtxtContent)
@@ -118,9 +120,15 @@ Public Class frmSendFileByEmail
 
         ' Cancelling the dialog leaves the attachment list and count unchanged.
         If Not ofdAttachments.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Return
+        AddFiles(ofdAttachments.FileNames)
+    End Sub
 
+    ''' <summary>
+    ''' Attaches the files chosen in the dialog or dropped on the page.
+    ''' </summary>
+    Private Sub AddFiles(files As String())
         Dim blnIsAdded As Boolean
-        For Each strFilePath As String In ofdAttachments.FileNames
+        For Each strFilePath As String In files
             Dim f As New FileInfo(strFilePath)
             'Ignore files if its size overstep the limit size
             Dim lngMaxSize As Long = GetMaxFileSize()
@@ -263,13 +271,11 @@ Public Class frmSendFileByEmail
 #Region " Send Email "
 
     ''' <summary>
-    ''' The success view is shown straight away, while the message is still being built on the
-    ''' worker thread.
+    ''' The message is built and sent on a worker thread; its result is shown when it is known.
     ''' </summary>
     Private Sub btnSend_Click(sender As Object, e As EventArgs)
         mParent.tbWeb.Visible = False
         SendEmail()
-        Me.SwitchView(ViewStyle.Success)
 
     End Sub
 
@@ -306,13 +312,16 @@ Public Class frmSendFileByEmail
             Using smtp As New SmtpClient()
                 smtp.Send(mMsg)
             End Using
-            OnSuccess()
-            OnUpLoadInfo(AirUploadInternetErrorCode.Succeed)
+            Me.BeginInvoke(Sub()
+                               OnSuccess()
+                               OnUpLoadInfo(AirUploadInternetErrorCode.Succeed)
+                           End Sub)
 
         Catch ex As Exception
-            ' Every failure, including a bad address or an unreadable file, is reported with the
-            ' NOCONNECTION code.
-            OnUpLoadInfo(AirUploadInternetErrorCode.NOCONNECTION)
+            ' A missing or bad address is an illegal mail; the server's refusal an SMTP error.
+            Dim code As AirUploadInternetErrorCode = If(TypeOf ex Is FormatException OrElse TypeOf ex Is ArgumentException, AirUploadInternetErrorCode.IllegalMailErr,
+                                                        If(TypeOf ex Is SmtpException, AirUploadInternetErrorCode.SmtpErr, AirUploadInternetErrorCode.NOCONNECTION))
+            Me.BeginInvoke(Sub() OnUpLoadInfo(code))
         End Try
     End Sub
 
@@ -324,8 +333,7 @@ Public Class frmSendFileByEmail
     End Sub
 
     ''' <summary>
-    ''' Whatever the code, including Succeed, the form is cleared and returned to the email view
-    ''' afterwards.
+    ''' Whatever the code, the form is cleared; a sent mail shows the success view, a failure the email view.
     ''' </summary>
     Private Sub OnUpLoadInfo(intCode As Integer)
         Select Case intCode
@@ -351,7 +359,7 @@ Public Class frmSendFileByEmail
         End Select
 
         Me.Clear()
-        Me.SwitchView(ViewStyle.Email)
+        Me.SwitchView(If(intCode = AirUploadInternetErrorCode.Succeed, ViewStyle.Success, ViewStyle.Email))
     End Sub
 
     ''' <summary>
@@ -458,6 +466,12 @@ Public Class frmSendFileByEmail
     End Sub
 
     Private Sub Panel_DragDrop(sender As Object, e As DragEventArgs)
+        If Not e.Data.GetDataPresent(DataFormats.FileDrop) Then Return
+        If mCurrentAttachmentCount >= mMaxAttachmentCount Then
+            ShowAttachmentLimit()
+        Else
+            AddFiles(CType(e.Data.GetData(DataFormats.FileDrop), String()))
+        End If
     End Sub
 
     Private Sub rtxtSMSMessage_Drop(sender As Object, e As DragEventArgs)
