@@ -271,6 +271,7 @@ Public Class AirDeviceControl
         Dim mgr As AirDeviceManager = DesktopCachedData.Instance.AirSocket.DeviceController
         AddHandler mgr.OnAirDeviceAdded, Sub(dev) If Me.IsHandleCreated Then Me.BeginInvoke(Sub() AddDev(mDgvDevice, dev, mDgvDevice.RowCount))
         AddHandler mgr.OnAirDeviceRemoved, Sub(dev) If Me.IsHandleCreated Then Me.BeginInvoke(Sub() RemoveDev(mDgvDevice, dev, 0))
+        AddHandler DesktopCachedData.Instance.AirSocket.DeviceStatusChanges, AddressOf OnDeviceStatusChanges
         For Each dev As AirDevice In mgr.GetDevices()
             AddDev(mDgvDevice, dev, mDgvDevice.RowCount)
         Next
@@ -458,7 +459,15 @@ Public Class AirDeviceControl
 
     End Sub
 
+    ''' <summary>The phone's row shows its name as it is now.</summary>
     Private Sub OnDeviceStatusChanges(sender As Object, e As AirDeviceStatusArgs)
+        If Not Me.IsHandleCreated Then Return
+        Me.BeginInvoke(Sub()
+                           For Each row As tbDataGridViewContactRow In mDgvDevice.Rows.OfType(Of tbDataGridViewContactRow).Where(Function(r) r.Device.SerialNumber = e.Device.SerialNumber)
+                               row.Value1 = e.Device.NickName
+                               mDgvDevice.InvalidateRow(row.Index)
+                           Next
+                       End Sub)
 
     End Sub
 

@@ -9,10 +9,6 @@ Public NotInheritable Class DirectoryUploadTask
     Public Shared Sub Start(paths As String())
         Dim dev As AirDevice = FrmMain.Instance.DeviceNow
         If dev Is Nothing Then Return
-        Dim popup As New frmSendFilesPopup()
-        For Each strPath As String In paths
-            popup.AddFileToTask(dev.SerialNumber, strPath, Directory.Exists(strPath))
-        Next
-        popup.Show()
+        frmSendFilesPopup.Send(dev, paths)
     End Sub
 End Class

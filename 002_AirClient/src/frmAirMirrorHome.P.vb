@@ -12,6 +12,8 @@ Partial Public Class frmAirMirrorHome
         AddHandler mDeviceControl.OnDeviceChange, AddressOf OnDeviceSelectionChange
         mAd = New ucAdvertisement(ComService.Instance.quameVik_Advertisements) With {.Dock = DockStyle.Fill}
         pnlAdvertisement.Controls.Add(mAd)
+        ' Without ads (the ad service gives none) the strip is not shown.
+        pnlAdvertisement.Visible = ComService.Instance.quameVik_Advertisements.Count > 0
         mDeviceControl.GoToHomePage()
     End Sub
 
@@ -46,7 +48,7 @@ Partial Public Class frmAirMirrorHome
                 If mNearby Is Nothing Then mNearby = New frmNearbyDeviceListview(CurrentUser)
                 page = mNearby
             Case ViewStyle.Friends
-                If mFriends Is Nothing Then mFriends = New frmDeviceListViewBase(CurrentUser)
+                If mFriends Is Nothing Then mFriends = New frmFriends(CurrentUser, True, False, True)
                 page = mFriends
             Case ViewStyle.SystemNotification
                 If mSystemNotification Is Nothing OrElse mSystemNotification.IsDisposed Then mSystemNotification = New frmSystemNotify()

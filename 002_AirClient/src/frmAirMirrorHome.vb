@@ -61,7 +61,7 @@ Partial Public Class frmAirMirrorHome
     Private mSend As frmSendFileByEmail
     Private mHomePage As frmHomepage
     Private mNearby As frmNearbyDeviceListview
-    Private mFriends As frmDeviceListViewBase
+    Private mFriends As frmFriends
     Private mSystemNotification As frmSystemNotify
     Private mAirMirrorGuide As frmAirMirrorGuide
     Private mUSB As frmUSBWeb

@@ -37,6 +37,7 @@ Partial Class frmAirTabControl
         Me.picUnderLine = New System.Windows.Forms.PictureBox()
         Me.picLoading = New System.Windows.Forms.PictureBox()
         Me.pnlPhoneCall = New quameVik.Components.tbPanel()
+        Me.btnClose = New quameVik.Components.tbButton()
         Me.SuspendLayout()
         '
         'picUserIcon
@@ -94,10 +95,22 @@ Partial Class frmAirTabControl
         'btnEdit
         '
         Me.btnEdit.Name = "btnEdit"
+        Me.btnEdit.Dock = System.Windows.Forms.DockStyle.Right
+        Me.btnEdit.Width = 80
+        Me.btnEdit.Text = "Rename"
         '
         'txtEditName
         '
         Me.txtEditName.Name = "txtEditName"
+        Me.txtEditName.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtEditName.Visible = False
+        '
+        'btnClose
+        '
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Dock = System.Windows.Forms.DockStyle.Right
+        Me.btnClose.Width = 36
+        Me.btnClose.Text = "×"
         '
         'picUnderLine
         '
@@ -124,6 +137,9 @@ Partial Class frmAirTabControl
         Me.pnlTop.Height = 36
         Me.lblUserName.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlTop.Controls.Add(Me.lblUserName)
+        Me.pnlTop.Controls.Add(Me.txtEditName)
+        Me.pnlTop.Controls.Add(Me.btnEdit)
+        Me.pnlTop.Controls.Add(Me.btnClose)
         Me.ClientSize = New System.Drawing.Size(800, 600)
         Me.Controls.Add(Me.pnlMain)
         Me.Controls.Add(Me.pnlFileManagement)
@@ -155,4 +171,5 @@ Partial Class frmAirTabControl
     Friend WithEvents picUnderLine As PictureBox
     Friend WithEvents picLoading As PictureBox
     Friend WithEvents pnlPhoneCall As quameVik.Components.tbPanel
+    Friend WithEvents btnClose As quameVik.Components.tbButton
 End Class

@@ -240,10 +240,35 @@ Public Class frmAirTabControl
     End Sub
 
 
-    Private Sub btnEdit_Click(sender As Object, e As EventArgs)
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
     End Sub
 
-    Private Sub endEdit_Click(sender As Object, e As EventArgs)
+    ''' <summary>The phone's name becomes editable in the title; a second click ends the edit.</summary>
+    Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
+        If mEditStatus = EditNameStatus.Editing Then
+            endEdit_Click(sender, e)
+            Return
+        End If
+        mEditStatus = EditNameStatus.Editing
+        txtEditName.Text = Title
+        txtEditName.Visible = True
+        txtEditName.BringToFront()
+        txtEditName.Focus()
+    End Sub
+
+    ''' <summary>Enter or leaving the box ends the edit: a new name goes to the phone, an empty one is refused.</summary>
+    Private Sub endEdit_Click(sender As Object, e As EventArgs) Handles txtEditName.KeyDown, txtEditName.Leave
+        If mEditStatus <> EditNameStatus.Editing OrElse (TypeOf e Is KeyEventArgs AndAlso CType(e, KeyEventArgs).KeyCode <> Keys.Enter) Then Return
+        txtEditName.Visible = False
+        Dim strName As String = txtEditName.Text.Trim()
+        If strName = "" Then
+            ShowEditFailed()
+        ElseIf strName = Title Then
+            ShowEndLoading()
+        Else
+            SetDeviceName(strName)
+        End If
     End Sub
 
     Private mEditStatus As EditNameStatus
@@ -259,16 +284,29 @@ Public Class frmAirTabControl
     End Enum
 
     Private Sub ShowEditSuccess()
-
+        Title = mDev.NickName
+        ShowEndLoading()
     End Sub
     Private Sub ShowEditFailed()
-
+        ShowFadeOutNotifier("The name was not changed.")
+        ShowEndLoading()
     End Sub
     Private Sub ShowEndLoading()
         mEditStatus = EditNameStatus.None
+        btnEdit.Enabled = True
     End Sub
     Private Sub SetDeviceName(strNewName As String)
         mEditStatus = EditNameStatus.Loading
+        btnEdit.Enabled = False
+        Call New Threading.Thread(Sub()
+                                      Try
+                                          mDev.AirSocket.SetDeviceName(strNewName)
+                                          Me.BeginInvoke(New MethodInvoker(AddressOf ShowEditSuccess))
+                                      Catch ex As Exception When TypeOf ex Is Net.WebException OrElse TypeOf ex Is InvalidOperationException
+                                          Logger.WriteLine(ex)
+                                          Me.BeginInvoke(New MethodInvoker(AddressOf ShowEditFailed))
+                                      End Try
+                                  End Sub) With {.IsBackground = True}.Start()
     End Sub
     Private mSelectedType As AirTabControlButtonType
 

@@ -72,6 +72,7 @@ Public Class frmDeviceListViewBase
     Protected Overrides Sub InitControls()
         mDevices = DataFacade.LoadAllDevicesNickname() '初始化各设备的昵称至字典
         pnlBottom.Visible = True
+        btnRefresh.Text = "↻"
     End Sub
 
     Protected Overridable Sub IntiData()
@@ -164,7 +165,7 @@ Public Class frmDeviceListViewBase
             RemoveHandler .AfterLabelEdit, AddressOf lvw_AfterLabelEdit
             RemoveHandler .DrawItem, AddressOf lvw_DrawItem
             RemoveHandler .SelectedIndexChanged, AddressOf lvw_SelectedIndexChanged
-            RemoveHandler .DoubleClick, AddressOf lvw_DoubleClick
+            RemoveHandler .MouseDoubleClick, AddressOf lvw_DoubleClick
             RemoveHandler .MouseMove, AddressOf lvw_MouseMove
             RemoveHandler .MouseClick, AddressOf lvw_MouseClick
             RemoveHandler .CellEditFinished, AddressOf lvw_CellEditFinished
@@ -176,7 +177,7 @@ Public Class frmDeviceListViewBase
             AddHandler .AfterLabelEdit, AddressOf lvw_AfterLabelEdit '编辑完成列表单元，下位机返回调用该事件，从新设置昵称至设备
             AddHandler .DrawItem, AddressOf lvw_DrawItem '绘制列表单元
             AddHandler .SelectedIndexChanged, AddressOf lvw_SelectedIndexChanged ''SelectedIndexChanged-表中单元选中时发生
-            AddHandler .DoubleClick, AddressOf lvw_DoubleClick '双击
+            AddHandler .MouseDoubleClick, AddressOf lvw_DoubleClick '双击
             AddHandler .MouseMove, AddressOf lvw_MouseMove '鼠标滑动
             AddHandler .MouseClick, AddressOf lvw_MouseClick '鼠标单击事件 单击、滑过时才会触发  右键的单击、双击才会触发(左键的单击、双击不会触发)
             AddHandler .CellEditFinished, AddressOf lvw_CellEditFinished
@@ -209,8 +210,13 @@ Public Class frmDeviceListViewBase
         Return col.GetName.ToUpper
     End Function
 
+    ''' <summary>Sends the files chosen in a dialog to the device of the item under the mouse.</summary>
     Private Sub OpenItem(lvw As ListView, e As MouseEventArgs)
-
+        Dim item As OLVListItem = TryCast(lvw.GetItemAt(e.X, e.Y), OLVListItem)
+        If item Is Nothing Then Return
+        Using dlg As New OpenFileDialog With {.Multiselect = True}
+            If dlg.ShowDialog(Me) = DialogResult.OK Then SendFiles(item.RowObject, dlg.FileNames)
+        End Using
     End Sub
 
     Private Sub ImageView_Delete(sender As Object, e As ImageEventArgs)
@@ -239,7 +245,7 @@ Public Class frmDeviceListViewBase
     End Sub
 
     Protected Sub lvw_DoubleClick(sender As Object, e As MouseEventArgs)
-
+        OpenItem(sender, e)
     End Sub
 
     Protected Sub lvw_MouseMove(sender As Object, e As MouseEventArgs)
@@ -259,7 +265,9 @@ Public Class frmDeviceListViewBase
     End Sub
 
     Protected Sub lvw_SelectedIndexChanged(sender As Object, e As EventArgs)
-
+        Dim lvw As ListView = sender
+        SelectedDevice = If(lvw.SelectedItems.Count = 0, Nothing, TryCast(lvw.SelectedItems(0), OLVListItem)?.RowObject)
+        RaiseEvent OnSelectDevice(Me, New AirEventArgs() With {.Device = SelectedDevice})
     End Sub
 
     Protected Overridable Sub lvw_CellEditStarting(ByVal sender As Object, ByVal e As CellEditEventArgs)
@@ -384,7 +392,7 @@ Public Class frmDeviceListViewBase
     End Sub
 
     Protected Overridable Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
-
+        OnRefresh()
     End Sub
 
     ''' <summary>
@@ -399,7 +407,8 @@ Public Class frmDeviceListViewBase
     End Sub
 
     Protected Sub HideLoading()
-
+        picLoading.Visible = False
+        btnRefresh.Enabled = True
     End Sub
 
     Protected Overridable Sub OnSearch()
@@ -464,11 +473,7 @@ Public Class frmDeviceListViewBase
     End Sub
 
     Public Sub SendFiles(dev As AirDevice, strFiles As String())
-        Dim popup As New frmSendFilesPopup()
-        For Each strFile As String In strFiles
-            popup.AddFileToTask(dev.SerialNumber, strFile, IO.Directory.Exists(strFile))
-        Next
-        popup.Show()
+        frmSendFilesPopup.Send(dev, strFiles)
     End Sub
 
     Protected Sub ShowGoUnlock(strText As String, dev As AirDevice, blnIsFolder As Boolean)

@@ -16,6 +16,7 @@ Partial Class frmFriends
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.pnlDgv = New quameVik.Components.tbPanel()
+        Me.btnAddFriends = New quameVik.Components.tbButton()
         Me.SuspendLayout()
         '
         'pnlDgv
@@ -23,10 +24,18 @@ Partial Class frmFriends
         Me.pnlDgv.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlDgv.Name = "pnlDgv"
         '
+        'btnAddFriends
+        '
+        Me.btnAddFriends.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.btnAddFriends.Name = "btnAddFriends"
+        Me.btnAddFriends.Size = New System.Drawing.Size(260, 32)
+        Me.btnAddFriends.Text = "Add a friend"
+        '
         'frmFriends
         '
         Me.ClientSize = New System.Drawing.Size(260, 500)
         Me.Controls.Add(Me.pnlDgv)
+        Me.Controls.Add(Me.btnAddFriends)
         Me.Name = "frmFriends"
         Me.ResumeLayout(False)
     End Sub

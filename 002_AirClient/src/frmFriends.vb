@@ -134,6 +134,9 @@ Public Class frmFriends
         AddHandler dgv.MouseEnter, AddressOf dgv_MouseEnter
 
         AddHandler dgv.SelectionChanged, AddressOf mDgvContact_SelectionChanged
+        dgv.AllowDrop = True
+        AddHandler dgv.DragEnter, AddressOf dgvDevice_DragEnter
+        AddHandler dgv.DragDrop, AddressOf dgvDevice_DragDrop
         pnlDgv.Controls.Add(dgv)
 
         Return dgv
@@ -222,7 +225,7 @@ Public Class frmFriends
         mRow = New tbDataGridViewContactRow(item)
         ' Each new contact row gets an explicit white background, whatever the grid default is.
         mRow.BackColor = ColorTranslator.FromHtml("#FFFFFF")
-
+        AddHandler mRow.DeleteEvent, AddressOf row_DeleteEvent
 
         dgv.InsertRow(mRow, inInsertIndex)
     End Sub
@@ -277,6 +280,7 @@ Public Class frmFriends
     End Function
 
     Private Sub RemoveRow(row As tbDataGridViewContactRow)
+        mDgvContact.RemoveRow(row)
     End Sub
 
     ''' <summary>
@@ -300,8 +304,11 @@ Public Class frmFriends
         Return Nothing
     End Function
 
+    ''' <summary>The friend of the row under the point (screen coordinates), if any.</summary>
     Public Function GetFriendByPos(pos As Point) As AirFriend
-        Return Nothing
+        Dim pt As Point = mDgvContact.PointToClient(pos)
+        Dim intRow As Integer = mDgvContact.HitTest(pt.X, pt.Y).RowIndex
+        Return If(intRow < 0, Nothing, TryCast(mDgvContact.Rows(intRow), tbDataGridViewContactRow)?.PhoneFriend)
     End Function
 
 #End Region
@@ -330,11 +337,13 @@ Public Class frmFriends
 
 #Region " dgvDevice事件 "
     Private Sub dgvDevice_DragEnter(sender As Object, e As DragEventArgs)
-
-
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
     End Sub
-    Private Sub dgvDevice_DragDrop(sender As Object, e As DragEventArgs)
 
+    ''' <summary>The files dropped on a friend go to the friend's main phone.</summary>
+    Private Sub dgvDevice_DragDrop(sender As Object, e As DragEventArgs)
+        Dim aFriend As AirFriend = GetFriendByPos(New Point(e.X, e.Y))
+        If aFriend IsNot Nothing AndAlso e.Data.GetDataPresent(DataFormats.FileDrop) Then frmSendFilesPopup.Send(aFriend.DummyDevice, e.Data.GetData(DataFormats.FileDrop))
     End Sub
 
     Private Sub dgvDevice_DragLeave(sender As Object, e As EventArgs)
@@ -370,7 +379,16 @@ Public Class frmFriends
 
     End Sub
 
-    Private Sub btnAddFriends_Click(sender As Object, e As EventArgs)
+    ''' <summary>Asks for the mail of the account to make a friend, then lists the friends again.</summary>
+    Private Sub btnAddFriends_Click(sender As Object, e As EventArgs) Handles btnAddFriends.Click
+        Dim strMail As String = InputBox("Mail of the friend's account", btnAddFriends.Text).Trim()
+        If strMail = "" Then Return
+        Try
+            DesktopCachedData.Instance.AirSocket.AddFriend(strMail)
+        Catch ex As Net.WebException
+            Logger.WriteLine(ex)
+        End Try
+        RefreshFriend()
     End Sub
 
     Private Sub OnAddFriendClose(sender As Object, e As EventArgs)
@@ -379,12 +397,18 @@ Public Class frmFriends
     End Sub
 
     Private Sub row_DeleteEvent(sender As Object, e As EventArgs)
-
-
+        Call New Threading.Thread(AddressOf ThreadRemoveFriend) With {.IsBackground = True}.Start(sender)
     End Sub
 
+    ''' <summary>The friend of the row is removed from the account, then its row from the list.</summary>
     Private Sub ThreadRemoveFriend(obj As Object)
-
+        Dim row As tbDataGridViewContactRow = obj
+        Try
+            DesktopCachedData.Instance.AirSocket.RemoveFriend(row.PhoneFriend)
+            Me.BeginInvoke(Sub() RemoveRow(row))
+        Catch ex As Net.WebException
+            Logger.WriteLine(ex)
+        End Try
     End Sub
 
     Public Sub OnFriendChanged(sender As Object, e As AirFriendArgs)
@@ -432,7 +456,9 @@ Public Class frmFriends
 
     Public Sub RefreshFriend()
         Try
-            For Each item As AirFriend In DesktopCachedData.Instance.AirSocket.LoadFriends()
+            Dim lstFriends As List(Of AirFriend) = DesktopCachedData.Instance.AirSocket.LoadFriends()
+            mDgvContact.Rows.Clear()
+            For Each item As AirFriend In lstFriends
                 AddRowToBottom(item)
             Next
         Catch ex As Net.WebException

@@ -17,6 +17,7 @@ Public Class frmNearbyDeviceListview
 
     Protected Overrides Sub InitControls()
         MyBase.InitControls()
+        lblTitle.Text = "Nearby"
         lvwDevices = CreateListView(New ImageList, New ImageList)
         lvwDevices.Columns.Add(New OLVColumn With {.Text = Lang.IM_TITLE, .Width = pnlContainer.Width})
         pnlContainer.Controls.Add(lvwDevices)
@@ -26,6 +27,15 @@ Public Class frmNearbyDeviceListview
     Protected Overrides Sub BeforeFormClose(ByRef pblnCancelClose As Boolean)
         MyBase.BeforeFormClose(pblnCancelClose)
         mFindNebourDevices.Stop()
+    End Sub
+
+    ''' <summary>Searches again at once; the loading sign stays until the search has answered.</summary>
+    Protected Overrides Sub OnRefresh()
+        ShowLoading()
+        Call New Threading.Thread(Sub()
+                                      mFindNebourDevices.Search()
+                                      BeginInvoke(New Action(AddressOf HideLoading))
+                                  End Sub) With {.IsBackground = True}.Start()
     End Sub
 
     Private Sub mFindNebourDevices_AirNearbyDeviceChangedEvent(sender As Object, e As AirNearbyDevicesChangedEventArgs) Handles mFindNebourDevices.AirNearbyDeviceChangedEvent

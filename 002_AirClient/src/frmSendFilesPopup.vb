@@ -9,14 +9,26 @@ Public Class frmSendFilesPopup
 
     Public Const RemoteFolder As String = "/Download/"
 
+    ''' <summary>Sends the files and folders to the phone in a window of its own.</summary>
+    Public Shared Sub Send(dev As AirDevice, paths As String())
+        Dim popup As New frmSendFilesPopup()
+        For Each strPath As String In paths
+            popup.AddFileToTask(dev, strPath, Directory.Exists(strPath))
+        Next
+        popup.Show()
+    End Sub
+
     ''' <summary>
-    ''' Queues a file, or every file under a folder, for the phone with this serial number.
+    ''' Queues a file, or every file under a folder (kept in that folder on the phone), for the phone
+    ''' with this serial number, or for this phone (AirDevice) when the account has none of its number.
     ''' </summary>
     Public Sub AddFileToTask(ByVal serial As Object, ByVal filePath As String, ByVal blnIsFolder As Boolean)
+        Dim dev As AirDevice = TryCast(serial, AirDevice)
         Dim files As String() = If(blnIsFolder, Directory.GetFiles(filePath, "*", SearchOption.AllDirectories), New String() {filePath})
         For Each f As String In files
-            Dim item As New ListViewItem(New String() {Path.GetFileName(f), CStr(serial), "Waiting"})
+            Dim item As New ListViewItem(New String() {f.Substring(Path.GetDirectoryName(filePath.TrimEnd(Path.DirectorySeparatorChar)).Length).TrimStart(Path.DirectorySeparatorChar), If(dev?.SerialNumber, CStr(serial)), "Waiting"})
             item.Tag = f
+            item.SubItems(1).Tag = dev
             lvwTasks.Items.Add(item)
         Next
     End Sub
@@ -34,11 +46,11 @@ Public Class frmSendFilesPopup
             SetState(item, "Sending")
             Dim strState As String = "Sent"
             Try
-                Dim dev As AirDevice = If(socket Is Nothing, Nothing, socket.DeviceController.GetDevice(CStr(item.SubItems(1).Text)))
+                Dim dev As AirDevice = If(socket?.DeviceController.GetDevice(CStr(item.SubItems(1).Text)), TryCast(item.SubItems(1).Tag, AirDevice))
                 If dev Is Nothing Then
                     strState = "No such phone"
                 Else
-                    dev.UploadFile(CStr(item.Tag), RemoteFolder & Path.GetFileName(CStr(item.Tag)))
+                    dev.UploadFile(CStr(item.Tag), RemoteFolder & item.Text.Replace(Path.DirectorySeparatorChar, "/"c))
                 End If
             Catch ex As Exception
                 Logger.WriteLine(ex)

@@ -189,6 +189,27 @@ public class PhoneServer
                 return devices;
             case "vip":
                 return new JObject { ["vip"] = Paid };
+            case "friends":
+                // Each friend with the serial of its main phone, where files sent to it land.
+                foreach (JObject f in acc["friends"])
+                {
+                    f["phone"] = Devices().Where(d => (string)d["account"] == (string)f["mail"] && (bool)d["main"]).Select(d => d["serial"]).FirstOrDefault();
+                }
+
+                return acc["friends"];
+            case "addfriend":
+                JArray friends = (JArray)acc["friends"];
+                if (!friends.Any(f => (string)f["mail"] == (string)req["mail"]))
+                {
+                    friends.Add(new JObject { ["id"] = Guid.NewGuid().ToString(), ["nick"] = ((string)req["mail"]).Split('@')[0], ["mail"] = req["mail"] });
+                }
+
+                File.WriteAllText(Path.Combine(mRoot, "accounts.json"), accounts.ToString());
+                return new JObject { ["code"] = 1 };
+            case "removefriend":
+                acc["friends"].Where(f => (string)f["id"] == (string)req["id"]).ToList().ForEach(f => f.Remove());
+                File.WriteAllText(Path.Combine(mRoot, "accounts.json"), accounts.ToString());
+                return new JObject { ["code"] = 1 };
             case "answer":
                 // A friend request answered: the notice keeps the answer; the friend stays when accepted.
                 JObject notice = acc["notices"].Cast<JObject>().FirstOrDefault(n => (string)n["id"] == (string)req["id"]) ?? throw new ArgumentException("unknown notice");
@@ -389,6 +410,12 @@ public class PhoneServer
             case "filestatus":
             case "sendlog":
                 Log(serial, cmd + " " + req.ToString(Formatting.None));
+                break;
+            case "rename":
+                string json = Path.Combine(Dir(serial), "device.json");
+                JObject device = JObject.Parse(File.ReadAllText(json));
+                device["name"] = req["name"];
+                File.WriteAllText(json, device.ToString());
                 break;
             case "ping":
                 break;

@@ -39,7 +39,18 @@ public class AirNearbyDevices
         StopBonjour?.Invoke(this, EventArgs.Empty);
     }
 
+    /// <summary>
+    /// One search at a time: the timer's and a refresh's.
+    /// </summary>
     public void Search()
+    {
+        lock (Devices)
+        {
+            SearchOnce();
+        }
+    }
+
+    private void SearchOnce()
     {
         JArray list;
         try

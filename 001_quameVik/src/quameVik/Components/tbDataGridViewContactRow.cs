@@ -1,3 +1,4 @@
+using System;
 using System.Drawing;
 using System.Windows.Forms;
 using quameVik.Android;
@@ -23,6 +24,11 @@ namespace quameVik.Components
             this.Value2Text = string.Join("|", dev.Model, dev.DeviceID, dev.IsAndroid ? "Android" : "");
         }
 
+        /// <summary>
+        /// A click on the × at the right end of a friend's row.
+        /// </summary>
+        public event EventHandler DeleteEvent;
+
         public AirFriend PhoneFriend { get; private set; }
 
         public AirDevice Device { get; private set; }
@@ -47,6 +53,23 @@ namespace quameVik.Components
             TextRenderer.DrawText(graphics, this.Value1, grid.Font, rect, selected ? grid.DefaultCellStyle.SelectionForeColor : grid.ForeColor, TextFormatFlags.Bottom | TextFormatFlags.EndEllipsis);
             rect.Offset(0, rect.Height);
             TextRenderer.DrawText(graphics, this.Value2Text.Split('|')[0], grid.Font, rect, Color.FromArgb(140, 140, 140), TextFormatFlags.Top | TextFormatFlags.EndEllipsis);
+            if (this.PhoneFriend != null)
+                TextRenderer.DrawText(graphics, "×", grid.Font, new Rectangle(rowBounds.Right - 30, rowBounds.Top, 30, rowBounds.Height), Color.Gray, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter);
+        }
+
+        protected override void OnDataGridViewChanged()
+        {
+            base.OnDataGridViewChanged();
+            if (this.DataGridView != null) this.DataGridView.MouseClick += DataGridView_MouseClick;
+        }
+
+        private void DataGridView_MouseClick(object sender, MouseEventArgs e)
+        {
+            DataGridView grid = (DataGridView)sender;
+            if (grid != this.DataGridView)
+                grid.MouseClick -= DataGridView_MouseClick;
+            else if (this.PhoneFriend != null && grid.HitTest(e.X, e.Y).RowIndex == this.Index && e.X >= grid.ClientSize.Width - 30)
+                DeleteEvent?.Invoke(this, EventArgs.Empty);
         }
     }
 }
