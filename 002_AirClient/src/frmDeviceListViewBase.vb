@@ -72,7 +72,10 @@ Public Class frmDeviceListViewBase
     Protected Overrides Sub InitControls()
         mDevices = DataFacade.LoadAllDevicesNickname() '初始化各设备的昵称至字典
         pnlBottom.Visible = True
+        ' The refresh button keeps to the title's right end, however wide the page is shown.
         btnRefresh.Text = "↻"
+        btnRefresh.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+        btnRefresh.Left = pnlTitle.Width - btnRefresh.Width - btnBack.Left
     End Sub
 
     Protected Overridable Sub IntiData()
@@ -409,6 +412,7 @@ Public Class frmDeviceListViewBase
     Protected Sub HideLoading()
         picLoading.Visible = False
         btnRefresh.Enabled = True
+        btnRefresh.BringToFront()
     End Sub
 
     Protected Overridable Sub OnSearch()

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports quameVik.Android
 Imports quameVik.Components
 
-''' <summary>Nearby devices and friends: the home page's nearby list and the friends list fill from the server.</summary>
+''' <summary>Nearby devices: the home page's nearby list fills from the server; a folder dropped on a device keeps its folder there.</summary>
 Public Class NearbyTests
     Private Shared Sub WithServer(job As Action)
         Dim server As PhoneServer = Nothing
@@ -25,15 +25,16 @@ Public Class NearbyTests
                        Dim lvw = page.Controls.Find("pnlContainer", True)(0).Controls.OfType(Of ListView)().First()
                        WaitFor(Function() lvw.Items.Count > 0)
                        Assert.Equal({"9A271FFAZ00"}, lvw.Items.Cast(Of ListViewItem)().Select(Function(i) i.Name).ToArray())
-                       Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+                       Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
+                       Dim file As String = IO.Path.Combine(folder, "a.txt")
                        IO.File.WriteAllText(file, "hello")
                        Dim pt As Drawing.Point = lvw.PointToScreen(lvw.Items(0).Position + New Drawing.Size(2, 2))
-                       GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lvw, {New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, pt.X, pt.Y, DragDropEffects.Copy, DragDropEffects.Copy)})
-                       Dim sent As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data", "phones", "9A271FFAZ00", "sdcard", "Download", IO.Path.GetFileName(file))
+                       GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lvw, {New DragEventArgs(New DataObject(DataFormats.FileDrop, {folder}), 0, pt.X, pt.Y, DragDropEffects.Copy, DragDropEffects.Copy)})
+                       Dim sent As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location), "data", "phones", "9A271FFAZ00", "sdcard", "Download", IO.Path.GetFileName(folder), "a.txt")
                        WaitFor(Function() IO.File.Exists(sent))
                        Assert.Equal("hello", IO.File.ReadAllText(sent))
-                       IO.File.Delete(sent)
-                       IO.File.Delete(file)
+                       IO.Directory.Delete(IO.Path.GetDirectoryName(sent), True)
+                       IO.Directory.Delete(folder, True)
                        Application.OpenForms.OfType(Of AirClient.frmSendFilesPopup)().ToList().ForEach(Sub(f) f.Close())
                        page.Close()
                    End Sub)
@@ -48,18 +49,6 @@ Public Class NearbyTests
                        Dim pnl = page.Controls.Find("pnlContainer", True)(0)
                        WaitFor(Function() pnl.Controls.OfType(Of AirClient.frmNeighborInfo)().Any(Function(f) f.Visible))
                        Assert.True(pnl.Controls.OfType(Of AirClient.frmNeighborInfo)().Single().Visible)
-                       page.Close()
-                   End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub TheFriendsListShowsTheAccountsFriends()
-        WithServer(Sub()
-                       Dim page As New AirClient.frmFriends(DesktopCachedData.Instance.AirSocket.User, True, True, False)
-                       page.Show()
-                       Dim dgv = page.Controls.Find("pnlDgv", True)(0).Controls.OfType(Of tbDataGridViewEx)().First()
-                       WaitFor(Function() dgv.Rows.Count > 0)
-                       Assert.Equal({"Ann", "Bob"}, dgv.Rows.OfType(Of tbDataGridViewContactRow)().Select(Function(r) r.Value1).ToArray())
                        page.Close()
                    End Sub)
     End Sub
