@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Sends the files under dropped folders to the phone chosen in the main window, in the window
 ''' that sends files (frmSendFilesPopup).
