@@ -155,13 +155,21 @@ Partial Public Class frmAirCloud
         End If
     End Sub
 
-    ''' <summary>The backup folder of a file on the phone by its kind; none for other files.</summary>
-    Private Function BackupFolderOf(path As String) As String
-        If path.EndsWith(".apk", StringComparison.OrdinalIgnoreCase) Then Return App.tempUser.FolderAPPBackup
-        If path.StartsWith("/DCIM/") Then Return App.tempUser.FolderPhotoBackup
-        If path.StartsWith("/Movies/") Then Return App.tempUser.FolderVideoBackup
-        If path.StartsWith("/Music/") Then Return App.tempUser.FolderMusicBackup
-        Return Nothing
+    ''' <summary>The backup folder of a kind of file; none for other kinds.</summary>
+    Private Function BackupFolderOf(type As AirCloudType) As String
+        Dim pstrFolder As String = ""
+        Select Case type
+            Case AirCloudType.MUSIC ' Music
+                pstrFolder = App.tempUser.FolderMusicBackup
+            Case AirCloudType.PHOTO ' Photo
+                pstrFolder = App.tempUser.FolderPhotoBackup
+            Case AirCloudType.VIDEO ' Video
+                pstrFolder = App.tempUser.FolderVideoBackup
+            Case AirCloudType.APP ' App
+                pstrFolder = App.tempUser.FolderAPPBackup
+
+        End Select
+        Return pstrFolder
     End Function
 
     Private mCheckSetting As frmAirCloudSetting
@@ -306,7 +314,7 @@ Partial Public Class frmAirCloud
         End If
         Me.btnStartBackup.Top = Me.btnHint.Bottom + 20
         Me.btnStartBackup.Left = (Me.Width - Me.btnStartBackup.Width) \ 2
-        Me.btnOpenFolder.Top = Me.btnHint.Bottom + 20
+        Me.btnOpenFolder.Top = Me.btnStartBackup.Bottom + 10
         Me.btnOpenFolder.Left = (Me.Width - Me.btnOpenFolder.Width) \ 2
 
         ' Leaves room for two button heights plus 20. With top 220 and height 30 the link goes to
@@ -343,19 +351,7 @@ Partial Public Class frmAirCloud
 
     Private Sub lnkOpenFolder_LinkClicked(sender As Object, e As EventArgs)
         ' Open the folder that matches the backup type
-        Dim pstrFolder As String = ""
-        Select Case Me.m_Dev.CloudItem.Type
-            Case AirCloudType.MUSIC ' Music
-                pstrFolder = App.tempUser.FolderMusicBackup
-            Case AirCloudType.PHOTO ' Photo
-                pstrFolder = App.tempUser.FolderPhotoBackup
-            Case AirCloudType.VIDEO ' Video
-                pstrFolder = App.tempUser.FolderVideoBackup
-            Case AirCloudType.APP ' App
-                pstrFolder = App.tempUser.FolderAPPBackup
-
-        End Select
-        UIHelper.OpenFolderAndSelectItems(pstrFolder, True)
+        UIHelper.OpenFolderAndSelectItems(BackupFolderOf(Me.m_Dev.CloudItem.Type), True)
     End Sub
 
     Private Sub btnStartBackup_Click(sender As Object, e As EventArgs) Handles btnStartBackup.Click

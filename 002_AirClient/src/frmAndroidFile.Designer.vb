@@ -23,7 +23,27 @@ Partial Class frmAndroidFile
         Me.tvwLeft = New tbTreeViewEx()
         Me.pnl_Container = New quameVik.Components.tbPanel()
         Me.pnlTransferList = New quameVik.Components.tbPanel()
+        Me.pnlControl = New quameVik.Components.tbPanel()
+        Me.btnGoUp = New quameVik.Components.tbButton() With {.Text = "Up"}
+        Me.btnUpload = New quameVik.Components.tbButton() With {.Text = "Upload"}
+        Me.btnExport = New quameVik.Components.tbButton() With {.Text = "Export"}
+        Me.btnNewFolder = New quameVik.Components.tbButton() With {.Text = "New folder"}
+        Me.btnDelete = New quameVik.Components.tbButton() With {.Text = "Delete"}
+        Me.munOperate = New quameVik.Components.tbContextMenuStrip()
+        Me.tsmiDownLoadToPC = New System.Windows.Forms.ToolStripMenuItem("Export")
+        Me.tsmiUploadToPhone = New System.Windows.Forms.ToolStripMenuItem("Upload")
+        Me.tsmiNewFolder = New System.Windows.Forms.ToolStripMenuItem("New folder")
+        Me.tsmiRename = New System.Windows.Forms.ToolStripMenuItem("Rename")
+        Me.tsmiDelete = New System.Windows.Forms.ToolStripMenuItem("Delete")
+        Me.tsmiRefresh = New System.Windows.Forms.ToolStripMenuItem("Refresh")
         Me.SuspendLayout()
+        Me.pnlControl.Dock = DockStyle.Top
+        Me.pnlControl.Height = 30
+        For Each btn As quameVik.Components.tbButton In {Me.btnDelete, Me.btnNewFolder, Me.btnExport, Me.btnUpload, Me.btnGoUp}
+            btn.Dock = DockStyle.Left
+            Me.pnlControl.Controls.Add(btn)
+        Next
+        Me.munOperate.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiDownLoadToPC, Me.tsmiUploadToPhone, Me.tsmiNewFolder, Me.tsmiRename, Me.tsmiDelete, Me.tsmiRefresh})
         Me.tvwLeft.Dock = DockStyle.Left
         Me.tvwLeft.Width = 220
         Me.tvwLeft.HideSelection = False
@@ -33,6 +53,7 @@ Partial Class frmAndroidFile
         Me.Controls.Add(Me.pnl_Container)
         Me.Controls.Add(Me.tvwLeft)
         Me.Controls.Add(Me.pnlTransferList)
+        Me.Controls.Add(Me.pnlControl)
         Me.ClientSize = New System.Drawing.Size(900, 600)
         Me.Name = "frmAndroidFile"
         Me.ResumeLayout(False)

@@ -422,6 +422,7 @@ Partial Public Class frmAndroidFile
         lvw.AllowDrop = allowDrag
         lvw.SmallImageList = imlSmall
         lvw.LargeImageList = imlLarge
+        lvw.ContextMenuStrip = munOperate
         lvw.Columns.Add(GetTranslation("Name"), 320)
         lvw.Columns.Add(GetTranslation("Size"), 100, HorizontalAlignment.Right)
         lvw.Columns.Add(GetTranslation("Modified"), 140)
@@ -460,8 +461,65 @@ Partial Public Class frmAndroidFile
         If f.IsDirectory Then
             tvwLeft.SelectedNode = mCurrentSelectedTreeNode.Nodes(f.FullName)
         Else
-            MultiThreadDownload.GetInstance().Add(New List(Of MultiThreadDownloadItemInfo) From {New MultiThreadDownloadItemInfo(m_objDevice.GetFileUrl(f.FullName), Path.Combine(mCacheFolder, f.Name))})
+            DownloadItems({f}, mCacheFolder)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The files go to the transfer list, each into strFolder; a folder's files into a folder of its name.
+    ''' </summary>
+    Private Sub DownloadItems(files As IEnumerable(Of AndroidFileEntry), strFolder As String)
+        For Each f As AndroidFileEntry In files
+            If f.IsDirectory Then
+                DownloadItems((From jo In m_objDevice.GetFolder(f.FullName) Select New AndroidFileEntry(f.FullName, jo)), Path.Combine(strFolder, f.Name))
+            Else
+                MultiThreadDownload.GetInstance().Add(New List(Of MultiThreadDownloadItemInfo) From {New MultiThreadDownloadItemInfo(m_objDevice.GetFileUrl(f.FullName), Path.Combine(strFolder, f.Name))})
+            End If
+        Next
+    End Sub
+
+    Private Function SelectedEntries() As List(Of AndroidFileEntry)
+        Return (From item As ListViewItem In mListView.SelectedItems Where item.Tag IsNot Nothing Select CType(item.Tag, AndroidFileEntry)).ToList()
+    End Function
+
+    Private Sub btnGoUp_Click(sender As Object, e As EventArgs) Handles btnGoUp.Click
+        If mCurrentSelectedTreeNode?.Parent IsNot Nothing Then tvwLeft.SelectedNode = mCurrentSelectedTreeNode.Parent
+    End Sub
+
+    Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click, tsmiDownLoadToPC.Click
+        DownloadItems(SelectedEntries(), mCacheFolder)
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the chosen files and folders on the phone.
+    ''' </summary>
+    Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click, tsmiDelete.Click
+        For Each f As AndroidFileEntry In SelectedEntries()
+            m_objDevice.Delete(f.FullName)
+        Next
+        UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
+    End Sub
+
+    ''' <summary>
+    ''' A row for the new folder is edited in place; lvw_AfterLabelEdit makes the folder on the phone.
+    ''' </summary>
+    Private Sub btnNewFolder_Click(sender As Object, e As EventArgs) Handles btnNewFolder.Click, tsmiNewFolder.Click
+        mCurrentDefaultNewFolderName = GetTranslation("New folder")
+        mListView.Items.Add(mCurrentDefaultNewFolderName).BeginEdit()
+    End Sub
+
+    Private Sub btnUpload_Click(sender As Object, e As EventArgs) Handles btnUpload.Click, tsmiUploadToPhone.Click
+        Using dlg As New OpenFileDialog With {.Multiselect = True}
+            If dlg.ShowDialog(Me) = DialogResult.OK Then UploadFiles(dlg.FileNames)
+        End Using
+    End Sub
+
+    Private Sub tsmiRename_Click(sender As Object, e As EventArgs) Handles tsmiRename.Click
+        If mListView.SelectedItems.Count > 0 Then mListView.SelectedItems(0).BeginEdit()
+    End Sub
+
+    Private Sub tsmiRefresh_Click(sender As Object, e As EventArgs) Handles tsmiRefresh.Click
+        UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
     End Sub
 
     ''' <summary>
@@ -555,6 +613,14 @@ Partial Public Class frmAndroidFile
     ''' <remarks></remarks>
     Private Sub lvw_AfterLabelEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LabelEditEventArgs)
         Dim f As AndroidFileEntry = CType(sender, ListView).Items(e.Item).Tag
+        If f Is Nothing Then
+            ' The new folder's row: an empty or bad name makes no folder.
+            Dim strName As String = If(e.Label, mCurrentDefaultNewFolderName).Trim()
+            e.CancelEdit = True
+            If strName <> "" AndAlso Not ContainSpecialChar(strName) Then m_objDevice.CreateDirectory(GetUploadTargetPath().TrimEnd("/"c) & "/" & strName)
+            UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
+            Return
+        End If
         If String.IsNullOrEmpty(e.Label) OrElse e.Label = f.Name OrElse ContainSpecialChar(e.Label) Then
             e.CancelEdit = True
             Return
@@ -627,8 +693,15 @@ Partial Public Class frmAndroidFile
     ''' Files dropped from the PC are uploaded into the folder that is shown.
     ''' </summary>
     Private Sub lvw_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
+        UploadFiles(CType(e.Data.GetData(DataFormats.FileDrop), String()))
+    End Sub
+
+    ''' <summary>
+    ''' The PC's files are uploaded into the folder that is shown.
+    ''' </summary>
+    Private Sub UploadFiles(files As String())
         Dim strTarget As String = GetUploadTargetPath().TrimEnd("/"c)
-        For Each strFile As String In CType(e.Data.GetData(DataFormats.FileDrop), String()).Where(AddressOf File.Exists)
+        For Each strFile As String In files.Where(AddressOf File.Exists)
             m_objDevice.UploadFile(strFile, strTarget & "/" & Path.GetFileName(strFile))
         Next
         UpdateTreeNode(mCurrentSelectedTreeNode, True, True)

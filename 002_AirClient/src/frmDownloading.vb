@@ -144,6 +144,10 @@ Public Class frmDownloading
         BeforeFormClose(False)
         RemoveHandler mDownManager.OnTaskAdd, AddressOf OnTaskAdd
         RemoveHandler mDownManager.OnTaskStart, AddressOf OnTaskStart
+        For Each item As DataTransferEventArgs In mDownManager.mListItem
+            RemoveHandler item.OnProgress, AddressOf OnTaskUpdate
+            RemoveHandler item.OnStatusChanged, AddressOf OnTaskUpdate
+        Next
     End Sub
     Private Sub btnStart_SizeChanged(sender As Object, e As EventArgs) Handles btnStart.SizeChanged
         ' The button is pinned 5 pixels from the grid's right edge; with a 941-wide grid and a
@@ -249,9 +253,9 @@ Public Class frmDownloading
                     row.Selected = False
                     RaiseEvent OnStop(Nothing, mItem)
             End Select
-            ' OnCancel is raised for every selected row whatever its status. The row itself is not
-            ' removed here.
+            ' OnCancel is raised for every selected row whatever its status; then the row leaves the list.
             RaiseEvent OnCancel(Nothing, mItem)
+            dgvTask.Rows.Remove(row)
 
             ' After these handlers are detached, the task's progress and status changes no longer
             ' reach this form. RemoveHandler on a handler that was never attached does nothing.
@@ -439,7 +443,7 @@ Public Class frmDownloading
 
         Dim blnUpdateHandle As Boolean = GetRowByInstallArgs(item.InstallArgs) IsNot Nothing
         If blnUpdateHandle Then Return
-        Dim row As DataGridViewRow = dgvTask.Rows(dgvTask.Rows.Add(GetTaskName(item.Value), Nothing, TranslationService.Translate(item.Status), item.Destination))
+        Dim row As DataGridViewRow = dgvTask.Rows(dgvTask.Rows.Add(GetTaskName(item.Value), New tbProgressBar(), TranslationService.Translate(item.Status), item.Destination))
         row.Tag = item
         If index >= 0 Then
             dgvTask.Rows.Remove(row)
@@ -478,7 +482,11 @@ Public Class frmDownloading
                               Dim row As DataGridViewRow = GetRowByInstallArgs(item.InstallArgs)
                               If row Is Nothing Then Return
                               row.Cells("Status").Value = TranslationService.Translate(item.Status)
-                              If File.Exists(item.Destination) Then row.Cells("Download").Value = New FileInfo(item.Destination).Length & " B"
+                              If Not File.Exists(item.Destination) Then Return
+                              Dim lngDone As Long = New FileInfo(item.Destination).Length
+                              row.Cells("Download").Value = lngDone & " B"
+                              If item.TotalSize > 0 Then CType(row.Cells("progress").Value, tbProgressBar).Value = CInt(Math.Min(100, lngDone * 100 \ item.TotalSize))
+                              dgvTask.InvalidateCell(row.Cells("progress"))
                           End Sub, MethodInvoker))
     End Sub
 

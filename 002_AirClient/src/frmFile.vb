@@ -77,6 +77,8 @@ Public Class frmFile
         mDeviceControl.Top = 0
         mDeviceControl.Left = 0
         mDeviceControl.Width = pnlScrollPanel.Width
+        ' The main window lists the phones itself: the page's own device column takes no room.
+        tlpMain.ColumnStyles(0).Width = 0
         ' The control is added to the application's shared list, which InitDeviceCount later
         ' counts over.
         Application.DeviceControlList.Add(mDeviceControl)

@@ -152,6 +152,7 @@ public class PhoneServer
         byte[] data = answer as byte[] ?? Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(answer));
         try
         {
+            ctx.Response.ContentLength64 = data.Length;
             ctx.Response.OutputStream.Write(data, 0, data.Length);
             ctx.Response.Close();
         }
@@ -375,8 +376,10 @@ public class PhoneServer
             case "uts":
                 return new JObject { ["photo"] = Newest(Sd(serial, "DCIM")), ["video"] = Newest(Sd(serial, "Movies")) };
             case "asklist":
-                return new JArray(Newer(serial, "DCIM", (long)req["photo"]).Concat(Newer(serial, "Movies", (long)req["video"]))
-                    .Concat(Newer(serial, "Music", Math.Min((long)req["photo"], (long)req["video"]))));
+                // Music has no update time of the client's: it is compared with the phone's last backup (updatelts).
+                string ltsFile = Path.Combine(Dir(serial), "lts.txt");
+                return new JArray(Newer(serial, "DCIM", (long)req["photo"], "PHOTO").Concat(Newer(serial, "Movies", (long)req["video"], "VIDEO"))
+                    .Concat(Newer(serial, "Music", File.Exists(ltsFile) ? long.Parse(File.ReadAllText(ltsFile)) : 0, "MUSIC")));
             case "updatelts":
                 if ((bool)req["success"]) File.WriteAllText(Path.Combine(Dir(serial), "lts.txt"), Now.ToString());
                 break;
@@ -468,11 +471,11 @@ public class PhoneServer
         return Directory.Exists(dir) ? new DirectoryInfo(dir).GetFiles("*", SearchOption.AllDirectories).Select(Time).DefaultIfEmpty(0).Max() : 0;
     }
 
-    private IEnumerable<JObject> Newer(string serial, string folder, long lts)
+    private IEnumerable<JObject> Newer(string serial, string folder, long lts, string type)
     {
         string dir = Sd(serial, folder);
         return !Directory.Exists(dir) ? Enumerable.Empty<JObject>() : new DirectoryInfo(dir).GetFiles("*", SearchOption.AllDirectories).Where(f => Time(f) > lts)
-            .Select(f => new JObject { ["path"] = f.FullName.Substring(Sd(serial, "").Length).Replace('\\', '/'), ["size"] = f.Length, ["time"] = Time(f) });
+            .Select(f => new JObject { ["path"] = f.FullName.Substring(Sd(serial, "").Length).Replace('\\', '/'), ["size"] = f.Length, ["time"] = Time(f), ["type"] = type });
     }
 
     /// <summary>

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The phone files' job: the browser lists the phone's folders and downloads a file through the transfer list.</summary>
+''' <summary>The phone files' job: the browser lists the phone's folders, downloads a file through the transfer list, makes and deletes folders on the phone.</summary>
 Public Class FileTests
     <Fact>
     Public Sub TheFileBrowserListsAFolderAndDownloadsAFile()
@@ -27,6 +27,47 @@ Public Class FileTests
                 Dim expected As Byte() = IO.File.ReadAllBytes(IO.Path.Combine(data, "phones", dev.SerialNumber, "sdcard", "Download", "readme.txt"))
                 WaitFor(Function() IO.File.Exists(target) AndAlso New IO.FileInfo(target).Length = expected.Length)
                 Assert.Equal(expected, IO.File.ReadAllBytes(target))
+            End Using
+        Finally
+            socket.Close()
+            server.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheFileBrowserMakesAndDeletesAFolderOnThePhoneAndGoesUp()
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server)
+        Dim socket As New AirSocket(url)
+        Try
+            socket.Login("demo@example.com", "demo123")
+            Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
+            Dim folder As String = IO.Path.Combine(SampleData, "phones", dev.SerialNumber, "sdcard", "Download", "Holiday")
+            Using frm As New AirClient.frmAndroidFile(Nothing, dev)
+                frm.Show()
+                Dim tree As TreeView = frm.Controls.OfType(Of TreeView)().First()
+                Dim lvw As ListView = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of ListView)()).First()
+                Dim button = Function(text As String) frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of Button)()).First(Function(b) b.Text = text)
+                Dim edit = Sub(label As String)
+                               button("New folder").PerformClick()
+                               Dim box As TextBox = lvw.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of TextBox)()).Single(Function(t) t.Visible)
+                               box.Text = label
+                               GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Return)})
+                           End Sub
+                tree.SelectedNode = tree.Nodes(0).Nodes("/Download")
+                Dim count As Integer = lvw.Items.Count
+                edit("")
+                Assert.Equal(count, lvw.Items.Count)
+                edit("Holiday")
+                Assert.True(IO.Directory.Exists(folder))
+                Assert.Contains("Holiday", tree.SelectedNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+
+                lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Holiday").Selected = True
+                button("Delete").PerformClick()
+                Assert.False(IO.Directory.Exists(folder))
+                Assert.DoesNotContain("Holiday", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                button("Up").PerformClick()
+                Assert.Same(tree.Nodes(0), tree.SelectedNode)
             End Using
         Finally
             socket.Close()

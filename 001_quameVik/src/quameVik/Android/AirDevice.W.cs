@@ -1,6 +1,8 @@
 using System;
+using System.Collections.Generic;
 using System.Data;
 using System.IO;
+using System.Linq;
 using System.Net;
 using Newtonsoft.Json.Linq;
 using quameVik.CoreFoundation;
@@ -11,31 +13,30 @@ public partial class AirDevice
 {
     /// <summary>
     /// Backs up the phone's new files since its last backup: each listed file is saved into the
-    /// folder folderOf gives for its phone path (none: skipped), the phone is told each file's
-    /// state and progress (0-100) goes to progress, the phone's update times are kept for the next run, and a row of the backup records (AirCloud) keeps the count. Returns that count.
+    /// folder folderOf gives for its kind (none: skipped), CloudItem.Type being that kind; the phone is told each file's
+    /// state and progress (0-100) goes to progress, the phone's update times are kept for the next run, and a row of the backup records (AirCloud) keeps each kind's count. Returns their sum.
     /// </summary>
-    public int PullBackup(Func<string, string> folderOf, Action<int> progress)
+    public int PullBackup(Func<AirCloudType, string> folderOf, Action<int> progress)
     {
         string ltsFile = Path.Combine(GetAirCloudBackupPath(this), "lts.json");
         AirCloudUTS now = GetUTSFromPhone(this);
         AirCloudUTS lts = File.Exists(ltsFile) ? JObject.Parse(File.ReadAllText(ltsFile)).ToObject<AirCloudUTS>() : new AirCloudUTS();
         JArray list = JArray.Parse(AskList(this, lts.PhotoUTS, lts.VideoUTS));
-        int count = 0;
+        Dictionary<AirCloudType, int> counts = new Dictionary<AirCloudType, int>();
         for (int i = 0; i < list.Count && !CloudItem.IsCancel; i++)
         {
             string path = (string)list[i]["path"];
-            string folder = folderOf(path);
-            if (folder == null)
+            CloudItem.Type = list[i]["type"].ToObject<AirCloudType>();
+            string folder = folderOf(CloudItem.Type);
+            if (string.IsNullOrEmpty(folder))
             {
                 continue;
             }
 
             Directory.CreateDirectory(folder);
             HttpWebRequest req = null;
-            if (DownloadFile(this, path, null, out WebHeaderCollection _, new AirFileArgs { Path = Path.Combine(folder, Path.GetFileName(path)) }, ref req, null) == DownloadFileFromPhoneState.Success)
-            {
-                count++;
-            }
+            counts.TryGetValue(CloudItem.Type, out int count);
+            counts[CloudItem.Type] = count + (DownloadFile(this, path, null, out WebHeaderCollection _, new AirFileArgs { Path = Path.Combine(folder, Path.GetFileName(path)) }, ref req, null) == DownloadFileFromPhoneState.Success ? 1 : 0);
 
             SendFileStatus(this, path, i + 1, list.Count);
             progress(BackupProgress);
@@ -48,20 +49,23 @@ public partial class AirDevice
             File.WriteAllText(ltsFile, JObject.FromObject(now).ToString());
         }
 
-        if (Phone.db != null)
+        foreach (KeyValuePair<AirCloudType, int> kind in counts)
         {
-            Record("Update AirCloud Set sEnd = @now Where uid = @uid And iType = @iType And sEnd Is Null", count);
-            Record("Insert Into AirCloud (uid, iType, iData, sStart) Values (@uid, @iType, @iData, @now)", count);
+            if (Phone.db != null)
+            {
+                Record("Update AirCloud Set sEnd = @now Where uid = @uid And iType = @iType And sEnd Is Null", kind.Key, kind.Value);
+                Record("Insert Into AirCloud (uid, iType, iData, sStart) Values (@uid, @iType, @iData, @now)", kind.Key, kind.Value);
+            }
         }
 
-        return count;
+        return counts.Values.Sum();
     }
 
-    private void Record(string sql, int count)
+    private void Record(string sql, AirCloudType type, int count)
     {
         using IDbCommand cmd = Phone.db.CreateCommand();
         cmd.CommandText = sql;
-        foreach (var p in new (string, object)[] { ("@uid", Phone.uid), ("@iType", (int)CloudItem.Type), ("@iData", count), ("@now", DateTime.Now.ToString("s")) })
+        foreach (var p in new (string, object)[] { ("@uid", Phone.uid), ("@iType", (int)type), ("@iData", count), ("@now", DateTime.Now.ToString("s")) })
         {
             IDbDataParameter param = cmd.CreateParameter();
             param.ParameterName = p.Item1;

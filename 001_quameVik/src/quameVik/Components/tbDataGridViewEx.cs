@@ -164,7 +164,8 @@ namespace quameVik.Components
             tbCellColoredImage image;
             if (!(e.Value != null && mColoredImages.TryGetValue(e.Value, out image)) && !mColoredImages.TryGetValue(this.Columns[e.ColumnIndex].Name, out image)) image = null;
             tbCellColorButton button = ButtonOf(e.ColumnIndex, e.RowIndex);
-            if ((image == null || image.Image == null) && button == null) return;
+            ProgressBar bar = e.Value as ProgressBar;
+            if ((image == null || image.Image == null) && button == null && bar == null) return;
 
             e.PaintBackground(e.ClipBounds, true);
             Rectangle content = e.CellBounds;
@@ -182,6 +183,15 @@ namespace quameVik.Components
                 if (button.Image != null) e.Graphics.DrawImage(button.Image, rect);
                 else TextRenderer.DrawText(e.Graphics, button.Text, button.Font, rect, button.ForeColor, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter);
                 content.Width = rect.Left - content.Left;
+            }
+            if (bar != null)
+            {
+                // A progress bar value is drawn as a bar filled to its value.
+                Rectangle frame = new Rectangle(content.Left + 4, content.Top + content.Height / 2 - 5, Math.Max(0, content.Width - 10), 10);
+                e.Graphics.DrawRectangle(Pens.Silver, frame);
+                e.Graphics.FillRectangle(Brushes.SteelBlue, frame.Left + 1, frame.Top + 1, (frame.Width - 1) * (bar.Value - bar.Minimum) / Math.Max(1, bar.Maximum - bar.Minimum), frame.Height - 1);
+                e.Handled = true;
+                return;
             }
             bool selected = (e.State & DataGridViewElementStates.Selected) != 0;
             TextRenderer.DrawText(e.Graphics, e.FormattedValue as string, e.CellStyle.Font, content, selected ? e.CellStyle.SelectionForeColor : e.CellStyle.ForeColor,

@@ -47,6 +47,11 @@ namespace quameVik.CoreFoundation
 
 		public DateTime LastProcessTime { get; set; }
 
+		/// <summary>
+		/// The whole file's length in bytes, once the transfer knows it; 0 before.
+		/// </summary>
+		public long TotalSize { get; internal set; }
+
 		public TaskState Status
 		{
 			get

@@ -239,6 +239,7 @@ namespace quameVik.CoreFoundation
 				{
 					received = 0L;
 				}
+				item.CombineArgs.TotalSize = response.ContentLength < 0 ? 0L : received + response.ContentLength;
 				MultiThreadDownloadEventArgs e = new MultiThreadDownloadEventArgs { ID = item.Individuality, CombineArgs = item.CombineArgs };
 				using (Stream input = response.GetResponseStream())
 				using (FileStream output = new FileStream(item.DestinationPath, received > 0 ? FileMode.Append : FileMode.Create, FileAccess.Write))

@@ -1,0 +1,57 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports quameVik.Android
+Imports quameVik.CoreFoundation
+
+''' <summary>The transfer list's job: a download shows its progress, and its cancel button stops it and removes the partial file.</summary>
+Public Class TransferListTests
+    <Fact>
+    Public Sub ARunningDownloadShowsItsProgressAndCancelStopsItAndRemovesThePartialFile()
+        Dim server As PhoneServer = Nothing
+        Dim socket As New AirSocket(StartPhone(server))
+        ' A source that sends a quarter of the file and then holds the transfer open.
+        Dim source As New TcpListener(IPAddress.Loopback, 0)
+        source.Start()
+        Dim release As New Threading.ManualResetEvent(False)
+        Dim sender As New Threading.Thread(Sub()
+                                               Using client As TcpClient = source.AcceptTcpClient(), stream As NetworkStream = client.GetStream()
+                                                   stream.Read(New Byte(4095) {}, 0, 4096)
+                                                   Dim head As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 4194304" & vbCrLf & vbCrLf)
+                                                   stream.Write(head, 0, head.Length)
+                                                   stream.Write(New Byte(1048575) {}, 0, 1048576)
+                                                   release.WaitOne(10000)
+                                               End Using
+                                           End Sub) With {.IsBackground = True}
+        sender.Start()
+        Dim target As String = IO.Path.Combine(IO.Path.GetTempPath(), "transfer-test.bin")
+        IO.File.Delete(target)
+        Try
+            socket.Login("demo@example.com", "demo123")
+            Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
+            Using frm As New AirClient.frmAndroidFile(Nothing, dev)
+                frm.Show()
+                Dim dgv As DataGridView = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of AirClient.frmDownloading)()).Single().Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of DataGridView)()).Single()
+                MultiThreadDownload.GetInstance().Add(New List(Of MultiThreadDownloadItemInfo) From {New MultiThreadDownloadItemInfo("http://127.0.0.1:" & CType(source.LocalEndpoint, IPEndPoint).Port & "/f", target)})
+                WaitFor(Function() dgv.RowCount = 1 AndAlso CType(dgv.Rows(0).Cells("progress").Value, ProgressBar).Value = 25)
+                Assert.Equal(25, CType(dgv.Rows(0).Cells("progress").Value, ProgressBar).Value)
+                Assert.True(IO.File.Exists(target))
+
+                Dim cell As Integer = dgv.Columns("progress").Index
+                GetType(DataGridView).GetMethod("OnCellMouseEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellEventArgs(cell, 0)})
+                Dim size As Size = dgv.GetCellDisplayRectangle(cell, 0, False).Size
+                GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellMouseEventArgs(cell, 0, size.Width - 15, size.Height \ 2, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                WaitFor(Function() Not IO.File.Exists(target))
+                Assert.False(IO.File.Exists(target))
+                Assert.Empty(MultiThreadDownload.GetInstance().mListItem)
+                Assert.Equal("Paused", dgv.Rows(0).Cells("Status").Value)
+            End Using
+        Finally
+            release.Set()
+            source.Stop()
+            socket.Close()
+            server.Stop()
+        End Try
+    End Sub
+End Class
