@@ -64,14 +64,14 @@ Partial Class frmDownloading
         Me.pnlMain.BackColor = System.Drawing.Color.White
         Me.pnlMain.Controls.Add(Me.dgvTask)
         Me.pnlMain.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", Global.AirClient.My.MySettings.Default, "PanelColor", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.pnlMain.Location = New System.Drawing.Point(1, 59)
+        Me.pnlMain.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlMain.Name = "pnlMain"
         Me.pnlMain.Size = New System.Drawing.Size(941, 433)
         Me.pnlMain.TabIndex = 17
         '
         'btnStart
         '
-        Me.btnStart.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnStart.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.btnStart.BackColor = System.Drawing.Color.Transparent
         Me.btnStart.ImageState = quameVik.Components.ImageState.Normal
         Me.btnStart.Location = New System.Drawing.Point(1, 8)
@@ -172,7 +172,7 @@ Partial Class frmDownloading
         Me.pnlTop.Controls.Add(Me.btnMoveUp)
         Me.pnlTop.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", Global.AirClient.My.MySettings.Default, "App_SearchBackColor", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pnlTop.DataBindings.Add(New System.Windows.Forms.Binding("BorderColor", Global.AirClient.My.MySettings.Default, "App_SearchBackColor", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.pnlTop.Location = New System.Drawing.Point(1, 10)
+        Me.pnlTop.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlTop.Name = "pnlTop"
         Me.pnlTop.Size = New System.Drawing.Size(931, 39)
         Me.pnlTop.TabIndex = 15

@@ -149,10 +149,10 @@ Public Class frmDownloading
             RemoveHandler item.OnStatusChanged, AddressOf OnTaskUpdate
         Next
     End Sub
-    Private Sub btnStart_SizeChanged(sender As Object, e As EventArgs) Handles btnStart.SizeChanged
+    Private Sub btnStart_SizeChanged(sender As Object, e As EventArgs) Handles btnStart.SizeChanged, dgvTask.SizeChanged
         ' The button is pinned 5 pixels from the grid's right edge; with a 941-wide grid and a
         ' 65-wide button, X becomes 871.
-        TryCast(sender, tbButton).Location = New Point(dgvTask.Width - TryCast(sender, tbButton).Width - 5, TryCast(sender, tbButton).Top)
+        btnStart.Location = New Point(dgvTask.Width - btnStart.Width - 5, btnStart.Top)
     End Sub
 
     Private Sub btnMoveUp_Click(sender As Object, e As EventArgs)

@@ -26,6 +26,7 @@ Public Class BackupTests
                 Assert.True(btnOpenFolder.Visible)
                 Assert.True(IO.File.Exists(photo))
                 Assert.Equal("100%", ctl("lnkProgress").Text)
+                Assert.Equal(AirCloudType.PHOTO, dev.CloudItem.Type)
             End Using
         Finally
             socket.Close()

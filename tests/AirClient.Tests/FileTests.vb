@@ -50,7 +50,9 @@ Public Class FileTests
                 Dim button = Function(text As String) frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of Button)()).First(Function(b) b.Text = text)
                 Dim edit = Sub(label As String)
                                button("New folder").PerformClick()
-                               Dim box As TextBox = lvw.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of TextBox)()).Single(Function(t) t.Visible)
+                               ' Mono's list keeps the label's edit box in its item area.
+                               Dim items As Object = GetType(ListView).GetField("item_control", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(lvw)
+                               Dim box As TextBox = items.GetType().GetField("edit_text_box", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(items)
                                box.Text = label
                                GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Return)})
                            End Sub
