@@ -170,10 +170,17 @@ End Class
 
 Public Class RegistryHelper
 
-    ''' <summary>The PC folder that files from phones are saved in: the program's folder in the user's documents.</summary>
+    ''' <summary>The PC folder that files from phones are saved in: the settings' file path, else the program's folder in the user's documents.</summary>
     Public Shared ReadOnly Property PCDownloadPath As String
         Get
-            Return Folder.DocumentFolderEx
+            Return If(String.IsNullOrEmpty(My.Settings.FilePath), Folder.DocumentFolderEx, My.Settings.FilePath)
+        End Get
+    End Property
+
+    ''' <summary>The PC folder that pictures from phones (screenshots) are saved in: the settings' image path, else PCDownloadPath.</summary>
+    Public Shared ReadOnly Property PCImagePath As String
+        Get
+            Return If(String.IsNullOrEmpty(My.Settings.ImagePath), PCDownloadPath, My.Settings.ImagePath)
         End Get
     End Property
 

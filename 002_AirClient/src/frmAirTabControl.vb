@@ -58,6 +58,10 @@ Public Class frmAirTabControl
     ''' with its tabs stays alive for reuse.
     ''' </summary>
     Private Sub frmAirTabControl_FormClosing(sender As Object, e As FormClosingEventArgs)
+        ' Mirroring goes on behind the hidden window unless the settings close it (or, asked, the user does).
+        Dim closeType As CloseVNCType = My.Settings.CloseAirMirror
+        If mInlineVNC IsNot Nothing AndAlso (closeType = CloseVNCType.DirectClose OrElse closeType = CloseVNCType.None AndAlso
+            tbMessageBox.ShowDialog(Me, Title, "Close AirMirror?", MessageBoxButtons.YesNo) = DialogResult.Yes) Then RemoveButtonType(AirTabControlButtonType.Mirror)
         Me.Visible = False
         ' Cancelling is what keeps the form from being disposed; hiding alone would not stop the
         ' close.

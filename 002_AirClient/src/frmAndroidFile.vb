@@ -120,7 +120,6 @@ Partial Public Class frmAndroidFile
     ''' <remarks></remarks> 
     Private Sub InitForm()
         mHasInit = True
-        mCacheFolder = Path.Combine(Folder.UserTempDataPath, "Files", m_objDevice.SerialNumber)
         mListView = CreateListView(TreeNodeType.FileSystem, imlSmall, imlLarge)
         pnl_Container.Controls.Add(mListView)
         mTransferListForm = New frmDownloading(m_objDevice) With {.TopLevel = False, .FormBorderStyle = FormBorderStyle.None, .Dock = DockStyle.Fill, .mApplication = m_objApplication}
@@ -460,7 +459,7 @@ Partial Public Class frmAndroidFile
         If f.IsDirectory Then
             tvwLeft.SelectedNode = mCurrentSelectedTreeNode.Nodes(f.FullName)
         Else
-            MultiThreadDownload.GetInstance().Add(New List(Of MultiThreadDownloadItemInfo) From {New MultiThreadDownloadItemInfo(m_objDevice.GetFileUrl(f.FullName), Path.Combine(mCacheFolder, f.Name))})
+            MultiThreadDownload.GetInstance().Add(New List(Of MultiThreadDownloadItemInfo) From {New MultiThreadDownloadItemInfo(m_objDevice.GetFileUrl(f.FullName), Path.Combine(RegistryHelper.PCDownloadPath, f.Name))})
         End If
     End Sub
 

@@ -283,7 +283,6 @@ Partial Class frmSettings
         Me.pnlSettings.Controls.Add(Me.btnTrust)
         Me.pnlSettings.Controls.Add(Me.pnlTop)
         Me.pnlSettings.Controls.Add(Me.btnNotifySetting)
-        Me.pnlSettings.Controls.Add(Me.pnlNotifySetting)
         Me.pnlSettings.Controls.Add(Me.cbAutoRun)
         Me.pnlSettings.Location = New System.Drawing.Point(37, 37)
         Me.pnlSettings.Name = "pnlSettings"
@@ -304,7 +303,7 @@ Partial Class frmSettings
         'btnSettings
         '
         Me.btnSettings.CheckState = System.Windows.Forms.CheckState.Unchecked
-        Me.btnSettings.Checked = False
+        Me.btnSettings.Checked = True
         Me.btnSettings.CheckedInitImage = Nothing
         Me.btnSettings.Location = New System.Drawing.Point(294, 51)
         Me.btnSettings.Name = "btnSettings"
@@ -348,7 +347,7 @@ Partial Class frmSettings
         Me.cbCloseAirMirror.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbCloseAirMirror.Location = New System.Drawing.Point(461, 313)
         Me.cbCloseAirMirror.Name = "cbCloseAirMirror"
-        Me.cbCloseAirMirror.Items.AddRange(New Object() {"Ask me", "Close AirMirror", "Keep AirMirror open"})
+        Me.cbCloseAirMirror.Items.AddRange(New Object() {"Ask me", "Keep AirMirror open", "Close AirMirror"})
         Me.cbCloseAirMirror.Tag = "cbCloseAirMirror"
         Me.cbCloseAirMirror.Size = New System.Drawing.Size(332, 20)
         Me.cbCloseAirMirror.TabIndex = 23
@@ -388,6 +387,10 @@ Partial Class frmSettings
         Me.pnlNotifySetting.BackColor_MouseOver = System.Drawing.Color.Empty
         Me.pnlNotifySetting.Controls.Add(Me.cbNoShowSMSContent)
         Me.pnlNotifySetting.Controls.Add(Me.cbFullScreen)
+        Me.pnlNotifySetting.Controls.Add(Me.lblSMSCloseTime)
+        Me.pnlNotifySetting.Controls.Add(Me.cbxSMSCloseTime)
+        Me.pnlNotifySetting.Controls.Add(Me.lblNotifyCloseTime)
+        Me.pnlNotifySetting.Controls.Add(Me.cbxNotifyCloseTime)
         Me.pnlNotifySetting.Controls.Add(Me.cbClickNotifyOpenVNC)
         Me.pnlNotifySetting.Controls.Add(Me.lblNoDisturbance)
         Me.pnlNotifySetting.Controls.Add(Me.cbNoDisturbance)
@@ -396,9 +399,11 @@ Partial Class frmSettings
         Me.pnlNotifySetting.Controls.Add(Me.lblNotify)
         Me.pnlNotifySetting.Controls.Add(Me.cbOpenNotifyVoice)
         Me.pnlNotifySetting.Controls.Add(Me.cbShowUnreadNotifyCount)
-        Me.pnlNotifySetting.Location = New System.Drawing.Point(10, 226)
+        Me.pnlNotifySetting.AutoScroll = True
+        Me.pnlNotifySetting.Location = New System.Drawing.Point(451, 37)
         Me.pnlNotifySetting.Name = "pnlNotifySetting"
-        Me.pnlNotifySetting.Size = New System.Drawing.Size(360, 132)
+        Me.pnlNotifySetting.Visible = False
+        Me.pnlNotifySetting.Size = New System.Drawing.Size(400, 370)
         Me.pnlNotifySetting.TabIndex = 14
         '
         'cbNoShowSMSContent
@@ -435,7 +440,7 @@ Partial Class frmSettings
         '
         Me.lblSMSCloseTime.Font = New System.Drawing.Font("Microsoft YaHei", 11.0!)
         Me.lblSMSCloseTime.ForeColor = System.Drawing.Color.Black
-        Me.lblSMSCloseTime.Location = New System.Drawing.Point(661, 345)
+        Me.lblSMSCloseTime.Location = New System.Drawing.Point(10, 359)
         Me.lblSMSCloseTime.Name = "lblSMSCloseTime"
         Me.lblSMSCloseTime.Size = New System.Drawing.Size(180, 27)
         Me.lblSMSCloseTime.Style.ForeColor = System.Drawing.Color.Black
@@ -446,7 +451,7 @@ Partial Class frmSettings
         'cbxSMSCloseTime
         '
         Me.cbxSMSCloseTime.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbxSMSCloseTime.Location = New System.Drawing.Point(661, 373)
+        Me.cbxSMSCloseTime.Location = New System.Drawing.Point(10, 389)
         Me.cbxSMSCloseTime.Name = "cbxSMSCloseTime"
         Me.cbxSMSCloseTime.Items.AddRange(New Object() {"5 seconds", "10 seconds", "30 seconds", "Never"})
         Me.cbxSMSCloseTime.Tag = "cbxSMSCloseTime"
@@ -457,7 +462,7 @@ Partial Class frmSettings
         '
         Me.lblNotifyCloseTime.Font = New System.Drawing.Font("Microsoft YaHei", 11.0!)
         Me.lblNotifyCloseTime.ForeColor = System.Drawing.Color.Black
-        Me.lblNotifyCloseTime.Location = New System.Drawing.Point(461, 345)
+        Me.lblNotifyCloseTime.Location = New System.Drawing.Point(10, 290)
         Me.lblNotifyCloseTime.Name = "lblNotifyCloseTime"
         Me.lblNotifyCloseTime.Size = New System.Drawing.Size(165, 27)
         Me.lblNotifyCloseTime.Style.ForeColor = System.Drawing.Color.Black
@@ -468,7 +473,7 @@ Partial Class frmSettings
         'cbxNotifyCloseTime
         '
         Me.cbxNotifyCloseTime.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbxNotifyCloseTime.Location = New System.Drawing.Point(461, 373)
+        Me.cbxNotifyCloseTime.Location = New System.Drawing.Point(10, 320)
         Me.cbxNotifyCloseTime.Name = "cbxNotifyCloseTime"
         Me.cbxNotifyCloseTime.Items.AddRange(New Object() {"5 seconds", "10 seconds", "30 seconds", "Never"})
         Me.cbxNotifyCloseTime.Tag = "cbxNotifyCloseTime"
@@ -674,7 +679,7 @@ Partial Class frmSettings
         Me.btnAbout.Style.BackImage_Light = Nothing
         Me.btnAbout.Style.Cursor = System.Windows.Forms.Cursors.Hand
         Me.btnAbout.TabIndex = 29
-        Me.btnAbout.Text = "Close"
+        Me.btnAbout.Text = "About"
         Me.btnAbout.TextAlignStyle = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnAbout.UncheckedInitImage = Nothing
         '
@@ -691,6 +696,7 @@ Partial Class frmSettings
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(890, 628)
         Me.Controls.Add(Me.uctTrust)
+        Me.Controls.Add(Me.pnlNotifySetting)
         Me.Controls.Add(Me.lblImagePath)
         Me.Controls.Add(Me.txtImagePath)
         Me.Controls.Add(Me.btnImagePath)
@@ -705,10 +711,6 @@ Partial Class frmSettings
         Me.Controls.Add(Me.cbxSortOrder)
         Me.Controls.Add(Me.lblCloseAirMirror)
         Me.Controls.Add(Me.cbCloseAirMirror)
-        Me.Controls.Add(Me.lblNotifyCloseTime)
-        Me.Controls.Add(Me.cbxNotifyCloseTime)
-        Me.Controls.Add(Me.lblSMSCloseTime)
-        Me.Controls.Add(Me.cbxSMSCloseTime)
         Me.Controls.Add(Me.pnlSettings)
         Me.Controls.Add(Me.btnMini)
         Me.Controls.Add(Me.btnClose)

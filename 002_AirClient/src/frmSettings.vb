@@ -66,8 +66,10 @@ Public Class frmSettings : Inherits AirClient.frmPngBase
         Me.Close()
     End Sub
 
-    Private Sub btnTrust_CheckedChanged(sender As Object, e As EventArgs) Handles btnTrust.CheckedChanged
+    ''' <summary>Each button shows its part of the window: Trusted phones and Notifications lie over the settings, which Settings shows.</summary>
+    Private Sub btnPage_CheckedChanged(sender As Object, e As EventArgs) Handles btnTrust.CheckedChanged, btnNotifySetting.CheckedChanged, btnSettings.CheckedChanged
         uctTrust.Visible = btnTrust.Checked
+        pnlNotifySetting.Visible = btnNotifySetting.Checked
     End Sub
 
     Private Sub btnAbout_Click(sender As Object, e As EventArgs) Handles btnAbout.Click

@@ -146,11 +146,11 @@ Public Class frmVNC
         SendKey(code)
     End Sub
 
-    ''' <summary>Saves the phone's screen as it came into the PC folder for files from phones.</summary>
+    ''' <summary>Saves the phone's screen as it came into the PC folder for pictures from phones.</summary>
     Private Sub mMirror_ScreenshotClick(sender As Object, e As EventArgs) Handles mMirror.ScreenshotClick
         If mScreenImage Is Nothing Then Return
-        IO.Directory.CreateDirectory(RegistryHelper.PCDownloadPath)
-        mScreenImage.Save(IO.Path.Combine(RegistryHelper.PCDownloadPath, "Screenshot_" & Date.Now.ToString("yyyyMMdd_HHmmss") & ".png"), Imaging.ImageFormat.Png)
+        IO.Directory.CreateDirectory(RegistryHelper.PCImagePath)
+        mScreenImage.Save(IO.Path.Combine(RegistryHelper.PCImagePath, "Screenshot_" & Date.Now.ToString("yyyyMMdd_HHmmss") & ".png"), Imaging.ImageFormat.Png)
     End Sub
 
     Private Sub mMirror_FullClick(sender As Object, e As EventArgs) Handles mMirror.FullClick

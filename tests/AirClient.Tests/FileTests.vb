@@ -21,7 +21,7 @@ Public Class FileTests
                 tree.SelectedNode = tree.Nodes(0).Nodes("/Download")
                 Dim item As ListViewItem = lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "readme.txt")
                 item.Selected = True
-                Dim target As String = IO.Path.Combine(quameVik.CoreFoundation.Folder.UserTempDataPath, "Files", dev.SerialNumber, "readme.txt")
+                Dim target As String = IO.Path.Combine(AirClient.RegistryHelper.PCDownloadPath, "readme.txt")
                 IO.File.Delete(target)
                 GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lvw, {EventArgs.Empty})
                 Dim expected As Byte() = IO.File.ReadAllBytes(IO.Path.Combine(data, "phones", dev.SerialNumber, "sdcard", "Download", "readme.txt"))

@@ -10,7 +10,7 @@ Public Class MirrorTests
         My.Computer.FileSystem.CopyDirectory(SampleData, data)
         Dim server As PhoneServer = Nothing
         Dim url As String = StartPhone(server, data)
-        Dim shots = Function() IO.Directory.GetFiles(AirClient.RegistryHelper.PCDownloadPath, "Screenshot_*.png")
+        Dim shots = Function() IO.Directory.GetFiles(AirClient.RegistryHelper.PCImagePath, "Screenshot_*.png")
         Dim socket As New AirSocket(url)
         Try
             socket.Login("demo@example.com", "demo123")
@@ -29,7 +29,7 @@ Public Class MirrorTests
                     GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pb, {click})
                 Next
                 GetType(AirClient.ucAirMirrorControl).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mirror, {New Message(), Keys.B})
-                IO.Directory.CreateDirectory(AirClient.RegistryHelper.PCDownloadPath)
+                IO.Directory.CreateDirectory(AirClient.RegistryHelper.PCImagePath)
                 Dim before = shots().Length
                 CType(mirror.Controls.Find("btnScreenshot", True)(0), Button).PerformClick()
                 Assert.Equal(before + 1, shots().Length)
