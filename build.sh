@@ -41,6 +41,8 @@ case "${1:-test}" in
       sleep 2
     fi
     display
+    # The desktop's browser (stubs/xdg-open) is looked for on the PATH.
+    export PATH="$PWD/stubs:$PATH"
     exec mono 002_AirClient/src/bin/Debug/net48/AirClient.exe "${@:2}"
     ;;
   *) echo "usage: bash build.sh [test|run]"; exit 2 ;;

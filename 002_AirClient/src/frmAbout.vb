@@ -75,18 +75,18 @@ Public Class frmAbout
          
     End Sub
     Private Sub btnOfficialWebsite_Click(sender As System.Object, e As System.EventArgs) Handles btnOfficialWebsite.Click
-        Process.Start(WebConfig.WEBSITE_BASE_PATH)
+        Helper.OpenWebPage(WebConfig.WEBSITE_BASE_PATH)
     End Sub
 
     Private Sub btnPrivacyPolicy_Click(sender As System.Object, e As System.EventArgs) Handles btnPrivacyPolicy.Click
-        Process.Start(WebConfig.WEBSITE_BASE_PATH & "/privacy")
+        Helper.OpenWebPage(WebConfig.WEBSITE_BASE_PATH & "/privacy")
     End Sub
     Private Sub btnHelp_Click(sender As System.Object, e As System.EventArgs) Handles btnHelp.Click
-        Process.Start(WebConfig.WEBSITE_BASE_PATH & "/help")
+        Helper.OpenWebPage(WebConfig.WEBSITE_BASE_PATH & "/help")
     End Sub
 
     Private Sub btnUpdate_Click(sender As System.Object, e As System.EventArgs) Handles btnUpdate.Click
-        Process.Start(WebConfig.WEBSITE_BASE_PATH & "/download")
+        Helper.OpenWebPage(WebConfig.WEBSITE_BASE_PATH & "/download")
     End Sub
 
     

@@ -30,7 +30,8 @@ namespace quameVik.CoreFoundation
         }
 
         /// <summary>
-        /// Opens the page in the system's browser; nothing happens when there is none.
+        /// Opens the page in the system's browser; nothing happens when there is none. Where the shell
+        /// starts no opener for an address (Mono), the desktop's opener, xdg-open, is started by name.
         /// </summary>
         public static void OpenWebPage(string url)
         {
@@ -40,6 +41,13 @@ namespace quameVik.CoreFoundation
             }
             catch (Win32Exception)
             {
+                try
+                {
+                    Process.Start("xdg-open", url);
+                }
+                catch (Win32Exception)
+                {
+                }
             }
         }
     }
