@@ -214,9 +214,10 @@ Public Class FrmMain
         RaiseEvent OnCloseMainForm(Me, EventArgs.Empty)
     End Sub
 
-    ''' <summary>Closing the main window ends the link to the phones.</summary>
+    ''' <summary>Closing the main window ends the link to the phones, and the clipboard window leaves the clipboard chain.</summary>
     Private Sub FrmMain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         RaiseEvent OnParentClosed(Me, EventArgs.Empty)
+        mClipboard.Dispose()
         Socket.Close()
         UsbDeviceDetector.GetInstance().IsTimingEnabled = False
         My.Application.NearbyDevices?.Stop()

@@ -14,6 +14,20 @@ Public Class frmClipboard
 
     Private lastClip As String
 
+    ''' <summary>Made, the window joins the clipboard chain and takes the phones' clipboard pushes.</summary>
+    Protected Overrides Sub OnHandleCreated(e As EventArgs)
+        MyBase.OnHandleCreated(e)
+        nextClipboardViewer = New IntPtr(SetClipboardViewer(Me.Handle.ToInt32()))
+        AddHandler AirEvent.Socket.CallBack, AddressOf socket_CallBack
+    End Sub
+
+    ''' <summary>Closed, it leaves the chain and the pushes.</summary>
+    Protected Overrides Sub OnHandleDestroyed(e As EventArgs)
+        ChangeClipboardChain(Me.Handle, nextClipboardViewer)
+        RemoveHandler AirEvent.Socket.CallBack, AddressOf socket_CallBack
+        MyBase.OnHandleDestroyed(e)
+    End Sub
+
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
 
         Const WM_DRAWCLIPBOARD As Integer = &H308
@@ -61,8 +75,11 @@ Public Class frmClipboard
         airEvent.Raise()
     End Sub
 
+    ''' <summary>A phone's clipboard, pushed, goes onto the PC's clipboard.</summary>
     Private Sub socket_CallBack(sender As Object, e As quameVik.Android.AirEventArgs)
-
+        If e.EventName <> AirEvent.EVENT_PACKAGE_PHONECLIPBOARD Then Return
+        Dim text As String = e.Value("text").ToString()
+        Me.BeginInvoke(Sub() Clipboard.SetText(text))
     End Sub
 
 End Class

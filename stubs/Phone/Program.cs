@@ -36,7 +36,7 @@ public class PhoneServer
     {
         PhoneServer server = new PhoneServer(int.Parse(args[0]), args.Length > 1 ? args[1] : Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data"));
         server.Start();
-        Console.WriteLine("phones on http://127.0.0.1:" + args[0] + "/ ; type: <serial> sms <number> <text> | call <number> [missed] | notify <title> <text>");
+        Console.WriteLine("phones on http://127.0.0.1:" + args[0] + "/ ; type: <serial> sms <number> <text> | call <number> [missed] | notify <title> <text> | clipboard <text>");
         string line;
         while ((line = Console.ReadLine()) != null)
         {
@@ -47,7 +47,11 @@ public class PhoneServer
             }
 
             JObject jo = new JObject { ["type"] = p[1] };
-            if (p[1] == "notify")
+            if (p[1] == "clipboard")
+            {
+                jo["text"] = line.Split(new[] { ' ' }, 3, StringSplitOptions.RemoveEmptyEntries)[2];
+            }
+            else if (p[1] == "notify")
             {
                 jo["title"] = p[2];
                 jo["text"] = p.Length > 3 ? p[3] : "";
@@ -476,7 +480,7 @@ public class PhoneServer
     }
 
     /// <summary>
-    /// Something arrives on a phone: an SMS, a call (ringing or missed) or a notification.
+    /// Something arrives on a phone: an SMS, a call (ringing or missed), a notification or a copied text.
     /// It is stored as the phone would, then pushed to the client.
     /// </summary>
     public void Incoming(string serial, JObject jo)
@@ -504,6 +508,10 @@ public class PhoneServer
                     list.Add(n);
                     Save(serial, "notifications", list);
                     Raise(serial, "notify", n);
+                    break;
+                case "clipboard":
+                    File.WriteAllText(Path.Combine(Dir(serial), "clipboard.txt"), (string)jo["text"]);
+                    Raise(serial, "clipboard", new JObject { ["text"] = jo["text"] });
                     break;
             }
         }

@@ -1,0 +1,27 @@
+Imports System.Windows.Forms
+Imports quameVik.Android
+
+''' <summary>The clipboard's job: text copied on the PC reaches the phones through the main window's clipboard window.</summary>
+Public Class ClipboardTests
+    <Fact>
+    Public Sub TextCopiedOnThePCReachesThePhone()
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim server As PhoneServer = Nothing
+        DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
+        Try
+            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
+            Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
+            main.Show()
+            Dim text As String = "copied on the PC " & Date.Now.Ticks
+            Clipboard.SetText(text)
+            Dim file As String = IO.Path.Combine(data, "phones", "9A271FFAZ00", "clipboard.txt")
+            WaitFor(Function() IO.File.Exists(file) AndAlso IO.File.ReadAllText(file) = text)
+            Assert.Equal(text, IO.File.ReadAllText(file))
+            main.Close()
+        Finally
+            server.Stop()
+            IO.Directory.Delete(data, True)
+        End Try
+    End Sub
+End Class
