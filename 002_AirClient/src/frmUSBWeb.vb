@@ -135,11 +135,9 @@ Public Class frmUSBWeb
         Try
             LoggingService.Info("usbweb,received message" & message)
             If message.Contains("connectDevice") Then
-                Dim regex As New System.Text.RegularExpressions.Regex("(?<={).+?(?=})")
-                ' The span runs from the first "{" to the first "}" after it, braces included, so
-                ' only that first pair is searched. For "a{b}c" the start is 1, the length is 3
-                ' and the match is "b". A message with no "{" makes the start -1 and throws.
-                Dim match = regex.Match(message, If(message.IndexOf("{") = 0, 0, message.IndexOf("{")), message.IndexOf("}", message.IndexOf("{")) - message.IndexOf("{") + 1)
+                ' The command is the JSON object in the message, from its first "{" to its last "}".
+                Dim regex As New System.Text.RegularExpressions.Regex("{.*}")
+                Dim match = regex.Match(message)
 
                 Dim command As quameVik.Android.Command = Newtonsoft.Json.JsonConvert.DeserializeObject(Of quameVik.Android.Command)(match.Value)
 

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The USB page's job: it lists the phones adb finds, and a phone plugged in later joins the list.</summary>
+''' <summary>The USB page's job: it lists the phones adb finds, a phone plugged in later joins the list, and the page's connect message reaches the phone's state.</summary>
 Public Class UsbTests
     <Fact>
     Public Sub TheUsbPageListsThePhonesAdbFindsAndFollowsChanges()
@@ -30,6 +30,10 @@ Public Class UsbTests
                 UsbDeviceDetector.GetInstance().Detect()
                 WaitFor(Function() scripts.Count = 2)
                 Assert.Contains("addDevice(""9A271FFAZ00"",""Pixel_7"",""None"")", scripts)
+                Dim br As quameVik_CefSharp.WinForms.ChromiumWebBrowser = wb.GetMainBrowser()
+                CType(br.GetType().GetField("OnWebSocketMessage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(br), [Delegate]).DynamicInvoke(br, "{""command"":""connectDevice"",""parameters"":{""deviceID"":""R58M12ABCDE""}}")
+                Assert.Equal(AndroidDeviceState.USBDebugging, UsbDeviceDetector.GetInstance().GetUsbDevice("R58M12ABCDE").State)
+                Assert.Equal("addDevice(""R58M12ABCDE"",""Pixel_7"",""None"")", scripts.Last())
             End Using
         Finally
             UsbDeviceDetector.GetInstance().IsTimingEnabled = False
