@@ -120,7 +120,6 @@ Partial Public Class frmAndroidFile
     ''' <remarks></remarks> 
     Private Sub InitForm()
         mHasInit = True
-        mCacheFolder = Path.Combine(Folder.UserTempDataPath, "Files", m_objDevice.SerialNumber)
         mListView = CreateListView(TreeNodeType.FileSystem, imlSmall, imlLarge)
         pnl_Container.Controls.Add(mListView)
         mTransferListForm = New frmDownloading(m_objDevice) With {.TopLevel = False, .FormBorderStyle = FormBorderStyle.None, .Dock = DockStyle.Fill, .mApplication = m_objApplication}
@@ -461,7 +460,7 @@ Partial Public Class frmAndroidFile
         If f.IsDirectory Then
             tvwLeft.SelectedNode = mCurrentSelectedTreeNode.Nodes(f.FullName)
         Else
-            DownloadItems({f}, mCacheFolder)
+            DownloadItems({f}, RegistryHelper.PCDownloadPath)
         End If
     End Sub
 
@@ -487,7 +486,7 @@ Partial Public Class frmAndroidFile
     End Sub
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click, tsmiDownLoadToPC.Click
-        DownloadItems(SelectedEntries(), mCacheFolder)
+        DownloadItems(SelectedEntries(), RegistryHelper.PCDownloadPath)
     End Sub
 
     ''' <summary>
