@@ -23,9 +23,9 @@ Public Class UIHelper
     ''' <summary>Opens the folder in the file manager, with the file selected when one is named.</summary>
     Public Shared Sub OpenFolderAndSelectItems(path As String, blnSelect As Boolean)
         If blnSelect AndAlso IO.File.Exists(path) Then
-            Process.Start("explorer.exe", "/select,""" & path & """")
+            Util.GotoExplorerEx.GotoFolderEx(path)
         Else
-            Process.Start(If(IO.Directory.Exists(path), path, IO.Path.GetDirectoryName(path)))
+            Helper.OpenWebPage(If(IO.Directory.Exists(path), path, IO.Path.GetDirectoryName(path)))
         End If
     End Sub
 

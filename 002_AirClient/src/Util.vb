@@ -22,7 +22,7 @@ Public Class Util
             If Environment.OSVersion.Platform = PlatformID.Win32NT Then
                 Process.Start("explorer.exe", "/select,""" & strFile & """")
             Else
-                Process.Start(IO.Path.GetDirectoryName(strFile))
+                Helper.OpenWebPage(IO.Path.GetDirectoryName(strFile))
             End If
         End Sub
 

@@ -278,7 +278,7 @@ Public Class frmDownloading
         If IO.File.Exists(item.Destination) Then
             Util.GotoExplorerEx.GotoFolderEx(item.Destination)
         Else
-            Process.Start(Path.GetDirectoryName(item.Destination))
+            Helper.OpenWebPage(Path.GetDirectoryName(item.Destination))
         End If
     End Sub
 

@@ -16,7 +16,7 @@ Public Class frmSendMailGuide
 
     Private Sub btnUseNow_Click(sender As Object, e As EventArgs) Handles btnUseNow.Click
         FlatAeroClick(btnUseNow)
-        Process.Start(Tong.Methods.Web.GuideAirMail)
+        Helper.OpenWebPage(Tong.Methods.Web.GuideAirMail)
         ' Only Try now stores this flag; Cancel saves nothing, so the dialog can show again.
         SettingsManager.SaveSettings(SettingsManager.ConfigNames.SessionNotShowSendMailGuideDialog, "1")
         Me.Close()

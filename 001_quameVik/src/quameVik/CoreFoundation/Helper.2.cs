@@ -30,7 +30,7 @@ namespace quameVik.CoreFoundation
         }
 
         /// <summary>
-        /// Opens the page in the system's browser; nothing happens when there is none. Where the shell
+        /// Opens the page (or a folder) in the system's browser; nothing happens when there is none. Where the shell
         /// starts no opener for an address (Mono), the desktop's opener, xdg-open, is started by name.
         /// </summary>
         public static void OpenWebPage(string url)
