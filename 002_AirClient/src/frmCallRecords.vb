@@ -439,6 +439,7 @@ Public Class frmCallRecords
             For i = 0 To intIndex
                 mDictDevice.Add(dev.SerialNumber + "," + i.ToString, intIndex)
             Next
+            InitDataGrid(dev, "")
         End If
     End Sub
 
@@ -1082,6 +1083,8 @@ Public Class frmCallRecords
     Private Sub OnCallBack(sender As Object, e As AirEventArgs)
 
         Dim args = TryCast(e, AirPhoneEventArgs)
+        ' Only pushed calls carry a call; the account's other pushes come here too.
+        If args Is Nothing Then Return
         Dim info = args.CallInfo
         Dim dev = args.Device
 
@@ -1098,9 +1101,11 @@ Public Class frmCallRecords
 
     End Sub
 
+    ''' <summary>The phone chosen in the main window: the selector shows it and its calls come to the front.</summary>
     Private Sub OnDeviceChanged(sender As Object, e As AirEventArgs)
         ClearDeviceUnreadCount()
-        InitDeviceSelectButton()
+        mDeviceSelectButton.SelectDevice(e.Device)
+        InitDevice(e.Device)
     End Sub
 #End Region
 

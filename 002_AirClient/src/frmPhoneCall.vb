@@ -67,6 +67,8 @@ Public Class frmPhoneCall
         AddHandler Me.mDialPad.OnCall, AddressOf Me.OnCall
         AddHandler Me.mDialPad.OnPress, AddressOf Me.OnDial
         AddHandler Me.ucHistory.Enter, AddressOf Me.OnKeyEnter
+        AddHandler Me.App.ApplyCallBackEvent, AddressOf Me.OnDialState
+        Me.ShowDialPad()
 
         ' BatchCall replaces this queue each time a run starts.
         Me.mPhoneQueue = New Queue(Of Tuple(Of Integer, String))()
@@ -254,6 +256,7 @@ Public Class frmPhoneCall
         ' mHasClose is set before ending the batch so the worker leaves its loop on its next
         ' check.
         Me.mHasClose = True
+        RemoveHandler Me.App.ApplyCallBackEvent, AddressOf Me.OnDialState
 
         If Me.mIsBatchCalling = True Then
 
@@ -270,8 +273,40 @@ Public Class frmPhoneCall
     Private Sub ShowCallTip(strTip As String)
         Me.ucCalling.Tip = strTip
     End Sub
+    ''' <summary>The calling panel: the number dialled, the name it has in the phone's contacts, and the tip.</summary>
+    Private Sub ShowCalling(strPhoneNumber As String)
+        Dim con As Contact = Me.mDev.Contacts.Values.FirstOrDefault(Function(c) c.Numbers.Any(Function(n) n.Number = strPhoneNumber))
+        Me.SafeInvoke(Sub()
+                          Me.ucCalling.PhoneNumber = strPhoneNumber
+                          Me.ucCalling.ContactName = If(con?.DisplayName, "")
+                          Me.ShowCalling()
+                      End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The phone tells how a dialled call goes: answered, then ended. The tip shows it; when the batch's
+    ''' call ends, its row is marked (ended after an answer, else failed) and the batch dials its next number.
+    ''' </summary>
+    Private Sub OnDialState(sender As Object, e As AirEventArgs)
+        If e.Device IsNot Me.mDev OrElse e.EventName <> AirEvent.DialState Then Return
+        Dim lngID As Long = CLng(e.Parameters!pid)
+        Dim strNumber As String = e.Parameters!number
+        Dim blnEnded As Boolean = CStr(e.Value("state")) = "ended"
+        Me.ShowCallTip(If(blnEnded, "Call ended", "Answered"))
+        If lngID = 0 OrElse lngID <> Me.mCurrentManualCallID Then Return
+        If Not blnEnded Then
+            Me.mSuccessNumber(strNumber) = True
+            Return
+        End If
+        If Me.mSuccessNumber.ContainsKey(strNumber) Then Me.ucBatchCall.SetRowStatus(lngID, DialState.EndCall, Nothing) Else Me.ucBatchCall.SetRedIndex(-1, lngID)
+        Me.mWaitBlock.Set()
+    End Sub
+
     Private Sub ShowCalling()
         Me.ucCalling.Tip = "Calling..."
+        ' The top row grows to show the name and the number; ShowDialPad sets it back and hides the panel.
+        Me.tlpMain.RowStyles(0).Height = 125.0F
+        Me.ucCalling.Visible = True
 
 
         ' ucCalling is added again only if it was removed. BringToFront puts it above pnlDial,
@@ -289,6 +324,7 @@ Public Class frmPhoneCall
 
             Dim lst As List(Of Tuple(Of Integer, String)) = ucBatchCall.Numbers
             If (lst Is Nothing OrElse lst.Count <= 0) Then
+                Me.ucBatchCall.Finish()
                 Return
 
             End If
@@ -296,6 +332,7 @@ Public Class frmPhoneCall
             ' this run.
             mPhoneQueue = New Queue(Of Tuple(Of Integer, String))(lst)
             mIsBatchCalling = True
+            mState = DialState.Calling
 
             ' Both events start signaled so the first pass through the loop does not block.
             mWaitBlock = New ManualResetEvent(True)
@@ -336,6 +373,7 @@ Public Class frmPhoneCall
                                          Me.mCurrentManualCallID = lngCallID
 
                                          Me.ShowPhoneNumber(strPhoneNumber)
+                                         Me.ShowCalling(strPhoneNumber)
                                          ucBatchCall.SetGreenIndex(int32Index, lngCallID)
 
                                          Dim result As ExecuteResult = Me.CallOut(lngCallID, strPhoneNumber)
@@ -344,6 +382,8 @@ Public Class frmPhoneCall
                                          If result Is Nothing OrElse result.Code <> 0 Then
                                              'failure, callID 回调
                                              Me.ucBatchCall.SetRedIndex(int32Index, lngCallID)
+                                             ' No call is up, so there is no end to wait for.
+                                             mIsSkip = True
                                          End If
 
                                          '想跳过上一条电话，就不要停止以前的电话线程了
@@ -389,7 +429,8 @@ Public Class frmPhoneCall
     Private Function CallOut(lngID As Long, strNumber As String) As ExecuteResult
 
         ' The send runs on its own background thread, so the wait below is what holds the batch
-        ' worker.
+        ' worker. The send thread signals mWaitBlock once it has stored mCallResult.
+        mWaitBlock.Reset()
         mCallThread = New Thread(AddressOf ThreadCall)
         mCallThread.IsBackground = True
         mCallThread.Start(New With {.No = strNumber, .ID = lngID})
@@ -408,8 +449,12 @@ Public Class frmPhoneCall
         Dim strPhoneNumber As String = DirectCast(wrapObj.No, String)
 
         Dim cmd As New CommandCall(strPhoneNumber, lngID)
-        Me.mDev.CurrentConnection.SendCommand(cmd)
-        Me.mCallResult = New ExecuteResult()
+        Try
+            Me.mDev.CurrentConnection.SendCommand(cmd)
+            Me.mCallResult = New ExecuteResult()
+        Catch ex As Exception
+            Me.mCallResult = New ExecuteResult With {.Code = -1, .Message = ex.Message}
+        End Try
         Me.mWaitBlock.Set()
 
         Return
@@ -417,6 +462,7 @@ Public Class frmPhoneCall
     End Sub
 
     Private Sub CallOut(strPhoneNumber As String)
+        Me.ShowCalling(strPhoneNumber)
         If (Me.mPhoneSimple = True) Then
 
             Me.CallOutByNonAgent(strPhoneNumber)
@@ -462,6 +508,7 @@ Public Class frmPhoneCall
     Private Sub ShowDialPad()
 
         ' The top row height is absolute, in pixels.
+        Me.ucCalling.Visible = False
         Me.tlpMain.RowStyles(0).Height = 78.0F
     End Sub
 

@@ -33,6 +33,8 @@ Partial Public Class tbDataGridViewCallRecordsRow
         mTitleFont = New Font("Arial", 10) : mTitleColor = Color.Black : mSelectTitleColor = Color.Black : mMissTitleColor = Color.Red
         mRemarkLeft = 80 : mRemarkBotton = 32 : mRemarkFont = New Font("Arial", 9) : mRemarkColor = Color.Gray : mSelectRemarkColor = Color.Gray
         mTimeRight = 600 : mTimeTop = 16 : mTimeFont = mRemarkFont : mTimeColor = Color.Gray : mSelectTimeColor = Color.Gray
+        ' The delete area under the time (its image a blank placeholder of the area's size).
+        mDeleteImage = New Bitmap(My.Resources.f_btn_delete_n, 16, 16) : mDeleteRight = mTimeRight
     End Sub
 
     Public ReadOnly Property Phone As String

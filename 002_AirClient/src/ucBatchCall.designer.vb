@@ -73,7 +73,7 @@ Partial Class ucBatchCall
         Me.btnImport.BackColor = System.Drawing.Color.Transparent
         Me.btnImport.Image = CType(resources.GetObject("btnImport.Image"), System.Drawing.Image)
         Me.btnImport.ImageState = quameVik.Components.ImageState.None
-        Me.btnImport.Location = New System.Drawing.Point(423, 96)
+        Me.btnImport.Location = New System.Drawing.Point(140, 16)
         Me.btnImport.Name = "btnImport"
         Me.btnImport.Text = "Import"
         Me.btnImport.Size = New System.Drawing.Size(120, 45)
@@ -87,7 +87,7 @@ Partial Class ucBatchCall
         Me.btnStart.BackColor = System.Drawing.Color.Transparent
         Me.btnStart.Image = CType(resources.GetObject("btnStart.Image"), System.Drawing.Image)
         Me.btnStart.ImageState = quameVik.Components.ImageState.None
-        Me.btnStart.Location = New System.Drawing.Point(56, 96)
+        Me.btnStart.Location = New System.Drawing.Point(10, 16)
         Me.btnStart.Name = "btnStart"
         Me.btnStart.Text = "Start"
         Me.btnStart.Size = New System.Drawing.Size(120, 45)
@@ -101,7 +101,7 @@ Partial Class ucBatchCall
         Me.btnSetting.BackColor = System.Drawing.Color.Transparent
         Me.btnSetting.Image = CType(resources.GetObject("btnSetting.Image"), System.Drawing.Image)
         Me.btnSetting.ImageState = quameVik.Components.ImageState.None
-        Me.btnSetting.Location = New System.Drawing.Point(183, 170)
+        Me.btnSetting.Location = New System.Drawing.Point(10, 70)
         Me.btnSetting.Name = "btnSetting"
         Me.btnSetting.Size = New System.Drawing.Size(120, 45)
         Me.btnSetting.TabIndex = 38
@@ -114,7 +114,7 @@ Partial Class ucBatchCall
         Me.btnClear.BackColor = System.Drawing.Color.Transparent
         Me.btnClear.Image = CType(resources.GetObject("btnClear.Image"), System.Drawing.Image)
         Me.btnClear.ImageState = quameVik.Components.ImageState.None
-        Me.btnClear.Location = New System.Drawing.Point(310, 170)
+        Me.btnClear.Location = New System.Drawing.Point(270, 16)
         Me.btnClear.Name = "btnClear"
         Me.btnClear.Text = "Clear"
         Me.btnClear.Size = New System.Drawing.Size(120, 45)
@@ -128,7 +128,7 @@ Partial Class ucBatchCall
         Me.btnFeedback.BackColor = System.Drawing.Color.Transparent
         Me.btnFeedback.Image = CType(resources.GetObject("btnFeedback.Image"), System.Drawing.Image)
         Me.btnFeedback.ImageState = quameVik.Components.ImageState.None
-        Me.btnFeedback.Location = New System.Drawing.Point(423, 170)
+        Me.btnFeedback.Location = New System.Drawing.Point(140, 70)
         Me.btnFeedback.Name = "btnFeedback"
         Me.btnFeedback.Size = New System.Drawing.Size(120, 45)
         Me.btnFeedback.TabIndex = 40
@@ -141,8 +141,9 @@ Partial Class ucBatchCall
         Me.btnPause.BackColor = System.Drawing.Color.Transparent
         Me.btnPause.Image = CType(resources.GetObject("btnPause.Image"), System.Drawing.Image)
         Me.btnPause.ImageState = quameVik.Components.ImageState.None
-        Me.btnPause.Location = New System.Drawing.Point(56, 170)
+        Me.btnPause.Location = New System.Drawing.Point(10, 16)
         Me.btnPause.Name = "btnPause"
+        Me.btnPause.Visible = False
         Me.btnPause.Text = "Pause"
         Me.btnPause.Size = New System.Drawing.Size(120, 45)
         Me.btnPause.TabIndex = 36

@@ -41,6 +41,7 @@ Public Class ucBatchCall
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         InitDataGrid()
+        mIsNewBatch = True
 
     End Sub
 
@@ -99,11 +100,15 @@ Public Class ucBatchCall
         btnPause.Visible = True
 
 
-        RaiseEvent StartCall(Me, EventArgs.Empty)
+        ' Start after a pause resumes the batch; otherwise a new batch starts.
+        If mIsNewBatch Then RaiseEvent StartCall(Me, EventArgs.Empty) Else RaiseEvent ResumeCall(Me, EventArgs.Empty)
+        mIsNewBatch = False
     End Sub
 
 
     Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
+        ' A batch under way ends with its list.
+        If Not mIsNewBatch Then RaiseEvent EndCall(Me, EventArgs.Empty)
         mNumbers.Clear()
         mGrid.Rows.Clear()
     End Sub
@@ -154,13 +159,15 @@ Public Class ucBatchCall
     End Sub
 
     ''' <summary>
-    ''' Shows the picture and the Start button again; mStatus is left unchanged here.
+    ''' Shows the picture and the Start button again (the next Start begins a new batch); mStatus is left unchanged here.
     ''' </summary>
     Public Sub Finish()
 
         picBatch.Visible = True
 
         btnStart.Visible = True
+        btnPause.Visible = False
+        mIsNewBatch = True
 
     End Sub
 

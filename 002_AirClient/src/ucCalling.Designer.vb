@@ -112,12 +112,12 @@ Partial Class ucCalling
         Me.AutoScaleDimensions = New System.Drawing.SizeF(12.0!, 24.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.Controls.Add(Me.lblPhoneNumber)
         Me.Controls.Add(Me.lblName)
-        Me.Controls.Add(Me.picCalling)
         Me.Controls.Add(Me.pnlMain)
         Me.Controls.Add(Me.picAvatar)
-        Me.Controls.Add(Me.lblPhoneNumber)
         Me.Controls.Add(Me.lblTip)
+        Me.Controls.Add(Me.picCalling)
         Me.Name = "ucCalling"
         Me.Size = New System.Drawing.Size(354, 273)
         CType(Me.pnlMain, System.ComponentModel.ISupportInitialize).EndInit()

@@ -26,9 +26,12 @@ Public Class ucDialHistory
         mGrid = New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False, .ColumnHeadersVisible = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
         mGrid.Columns.Add("colNumber", "")
         Me.pnlHistory.Controls.Add(mGrid)
+        AddHandler mGrid.CellClick, AddressOf OnSelectionChanged
     End Sub
 
+    ''' <summary>A click on a number of the history puts it into the dial box.</summary>
     Private Sub OnSelectionChanged(sender As Object, e As EventArgs)
+        If mGrid.CurrentRow IsNot Nothing Then txtCurrent.Text = CStr(mGrid.CurrentRow.Cells(0).Value)
     End Sub
 
     ''' <summary>

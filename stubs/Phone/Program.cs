@@ -26,6 +26,11 @@ public class PhoneServer
     /// </summary>
     public bool Paid;
 
+    /// <summary>
+    /// Seconds until a dialled call is answered, and again until it ends.
+    /// </summary>
+    public int DialSeconds = 2;
+
     public PhoneServer(int port, string root)
     {
         mRoot = Path.GetFullPath(root);
@@ -357,6 +362,7 @@ public class PhoneServer
             case "call":
                 AddCall(serial, (string)req["number"], 2);
                 Log(serial, "dial " + req["number"] + " id " + req["id"]);
+                Dialled(serial, (string)req["id"], (string)req["number"]);
                 break;
             case "notifications":
                 return Load(serial, "notifications");
@@ -447,6 +453,27 @@ public class PhoneServer
         calls.Add(new JObject { ["id"] = id, ["number"] = number, ["type"] = type, ["date"] = Now, ["duration"] = 0 });
         Save(serial, "calls", calls);
         return id;
+    }
+
+    /// <summary>
+    /// A dialled call is answered after DialSeconds and ends as long after: each state reaches the client
+    /// as a "dial" push with the id the client gave the call.
+    /// </summary>
+    private void Dialled(string serial, string id, string number)
+    {
+        new Thread(() =>
+        {
+            foreach (string state in new[] { "answered", "ended" })
+            {
+                Thread.Sleep(DialSeconds * 1000);
+                if (mStopped)
+                {
+                    return;
+                }
+
+                Raise(serial, "dial", new JObject { ["id"] = id, ["number"] = number, ["state"] = state });
+            }
+        }) { IsBackground = true }.Start();
     }
 
     private JObject Remove(string serial, string name, string id)

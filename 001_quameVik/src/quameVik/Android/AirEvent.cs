@@ -9,6 +9,7 @@ public class AirEvent
 {
     public const string CallState = "CallState";
     public const string MissedCall = "MissedCall";
+    public const string DialState = "dial";
     public const EventType AUTO_CONNECT_FAILED = EventType.AutoConnectFailed;
     public const EventType UPDATE_DEVICES_SUCCESS = EventType.UpdateDevicesSuccess;
     public const string EVENT_PACKAGE_PHONECLIPBOARD = "clipboard";
