@@ -83,7 +83,7 @@ Partial Class frmCallRecords
 		Me.pnlMain.Location = New System.Drawing.Point(0, 0)
 		Me.pnlMain.Name = "pnlMain"
 		Me.pnlMain.RowCount = 4
-		Me.pnlMain.RowStyles.Add(New System.Windows.Forms.RowStyle())
+		Me.pnlMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 44.0!))
 		Me.pnlMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
 		Me.pnlMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 0.0!))
 		Me.pnlMain.RowStyles.Add(New System.Windows.Forms.RowStyle())

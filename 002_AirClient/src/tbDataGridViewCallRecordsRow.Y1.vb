@@ -37,6 +37,16 @@ Partial Public Class tbDataGridViewCallRecordsRow
         mDeleteImage = New Bitmap(My.Resources.f_btn_delete_n, 16, 16) : mDeleteRight = mTimeRight
     End Sub
 
+    ''' <summary>A row taken out of its grid (deleted) stops listening to the grid's mouse: its handlers are on the grid.</summary>
+    Private Function Detached(sender As Object) As Boolean
+        If Me.DataGridView IsNot Nothing Then Return False
+        Dim dgv As DataGridView = DirectCast(sender, DataGridView)
+        RemoveHandler dgv.MouseMove, AddressOf Me.DataGridView_MouseMove
+        RemoveHandler dgv.MouseDown, AddressOf Me.DataGridView_MouseDown
+        RemoveHandler dgv.MouseUp, AddressOf Me.DataGridView_MouseUp
+        Return True
+    End Function
+
     Public ReadOnly Property Phone As String
         Get
             Return CallInfo.PhoneNumber

@@ -332,11 +332,11 @@ Partial Public Class tbDataGridViewCallRecordsRow
     ''' The grid raises this for every row, so only the selected row runs the hit test.
     ''' </summary>
     Private Sub DataGridView_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If Me.Detached(sender) Then Return
         If Me.Selected Then
             ' The X band matches the drawn delete image. The Y band is measured from the row's
-            ' padding top, not from the row's position. With padding 0 and a remark, this is 32 <
-            ' Y < 74.
-            If e.X > Me.mDeleteRight - Me.mDeleteImage.Width - 36 AndAlso e.X < Me.mDeleteRight - 36 AndAlso e.Y > Me.DataGridView.Rows(Me.Index).DefaultCellStyle.Padding.Top + 32 AndAlso e.Y < Me.DataGridView.Rows(Me.Index).DefaultCellStyle.Padding.Top + If(Me.tbRemark IsNot Nothing, 52, 48) + 22 Then
+            ' top as shown. With a remark, this is 32 < Y - top < 74.
+            If e.X > Me.mDeleteRight - Me.mDeleteImage.Width - 36 AndAlso e.X < Me.mDeleteRight - 36 AndAlso e.Y > Me.DataGridView.GetRowDisplayRectangle(Me.Index, False).Top + 32 AndAlso e.Y < Me.DataGridView.GetRowDisplayRectangle(Me.Index, False).Top + If(Me.tbRemark IsNot Nothing, 52, 48) + 22 Then
                 Me.DataGridView.Cursor = Cursors.Hand
                 ' 1 marks the pointer as over the delete area. MouseDown and MouseUp compare
                 ' against this value.
@@ -359,6 +359,7 @@ Partial Public Class tbDataGridViewCallRecordsRow
     End Sub
 
     Private Sub DataGridView_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If Me.Detached(sender) Then Return
         ' Fires only if the press and the release were both over the delete area. Moving off
         ' before release cancels the delete.
         If Me.mDeleteState = Me.mDeleteMouseStates AndAlso Me.mDeleteState = 1 Then
