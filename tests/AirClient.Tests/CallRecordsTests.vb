@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports quameVik.Android
 Imports quameVik.Components
 
-''' <summary>The call records' job: the page opened from the main window's menu lists the main phone's calls.</summary>
+''' <summary>The call records' job: the page opened from the main window's menu lists the chosen phone's calls; a record is deleted from its row.</summary>
 Public Class CallRecordsTests
     <Fact>
     Public Sub TheCallRecordsPageListsTheMainPhonesCalls()
@@ -23,6 +23,51 @@ Public Class CallRecordsTests
             main.Close()
         Finally
             server.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnotherPhoneChosenShowsItsOwnCallsAndARecordDeletedThroughItsRowLeavesThePhone()
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        IO.File.WriteAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "calls.json"), "[{""id"":1,""number"":""5551"",""type"":2,""date"":1700000000000,""duration"":3},{""id"":2,""number"":""5552"",""type"":2,""date"":1700000001000,""duration"":3}]")
+        Dim server As PhoneServer = Nothing
+        Dim url As String = StartPhone(server, data)
+        DesktopCachedData.Instance.AirSocket = New AirSocket(url)
+        Try
+            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
+            Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
+            main.Show()
+            CType(main.Controls.Find("rdoCallRecords", True)(0), RadioButton).Checked = True
+            Dim page = main.Controls.Find("pnlMainView", True)(0).Controls.OfType(Of AirClient.frmCallRecords)().First()
+            Dim phones = CType(main.Controls.Find("lvDevices", True)(0), ListView)
+            phones.Items.Cast(Of ListViewItem)().First(Function(i) CType(i.Tag, AirDevice).SerialNumber = "9A271FFAZ00").Selected = True
+            Dim dgv = page.Controls.Find("pnlDatagridview", True)(0).Controls.OfType(Of tbDataGridViewEx)().First(Function(g) g.DeviceInfo.SerialNumber = "9A271FFAZ00")
+            WaitFor(Function() dgv.Rows.Count = 2)
+            Assert.Equal({"5552", "5551"}, dgv.Rows.Cast(Of AirClient.tbDataGridViewCallRecordsRow)().Select(Function(r) r.tbTitle))
+            Assert.Same(dgv, dgv.Parent.Controls(0))
+            Assert.InRange(dgv.Height, 300, 2000)
+
+            ' A click on the selected second row deletes nothing; one on its delete area (under its time) deletes it.
+            dgv.Rows(1).Selected = True
+            Dim top As Integer = dgv.GetRowDisplayRectangle(1, False).Top
+            Dim click = Sub(x As Integer)
+                            For Each name In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+                                GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {New MouseEventArgs(MouseButtons.Left, 1, x, top + 40, 0)})
+                            Next
+                        End Sub
+            click(100)
+            Dim sw As Stopwatch = Stopwatch.StartNew()
+            WaitFor(Function() sw.ElapsedMilliseconds > 1000)
+            Assert.Equal(2, dgv.Rows.Count)
+            click(556)
+            WaitFor(Function() dgv.Rows.Count = 1)
+            Assert.Equal("5552", CType(dgv.Rows(0), AirClient.tbDataGridViewCallRecordsRow).tbTitle)
+            Assert.DoesNotContain("5551", IO.File.ReadAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "calls.json")))
+            main.Close()
+        Finally
+            server.Stop()
+            IO.Directory.Delete(data, True)
         End Try
     End Sub
 End Class

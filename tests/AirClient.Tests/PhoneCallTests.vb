@@ -1,19 +1,20 @@
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The tool window's phone call job: a number typed on the dial pad and Call reaches the phone; a batch starts dialling its queue.</summary>
+''' <summary>The tool window's phone call job: a number typed on the dial pad and Call reaches the phone; a batch dials its numbers one call after another, pauses and resumes.</summary>
 Public Class PhoneCallTests
     <Fact>
-    Public Sub ANumberDialledReachesThePhoneAndIsListedAndABatchDialsItsQueue()
+    Public Sub ANumberDialledReachesThePhoneAndIsListedAndABatchDialsEachNumberAfterTheLastCallEnded()
         Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         My.Computer.FileSystem.CopyDirectory(SampleData, data)
         Dim server As PhoneServer = Nothing
         Dim url As String = StartPhone(server, data)
         DesktopCachedData.Instance.AirSocket = New AirSocket(url)
+        Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
         Try
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
             Dim dev As AirDevice = DesktopCachedData.Instance.AirSocket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
-            Using host As New AirClient.frmAirTabControl(AirClient.FrmMain.Instance, dev)
+            Using host As New AirClient.frmAirTabControl(main, dev)
                 host.Show()
                 host.ShowPhoneCall(Nothing, Nothing)
                 Dim page = host.Controls("pnlPhoneCall").Controls.OfType(Of AirClient.frmPhoneCall)().Single()
@@ -24,13 +25,28 @@ Public Class PhoneCallTests
                 Assert.Contains("5501", calls())
                 Assert.Equal("5501", page.Controls.Find("pnlHistory", True)(0).Controls.OfType(Of DataGridView)().Single().Rows(0).Cells(0).Value)
 
+                ' Three numbers through the batch's buttons: the phone's word that a call ended lets the next one go; a pause holds it.
+                main.Show()
+                server.DialSeconds = 1
                 Dim batch = CType(page.Controls.Find("ucBatchCall", True)(0), AirClient.ucBatchCall)
-                batch.AddNumber("5502")
-                batch.AddNumber("5503")
-                CType(batch.Controls.Find("btnStart", True)(0), Button).PerformClick()
-                WaitFor(Function() calls().Contains("5502"))
-                Assert.Contains("5502", calls())
+                Dim rows = batch.Controls.Find("pnlMain", True)(0).Controls.OfType(Of DataGridView)().Single().Rows
+                Dim button = Function(name As String) CType(batch.Controls.Find(name, True)(0), Button)
+                For Each n In {"5502", "5503", "5504"}
+                    batch.AddNumber(n)
+                Next
+                button("btnStart").PerformClick()
+                button("btnPause").PerformClick()
+                WaitFor(Function() "EndCall".Equals(rows(0).Cells(1).Value))
+                Dim sw As Stopwatch = Stopwatch.StartNew()
+                WaitFor(Function() sw.ElapsedMilliseconds > 500)
+                Assert.Equal("", rows(1).Cells(1).Value)
+                button("btnStart").PerformClick()
+                WaitFor(Function() button("btnStart").Visible)
+                Assert.Equal({"EndCall", "EndCall", "EndCall"}, rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(1).Value))
+                Assert.Equal({"5504", "5503", "5502"}, calls().Take(3))
+                Assert.Equal("Call ended", page.Controls.Find("lblTip", True)(0).Text)
             End Using
+            main.Close()
         Finally
             server.Stop()
             IO.Directory.Delete(data, True)
