@@ -5,29 +5,7 @@ Imports quameVik.Components
 ''' <summary>The call records' job: the page opened from the main window's menu lists the chosen phone's calls; a record is deleted from its row.</summary>
 Public Class CallRecordsTests
     <Fact>
-    Public Sub TheCallRecordsPageListsTheMainPhonesCalls()
-        Dim server As PhoneServer = Nothing
-        Dim url As String = StartPhone(server)
-        DesktopCachedData.Instance.AirSocket = New AirSocket(url)
-        Try
-            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
-            Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
-            main.Show()
-            CType(main.Controls.Find("rdoCallRecords", True)(0), RadioButton).Checked = True
-            Dim page = main.Controls.Find("pnlMainView", True)(0).Controls.OfType(Of AirClient.frmCallRecords)().First()
-            Dim dgv = page.Controls.Find("pnlDatagridview", True)(0).Controls.OfType(Of tbDataGridViewEx)().First(Function(g) g.IsAllRecord)
-            WaitFor(Function() dgv.Rows.Count >= 3)
-            Dim titles = dgv.Rows.Cast(Of AirClient.tbDataGridViewCallRecordsRow)().Select(Function(r) r.tbTitle).ToList()
-            Assert.Equal(3, titles.Count)
-            Assert.Contains("+15550199", titles)
-            main.Close()
-        Finally
-            server.Stop()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub AnotherPhoneChosenShowsItsOwnCallsAndARecordDeletedThroughItsRowLeavesThePhone()
+    Public Sub ThePageListsTheChosenPhonesCallsAndARecordDeletedThroughItsRowLeavesThePhone()
         Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         My.Computer.FileSystem.CopyDirectory(SampleData, data)
         IO.File.WriteAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "calls.json"), "[{""id"":1,""number"":""5551"",""type"":2,""date"":1700000000000,""duration"":3},{""id"":2,""number"":""5552"",""type"":2,""date"":1700000001000,""duration"":3}]")
@@ -40,9 +18,17 @@ Public Class CallRecordsTests
             main.Show()
             CType(main.Controls.Find("rdoCallRecords", True)(0), RadioButton).Checked = True
             Dim page = main.Controls.Find("pnlMainView", True)(0).Controls.OfType(Of AirClient.frmCallRecords)().First()
+            Dim grids = page.Controls.Find("pnlDatagridview", True)(0).Controls.OfType(Of tbDataGridViewEx)()
+            Dim dgvMain = grids.First(Function(g) g.IsAllRecord)
+            WaitFor(Function() dgvMain.Rows.Count >= 3)
+            Dim titles = dgvMain.Rows.Cast(Of AirClient.tbDataGridViewCallRecordsRow)().Select(Function(r) r.tbTitle).ToList()
+            Assert.Equal(3, titles.Count)
+            Assert.Contains("+15550199", titles)
+
+            ' Another phone chosen in the main window: its own calls, in front, filling the page.
             Dim phones = CType(main.Controls.Find("lvDevices", True)(0), ListView)
             phones.Items.Cast(Of ListViewItem)().First(Function(i) CType(i.Tag, AirDevice).SerialNumber = "9A271FFAZ00").Selected = True
-            Dim dgv = page.Controls.Find("pnlDatagridview", True)(0).Controls.OfType(Of tbDataGridViewEx)().First(Function(g) g.DeviceInfo.SerialNumber = "9A271FFAZ00")
+            Dim dgv = grids.First(Function(g) g.DeviceInfo.SerialNumber = "9A271FFAZ00")
             WaitFor(Function() dgv.Rows.Count = 2)
             Assert.Equal({"5552", "5551"}, dgv.Rows.Cast(Of AirClient.tbDataGridViewCallRecordsRow)().Select(Function(r) r.tbTitle))
             Assert.Same(dgv, dgv.Parent.Controls(0))
