@@ -325,6 +325,7 @@ Public Class frmPhoneCall
             Dim lst As List(Of Tuple(Of Integer, String)) = ucBatchCall.Numbers
             If (lst Is Nothing OrElse lst.Count <= 0) Then
                 Me.ucBatchCall.Finish()
+                Me.ShowDialPad()
                 Return
 
             End If

@@ -100,9 +100,13 @@ Public Class ucBatchCall
         btnPause.Visible = True
 
 
-        ' Start after a pause resumes the batch; otherwise a new batch starts.
-        If mIsNewBatch Then RaiseEvent StartCall(Me, EventArgs.Empty) Else RaiseEvent ResumeCall(Me, EventArgs.Empty)
-        mIsNewBatch = False
+        ' Start after a pause resumes the batch; otherwise a new batch starts (Finish marks the next as new again).
+        If mIsNewBatch Then
+            mIsNewBatch = False
+            RaiseEvent StartCall(Me, EventArgs.Empty)
+        Else
+            RaiseEvent ResumeCall(Me, EventArgs.Empty)
+        End If
     End Sub
 
 
