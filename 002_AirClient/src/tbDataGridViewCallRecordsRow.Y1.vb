@@ -33,7 +33,19 @@ Partial Public Class tbDataGridViewCallRecordsRow
         mTitleFont = New Font("Arial", 10) : mTitleColor = Color.Black : mSelectTitleColor = Color.Black : mMissTitleColor = Color.Red
         mRemarkLeft = 80 : mRemarkBotton = 32 : mRemarkFont = New Font("Arial", 9) : mRemarkColor = Color.Gray : mSelectRemarkColor = Color.Gray
         mTimeRight = 600 : mTimeTop = 16 : mTimeFont = mRemarkFont : mTimeColor = Color.Gray : mSelectTimeColor = Color.Gray
+        ' The delete area under the time (its image a blank placeholder of the area's size).
+        mDeleteImage = New Bitmap(My.Resources.f_btn_delete_n, 16, 16) : mDeleteRight = mTimeRight
     End Sub
+
+    ''' <summary>A row taken out of its grid (deleted) stops listening to the grid's mouse: its handlers are on the grid.</summary>
+    Private Function Detached(sender As Object) As Boolean
+        If Me.DataGridView IsNot Nothing Then Return False
+        Dim dgv As DataGridView = DirectCast(sender, DataGridView)
+        RemoveHandler dgv.MouseMove, AddressOf Me.DataGridView_MouseMove
+        RemoveHandler dgv.MouseDown, AddressOf Me.DataGridView_MouseDown
+        RemoveHandler dgv.MouseUp, AddressOf Me.DataGridView_MouseUp
+        Return True
+    End Function
 
     Public ReadOnly Property Phone As String
         Get
