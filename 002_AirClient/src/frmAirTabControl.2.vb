@@ -4,6 +4,7 @@ Partial Public Class frmAirTabControl
     Private Sub OpenAirIme()
         If mAirIme Is Nothing Then
             mAirIme = New ucAirIme(mDev) With {.Dock = DockStyle.Fill}
+            AddHandler mAirIme.OnClose, AddressOf mAirIMEVNC_Close
             Me.pnlMain.Controls.Add(mAirIme)
             mAirIme.StartAirIme()
         End If

@@ -185,7 +185,9 @@ Public Class frmAirTabControl
 
     Private Sub mInlineVNC_Close(sender As Object, e As EventArgs)
     End Sub
+    ''' <summary>The input method closed itself: its tab goes (and the tab's removal disposes it).</summary>
     Private Sub mAirIMEVNC_Close(sender As Object, e As EventArgs)
+        RemoveButtonType(AirTabControlButtonType.AirIME)
     End Sub
     Private Sub CloseAirMirror()
         If mInlineVNC Is Nothing Then Return

@@ -48,10 +48,15 @@ Public Class frmListenTip : Implements IAirMirrorTip
     Private Sub DrawForm(ByVal imImage As Image)
     End Sub
 
-    Private Sub frmFloatingTransferGuide_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub frmFloatingTransferGuide_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        TextRenderer.DrawText(e.Graphics, mText, Me.Font, Me.ClientRectangle, Me.ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
     End Sub
 
-    Private Sub frmFloatingTransferGuide_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>The tip fits its text and closes itself after two seconds.</summary>
+    Private Sub frmFloatingTransferGuide_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Me.Size = TextRenderer.MeasureText(If(mText, ""), Me.Font) + New Size(24, 12)
+        tmrClose.Interval = 2000
+        tmrClose.Start()
     End Sub
 #End Region
     ''' <summary>
@@ -165,6 +170,8 @@ Public Class frmListenTip : Implements IAirMirrorTip
     Private Sub frmAirMirrorTipOnScreen_Click(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub TmrClose_Tick(sender As Object, e As EventArgs)
+    Private Sub TmrClose_Tick(sender As Object, e As EventArgs) Handles tmrClose.Tick
+        tmrClose.Stop()
+        Me.Close()
     End Sub
 End Class

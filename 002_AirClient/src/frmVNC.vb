@@ -1,4 +1,4 @@
-''' <summary>
+﻿''' <summary>
 ''' The mirroring window of one phone (also named frmInlineVNC): the phone's screen in
 ''' ucAirMirrorControl, fetched again on each tick, with its back/home/menu/task keys, the clicks on
 ''' the screen (as touches at the phone's coordinates) and the typed keys sent to the phone.
@@ -16,6 +16,9 @@ Public Class frmVNC
     Private mScreenImage As Image
     ''' <summary>The last input sent: each next one waits for it, so the phone gets them in order.</summary>
     Private mInput As Task = Task.FromResult(0)
+    ''' <summary>The last screenshot saved into the PC folder.</summary>
+    Private mScreenshotFile As String
+    Private mListening As Boolean
 
     ''' <summary>The host's point in the main view area that this window was last laid out for.</summary>
     Public _ParentLocation As Point
@@ -102,11 +105,12 @@ Public Class frmVNC
         SendKey(187)
     End Sub
 
-    ''' <summary>A press (action 0) or release (action 1) on the picture, at the phone's coordinates.</summary>
+    ''' <summary>A press (action 0) or release (action 1) on the picture, at the phone's pixel under the pointer; off the picture nothing is sent.</summary>
     Private Sub SendTouch(sender As Object, e As MouseEventArgs, action As Integer)
-        Dim box = CType(sender, Control)
-        If mScreenImage Is Nothing OrElse box.Width = 0 OrElse box.Height = 0 Then Return
-        Dim x = e.X * mScreenImage.Width \ box.Width, y = e.Y * mScreenImage.Height \ box.Height
+        Dim box = CType(sender, tbPanel)
+        Dim shown = New Rectangle(box.tbImageLeft, box.tbImageTop, If(box.Image?.Width, 0), If(box.Image?.Height, 0))
+        If mScreenImage Is Nothing OrElse Not shown.Contains(e.Location) Then Return
+        Dim x = (e.X - shown.X) * mScreenImage.Width \ shown.Width, y = (e.Y - shown.Y) * mScreenImage.Height \ shown.Height
         SendInput("touch", x, y, action)
     End Sub
 
@@ -150,7 +154,44 @@ Public Class frmVNC
     Private Sub mMirror_ScreenshotClick(sender As Object, e As EventArgs) Handles mMirror.ScreenshotClick
         If mScreenImage Is Nothing Then Return
         IO.Directory.CreateDirectory(RegistryHelper.PCDownloadPath)
-        mScreenImage.Save(IO.Path.Combine(RegistryHelper.PCDownloadPath, "Screenshot_" & Date.Now.ToString("yyyyMMdd_HHmmss") & ".png"), Imaging.ImageFormat.Png)
+        mScreenshotFile = IO.Path.Combine(RegistryHelper.PCDownloadPath, ScreenshotName())
+        mScreenImage.Save(mScreenshotFile, Imaging.ImageFormat.Png)
+    End Sub
+
+    Private Shared Function ScreenshotName() As String
+        Return "Screenshot_" & Date.Now.ToString("yyyyMMdd_HHmmss") & ".png"
+    End Function
+
+    ''' <summary>The screenshot's menu: Save as, into a file the user picks.</summary>
+    Private Sub mMirror_SaveAsClick(sender As Object, e As EventArgs) Handles mMirror.SaveAsClick
+        If mScreenImage Is Nothing Then Return
+        Using dlg As New SaveFileDialog With {.Filter = "PNG|*.png", .FileName = ScreenshotName(), .InitialDirectory = RegistryHelper.PCDownloadPath}
+            If dlg.ShowDialog(Me) = DialogResult.OK Then mScreenImage.Save(dlg.FileName, Imaging.ImageFormat.Png)
+        End Using
+    End Sub
+
+    ''' <summary>The screenshot's menu: opens the folder of the screenshots, the last one chosen in it.</summary>
+    Private Sub mMirror_OpenFolder(sender As Object, e As EventArgs) Handles mMirror.OpenFolder
+        IO.Directory.CreateDirectory(RegistryHelper.PCDownloadPath)
+        Util.TryDo(Sub() Util.GotoExplorerEx.GotoFolderEx(If(mScreenshotFile, IO.Path.Combine(RegistryHelper.PCDownloadPath, ScreenshotName()))), Console.Error)
+    End Sub
+
+    ''' <summary>The screenshot's menu: puts the phone's screen on the clipboard.</summary>
+    Private Sub mMirror_SaveToClip(sender As Object, e As EventArgs) Handles mMirror.SaveToClip
+        If mScreenImage IsNot Nothing Then Clipboard.SetImage(mScreenImage)
+    End Sub
+
+    ''' <summary>The toolbar's Input: the phone's input method in the tool window.</summary>
+    Private Sub mMirror_InputClick(sender As Object, e As EventArgs) Handles mMirror.InputClick
+        mTab?.ShowAirIme()
+    End Sub
+
+    ''' <summary>The toolbar's Listening: the phone is asked to start (or stop) sending its sound; the mirror shows the state.</summary>
+    Private Sub mMirror_ListeningClick(sender As Object, e As EventArgs) Handles mMirror.ListeningClick
+        Dim enable = Not mListening
+        If mDevice.SetListening(enable) <> AirErrorCode.Success Then Return
+        mListening = enable
+        mMirror.SetListentingState(enable, True)
     End Sub
 
     Private Sub mMirror_FullClick(sender As Object, e As EventArgs) Handles mMirror.FullClick

@@ -25,6 +25,14 @@ Public Class tbMiddleCenterIconButton
         End Set
     End Property
 
+    ''' <summary>A right click: the button's "more" menu.</summary>
+    Public Event MoreClick As EventHandler
+
+    Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+        MyBase.OnMouseUp(e)
+        If e.Button = MouseButtons.Right Then RaiseEvent MoreClick(Me, e)
+    End Sub
+
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
         If mImageMask IsNot Nothing Then

@@ -110,7 +110,7 @@ Public Class ucAirIme
     End Sub
 
     Private Sub mAirImeConnectFailure_Retry(sender As Object, e As EventArgs)
-        RaiseEvent OnClose(Me, EventArgs.Empty)
+        StartAirIme()
     End Sub
 
     ' 显示用于输入的ime
@@ -146,6 +146,7 @@ Public Class ucAirIme
 
         mAirImeInput.Visible = True
         mAirImeInput.BringToFront()
+        mAirImeInput.InputFocus()
     End Sub
 
     Public Sub RefreshView()
@@ -169,6 +170,16 @@ Public Class ucAirIme
         Dim threadId As String = System.Guid.NewGuid.ToString()
         mConnectThreadID = threadId
 
+        ' The views are made and shown here, on the UI thread that owns them; the thread only asks the phone.
+        If mAirImeInput Is Nothing Then
+            Me.pnlTools.BindToDev(AndEventDev)
+            InitInputControl()
+            InitControl()
+        End If
+        mIsAutoSwitch = True
+        mAirImeSetting = False
+        RefreshView()
+
         Dim bckThread As System.Threading.Thread
         bckThread = New System.Threading.Thread(AddressOf ThreadStartAirIme)
         bckThread.Start()
@@ -176,17 +187,11 @@ Public Class ucAirIme
 
 
     ''' <summary>
-    ''' The child views are created only here, so RefreshView and the Show methods need a start to
-    ''' have run first.
+    ''' Asks the phone to switch its input method on (StartAirIme runs this on its own thread), then
+    ''' shows the answer on the UI thread.
     ''' </summary>
     Public Sub ThreadStartAirIme()
         Dim code As AirErrorCode
-
-
-        Me.pnlTools.BindToDev(AndEventDev)
-        InitInputControl()
-        InitControl()
-        mIsAutoSwitch = True
 
         ' A device on another subnet is not contacted; the result is the different-LAN error code.
         If (False = LANHelper.IsSameSubnet(AndEventDev)) Then
@@ -202,17 +207,25 @@ Public Class ucAirIme
             AndEventDev.Settings.SetAirImeSharedInfo(AirIMECmdType.StartUseAirime, code)
         End If
 
+        If Me.IsDisposed OrElse Not Me.IsHandleCreated Then Return
+        Me.SafeInvoke(Sub() ShowStarted(code))
+    End Sub
+
+    Private Sub ShowStarted(code As AirErrorCode)
         If Me.Visible Then
             If code = AirErrorCode.Success Then
 
                 ' Any value above zero turns on Airime status in pushed messages.
                 mAirImeControl = 5
+                mAirImeSetting = True
 
                 If (AndEventType = EventType.USBMode And SkipUSBGuide = 0) Then
                     ShowUSBConnectGuide()
                 Else
                     ShowInput()
                 End If
+                ' The phone answered: typing may go to it.
+                mInputControl.SetUseAirDroidImeResult(code)
             Else
                 mAirImeControl = -1
                 ShowConnectFailure()
@@ -255,7 +268,7 @@ Public Class ucAirIme
     End Sub
 
     Private Sub OnUSBStartAirIMESuccess(sender As Object, e As EventArgs)
-        ShowInput()
+        Me.SafeInvoke(AddressOf ShowInput)
     End Sub
 
 

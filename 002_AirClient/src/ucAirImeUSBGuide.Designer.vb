@@ -5,7 +5,13 @@ Partial Class ucAirImeUSBGuide
     'UserControl 重写 Dispose，以清理组件列表。
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
     End Sub
 
     'Windows 窗体设计器所必需的
@@ -16,6 +22,96 @@ Partial Class ucAirImeUSBGuide
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
+        Me.picAutoSwitch = New quameVik.Components.tbPictureBox()
+        Me.lblTitle = New System.Windows.Forms.LinkLabel()
+        Me.lblSubTitle = New System.Windows.Forms.LinkLabel()
+        Me.btnStartUSB = New quameVik.Components.tbButton()
+        Me.btnSkip = New quameVik.Components.tbButton()
+        Me.picConnecting = New quameVik.Components.tbPictureBox()
+        Me.btnHint = New quameVik.Components.tbButton()
+        Me.SuspendLayout()
+        '
+        'picAutoSwitch
+        '
+        Me.picAutoSwitch.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.picAutoSwitch.Location = New System.Drawing.Point(240, 60)
+        Me.picAutoSwitch.Name = "picAutoSwitch"
+        Me.picAutoSwitch.Size = New System.Drawing.Size(120, 120)
+        Me.picAutoSwitch.TabStop = False
+        '
+        'lblTitle
+        '
+        Me.lblTitle.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblTitle.Font = New System.Drawing.Font("Microsoft YaHei UI", 12.0!)
+        Me.lblTitle.LinkArea = New System.Windows.Forms.LinkArea(0, 0)
+        Me.lblTitle.Location = New System.Drawing.Point(100, 195)
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Size = New System.Drawing.Size(400, 26)
+        Me.lblTitle.TabIndex = 0
+        Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblSubTitle
+        '
+        Me.lblSubTitle.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblSubTitle.ForeColor = System.Drawing.Color.FromArgb(CType(CType(138, Byte), Integer), CType(CType(145, Byte), Integer), CType(CType(153, Byte), Integer))
+        Me.lblSubTitle.LinkArea = New System.Windows.Forms.LinkArea(0, 0)
+        Me.lblSubTitle.Location = New System.Drawing.Point(100, 225)
+        Me.lblSubTitle.Name = "lblSubTitle"
+        Me.lblSubTitle.Size = New System.Drawing.Size(400, 36)
+        Me.lblSubTitle.TabIndex = 1
+        Me.lblSubTitle.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'btnStartUSB
+        '
+        Me.btnStartUSB.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.btnStartUSB.Location = New System.Drawing.Point(190, 280)
+        Me.btnStartUSB.Name = "btnStartUSB"
+        Me.btnStartUSB.PaintType = quameVik.Components.PaintStyle.BorderFill
+        Me.btnStartUSB.Size = New System.Drawing.Size(100, 40)
+        Me.btnStartUSB.TabIndex = 2
+        Me.btnStartUSB.Text = "Start"
+        '
+        'btnSkip
+        '
+        Me.btnSkip.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.btnSkip.Location = New System.Drawing.Point(310, 280)
+        Me.btnSkip.Name = "btnSkip"
+        Me.btnSkip.Size = New System.Drawing.Size(100, 40)
+        Me.btnSkip.TabIndex = 3
+        Me.btnSkip.Text = "Skip"
+        '
+        'picConnecting
+        '
+        Me.picConnecting.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.picConnecting.Location = New System.Drawing.Point(240, 60)
+        Me.picConnecting.Name = "picConnecting"
+        Me.picConnecting.Size = New System.Drawing.Size(120, 120)
+        Me.picConnecting.TabStop = False
+        Me.picConnecting.Visible = False
+        '
+        'btnHint
+        '
+        Me.btnHint.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.btnHint.Location = New System.Drawing.Point(150, 195)
+        Me.btnHint.Name = "btnHint"
+        Me.btnHint.Size = New System.Drawing.Size(300, 37)
+        Me.btnHint.TabIndex = 4
+        Me.btnHint.Visible = False
+        '
+        'ucAirImeUSBGuide
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.picAutoSwitch)
+        Me.Controls.Add(Me.lblTitle)
+        Me.Controls.Add(Me.lblSubTitle)
+        Me.Controls.Add(Me.btnStartUSB)
+        Me.Controls.Add(Me.btnSkip)
+        Me.Controls.Add(Me.picConnecting)
+        Me.Controls.Add(Me.btnHint)
+        Me.Name = "ucAirImeUSBGuide"
+        Me.Size = New System.Drawing.Size(600, 400)
+        Me.ResumeLayout(False)
 
     End Sub
 

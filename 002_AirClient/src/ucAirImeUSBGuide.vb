@@ -29,6 +29,7 @@ Public Class ucAirImeUSBGuide
         Me.mLanguage = App.Language
         Me.mBlnVncConnectSucced = False
         HasSuccess = False
+        SwitchView(USBConnectState.Guide)
 
 
     End Sub
@@ -213,7 +214,7 @@ Public Class ucAirImeUSBGuide
                                  visible({Me.lblTitle, Me.picConnecting})
                                  Me.lblTitle.Text = mLanguage.USBConnecting
 
-                             Case AirClient.USBConnectState.failed
+                             Case AirClient.USBConnectState.failed, AirClient.USBConnectState.ConnectFailed
                                  visible({Me.btnHint})
                                  If blnNotRootSucceed = False Then
                                      Me.btnHint.Height = 37

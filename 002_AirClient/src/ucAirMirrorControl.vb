@@ -574,7 +574,7 @@ Public Class ucAirMirrorControl
         RaiseEvent ScreenshotClick(sender, e)
     End Sub
 
-    Private Sub btnScreenshot_MoreClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnScreenshot_MoreClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnScreenshot.MoreClick
         ' The menu opens below the button, centered on it. A 28x28 button gives (14, 28), using
         ' integer division.
         cmsSaveAS.Show(btnScreenshot, btnScreenshot.Width \ 2, btnScreenshot.Height)
@@ -769,6 +769,11 @@ Public Class ucAirMirrorControl
         ' between them does not run.
         Form_KeyDown(Me, New KeyEventArgs(keyData))
         Return True
+    End Function
+
+    ''' <summary>The key-up of those keys is taken here too, so that a focused toolbar button does not click on it (Space).</summary>
+    Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
+        Return m.Msg = &H101 OrElse MyBase.ProcessKeyPreview(m)
     End Function
 
     Public Sub Form_KeyDown(sender As Object, e As KeyEventArgs)
@@ -1028,7 +1033,13 @@ Public Class ucAirMirrorControl
     Private mEnableGesture As Boolean
 
     Public Sub SetListentingState(blnEnable As Boolean, blnShowTip As Boolean)
-
+        mEnableGesture = blnEnable
+        btnListening.Image = If(blnEnable, My.Resources.FullScreenButtonListeningOn, My.Resources.AirMirror功能条_LISTENING)
+        If Not blnShowTip Then Return
+        Dim tip As New frmListenTip() With {.BackColor = Color.FromArgb(76, 157, 246), .ForeColor = Color.White, .StartPosition = FormStartPosition.Manual}
+        tip.SetText(LanguageInterface.GetInstance().GetString(If(blnEnable, "ListeningOn", "ListeningOff")))
+        tip.Show()
+        tip.TipLocation = btnListening.PointToScreen(New Point(0, -tip.TipHeight))
     End Sub
 
     ''' <summary>

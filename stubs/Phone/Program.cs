@@ -370,8 +370,11 @@ public class PhoneServer
             case "screen":
                 return File.ReadAllBytes(Path.Combine(Dir(serial), "screen.png"));
             case "ime":
-                Log(serial, "ime " + ((int)req["cmd"] == 1 ? "on" : "off"));
-                return new JObject { ["code"] = 0 };
+            case "listen":
+                // "imeRefused": true (or "listenRefused") in the phone's device.json makes it refuse.
+                bool refused = (bool?)JObject.Parse(File.ReadAllText(Path.Combine(Dir(serial), "device.json")))[cmd + "Refused"] == true;
+                Log(serial, cmd + " " + ((int)req["cmd"] == 1 ? "on" : "off") + (refused ? " refused" : ""));
+                return new JObject { ["code"] = refused ? -1 : 0 };
             case "uts":
                 return new JObject { ["photo"] = Newest(Sd(serial, "DCIM")), ["video"] = Newest(Sd(serial, "Movies")) };
             case "asklist":

@@ -338,6 +338,14 @@ public partial class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloud
         return (AirErrorCode)(int)Ask("ime", new { cmd = (int)cmd })["code"];
     }
 
+    /// <summary>
+    /// Asks the phone to start (true) or stop sending its sound to the mirror.
+    /// </summary>
+    public AirErrorCode SetListening(bool on)
+    {
+        return (AirErrorCode)(int)Ask("listen", new { cmd = on ? 1 : 2 })["code"];
+    }
+
     private static bool Succeeded(Action act)
     {
         try

@@ -5,11 +5,11 @@ using System.Windows.Forms;
 namespace quameVik.Android;
 
 /// <summary>
-/// The box whose typing goes to the phone's input method while CanInput is set.
+/// The input method's state for a phone: whether the phone uses this input method and typing
+/// (in the input view's box) may go to it. It holds no view of its own, so it stays hidden.
 /// </summary>
 public class AirInputControl : UserControl
 {
-    private readonly TextBox mText = new TextBox { Multiline = true, Dock = DockStyle.Fill };
     private bool mCanInput;
     private bool mUseAirDroidIme;
 
@@ -20,23 +20,7 @@ public class AirInputControl : UserControl
     public AirInputControl(int x, int y, int width, int height)
     {
         Bounds = new Rectangle(x, y, width, height);
-        Controls.Add(mText);
-        mText.KeyPress += (s, e) =>
-        {
-            if (CanInput)
-            {
-                Device?.SendInput("text", 0, 0, e.KeyChar);
-            }
-        };
-        // Entering the box asks the phone to switch to this input method when it is not yet in use.
-        mText.Enter += (s, e) =>
-        {
-            if (!UseAirDroidIme && Device != null)
-            {
-                SetUseAirDroidImeResult((int)AndeventAirIMEHelper.StartUseAirime(Device.IP));
-                UseAirDroidImeResult?.Invoke(this, EventArgs.Empty);
-            }
-        };
+        Visible = false;
     }
 
     public AirDevice Device { get; set; }
