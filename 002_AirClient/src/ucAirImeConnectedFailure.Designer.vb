@@ -59,6 +59,7 @@ Partial Class ucAirImeConnectedFailure
         Me.lblConnectedFailure.Name = "lblConnectedFailure"
         Me.lblConnectedFailure.Size = New System.Drawing.Size(370, 50)
         Me.lblConnectedFailure.TabIndex = 1
+        Me.lblConnectedFailure.Text = "The phone did not turn on the input method."
         Me.lblConnectedFailure.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'btnRetry
@@ -75,6 +76,7 @@ Partial Class ucAirImeConnectedFailure
         Me.btnRetry.PaintType = quameVik.Components.PaintStyle.BorderFill
         Me.btnRetry.Size = New System.Drawing.Size(96, 40)
         Me.btnRetry.TabIndex = 0
+        Me.btnRetry.Text = "Retry"
         Me.btnRetry.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnRetry.TextMargin = 16
         '

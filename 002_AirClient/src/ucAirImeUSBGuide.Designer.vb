@@ -33,38 +33,32 @@ Partial Class ucAirImeUSBGuide
         '
         'picAutoSwitch
         '
-        Me.picAutoSwitch.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.picAutoSwitch.Location = New System.Drawing.Point(240, 60)
+        Me.picAutoSwitch.Location = New System.Drawing.Point(60, 60)
         Me.picAutoSwitch.Name = "picAutoSwitch"
         Me.picAutoSwitch.Size = New System.Drawing.Size(120, 120)
         Me.picAutoSwitch.TabStop = False
         '
         'lblTitle
         '
-        Me.lblTitle.Anchor = System.Windows.Forms.AnchorStyles.Top
         Me.lblTitle.Font = New System.Drawing.Font("Microsoft YaHei UI", 12.0!)
         Me.lblTitle.LinkArea = New System.Windows.Forms.LinkArea(0, 0)
-        Me.lblTitle.Location = New System.Drawing.Point(100, 195)
+        Me.lblTitle.Location = New System.Drawing.Point(60, 195)
         Me.lblTitle.Name = "lblTitle"
         Me.lblTitle.Size = New System.Drawing.Size(400, 26)
         Me.lblTitle.TabIndex = 0
-        Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSubTitle
         '
-        Me.lblSubTitle.Anchor = System.Windows.Forms.AnchorStyles.Top
         Me.lblSubTitle.ForeColor = System.Drawing.Color.FromArgb(CType(CType(138, Byte), Integer), CType(CType(145, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.lblSubTitle.LinkArea = New System.Windows.Forms.LinkArea(0, 0)
-        Me.lblSubTitle.Location = New System.Drawing.Point(100, 225)
+        Me.lblSubTitle.Location = New System.Drawing.Point(60, 225)
         Me.lblSubTitle.Name = "lblSubTitle"
         Me.lblSubTitle.Size = New System.Drawing.Size(400, 36)
         Me.lblSubTitle.TabIndex = 1
-        Me.lblSubTitle.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'btnStartUSB
         '
-        Me.btnStartUSB.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.btnStartUSB.Location = New System.Drawing.Point(190, 280)
+        Me.btnStartUSB.Location = New System.Drawing.Point(60, 280)
         Me.btnStartUSB.Name = "btnStartUSB"
         Me.btnStartUSB.PaintType = quameVik.Components.PaintStyle.BorderFill
         Me.btnStartUSB.Size = New System.Drawing.Size(100, 40)
@@ -73,8 +67,7 @@ Partial Class ucAirImeUSBGuide
         '
         'btnSkip
         '
-        Me.btnSkip.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.btnSkip.Location = New System.Drawing.Point(310, 280)
+        Me.btnSkip.Location = New System.Drawing.Point(180, 280)
         Me.btnSkip.Name = "btnSkip"
         Me.btnSkip.Size = New System.Drawing.Size(100, 40)
         Me.btnSkip.TabIndex = 3
@@ -82,8 +75,7 @@ Partial Class ucAirImeUSBGuide
         '
         'picConnecting
         '
-        Me.picConnecting.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.picConnecting.Location = New System.Drawing.Point(240, 60)
+        Me.picConnecting.Location = New System.Drawing.Point(60, 60)
         Me.picConnecting.Name = "picConnecting"
         Me.picConnecting.Size = New System.Drawing.Size(120, 120)
         Me.picConnecting.TabStop = False
@@ -91,8 +83,7 @@ Partial Class ucAirImeUSBGuide
         '
         'btnHint
         '
-        Me.btnHint.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.btnHint.Location = New System.Drawing.Point(150, 195)
+        Me.btnHint.Location = New System.Drawing.Point(60, 195)
         Me.btnHint.Name = "btnHint"
         Me.btnHint.Size = New System.Drawing.Size(300, 37)
         Me.btnHint.TabIndex = 4

@@ -2,32 +2,90 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The input method's job: once it is switched on, a key typed on the PC reaches the phone stand-in.</summary>
+''' <summary>The input method's job: opened in the phone's tool window it switches the phone's input method on, text typed
+''' into its box reaches the phone stand-in, and closing its tab switches it off; a refused start shows the failure view,
+''' whose Retry starts again; a phone on USB shows its guide first.</summary>
 Public Class ImeTests
-    <Fact>
-    Public Sub ATypedKeyReachesThePhone()
-        Dim data As String = SampleData
+    ''' <summary>Signs in to a copy of the sample data (changed by change), opens the phone's input method and waits for its start.</summary>
+    Private Sub WithIme(serial As String, change As Action(Of String), test As Action(Of AirClient.frmAirTabControl, AirClient.ucAirIme, String))
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        IO.File.Delete(IO.Path.Combine(data, "phones", serial, "log.txt"))
+        change?.Invoke(data)
         Dim server As PhoneServer = Nothing
-        Dim url As String = StartPhone(server, data)
-        DesktopCachedData.Instance.AirSocket = New AirSocket(url)
+        DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
         Try
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
-            Dim dev As AirDevice = DesktopCachedData.Instance.AirSocket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
-            Using host As New Form()
-                Dim ime As New AirClient.ucAirIme(dev)
-                host.Controls.Add(ime)
+            Dim dev As AirDevice = DesktopCachedData.Instance.AirSocket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = serial)
+            Using host As New AirClient.frmAirTabControl(Nothing, dev)
                 host.Show()
-                ime.ThreadStartAirIme()
-                Dim input As Control = ime.Controls.OfType(Of AirClient.ucAirImeInput)().Single()
-                Assert.True(input.Visible)
-                Dim raise = Sub(c As Control, name As String, e As EventArgs) GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-                raise(input.Controls.Find("btnHint", True).Single(), "OnClick", EventArgs.Empty)
-                raise(input.Controls.Find("txtInput", True).Single(), "OnKeyPress", New KeyPressEventArgs("h"c))
+                host.ShowAirIme()
+                Dim ime = host.Controls("pnlMain").Controls.OfType(Of AirClient.ucAirIme)().Single()
+                Dim log = IO.Path.Combine(data, "phones", serial, "log.txt")
+                WaitFor(Function() IO.File.Exists(log) AndAlso ime.Controls.OfType(Of AirClient.ucAirImeConnecting)().All(Function(c) Not c.Visible))
+                test(host, ime, log)
             End Using
-            Assert.Contains("""code"":104", IO.File.ReadAllLines(IO.Path.Combine(data, "phones", "9A271FFAZ00", "log.txt")).Last())
         Finally
             DesktopCachedData.Instance.AirSocket.Close()
             server.Stop()
+            IO.Directory.Delete(data, True)
+        End Try
+    End Sub
+
+    Private Shared Function Shown(ime As Control) As Control
+        Return ime.Controls.Cast(Of Control)().Single(Function(c) c.Visible AndAlso c.Dock = DockStyle.Fill)
+    End Function
+
+    <Fact>
+    Public Sub TypedTextReachesThePhoneAndClosingTheTabSwitchesItOff()
+        WithIme("9A271FFAZ00", Nothing,
+                Sub(host, ime, log)
+                    Dim input = Assert.IsType(Of AirClient.ucAirImeInput)(Shown(ime))
+                    Dim box = input.Controls.Find("txtInput", True).Single()
+                    For Each c In "hi"
+                        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(c)})
+                    Next
+                    Dim strip = CType(host.Controls("atcTabControl"), AirClient.AirTabControl)
+                    strip.RemoveButton(AirClient.AirTabControlButtonType.AirIME)
+                    Assert.True(ime.IsDisposed)
+                    Dim lines = IO.File.ReadAllLines(log).Select(Function(l) l.Substring(20)).ToArray()
+                    Assert.Equal({"ime on", "input {""kind"":""text"",""x"":0,""y"":0,""code"":104}", "input {""kind"":""text"",""x"":0,""y"":0,""code"":105}", "ime off"}, lines)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ARefusedStartShowsTheFailureAndRetryStartsAgain()
+        Dim device = Function(data As String) IO.Path.Combine(data, "phones", "9A271FFAZ00", "device.json")
+        WithIme("9A271FFAZ00", Sub(data) IO.File.WriteAllText(device(data), IO.File.ReadAllText(device(data)).Replace("""usb""", """imeRefused"": true, ""usb""")),
+                Sub(host, ime, log)
+                    Dim failure = Assert.IsType(Of AirClient.ucAirImeConnectedFailure)(Shown(ime))
+                    Dim data = IO.Path.GetDirectoryName(IO.Path.GetDirectoryName(IO.Path.GetDirectoryName(log)))
+                    IO.File.WriteAllText(device(data), IO.File.ReadAllText(device(data)).Replace("""imeRefused"": true,", ""))
+                    CType(failure.Controls.Find("btnRetry", True).Single(), Button).PerformClick()
+                    WaitFor(Function() TypeOf Shown(ime) Is AirClient.ucAirImeInput)
+                    Assert.IsType(Of AirClient.ucAirImeInput)(Shown(ime))
+                    Assert.Equal({"ime on refused", "ime on"}, IO.File.ReadAllLines(log).Select(Function(l) l.Substring(20)))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub APhoneOnUsbShowsItsGuideAndSkipGoesToTheInput()
+        AirSetting.AdbPath = AdbStandIn()
+        Try
+            WithIme("R58M12ABCDE", Sub(data)
+                                       Environment.SetEnvironmentVariable("PHONE_DATA", data)
+                                       UsbDeviceDetector.GetInstance().Detect()
+                                   End Sub,
+                    Sub(host, ime, log)
+                        Dim guide = Assert.IsType(Of AirClient.ucAirImeUSBGuide)(Shown(ime))
+                        Assert.Equal({"btnSkip", "btnStartUSB", "lblSubTitle", "lblTitle", "picAutoSwitch"}, guide.Controls.Cast(Of Control)().Where(Function(c) c.Visible).Select(Function(c) c.Name).OrderBy(Function(n) n))
+                        CType(guide.Controls("btnSkip"), Button).PerformClick()
+                        Assert.IsType(Of AirClient.ucAirImeInput)(Shown(ime))
+                    End Sub)
+        Finally
+            UsbDeviceDetector.GetInstance().Detect()
+            Environment.SetEnvironmentVariable("PHONE_DATA", Nothing)
+            AirSetting.AdbPath = Nothing
         End Try
     End Sub
 End Class

@@ -1,17 +1,22 @@
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
 ''' <summary>Mirroring's job: chosen in the phone's tool window, the mirroring window shows the phone's screen, fetched from the phone stand-in;
-''' a click on it, a typed key and the screenshot button reach the phone or the PC folder.</summary>
+''' a click on the picture reaches the phone at the pixel under it (off the picture nothing), a typed key only the phone, the toolbar's
+''' screenshot, its menu, Listening and Input reach the PC folder, the clipboard, the phone and the keyboard tab.</summary>
 Public Class MirrorTests
     <Fact>
     Public Sub TheMirrorWindowShowsThePhonesScreen()
         Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim log = IO.Path.Combine(data, "phones", "9A271FFAZ00", "log.txt")
+        IO.File.Delete(log)
         Dim server As PhoneServer = Nothing
         Dim url As String = StartPhone(server, data)
         Dim shots = Function() IO.Directory.GetFiles(AirClient.RegistryHelper.PCDownloadPath, "Screenshot_*.png")
         Dim socket As New AirSocket(url)
+        DesktopCachedData.Instance.AirSocket = socket
         Try
             socket.Login("demo@example.com", "demo123")
             Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
@@ -24,25 +29,33 @@ Public Class MirrorTests
                 Assert.Equal(1, vnc.ConnectStatus)
                 Dim mirror = vnc.Controls.OfType(Of AirClient.ucAirMirrorControl)().Single()
                 Dim pb As Control = mirror.Controls.Find("pbScreenImage", True)(0)
-                Dim click = New MouseEventArgs(MouseButtons.Left, 1, pb.Width \ 2, pb.Height \ 4, 0)
-                For Each name In {"OnMouseDown", "OnMouseUp"}
-                    GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pb, {click})
+                Dim button = Function(name As String) CType(mirror.Controls.Find(name, True)(0), Button)
+                Dim invoke = Function(c As Control, name As String, arg As Object) GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {arg})
+                For Each p In {New Point(45, 80), New Point(pb.Width - 1, pb.Height - 1)}
+                    For Each name In {"OnMouseDown", "OnMouseUp"}
+                        invoke(pb, name, New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
+                    Next
                 Next
-                GetType(AirClient.ucAirMirrorControl).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mirror, {New Message(), Keys.B})
+                ' Space with the screenshot button focused: its key-down goes to the phone, its key-up clicks nothing.
                 IO.Directory.CreateDirectory(AirClient.RegistryHelper.PCDownloadPath)
                 Dim before = shots().Length
-                CType(mirror.Controls.Find("btnScreenshot", True)(0), Button).PerformClick()
+                button("btnScreenshot").Focus()
+                GetType(AirClient.ucAirMirrorControl).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mirror, {New Message(), Keys.Space})
+                invoke(button("btnScreenshot"), "WndProc", Message.Create(button("btnScreenshot").Handle, &H101, New IntPtr(Keys.Space), IntPtr.Zero))
+                Assert.Equal(before, shots().Length)
+                button("btnScreenshot").PerformClick()
                 Assert.Equal(before + 1, shots().Length)
                 IO.File.Delete(shots().Max())
-                Dim log = IO.Path.Combine(data, "phones", "9A271FFAZ00", "log.txt")
-                WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllText(log).Contains("""code"":30"))
-                Dim text = IO.File.ReadAllText(log)
-                Dim size As Drawing.Size
-                Using phone = Drawing.Image.FromFile(IO.Path.Combine(data, "phones", "9A271FFAZ00", "screen.png"))
-                    size = phone.Size
-                End Using
-                Assert.Contains($"{{""kind"":""touch"",""x"":{click.X * size.Width \ pb.Width},""y"":{click.Y * size.Height \ pb.Height},""code"":1}}", text)
-                Assert.Contains("{""kind"":""key"",""x"":0,""y"":0,""code"":30}", text)
+                Clipboard.Clear()
+                CType(GetType(AirClient.ucAirMirrorControl).GetProperty("smiSaveToClip", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(mirror), ToolStripMenuItem).PerformClick()
+                Assert.True(Clipboard.ContainsImage())
+                WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllText(log).Contains("""code"":62"))
+                button("btnListening").PerformClick()
+                button("btnInput").PerformClick()
+                Assert.Equal(AirClient.AirTabControlButtonType.AirIME, host.SelectedTabType)
+                WaitFor(Function() pnlMain.Controls.OfType(Of AirClient.ucAirIme)().Single().Controls.OfType(Of AirClient.ucAirImeInput)().Any(Function(c) c.Visible))
+                Assert.Equal({"input {""kind"":""touch"",""x"":45,""y"":80,""code"":0}", "input {""kind"":""touch"",""x"":45,""y"":80,""code"":1}",
+                              "input {""kind"":""key"",""x"":0,""y"":0,""code"":62}", "listen on", "ime on"}, IO.File.ReadAllLines(log).Select(Function(l) l.Substring(20)))
             End Using
         Finally
             socket.Close()

@@ -16,6 +16,15 @@ Friend Module PhoneStandIn
         Return "http://127.0.0.1:" & port
     End Function
 
+    ''' <summary>The adb stand-in of this checkout (stubs/adb).</summary>
+    Friend Function AdbStandIn() As String
+        Dim dir As String = IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location)
+        While Not IO.File.Exists(IO.Path.Combine(dir, "stubs", "adb"))
+            dir = IO.Path.GetDirectoryName(dir)
+        End While
+        Return IO.Path.Combine(dir, "stubs", "adb")
+    End Function
+
     ''' <summary>Lets the window's messages run until done holds, for 10 s at most.</summary>
     Friend Sub WaitFor(done As Func(Of Boolean))
         Dim sw As Stopwatch = Stopwatch.StartNew()

@@ -6,17 +6,13 @@ Imports quameVik.Android
 Public Class UsbTests
     <Fact>
     Public Sub TheUsbPageListsThePhonesAdbFindsAndFollowsChanges()
-        Dim dir As String = IO.Path.GetDirectoryName(GetType(UsbTests).Assembly.Location)
-        While Not IO.File.Exists(IO.Path.Combine(dir, "stubs", "adb"))
-            dir = IO.Path.GetDirectoryName(dir)
-        End While
         Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         For Each serial In {"R58M12ABCDE", "9A271FFAZ00"}
             IO.Directory.CreateDirectory(IO.Path.Combine(data, "phones", serial))
             IO.File.WriteAllText(IO.Path.Combine(data, "phones", serial, "device.json"), "{""serial"": """ & serial & """, ""model"": ""Pixel 7"", ""usb"": " & If(serial = "R58M12ABCDE", "true", "false") & "}")
         Next
         Environment.SetEnvironmentVariable("PHONE_DATA", data)
-        AirSetting.AdbPath = IO.Path.Combine(dir, "stubs", "adb")
+        AirSetting.AdbPath = AdbStandIn()
         Try
             UsbDeviceDetector.GetInstance().IsTimingEnabled = False
             UsbDeviceDetector.GetInstance().Detect()

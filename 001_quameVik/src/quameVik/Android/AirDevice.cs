@@ -335,7 +335,7 @@ public partial class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloud
 
     public AirErrorCode SetAirIme(AirIMECmdType cmd)
     {
-        return (AirErrorCode)(int)Ask("ime", new { cmd = (int)cmd })["code"];
+        return Switch("ime", (int)cmd);
     }
 
     /// <summary>
@@ -343,7 +343,15 @@ public partial class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloud
     /// </summary>
     public AirErrorCode SetListening(bool on)
     {
-        return (AirErrorCode)(int)Ask("listen", new { cmd = on ? 1 : 2 })["code"];
+        return Switch("listen", on ? 1 : 2);
+    }
+
+    /// <summary>
+    /// Switches a service of the phone on (1) or off (2): Failed when the phone refuses or is out of reach.
+    /// </summary>
+    private AirErrorCode Switch(string what, int cmd)
+    {
+        return Succeeded(() => Ask(what, new { cmd })) ? AirErrorCode.Success : AirErrorCode.Failed;
     }
 
     private static bool Succeeded(Action act)
