@@ -64,6 +64,7 @@ Partial Class ucAirImeConnectedFailure
         '
         'btnRetry
         '
+        Me.btnRetry.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.btnRetry.BackColor = System.Drawing.Color.Transparent
         Me.btnRetry.Cursor = System.Windows.Forms.Cursors.AppStarting
         Me.btnRetry.Font = New System.Drawing.Font("Microsoft YaHei UI", 12.0!)

@@ -279,6 +279,9 @@ Partial Public Class ucAirImeInput
 
     Private Sub RefreshEnabled()
         If (mInputControl IsNot Nothing) Then
+            ' "Connecting now..." stands only until the phone answers.
+            lblConnecting.Visible = Not mInputControl.CanInput
+            picConnecting.Visible = lblConnecting.Visible
             If (mInputControl.CanInput) Then
 
 
