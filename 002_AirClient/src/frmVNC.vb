@@ -1,4 +1,4 @@
-﻿''' <summary>
+''' <summary>
 ''' The mirroring window of one phone (also named frmInlineVNC): the phone's screen in
 ''' ucAirMirrorControl, fetched again on each tick, with its back/home/menu/task keys, the clicks on
 ''' the screen (as touches at the phone's coordinates) and the typed keys sent to the phone.
