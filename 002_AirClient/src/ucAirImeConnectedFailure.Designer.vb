@@ -59,10 +59,12 @@ Partial Class ucAirImeConnectedFailure
         Me.lblConnectedFailure.Name = "lblConnectedFailure"
         Me.lblConnectedFailure.Size = New System.Drawing.Size(370, 50)
         Me.lblConnectedFailure.TabIndex = 1
+        Me.lblConnectedFailure.Text = "The phone did not turn on the input method."
         Me.lblConnectedFailure.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'btnRetry
         '
+        Me.btnRetry.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.btnRetry.BackColor = System.Drawing.Color.Transparent
         Me.btnRetry.Cursor = System.Windows.Forms.Cursors.AppStarting
         Me.btnRetry.Font = New System.Drawing.Font("Microsoft YaHei UI", 12.0!)
@@ -75,6 +77,7 @@ Partial Class ucAirImeConnectedFailure
         Me.btnRetry.PaintType = quameVik.Components.PaintStyle.BorderFill
         Me.btnRetry.Size = New System.Drawing.Size(96, 40)
         Me.btnRetry.TabIndex = 0
+        Me.btnRetry.Text = "Retry"
         Me.btnRetry.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnRetry.TextMargin = 16
         '

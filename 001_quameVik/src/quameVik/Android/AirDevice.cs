@@ -335,7 +335,23 @@ public partial class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloud
 
     public AirErrorCode SetAirIme(AirIMECmdType cmd)
     {
-        return (AirErrorCode)(int)Ask("ime", new { cmd = (int)cmd })["code"];
+        return Switch("ime", (int)cmd);
+    }
+
+    /// <summary>
+    /// Asks the phone to start (true) or stop sending its sound to the mirror.
+    /// </summary>
+    public AirErrorCode SetListening(bool on)
+    {
+        return Switch("listen", on ? 1 : 2);
+    }
+
+    /// <summary>
+    /// Switches a service of the phone on (1) or off (2): Failed when the phone refuses or is out of reach.
+    /// </summary>
+    private AirErrorCode Switch(string what, int cmd)
+    {
+        return Succeeded(() => Ask(what, new { cmd })) ? AirErrorCode.Success : AirErrorCode.Failed;
     }
 
     private static bool Succeeded(Action act)
