@@ -50,12 +50,12 @@ Public Class frmMsgCenter
         Me.pnlPushTitle.Visible = False
     End Sub
 
-    ''' <summary>The panel of one phone, made on first use, with its grid as the first control.</summary>
+    ''' <summary>The panel of one phone, made on first use, with its grid (app rows, not editable) as the first control; the app's page is beside it.</summary>
     Public Function GetDGVPanel(key As String) As Panel
         Dim pnl As Panel = Nothing
         If Not mDictDGVPanel.TryGetValue(key, pnl) Then
-            pnl = New Panel With {.Name = "pnl" & key, .Dock = DockStyle.Fill}
-            pnl.Controls.Add(New tbDataGridViewEx With {.Name = "dgv" & key, .Dock = DockStyle.Fill})
+            pnl = New Panel With {.Name = "pnl" & key, .Dock = DockStyle.Left, .Width = 260}
+            pnl.Controls.Add(New tbDataGridViewEx With {.Name = "dgv" & key, .Dock = DockStyle.Fill, .ReadOnly = True})
             mDictDGVPanel(key) = pnl
         End If
         Return pnl

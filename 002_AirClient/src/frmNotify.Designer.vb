@@ -41,6 +41,7 @@ Partial Class frmNotify
         Me.tlpTitle = New System.Windows.Forms.TableLayoutPanel()
         Me.pnlPushTitle = New quameVik.Components.tbPanel()
         Me.pnlTool = New quameVik.Components.tbPanel()
+        Me.btnRemove = New quameVik.Components.tbButton()
         Me.pnlMain.SuspendLayout()
         Me.pnlDatagridview.SuspendLayout()
         Me.pnlImageLbl.SuspendLayout()
@@ -288,11 +289,21 @@ Partial Class frmNotify
         'pnlTool
         '
         Me.pnlTool.BackColor = System.Drawing.Color.Transparent
+        Me.pnlTool.Controls.Add(Me.btnRemove)
         Me.pnlTool.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlTool.Location = New System.Drawing.Point(3, 3)
         Me.pnlTool.Name = "pnlTool"
         Me.pnlTool.Size = New System.Drawing.Size(294, 33)
         Me.pnlTool.TabIndex = 3
+        '
+        'btnRemove
+        '
+        Me.btnRemove.Dock = System.Windows.Forms.DockStyle.Left
+        Me.btnRemove.Enabled = False
+        Me.btnRemove.Name = "btnRemove"
+        Me.btnRemove.Size = New System.Drawing.Size(80, 33)
+        Me.btnRemove.TabIndex = 0
+        Me.btnRemove.Text = "Clear"
         '
         'frmNotify
         '
@@ -339,4 +350,5 @@ Partial Class frmNotify
     Friend WithEvents tlpTitle As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents pnlPushTitle As quameVik.Components.tbPanel
     Friend WithEvents pnlTool As quameVik.Components.tbPanel
+    Friend WithEvents btnRemove As quameVik.Components.tbButton
 End Class

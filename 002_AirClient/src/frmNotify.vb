@@ -37,6 +37,8 @@ Public Class frmNotify : Inherits frmAirBase
     Private mNoDevice As ucNoBindingDevice
     Private blnAllChecked As Boolean
     Private blnInitNotifyList As Boolean
+    ''' <summary>The app whose notifications the page shows; Clear clears it.</summary>
+    Private mAppInfoNow As AirAppInfo
 
     ''' <summary>
     ''' Each value picks a branch in SwitchView; values without their own case fall to Case Else.
@@ -74,7 +76,7 @@ Public Class frmNotify : Inherits frmAirBase
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         Instance = Me
-        ' Set True at creation; OnSelectDevice clears it once a device exists.
+        ' Set True at creation; OnSelectDevice clears it once a device exists, and ChangeRows after the rows change.
         mDonotAllowSelect = True
         mDeviceControl = New AirDeviceControl
         mNotSupportedDevice = New ucNotSupportDevice(9)
@@ -461,6 +463,9 @@ Public Class frmNotify : Inherits frmAirBase
     ''' </summary>
     Private Sub InitDataGridTop(dev As AirDevice)
         Dim dgv = Me.GetDataGridViewByDev(dev, True)
+        RemoveHandler dgv.SelectionChanged, AddressOf mDgvContact_SelectionChanged
+        AddHandler dgv.SelectionChanged, AddressOf mDgvContact_SelectionChanged
+        dgv.ClearSelection()
         Dim pnl As Panel = Me.pnlNotifyInfo
         Me.pnlShowAllDevice.Visible = True
         Me.pnlDatagridview.Controls.Add(Me.pnlShowAllDevice)
@@ -591,14 +596,33 @@ Public Class frmNotify : Inherits frmAirBase
 
     Public Sub AddAppRow(appInfo As AirAppInfo)
         Dim row As New AirDataGridViewRow With {.tbKey = appInfo.AppName, .tbTitle = appInfo.AppName, .Tag = appInfo}
-        GetDataGridViewByDev(appInfo.Device, True).InsertRow(row, 0)
+        Dim dgv = GetDataGridViewByDev(appInfo.Device, True)
+        ChangeRows(dgv, Sub() dgv.InsertRow(row, 0))
+    End Sub
+
+    ''' <summary>Changes the rows with the chosen row kept and no other chosen on the way (a grid makes a row current by itself).</summary>
+    Private Sub ChangeRows(dgv As DataGridView, change As Action)
+        Dim lstSelected = dgv.SelectedRows.Cast(Of DataGridViewRow)().ToList()
+        mDonotAllowSelect = True
+        dgv.CurrentCell = Nothing
+        change()
+        dgv.ClearSelection()
+        lstSelected.Where(Function(r) r.DataGridView Is dgv).ToList().ForEach(Sub(r) r.Selected = True)
+        mDonotAllowSelect = False
     End Sub
 
     Public Function GetAppRow(appInfo As AirAppInfo) As AirDataGridViewRow
         Return GetDataGridViewByDev(appInfo.Device, True).Rows.OfType(Of AirDataGridViewRow).FirstOrDefault(Function(row) row.tbKey = appInfo.AppName)
     End Function
 
+    ''' <summary>Moves the row to the top; False when it is there already.</summary>
     Public Function UpAppRow(appRow As AirDataGridViewRow)
+        Dim dgv As DataGridView = appRow.DataGridView
+        If appRow.Index = 0 Then Return False
+        ChangeRows(dgv, Sub()
+                            dgv.Rows.Remove(appRow)
+                            dgv.Rows.Insert(0, appRow)
+                        End Sub)
         Return True
     End Function
 
@@ -621,11 +645,12 @@ Public Class frmNotify : Inherits frmAirBase
         Dim row As AirDataGridViewRow = GetAppRow(appInfo)
         CType(row.Tag, AirAppInfo).Notifies.Add(msg)
         row.tbContent = msg.Title & " " & msg.Content
-        row.tbTime = DateTimeOffset.FromUnixTimeMilliseconds(msg.Time).LocalDateTime.ToString("g")
+        row.tbTime = GetNotifyTime(msg)
         row.tbBadgeNumber += 1
+        UpAppRow(row)
+        If row.Selected Then ShowNotifyList(CType(row.Tag, AirAppInfo))
         RefreshAppRow(row)
-        CType(frmMsgCenter.Instance, frmMsgCenter).UpdateDeviceUnGroupUnreadCount(dev)
-        CType(frmMsgCenter.Instance, frmMsgCenter).InitUnreadCount()
+        RefreshAllUnread(dev)
     End Sub
 
     Private Sub ThreadGetNotify(dev As AirDevice)
@@ -637,10 +662,26 @@ Public Class frmNotify : Inherits frmAirBase
         End Try
     End Sub
     Private Sub SelectRow(dgvContact As tbDataGridViewEx)
-
+        If mDonotAllowSelect Then Return
+        If dgvContact.SelectedRows.Count = 0 Then
+            DisableRemove()
+        Else
+            ShowNotifyList(CType(dgvContact.SelectedRows(0).Tag, AirAppInfo))
+        End If
     End Sub
-    Public Sub ShowNotifyList(appInfo As AirAppInfo)
 
+    ''' <summary>The app's notifications in the page beside the app rows; they are read then.</summary>
+    Public Sub ShowNotifyList(appInfo As AirAppInfo)
+        ' SwitchView takes the page out of pnlDatagridview; it goes back in front of the rows' panel.
+        Me.pnlDatagridview.Controls.Add(Me.pnlSplit)
+        Me.pnlDatagridview.Controls.Add(Me.pnlNotifyInfo)
+        Me.pnlSplit.BringToFront()
+        Me.pnlNotifyInfo.BringToFront()
+        Me.pnlNotifyInfo.Visible = True
+        mAppInfoNow = appInfo
+        InitNotifyList(appInfo)
+        ReadNotify(appInfo.Device, appInfo.AppName)
+        EnableRemove()
     End Sub
 
 #Region "wbsme"
@@ -652,8 +693,13 @@ Public Class frmNotify : Inherits frmAirBase
 
     End Sub
 
+    ''' <summary>The page of the app's notifications, newest first: title, text and time.</summary>
     Public Sub InitNotifyList(appInfo As AirAppInfo)
-
+        Dim html As New Text.StringBuilder("<html><body><script>var notifies = " & GetAllNotifyListJson(appInfo) & ";</script>")
+        For Each n As AirNotify In appInfo.Notifies.OrderByDescending(Function(x) x.Time)
+            html.Append("<div><b>" & Net.WebUtility.HtmlEncode(n.Title) & "</b> " & Net.WebUtility.HtmlEncode(n.Content) & " <i>" & GetNotifyTime(n) & "</i></div>")
+        Next
+        GetWbsDetail(appInfo).DocumentText = html.Append("</body></html>").ToString()
     End Sub
 
     Public Sub RefreshNotifyList(appinfo As AirAppInfo)
@@ -688,17 +734,30 @@ Public Class frmNotify : Inherits frmAirBase
     End Function
 
     Public Function GetAllNotifyListJson(appInfo As AirAppInfo) As String
-        Return vbNullString
+        Return Newtonsoft.Json.JsonConvert.SerializeObject(appInfo.Notifies)
     End Function
 #End Region
 
+    ''' <summary>The phone's time of the notification, as the rows and the page show it.</summary>
+    Private Function GetNotifyTime(notify As AirNotify) As String
+        Return DateTimeOffset.FromUnixTimeMilliseconds(notify.Time).LocalDateTime.ToString("g")
+    End Function
+
+    ''' <summary>The app's (strSku) notifications are read: its badge goes, and the phone's and the total unread go down.</summary>
     Public Sub ReadNotify(dev As AirDevice, strSku As String)
+        Dim row As AirDataGridViewRow = GetAppRow(New AirAppInfo With {.AppName = strSku, .Device = dev})
+        row.tbBadgeNumber = 0
+        RefreshAppRow(row)
+        RefreshAllUnread(dev)
     End Sub
 
 #Region "未读数"
 
 
-    Public Sub RefreshAllUnread()
+    ''' <summary>The phone's unread count and the centre's total, from the badges.</summary>
+    Public Sub RefreshAllUnread(dev As AirDevice)
+        CType(frmMsgCenter.Instance, frmMsgCenter).UpdateDeviceUnGroupUnreadCount(dev)
+        CType(frmMsgCenter.Instance, frmMsgCenter).InitUnreadCount()
     End Sub
 
 #End Region
@@ -706,10 +765,28 @@ Public Class frmNotify : Inherits frmAirBase
 
 #Region "删除通知"
     Private Sub EnableRemove()
+        Me.btnRemove.Enabled = True
     End Sub
 
     Private Sub DisableRemove()
+        Me.btnRemove.Enabled = False
+    End Sub
 
+    ''' <summary>
+    ''' After the phone has deleted them: the deleted ones leave the app; an app left with none leaves
+    ''' the rows and the page, one with some left keeps them shown.
+    ''' </summary>
+    Private Sub EndRemove(appInfo As AirAppInfo, lstDeleted As List(Of AirNotify))
+        appInfo.Notifies.RemoveAll(AddressOf lstDeleted.Contains)
+        If appInfo.Notifies.Count > 0 Then
+            ShowNotifyList(appInfo)
+            Return
+        End If
+        Dim row As AirDataGridViewRow = GetAppRow(appInfo)
+        Dim dgv As DataGridView = row.DataGridView
+        ChangeRows(dgv, Sub() dgv.Rows.Remove(row))
+        Me.pnlNotifyInfo.Visible = False
+        RefreshAllUnread(appInfo.Device)
     End Sub
 
 #End Region
@@ -729,9 +806,16 @@ Public Class frmNotify : Inherits frmAirBase
 
     End Sub
 
-    Private Sub btnRemove_Click(sender As Object, e As EventArgs)
-
-
+    ''' <summary>Clears the shown app's notifications off the phone, away from the window's thread.</summary>
+    Private Sub btnRemove_Click(sender As Object, e As EventArgs) Handles btnRemove.Click
+        Dim appInfo As AirAppInfo = mAppInfoNow
+        Dim lst As List(Of AirNotify) = appInfo.Notifies.ToList()
+        DisableRemove()
+        Dim thr As New Threading.Thread(Sub()
+                                            Dim lstDeleted = lst.Where(Function(n) appInfo.Device.DeleteNotification(n.ID)).ToList()
+                                            Me.BeginInvoke(Sub() EndRemove(appInfo, lstDeleted))
+                                        End Sub) With {.IsBackground = True}
+        thr.Start()
     End Sub
 
 #End Region
@@ -834,9 +918,14 @@ Public Class frmNotify : Inherits frmAirBase
 
     End Sub
 
+    ''' <summary>The page that lists an app's notifications, made on first use.</summary>
     Private Function GetWbsDetail(appInfo As AirAppInfo) As tbWebBrowserEx
-
-        Return Nothing
+        Dim wbs As tbWebBrowserEx = Me.pnlNotifyInfo.Controls.OfType(Of tbWebBrowserEx)().FirstOrDefault()
+        If wbs Is Nothing Then
+            wbs = New tbWebBrowserEx With {.Dock = DockStyle.Fill}
+            Me.pnlNotifyInfo.Controls.Add(wbs)
+        End If
+        Return wbs
     End Function
 #End Region
 
@@ -855,7 +944,7 @@ Public Class frmNotify : Inherits frmAirBase
 
 #Region "滑动要变"
     Private Sub mDgvContact_SelectionChanged(sender As Object, e As EventArgs)
-
+        SelectRow(CType(sender, tbDataGridViewEx))
     End Sub
 #End Region
 #End Region

@@ -26,8 +26,42 @@ Public Class NotifyTests
             IO.File.WriteAllText(IO.Directory.CreateDirectory(IO.Path.Combine(data, "phones", "9A271FFAZ00", "incoming")).FullName & "/n.json", "{""type"":""notify"",""app"":""Chat"",""title"":""Ann"",""text"":""hi""}")
             WaitFor(Function() dgv.Rows.Count = 2)
             Assert.Equal("Ann hi", CType(dgv.Rows(0), AirClient.AirDataGridViewRow).tbContent)
+            AirClient.frmMsgCenter.Instance.Close()
             main.Close()
         Finally
+            server.Stop()
+            IO.Directory.Delete(data, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AChosenAppsNotificationsAreReadAndClearTakesThemOffThePhone()
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim server As PhoneServer = Nothing
+        DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
+        Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
+        Try
+            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
+            main.Show()
+            CType(main.Controls.Find("btnNotify", True)(0), Button).PerformClick()
+            Dim page As AirClient.frmNotify = AirClient.frmNotify.Instance
+            Dim lst = page.Controls.Find("pnlDevice", True)(0).Controls.OfType(Of ListBox)().First()
+            lst.SelectedItem = lst.Items.Cast(Of AirDevice)().First(Function(d) d.SerialNumber = "R58M12ABCDE")
+            Dim dgv = CType(AirClient.frmMsgCenter.Instance.GetDGVPanel(CType(lst.SelectedItem, AirDevice).MModelKey).Controls(0), tbDataGridViewEx)
+            WaitFor(Function() dgv.Rows.Count = 1)
+            Dim row = CType(dgv.Rows(0), AirClient.AirDataGridViewRow)
+            Assert.Equal(1, row.tbBadgeNumber)
+            row.Selected = True
+            Assert.Equal(0, row.tbBadgeNumber)
+            Assert.Equal("0", AirClient.frmMsgCenter.Instance.Controls.Find("lblUnread", True)(0).Text)
+            CType(page.Controls.Find("pnlTool", True)(0).Controls("btnRemove"), Button).PerformClick()
+            WaitFor(Function() dgv.Rows.Count = 0)
+            Assert.Equal(0, dgv.Rows.Count)
+            Assert.Empty(Newtonsoft.Json.Linq.JArray.Parse(IO.File.ReadAllText(IO.Path.Combine(data, "phones", "R58M12ABCDE", "notifications.json"))))
+        Finally
+            AirClient.frmMsgCenter.Instance.Close()
+            main.Close()
             server.Stop()
             IO.Directory.Delete(data, True)
         End Try
