@@ -122,15 +122,25 @@ Public Class frmSystemNotify
         Me.RefreshView()
         Me.InitWebInfoSystem()
         Me.SwitchView(ViewStyle.LoadingSystemNotify)
-        mThrGetSystemNotify = New Thread(AddressOf ThreadGetSystemNotifyFromServer) With {.IsBackground = True}
-        mThrGetSystemNotify.Start()
+        AddHandler gManager.AirServerCtl.CallBack, AddressOf OnCallBack
+        mblnAddFromServer = True
+        timGetSystemNotify.Start()
+    End Sub
+
+    Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
+        RemoveHandler gManager.AirServerCtl.CallBack, AddressOf OnCallBack
+        MyBase.OnFormClosed(e)
     End Sub
 
     ''' <summary>
     ''' 超过1分钟的消息
     ''' </summary>
     Private Sub timGetSystemNotify_Tick(sender As Object, e As EventArgs) Handles timGetSystemNotify.Tick
-
+        ' On opening and after a notice is pushed, the notices are fetched again (one fetch at a time).
+        If Not mblnAddFromServer OrElse (mThrGetSystemNotify IsNot Nothing AndAlso mThrGetSystemNotify.IsAlive) Then Return
+        mblnAddFromServer = False
+        mThrGetSystemNotify = New Thread(AddressOf ThreadGetSystemNotifyFromServer) With {.IsBackground = True}
+        mThrGetSystemNotify.Start()
     End Sub
 
 #End Region
@@ -185,7 +195,7 @@ Public Class frmSystemNotify
     ''' <param name="strId"></param>
     ''' <param name="strState"></param>
     Private Sub SetSystemNotifyState(ByVal strId As String, ByVal strState As String)
-
+        gManager.AirServerCtl.SetNoticeState(strId, strState)
     End Sub
 
 #End Region
@@ -223,6 +233,8 @@ Public Class frmSystemNotify
                 If Not mListSystemNotifyID.Contains(n.Id) Then
                     mListSystemNotifyID.Add(n.Id)
                     mListSystemNotify.Add(n)
+                    ' A notice fetched is shown next, so it is seen.
+                    If n.State <> "read" Then Me.SetSystemNotifyState(n.Id, "read")
                 End If
             Next
         Catch ex As Net.WebException
@@ -247,7 +259,7 @@ Public Class frmSystemNotify
 
     '回调
     Private Sub OnCallBack(ByVal sender As Object, ByVal e As AirEventArgs)
-
+        If e.EventName = AirMsgType.SystemNotification.ToString() Then mblnAddFromServer = True
     End Sub
 
     ''' <summary>

@@ -36,7 +36,7 @@ public class PhoneServer
     {
         PhoneServer server = new PhoneServer(int.Parse(args[0]), args.Length > 1 ? args[1] : Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data"));
         server.Start();
-        Console.WriteLine("phones on http://127.0.0.1:" + args[0] + "/ ; type: <serial> sms <number> <text> | call <number> [missed] | notify <title> <text>");
+        Console.WriteLine("phones on http://127.0.0.1:" + args[0] + "/ ; type: <serial> sms <number> <text> | call <number> [missed] | notify <title> <text> | notice <title> <text>");
         string line;
         while ((line = Console.ReadLine()) != null)
         {
@@ -47,7 +47,7 @@ public class PhoneServer
             }
 
             JObject jo = new JObject { ["type"] = p[1] };
-            if (p[1] == "notify")
+            if (p[1] == "notify" || p[1] == "notice")
             {
                 jo["title"] = p[2];
                 jo["text"] = p.Length > 3 ? p[3] : "";
@@ -203,6 +203,11 @@ public class PhoneServer
                     asking.Remove();
                 }
 
+                File.WriteAllText(Path.Combine(mRoot, "accounts.json"), accounts.ToString());
+                return new JObject { ["code"] = 1 };
+            case "state":
+                // A notice seen keeps its state (read).
+                (acc["notices"].Cast<JObject>().FirstOrDefault(n => (string)n["id"] == (string)req["id"]) ?? throw new ArgumentException("unknown notice"))["state"] = req["state"];
                 File.WriteAllText(Path.Combine(mRoot, "accounts.json"), accounts.ToString());
                 return new JObject { ["code"] = 1 };
             default:
@@ -504,6 +509,16 @@ public class PhoneServer
                     list.Add(n);
                     Save(serial, "notifications", list);
                     Raise(serial, "notify", n);
+                    break;
+                case "notice":
+                    // A system notice of the phone's account: kept with its notices, then pushed.
+                    JArray accounts = JArray.Parse(File.ReadAllText(Path.Combine(mRoot, "accounts.json")));
+                    string account = (string)Devices().First(d => (string)d["serial"] == serial)["account"];
+                    JArray notices = (JArray)accounts.First(a => (string)a["account"] == account)["notices"];
+                    JObject notice = new JObject { ["id"] = "n" + (notices.Count + 1), ["title"] = jo["title"], ["text"] = jo["text"], ["time"] = Now };
+                    notices.Add(notice);
+                    File.WriteAllText(Path.Combine(mRoot, "accounts.json"), accounts.ToString());
+                    Raise(serial, "SystemNotification", notice);
                     break;
             }
         }

@@ -27,4 +27,28 @@ Public Class SystemNotifyTests
             IO.Directory.Delete(data, True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ANoticePushedWhileTheWindowIsOpenIsFetchedAndMarkedRead()
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim server As PhoneServer = Nothing
+        DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
+        Dim frm As New AirClient.frmSystemNotify()
+        Try
+            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
+            frm.Show()
+            Dim wb = CType(frm.Controls.Find("wbsSystemDetail", True)(0), tbWebBrowser)
+            WaitFor(Function() wb.Visible)
+            Dim state As Func(Of String, String) = Function(title) DesktopCachedData.Instance.AirSocket.GetAccountData("notices").Where(Function(n) CStr(n("title")) = title).Select(Function(n) CStr(n("state"))).FirstOrDefault()
+            Assert.Equal("read", state("Welcome"))
+            IO.File.WriteAllText(IO.Directory.CreateDirectory(IO.Path.Combine(data, "phones", "R58M12ABCDE", "incoming")).FullName & "/n.json", "{""type"":""notice"",""title"":""Update"",""text"":""A new version""}")
+            WaitFor(Function() state("Update") = "read")
+            Assert.Equal("read", state("Update"))
+        Finally
+            frm.Close()
+            server.Stop()
+            IO.Directory.Delete(data, True)
+        End Try
+    End Sub
 End Class

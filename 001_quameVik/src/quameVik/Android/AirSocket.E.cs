@@ -20,4 +20,12 @@ public partial class AirSocket
     {
         Post("/account/answer", new { account = User.Account, password = User.Password, id, operation });
     }
+
+    /// <summary>
+    /// Sets the state of a server notice, such as read.
+    /// </summary>
+    public void SetNoticeState(string id, string state)
+    {
+        Post("/account/state", new { account = User.Account, password = User.Password, id, state });
+    }
 }
