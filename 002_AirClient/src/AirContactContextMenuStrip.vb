@@ -50,10 +50,11 @@ Public Class AirContactContextMenuStrip
 
     ''' <summary>
     ''' Does not invalidate, so rows added while the menu is showing appear only on the next
-    ''' repaint.
+    ''' repaint. The menu takes the height of its rows (it holds no items to size it by).
     ''' </summary>
     Public Sub AddItem(mText As String, mNumber As Integer)
         mItems.Add(New AirContactRow(mText, mNumber))
+        Me.MinimumSize = New Size(Me.mRowWidth, Me.mItems.Count * Me.mRowHeight)
     End Sub
     Public Sub ClearItem()
         mItems.Clear()

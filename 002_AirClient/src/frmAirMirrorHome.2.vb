@@ -38,13 +38,14 @@ Partial Public Class frmAirMirrorHome
         ShowAirMirror()
     End Sub
 
-    ''' <summary>The chosen phone's tool window, one a phone, made on first use.</summary>
-    Public Sub ShowAirMirror()
-        If mDev Is Nothing Then Return
+    ''' <summary>The chosen phone's tool window, one a phone, made on first use; Nothing without a phone.</summary>
+    Public Function ShowAirMirror() As frmAirTabControl
+        If mDev Is Nothing Then Return Nothing
         If Not mTabs.ContainsKey(mDev.SerialNumber) Then mTabs(mDev.SerialNumber) = New frmAirTabControl(mApplication, mDev)
         mTabs(mDev.SerialNumber).Show()
         mTabs(mDev.SerialNumber).Activate()
-    End Sub
+        Return mTabs(mDev.SerialNumber)
+    End Function
 
     Public Sub InputFocus()
     End Sub

@@ -86,9 +86,10 @@ Public Class frmAirTabControl
     Private mApp As IApplication
     Private mDev As quameVik.Android.AirDevice
     Private mPhoneCall As frmPhoneCall
+    ''' <summary>The phone call tab, shown first so that its dial pad is laid out when the number reaches it.</summary>
     Public Sub ShowPhoneCall(contact As quameVik.CoreFoundation.Contact, strPhone As String)
-        OpenPhoneCall(strPhone)
         SelectButtonType(AirTabControlButtonType.PhoneCall)
+        OpenPhoneCall(strPhone)
     End Sub
     ''' <summary>
     ''' Removing the Mirror tab tears down mirroring; removing Office needs no cleanup.

@@ -17,14 +17,18 @@ Partial Public Class frmContacts
     End Property
 
     ''' <summary>
-    ''' Makes the browser that fills pnlContainer. Its script bridge (window.external.NewMessage)
+    ''' Makes the browser that fills pnlContainer beside the list. Its script bridge (window.external.NewMessage)
     ''' carries the page's calls back to wbChat_NewMessage.
     ''' </summary>
     Private Sub SetContactsJsCallback()
         mWbsContact = New tbWebBrowserEx With {.Dock = DockStyle.Fill}
         pnlContainer.Controls.Add(mWbsContact)
         pnlGroups.Dock = DockStyle.Left
+        pnlGroups.Width = 360
         mWbsContact.BringToFront()
+        ' The search box and the filter button head the list.
+        pnlGroups.Controls.Add(pnlSearch)
+        pnlSearch.Visible = True
     End Sub
 
     ''' <summary>Puts the module title and the reconnect strip into tlpTitle.</summary>

@@ -332,7 +332,7 @@ Partial Class frmContacts
         Me.txtSearchContacts.Name = "txtSearchContacts"
         Me.txtSearchContacts.Size = New System.Drawing.Size(256, 26)
         Me.txtSearchContacts.TabIndex = 7
-        Me.txtSearchContacts.Text = "Search"
+        Me.txtSearchContacts.PromptText = "Search"
         '
         'btnFilter
         '

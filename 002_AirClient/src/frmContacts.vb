@@ -87,6 +87,9 @@ Partial Public Class frmContacts : Inherits frmAirBase
         AddHandler CType(Me.Application.Devices, IContactsInterface).OnAddGroup, AddressOf ContactControl_AddGroupEvent
 
         AddHandler btnRetry.SizeChanged, AddressOf btnRetry_SizeChanged
+        AddHandler txtSearchContacts.TextChangedByTimer, AddressOf TbSearchContact_TextChangedByTimer
+        AddHandler btnFilter.Click, AddressOf btnFilter_Click
+        AddHandler mnuFilter.OnSelectedChange, AddressOf OnFilterChange
         ' pnlGroups, not pnlSearch, raises this handler when it is resized.
         AddHandler pnlGroups.SizeChanged, AddressOf pnlSearch_SizeChanged
         stopwatch.Stop()
@@ -125,7 +128,7 @@ Partial Public Class frmContacts : Inherits frmAirBase
         MyBase.SetInterface()
         Dim stopwatch As New Stopwatch
         stopwatch.Start()
-        Me.txtSearchContacts.Text = I18N.GetString("Search")
+        Me.txtSearchContacts.PromptText = I18N.GetString("Search")
         Me.lblNoRow.Text = I18N.GetString("No Contacts")
         Me.lblNoSearch.Text = I18N.GetString("No Results Found")
         Me.UcGuidanceBindingDevice1.InitUcGuidanceBindingDeviceUI(SidebarItemType.Contacts)
@@ -264,8 +267,19 @@ Partial Public Class frmContacts : Inherits frmAirBase
     End Function
 
 
+    ''' <summary>
+    ''' The page's buttons send "Type=Call|Message=&lt;number&gt;" (the number to the phone's dial pad, in its
+    ''' tool window) or "Type=SMS|Message=&lt;number&gt;" (a new message to it, on the Messages page).
+    ''' </summary>
     Private Sub wbChat_NewMessage(sender As tbWebBrowser, strMessage As String)
-
+        Dim strPhone As String = GetPhone(strMessage)
+        If strMessage.StartsWith("Type=Call|") Then
+            Me.Application.MainForm.pnlMainView.Controls.OfType(Of frmAirMirrorHome)().First().ShowAirMirror().ShowPhoneCall(mContact, strPhone)
+        ElseIf strMessage.StartsWith("Type=SMS|") Then
+            Me.Application.MainForm.rdoSMS.Checked = True
+            Dim page As Object = Me.Application.MainForm.pnlMainView.Controls.OfType(Of frmAndroidSMS)().First()
+            page.ShowNewMessage(strPhone)
+        End If
     End Sub
 
     ''' <summary>
@@ -306,14 +320,24 @@ Partial Public Class frmContacts : Inherits frmAirBase
 
     Private Sub ShowContact(con As CoreFoundation.Contact)
         mContact = con
-        GetAirViewWebBrowserEx.DocumentText = "<html><body><script>var contact = " & Newtonsoft.Json.JsonConvert.SerializeObject(GetContactJson(con)) & ";</script>" &
-            Net.WebUtility.HtmlEncode(ContactHelper.GetShowFullName(con) & " " & String.Join(", ", con.Numbers.Select(Function(n) n.Value))) & "</body></html>"
+        Dim html As New StringBuilder("<html><body><script>var contact = " & Newtonsoft.Json.JsonConvert.SerializeObject(GetContactJson(con)) & ";</script>" &
+            Net.WebUtility.HtmlEncode(ContactHelper.GetShowFullName(con)))
+        For Each n As PhoneItem In con.Numbers
+            html.Append("<div>" & Net.WebUtility.HtmlEncode(n.Value))
+            For Each strType As String In {"Call", "SMS"}
+                html.Append(" <button onclick=""window.external.NewMessage(" & Net.WebUtility.HtmlEncode(Newtonsoft.Json.JsonConvert.SerializeObject("Type=" & strType & "|Message=" & n.Value)) & ")"">" & If(strType = "Call", "Call", "Message") & "</button>")
+            Next
+            html.Append("</div>")
+        Next
+        GetAirViewWebBrowserEx.DocumentText = html.Append("</body></html>").ToString()
     End Sub
 
 
     Private Function InitGridView(ByVal dev As AirDevice) As tbDataGridViewEx
-        Dim dgv As New tbDataGridViewEx(Me.Application, dev) With {.Dock = DockStyle.Fill}
+        Dim dgv As New tbDataGridViewEx(Me.Application, dev) With {.Dock = DockStyle.Fill, .ReadOnly = True}
         pnlGroups.Controls.Add(dgv)
+        ' In front of the search bar, so the bar docks first and the list fills what is left under it.
+        dgv.BringToFront()
         AddHandler dgv.MouseEnter, AddressOf dgv_MouseEnter
         AddHandler dgv.SelectionChanged, AddressOf mDgvContact_SelectionChanged
         AddHandler dev.OnLoadComplete, AddressOf mDeviceControl_OnLoadComplete
@@ -498,6 +522,7 @@ Partial Public Class frmContacts : Inherits frmAirBase
             AddContact(dev, dgv, item, -1)
         Next
         dgv.ClearSelection()
+        FilterContact(dev, txtSearchContacts.Text.Trim())
         If dev Is CurrentDevice Then ShowSelectDevice(dev)
     End Sub
     Private Sub InirContactControl()
@@ -517,8 +542,18 @@ Partial Public Class frmContacts : Inherits frmAirBase
         If CurrentDevice IsNot Nothing Then RefreshContact(CurrentDevice)
     End Sub
 
+    ''' <summary>The filter menu under the button: all contacts, then each group, with their counts.</summary>
     Private Sub btnFilter_Click(sender As Object, e As EventArgs)
-
+        If CurrentDevice Is Nothing Then Return
+        Dim lstContact = CurrentDevice.Contacts.Values
+        mnuFilter.ClearItem()
+        mnuFilter.AddItem(I18N.GetString("All"), lstContact.Count)
+        For Each grp In lstContact.SelectMany(Function(c) c.Groups).GroupBy(Function(g) g.name)
+            mnuFilter.AddItem(grp.Key, grp.Count())
+        Next
+        ' Shown from the button, not as the drop-down of the designer's Filter item (that item sits in no strip).
+        mnuFilter.OwnerItem = Nothing
+        mnuFilter.Show(btnFilter, 0, btnFilter.Height)
     End Sub
 
     Public Sub mDeviceControl_OnPhotoLoaded(sender As Object, e As AirEventArgs)
@@ -535,21 +570,28 @@ Partial Public Class frmContacts : Inherits frmAirBase
     End Sub
 
     Private Sub TbSearchContact_TextChangedByTimer(sender As Object, e As EventArgs)
-
-
+        If CurrentDevice IsNot Nothing Then FilterContact(CurrentDevice, txtSearchContacts.Text.Trim())
     End Sub
 
+    ''' <summary>Shows the rows of the contacts that hold the search text and are in the group the filter menu names (all when none or All).</summary>
     Private Sub FilterContact(dev As AirDevice, strSearch As String)
+        Dim dgv = GetDeviceGridView(dev)
+        Dim strGroup As String = mnuFilter.mSelectedItem
+        dgv.CurrentCell = Nothing
+        For Each row As DataGridViewRow In dgv.Rows
+            Dim item = CType(row.Tag, CoreFoundation.Contact)
+            row.Visible = CheckInclude(item, strSearch) AndAlso (strGroup Is Nothing OrElse strGroup = I18N.GetString("All") OrElse item.Groups.Any(Function(g) g.name = strGroup))
+        Next
     End Sub
 
+    ''' <summary>The name or one of the numbers holds the text (any case); an empty text is held by all.</summary>
     Private Function CheckInclude(item As CoreFoundation.Contact, strSearch As String) As Boolean
-
-        Return True
+        Return ContactHelper.GetShowFullName(item).IndexOf(strSearch, StringComparison.OrdinalIgnoreCase) >= 0 OrElse item.Numbers.Any(Function(n) n.Value.Contains(strSearch))
     End Function
 
     Private Sub OnFilterChange(sender As Object, e As quameVik.Android.AirEventArgs)
-
-
+        mnuFilter.Close()
+        TbSearchContact_TextChangedByTimer(sender, e)
     End Sub
 
 

@@ -2,14 +2,14 @@ Imports System.Windows.Forms
 Imports quameVik.Android
 Imports quameVik.Components
 
-''' <summary>The contacts' job: the page opened from the main menu lists the main phone's contacts, shows the chosen one and follows a contact saved on the phone.</summary>
+''' <summary>The contacts' job: the page opened from the main menu lists the main phone's contacts beside the chosen one's page, follows a contact saved on the phone, filters by the search text, and the page's Call reaches the phone with the contact's number.</summary>
 Public Class ContactsTests
     <Fact>
-    Public Sub TheContactsPageListsShowsAndFollowsTheMainPhonesContacts()
+    Public Sub TheContactsPageListsShowsFiltersAndCallsTheMainPhonesContacts()
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
         Dim server As PhoneServer = Nothing
-        Dim url As String = StartPhone(server)
-        DesktopCachedData.Instance.AirSocket = New AirSocket(url)
-        Dim id As String = Nothing
+        DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
         Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
         Try
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
@@ -21,14 +21,22 @@ Public Class ContactsTests
             WaitFor(Function() dgv.Rows.Count = count AndAlso count > 0)
             dgv.Rows(0).Selected = True
             Dim wb = page.Controls.Find("pnlContainer", True)(0).Controls.OfType(Of tbWebBrowserEx)().First()
-            Assert.True(wb.Visible)
-            id = dgv.DeviceInfo.SaveContact(Newtonsoft.Json.Linq.JObject.Parse("{""full_name"":""Zed Test"",""phone_items"":[{""label"":""phone_type_0"",""value"":""+15550999""}]}"))
+            Assert.True(wb.Visible AndAlso wb.Left >= dgv.Parent.Right AndAlso wb.Width >= dgv.Width)
+
+            CType(wb.ObjectForScripting, tbWebBrowser.ScriptBridge).NewMessage("Type=Call|Message=+15550101")
+            WaitFor(Function() dgv.DeviceInfo.GetCallLog(50).CallInfos.Any(Function(c) c.PhoneNumber = "+15550101"))
+            Assert.Contains("+15550101", dgv.DeviceInfo.GetCallLog(50).CallInfos.Select(Function(c) c.PhoneNumber))
+
+            dgv.DeviceInfo.SaveContact(Newtonsoft.Json.Linq.JObject.Parse("{""full_name"":""Zed Test"",""phone_items"":[{""label"":""phone_type_0"",""value"":""+15550999""}]}"))
             WaitFor(Function() dgv.Rows.Count = count + 1)
             Assert.Contains("Zed Test", dgv.Rows(count).Cells(0).Value.ToString())
+            page.Controls.Find("txtSearchContacts", True)(0).Text = "zed"
+            WaitFor(Function() dgv.Rows.GetRowCount(DataGridViewElementStates.Visible) = 1)
+            Assert.Equal({"Zed Test   +15550999"}, dgv.Rows.Cast(Of DataGridViewRow)().Where(Function(r) r.Visible).Select(Function(r) r.Cells(0).Value.ToString()))
         Finally
-            If id IsNot Nothing Then main.DeviceNow.DeleteContact(id)
             main.Close()
             server.Stop()
+            IO.Directory.Delete(data, True)
         End Try
     End Sub
 End Class

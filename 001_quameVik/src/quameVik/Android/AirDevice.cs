@@ -299,7 +299,8 @@ public partial class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloud
             LastName = (string)c["last_name"],
             PicPath = (string)c["pic_path"],
             CtctInfoMain = (string)c["phone_items"]?.FirstOrDefault()?["value"],
-            PhoneItems = (c["phone_items"] ?? new JArray()).Select(i => (ContactItem)new PhoneItem { Label = (string)i["label"], Value = (string)i["value"] }).ToList()
+            PhoneItems = (c["phone_items"] ?? new JArray()).Select(i => (ContactItem)new PhoneItem { Label = (string)i["label"], Value = (string)i["value"] }).ToList(),
+            Groups = (c["groups"] ?? new JArray()).Select(g => new ContactGroup { GroupID = (string)g["group_id"], name = (string)g["name"] }).ToList()
         });
     }
 
