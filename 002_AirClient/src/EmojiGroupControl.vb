@@ -23,6 +23,10 @@ Public Class EmojiGroupControl
         ' file is missing and keeps it locked while the image lives.
         Me.mEmojiBackgroud = Image.FromFile(String.Format("{0}mouse-area.gif", AirClient.Configer.WorkPath))
         Me.mRowEmojiCount = 23
+        Me.mOneEmojiSize = New Size(24, 24)
+        AddHandler Me.MouseMove, AddressOf ucEmoji_MouseMove
+        AddHandler Me.MouseDown, AddressOf ucEmoji_MouseDown
+        AddHandler Me.MouseLeave, AddressOf ucEmoji_MouseLeave
 
         Me.Cursor = Cursors.Hand
     End Sub

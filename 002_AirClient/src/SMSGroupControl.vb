@@ -1,8 +1,8 @@
 Imports quameVik.Android
 
 ''' <summary>
-''' The conversation list of a phone's messages: its SMS groups, newest first; choosing one
-''' raises GroupSelectedEvent.
+''' The conversation list of a phone's messages: its SMS groups, newest first, the unread count beside
+''' a conversation with unread messages; choosing one raises GroupSelectedEvent.
 ''' </summary>
 Public Class SMSGroupControl
 
@@ -10,6 +10,8 @@ Public Class SMSGroupControl
     Public Event GetSMSGroupFailureEvent(ByVal args As AirEventArgs)
 
     Public ReadOnly Property Device As AirDevice
+
+    Private mShowing As Boolean
 
     Public Sub New(ByVal dev As AirDevice)
         InitializeComponent()
@@ -28,7 +30,7 @@ Public Class SMSGroupControl
     ''' Asks the phone for its conversations and lists them; a failed request raises
     ''' GetSMSGroupFailureEvent and leaves the list as it was.
     ''' </summary>
-    Public Sub LoadSMSGroups()
+    Public Sub LoadSMSGroups(Optional ByVal inSelectGroupId As Integer = -1)
         Dim groups As List(Of AirSMSGroup)
         Try
             groups = ParseSMSGroups(Me.Device.GetSMSGroups())
@@ -37,19 +39,32 @@ Public Class SMSGroupControl
             RaiseEvent GetSMSGroupFailureEvent(New AirEventArgs(ex))
             Return
         End Try
+        ShowGroups(groups, inSelectGroupId)
+    End Sub
+
+    ''' <summary>
+    ''' Lists the groups; the chosen one (the given id, else the one chosen before) stays chosen without
+    ''' being chosen again.
+    ''' </summary>
+    Public Sub ShowGroups(ByVal groups As IEnumerable(Of AirSMSGroup), Optional ByVal inSelectGroupId As Integer = -1)
+        If inSelectGroupId = -1 AndAlso lstGroups.SelectedItem IsNot Nothing Then inSelectGroupId = DirectCast(lstGroups.SelectedItem, AirSMSGroup).GroupId
+        mShowing = True
         lstGroups.BeginUpdate()
         lstGroups.Items.Clear()
         lstGroups.Items.AddRange(groups.ToArray())
+        lstGroups.SelectedItem = groups.FirstOrDefault(Function(g) g.GroupId = inSelectGroupId)
         lstGroups.EndUpdate()
+        mShowing = False
     End Sub
 
     Private Sub lstGroups_Format(sender As Object, e As ListControlConvertEventArgs) Handles lstGroups.Format
         Dim group = DirectCast(e.ListItem, AirSMSGroup)
-        e.Value = String.Format("{0}  {1}", If(String.IsNullOrEmpty(group.ContactName), group.ContactPhoneNumber, group.ContactName), group.Summary)
+        e.Value = String.Format("{0}{2}  {1}", If(String.IsNullOrEmpty(group.ContactName), group.ContactPhoneNumber, group.ContactName), group.Summary,
+                                If(group.UnReadMessageCount > 0, String.Format(" ({0})", group.UnReadMessageCount), ""))
     End Sub
 
     Private Sub lstGroups_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstGroups.SelectedIndexChanged
-        If lstGroups.SelectedItem IsNot Nothing Then
+        If lstGroups.SelectedItem IsNot Nothing AndAlso Not mShowing Then
             RaiseEvent GroupSelectedEvent(Me.Device, DirectCast(lstGroups.SelectedItem, AirSMSGroup))
         End If
     End Sub

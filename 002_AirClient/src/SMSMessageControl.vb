@@ -133,17 +133,19 @@ Partial Public Class SMSMessageControl
 
     Public Property IsNewMessage As Boolean
         Get
-            Return True
+            Return mIsNewMessage
         End Get
         Set(ByVal value As Boolean)
+            mIsNewMessage = value
         End Set
     End Property
 
     Public Property ListNewMessageContact As List(Of NewMessageContact)
         Get
-            Return Nothing
+            Return mListNewMessageContact
         End Get
         Set(ByVal value As List(Of NewMessageContact))
+            mListNewMessageContact = value
         End Set
     End Property
 
@@ -176,18 +178,35 @@ Partial Public Class SMSMessageControl
         mGroup = smsGroup
     End Sub
 
+    ''' <summary>
+    ''' The conversation's control, kept while the program runs; the pushes of the account that the phone
+    ''' belongs to reach it (a new sign-in drops the controls of the last one).
+    ''' </summary>
     Public Shared Function GetSMSMessageControl(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup) As SMSMessageControl
-        If Not mDicSMSMessageControl.ContainsKey(dev.SerialNumber) Then mDicSMSMessageControl(dev.SerialNumber) = New Dictionary(Of String, SMSMessageControl)
-        Dim dicGroup = mDicSMSMessageControl(dev.SerialNumber)
-        If Not dicGroup.ContainsKey(smsGroup.uuid) Then dicGroup(smsGroup.uuid) = New SMSMessageControl(dev, smsGroup)
-        Return dicGroup(smsGroup.uuid)
+        SyncLock mDicSMSMessageControl
+            If Socket IsNot dev.AirSocket.Owner Then
+                mDicSMSMessageControl.Clear()
+                Socket = dev.AirSocket.Owner
+                AddHandler Socket.CallBack, AddressOf mSocket_CallBack
+            End If
+            If Not mDicSMSMessageControl.ContainsKey(dev.SerialNumber) Then mDicSMSMessageControl(dev.SerialNumber) = New Dictionary(Of String, SMSMessageControl)
+            Dim dicGroup = mDicSMSMessageControl(dev.SerialNumber)
+            If Not dicGroup.ContainsKey(smsGroup.uuid) Then dicGroup(smsGroup.uuid) = New SMSMessageControl(dev, smsGroup)
+            Return dicGroup(smsGroup.uuid)
+        End SyncLock
     End Function
 
+    ''' <summary>
+    ''' The control of the conversation a new message went into (inContactGroupId, as the phone answered the send).
+    ''' </summary>
     Private Shared Function GetSMSMessageControlFromContact(ByVal dev As AirDevice, ByVal strContactName As String, ByVal inContactGroupId As Integer, ByVal strContactPhone As String, ByVal strContent As String) As SMSMessageControl
-        Return Nothing
+        Return GetSMSMessageControl(dev, New AirSMSGroup With {.GroupId = inContactGroupId, .ContactName = strContactName, .ContactPhoneNumber = strContactPhone, .Summary = strContent})
     End Function
 
     Public Shared Sub RemoveSMSMessageControl(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+        SyncLock mDicSMSMessageControl
+            If mDicSMSMessageControl.ContainsKey(dev.SerialNumber) Then mDicSMSMessageControl(dev.SerialNumber).Remove(smsGroup.uuid)
+        End SyncLock
     End Sub
 
 #Region "联系人短信事件,终于可以出去睡觉了"
@@ -279,9 +298,13 @@ Partial Public Class SMSMessageControl
     Public Sub GetSMSMessageBefore(ByVal lnSelectMinTimestamp As Long)
     End Sub
 
+    ''' <summary>
+    ''' Shows the messages read so far and asks the phone for those that came since.
+    ''' </summary>
     Public Sub GetShowSMSMessage()
         If Me.Group.ListSMSMessageInfo.Count > 0 Then
-            RaiseEvent AddBeforeMessageEvent(Me.Device, Me.Group, Me.Group.ListSMSMessageInfo, Me.Group.MaxTimestamp)
+            RaiseEvent AddBeforeMessageEvent(Me.Device, Me.Group, Me.Group.ListSMSMessageInfo.ToList(), Me.Group.MaxTimestamp)
+            RefreshAfterSMS()
             Return
         End If
         Try
@@ -334,13 +357,28 @@ Partial Public Class SMSMessageControl
 
     End Function
 
+    ''' <summary>
+    ''' Deletes the messages (their ids) from the phone and from the conversation.
+    ''' </summary>
     Public Sub DeleteSMSMessage(ByVal listSMSMessage As List(Of String))
+        mThrDeleteSMS = New Thread(AddressOf ThreadDeleteSMSMessage) With {.IsBackground = True}
+        mThrDeleteSMS.Start(listSMSMessage)
     End Sub
 
     Private Sub ThreadDeleteSMSMessage(ByVal objListSMSMessage As Object)
+        Dim listSMSMessage = CType(objListSMSMessage, List(Of String))
+        If Mgr.DeleteSMS(Me.Group.GroupID, listSMSMessage.Select(AddressOf Integer.Parse)) Then
+            RemoveDeleteSMSMessage(listSMSMessage)
+            RaiseEvent DeleteSMSMessageSucceedEvent(Me.Device, Me.Group, listSMSMessage)
+        Else
+            RaiseEvent DeleteSMSMessageFailureEvent(Me.Device, Me.Group)
+        End If
     End Sub
 
     Public Sub RemoveDeleteSMSMessage(ByVal listSMSMessage As List(Of String))
+        SyncLock Me.Group.ListSMSMessageInfo
+            Me.Group.ListSMSMessageInfo.RemoveAll(Function(sms) listSMSMessage.Contains(sms.Id))
+        End SyncLock
     End Sub
 
 #End Region
@@ -371,7 +409,14 @@ Partial Public Class SMSMessageControl
         Return True
     End Function
 
+    ''' <summary>
+    ''' A new message: sent to each chosen number; each goes into its conversation, a new one when the number had none.
+    ''' </summary>
     Private Function SendSMSMessageNewGroup(ByVal strContent As String) As Boolean
+        For Each contact In mListNewMessageContact
+            Dim con = GetSMSMessageControlFromContact(Me.Device, contact.Name, Mgr.SendSMS(contact.Number, strContent), contact.Number, strContent)
+            RaiseEvent MessageChange(Me.Device, con.Group)
+        Next
         Return True
     End Function
 
@@ -395,10 +440,26 @@ Partial Public Class SMSMessageControl
         End If
     End Sub
 #Region "发送后，统一ID"
+    ''' <summary>
+    ''' A message sent from here takes the id the phone gave it, so the phone's copy is not shown twice.
+    ''' </summary>
     Private Sub RefreshGroup()
+        Dim phone = AirSMSMessageResult.ParseSMSMessageResult(Mgr.GetSMSMessages(Me.Group.GroupID)).ListSMSMessage
+        SyncLock Me.Group.ListSMSMessageInfo
+            For Each sms In Me.Group.ListSMSMessageInfo.Where(Function(m) m.MsgID < 0)
+                Dim same = phone.FirstOrDefault(Function(p) p.SMSType = SMSType.Sent AndAlso p.Content = sms.Content AndAlso Not Me.Group.ListSMSMessageInfo.Exists(Function(m) m.MsgID = p.MsgID))
+                If same IsNot Nothing Then sms.MsgID = same.MsgID
+            Next
+        End SyncLock
+        RefreshGroupContent()
     End Sub
 
+    ''' <summary>
+    ''' The conversation's row shows its last message.
+    ''' </summary>
     Private Sub RefreshGroupContent()
+        Me.Group.Summary = Me.Group.ListSMSMessageInfo.Last().Content
+        RaiseEvent MessageChange(Me.Device, Me.Group)
     End Sub
 
 #End Region
@@ -446,7 +507,16 @@ Partial Public Class SMSMessageControl
         RaiseEvent AddBeforeMessageEvent(Me.Device, Me.Group, addList, Me.Group.MaxTimestamp)
     End Sub
 
+    ''' <summary>
+    ''' Adds the phone's messages that the conversation does not hold yet.
+    ''' </summary>
     Private Sub AddListSMSMessageAfter(ByVal longMin As Long, ByVal addList As List(Of SMSMessage))
+        Dim added As List(Of SMSMessage)
+        SyncLock Me.Group.ListSMSMessageInfo
+            added = addList.Where(Function(sms) Not Me.Group.ListSMSMessageInfo.Exists(Function(m) m.MsgID = sms.MsgID)).ToList()
+            Me.Group.ListSMSMessageInfo.AddRange(added)
+        End SyncLock
+        If added.Count > 0 Then RaiseEvent AddAfterMessageEvent(Me.Device, Me.Group, added, longMin)
     End Sub
 
     Private Function CheckListSMSMessage() As Boolean
@@ -454,9 +524,16 @@ Partial Public Class SMSMessageControl
     End Function
 
     Private Sub GetSMSMessageAfter(ByVal minTimestamp As Long)
+        mThrGetSMSMessageAfter = New Thread(AddressOf ThreadGetSMSMessageAfter) With {.IsBackground = True}
+        mThrGetSMSMessageAfter.Start(minTimestamp)
     End Sub
 
     Private Sub ThreadGetSMSMessageAfter(ByVal objMinTimestamp As Object)
+        Try
+            AddListSMSMessageAfter(objMinTimestamp, AirSMSMessageResult.ParseSMSMessageResult(Mgr.GetSMSMessages(Me.Group.GroupID)).ListSMSMessage)
+        Catch ex As Exception
+            Logger.WriteLine(ex)
+        End Try
     End Sub
 
     ''' <summary>
@@ -535,7 +612,7 @@ Partial Public Class SMSMessageControl
         ' This has the same rule as a retry: sendSMS.Id must be present in the group, or the
         ' Timestamp line above throws.
         smsMessage.TaskId = taskId
-
+        RefreshGroup()
 
     End Sub
     ''' <summary>
@@ -549,12 +626,27 @@ Partial Public Class SMSMessageControl
 
 #Region "CallBack"
     Private Sub CallBack(ByVal e As AirEventArgs)
+        RefreshAfterSMS()
     End Sub
 
+    ''' <summary>
+    ''' Reads the messages that came since the last ones shown.
+    ''' </summary>
     Private Sub RefreshAfterSMS()
+        GetSMSMessageAfter(Me.Group.MaxTimestamp)
     End Sub
 
+    ''' <summary>
+    ''' A message pushed from a phone reaches its conversation's control, when there is one.
+    ''' </summary>
     Private Shared Sub mSocket_CallBack(ByVal sender As Object, ByVal e As AirEventArgs)
+        If e.EventType <> EventType.NewSMS Then Return
+        Dim dicGroup As Dictionary(Of String, SMSMessageControl) = Nothing
+        Dim con As SMSMessageControl = Nothing
+        SyncLock mDicSMSMessageControl
+            If Not mDicSMSMessageControl.TryGetValue(e.Device.SerialNumber, dicGroup) OrElse Not dicGroup.TryGetValue(e.Parameters!groupid, con) Then Return
+        End SyncLock
+        con.CallBack(e)
     End Sub
 
 #End Region

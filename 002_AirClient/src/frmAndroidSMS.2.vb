@@ -120,7 +120,7 @@ Partial Public Class frmAndroidSMS
     End Sub
 
     Private Sub RefreshNewSMSMessageRow(dev As quameVik.Android.AirDevice, strMessage As String)
-
+        SearchSMS()
     End Sub
 
     Private Function GetChatJson(lstMessage As List(Of quameVik.CoreFoundation.SMSMessage), smsGroup As quameVik.Android.AirSMSGroup, strTime As String, strOrder As String)
@@ -170,11 +170,15 @@ Partial Public Class frmAndroidSMS
 #End Region
 
     Private Sub RefreshBtnRemove()
+        btnRemove.Enabled = lstSMSMessage.SelectedItems.Count > 0
+        Label1.Text = If(btnCancelDelete.Visible, lstSMSMessage.SelectedItems.Count & " selected", "")
     End Sub
 
-    Private Sub btnRemove_Click(sender As Object, e As EventArgs)
+    Private Sub btnRemove_Click(sender As Object, e As EventArgs) Handles btnRemove.Click
+        DeleteSMSMessage()
     End Sub
-    Private Sub btnAllDelete_Click(sender As Object, e As EventArgs)
+    Private Sub btnAllDelete_Click(sender As Object, e As EventArgs) Handles btnAllDelete.Click
+        If mSmcSMSMessageControl IsNot Nothing Then DeleteSMSGroup(Me.CurrentDevice, mSmcSMSMessageControl.Group, Nothing)
     End Sub
 #End Region
 #End Region

@@ -12,21 +12,32 @@ Partial Public Class frmAndroidSMS
 #Region "Delete SMSGroup"
 
 
-    Private Sub btnCancelDelete_Click(sender As Object, e As EventArgs)
+    Private Sub btnCancelDelete_Click(sender As Object, e As EventArgs) Handles btnCancelDelete.Click
+        SwitchDeleteState(False)
     End Sub
 
-    Private Sub btnBatchDelete_Click(sender As Object, e As EventArgs)
-
+    Private Sub btnBatchDelete_Click(sender As Object, e As EventArgs) Handles btnBatchDelete.Click
+        SwitchDeleteState(True)
     End Sub
 
     Private Sub SetListSelectDeleteSMS(ByVal strJson As String)
 
     End Sub
 
+    ''' <summary>
+    ''' In the delete state several messages can be chosen, and the delete buttons show.
+    ''' </summary>
     Private Sub SwitchDeleteState(ByVal blnDelete As Boolean)
+        lstSMSMessage.SelectionMode = If(blnDelete, SelectionMode.MultiExtended, SelectionMode.One)
+        btnRemove.Visible = blnDelete
+        btnAllDelete.Visible = blnDelete
+        btnCancelDelete.Visible = blnDelete
+        btnBatchDelete.Visible = Not blnDelete
+        RefreshBtnRemove()
     End Sub
 
     Private Sub DeleteSMSMessage()
+        mSmcSMSMessageControl.DeleteSMSMessage(lstSMSMessage.SelectedItems.Cast(Of SMSMessage).Select(Function(sms) sms.Id).ToList())
     End Sub
 
 #End Region
@@ -197,8 +208,11 @@ Partial Public Class frmAndroidSMS
 #Region "UnRead"
 
 
+    ''' <summary>
+    ''' A message pushed from the chosen phone: its conversation moves up in the list, or comes in.
+    ''' </summary>
     Private Sub OnCallBack(ByVal sender As Object, ByVal e As quameVik.Android.AirEventArgs)
-
+        If e.EventType = EventType.NewSMS AndAlso e.Device.SerialNumber = Me.CurrentDevice?.SerialNumber Then OnPage(Sub() RefreshNewSMSMessageRow(e.Device, e.Parameters!groupid))
     End Sub
 
     Private Sub OnUnreadChanged(ByVal sender As Object,
@@ -258,7 +272,7 @@ Partial Public Class frmAndroidSMS
 
 
     Private Sub ShowDeleteGroupFailure(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
-
+        Label1.Text = "Not deleted"
     End Sub
 
 
@@ -297,6 +311,10 @@ Partial Public Class frmAndroidSMS
 
 
     Private Sub SelectedDevice(ByVal dev As AirDevice)
+        If mSocket IsNot dev.AirSocket.Owner Then
+            mSocket = dev.AirSocket.Owner
+            AddHandler mSocket.CallBack, AddressOf OnCallBack
+        End If
         mSgcSMSGroupControl = SetSMSGroupControl(dev)
         SetSMSMessageControl(Nothing)
         mSgcSMSGroupControl.LoadSMSGroups()
@@ -306,7 +324,8 @@ Partial Public Class frmAndroidSMS
 
 #Region "search"
 
-    Private Sub txtSearchSMS_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub txtSearchSMS_TextChanged(sender As Object, e As System.EventArgs) Handles txtSearchSMS.TextChangedByTimer
+        SearchSMS()
     End Sub
 
     Private Sub txtSearchSMS_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
@@ -314,10 +333,19 @@ Partial Public Class frmAndroidSMS
     End Sub
 
     Private Sub SearchSMS()
+        SearchSMS(Me.CurrentDevice, txtSearchSMS.Text.Trim())
     End Sub
 
 
+    ''' <summary>
+    ''' Lists the conversations whose contact or messages hold the text; all of them when there is none.
+    ''' </summary>
     Private Sub SearchSMS(ByVal dev As AirDevice, ByVal strSearchText As String)
+        If strSearchText.Length = 0 Then
+            mSgcSMSGroupControl.LoadSMSGroups(If(mSmcSMSMessageControl?.Group.GroupId, -1))
+        Else
+            EndThreadSearchSMS(dev.SearchSMS(strSearchText))
+        End If
     End Sub
 
 
@@ -327,6 +355,7 @@ Partial Public Class frmAndroidSMS
 
 
     Private Sub EndThreadSearchSMS(ByVal searchResult As AirSMSSearchGroupResult)
+        AddSearchResult(Nothing, searchResult)
     End Sub
 
 
@@ -336,8 +365,12 @@ Partial Public Class frmAndroidSMS
     End Sub
 
 
+    ''' <summary>
+    ''' The conversations found by their contact, then those found by their messages.
+    ''' </summary>
     Private Sub AddSearchResult(ByVal dgv As tbDataGridViewEx, ByVal searchResult As AirSMSSearchGroupResult)
-
+        mSgcSMSGroupControl.ShowGroups(searchResult.GroupSearchResult.Concat(searchResult.SMSSearchResult.Where(Function(g) Not searchResult.GroupSearchResult.Exists(Function(f) f.GroupId = g.GroupId))),
+                                       If(mSmcSMSMessageControl?.Group.GroupId, -1))
     End Sub
 
 
@@ -441,19 +474,28 @@ Partial Public Class frmAndroidSMS
                                 ByVal smsGroup As AirSMSGroup,
                                 ByVal listSMSMessage As List(Of String),
                                 ByVal lnSId As Long)
-
+        For Each sms In lstSMSMessage.Items.Cast(Of SMSMessage).Where(Function(m) listSMSMessage.Contains(m.Id)).ToList()
+            lstSMSMessage.Items.Remove(sms)
+        Next
+        RefreshSMSGroupSelect(dev, smsGroup.uuid)
     End Sub
 
 
+    ''' <summary>
+    ''' Lists the phone's conversations again, with the given one chosen.
+    ''' </summary>
     Public Sub RefreshSMSGroupSelect(ByVal dev As AirDevice, ByVal strGroupID As String)
-
+        If dev Is mSgcSMSGroupControl.Device Then mSgcSMSGroupControl.LoadSMSGroups(CInt(strGroupID))
     End Sub
 
 
+    ''' <summary>
+    ''' Deletes the whole conversation from the phone, then from the page.
+    ''' </summary>
     Private Sub DeleteSMSGroup(ByVal dev As AirDevice,
                                ByVal smsGroup As AirSMSGroup,
                                ByVal smsRow As AirDataGridViewRow)
-
+        If dev.DeleteSMS(smsGroup.GroupId) Then DeleteSMSGroupSucceed(dev, smsGroup) Else ShowDeleteGroupFailure(dev, smsGroup)
     End Sub
 
 
@@ -471,7 +513,10 @@ Partial Public Class frmAndroidSMS
 
     Public Sub DeleteSMSGroupSucceed(ByVal dev As AirDevice,
                                      ByVal smsGroup As AirSMSGroup)
-
+        SMSMessageControl.RemoveSMSMessageControl(dev, smsGroup)
+        SetSMSMessageControl(Nothing)
+        SwitchDeleteState(False)
+        mSgcSMSGroupControl.LoadSMSGroups()
     End Sub
 
 
@@ -530,8 +575,11 @@ Partial Public Class frmAndroidSMS
         AddSMSMessageBefore(smsGroup, listSMSMessage, lonMaxTimestamp.ToString())
     End Sub
 
+    ''' <summary>
+    ''' Messages that came into the open conversation (raised from the control's own thread).
+    ''' </summary>
     Private Sub mSmcSMSMessageControl_AddAfterMessageEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal listSmsMessage As List(Of SMSMessage), ByVal lonMinTimestamp As Long)
-        AddSMSMessageAfter(smsGroup, listSmsMessage, lonMinTimestamp.ToString(), dev)
+        OnPage(Sub() If mSmcSMSMessageControl?.Group Is smsGroup Then AddSMSMessageAfter(smsGroup, listSmsMessage, lonMinTimestamp.ToString(), dev))
     End Sub
 
     Private Sub mSmcSMSMessageControl_UpdateMessageStatusEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal smsMessage As SMSMessage, ByVal smsStatus As MessageStatus)
@@ -547,10 +595,12 @@ Partial Public Class frmAndroidSMS
     End Sub
 
     Private Sub ShowDeleteSMSMessageFailure(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
+        OnPage(Sub() ShowDeleteGroupFailure(dev, smsGroup))
     End Sub
 
 
     Private Sub mSmcSMSMessageControl_DeleteSMSMessageSucceedEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal listSMSMessage As List(Of String))
+        OnPage(Sub() DeleteSMSMessageSucceed(dev, smsGroup, listSMSMessage, 0))
     End Sub
 
 #End Region
@@ -562,12 +612,18 @@ Partial Public Class frmAndroidSMS
         If mSmcSMSMessageControl IsNot Nothing Then
             RemoveHandler mSmcSMSMessageControl.AddBeforeMessageEvent, AddressOf mSmcSMSMessageControl_AddBeforeMessageEvent
             RemoveHandler mSmcSMSMessageControl.AddAfterMessageEvent, AddressOf mSmcSMSMessageControl_AddAfterMessageEvent
+            RemoveHandler mSmcSMSMessageControl.MessageChange, AddressOf mSmcSMSMessageControl_MessageChange
+            RemoveHandler mSmcSMSMessageControl.DeleteSMSMessageSucceedEvent, AddressOf mSmcSMSMessageControl_DeleteSMSMessageSucceedEvent
+            RemoveHandler mSmcSMSMessageControl.DeleteSMSMessageFailureEvent, AddressOf mSmcSMSMessageControl_DeleteSMSMessageFailureEvent
         End If
         lstSMSMessage.Items.Clear()
         mSmcSMSMessageControl = If(smsGroup Is Nothing, Nothing, SMSMessageControl.GetSMSMessageControl(Me.CurrentDevice, smsGroup))
         If mSmcSMSMessageControl Is Nothing Then Return
         AddHandler mSmcSMSMessageControl.AddBeforeMessageEvent, AddressOf mSmcSMSMessageControl_AddBeforeMessageEvent
         AddHandler mSmcSMSMessageControl.AddAfterMessageEvent, AddressOf mSmcSMSMessageControl_AddAfterMessageEvent
+        AddHandler mSmcSMSMessageControl.MessageChange, AddressOf mSmcSMSMessageControl_MessageChange
+        AddHandler mSmcSMSMessageControl.DeleteSMSMessageSucceedEvent, AddressOf mSmcSMSMessageControl_DeleteSMSMessageSucceedEvent
+        AddHandler mSmcSMSMessageControl.DeleteSMSMessageFailureEvent, AddressOf mSmcSMSMessageControl_DeleteSMSMessageFailureEvent
         mSmcSMSMessageControl.GetShowSMSMessage()
     End Sub
 
@@ -647,8 +703,14 @@ Partial Public Class frmAndroidSMS
     End Sub
 
 
+    ''' <summary>
+    ''' A new message to the chosen contacts: an empty conversation until it is sent.
+    ''' </summary>
     Private Sub mSgcSMSGroupControl_NewMessageGroupSelectedEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup, ByVal listNewMessageContact As List(Of NewMessageContact))
-
+        SMSMessageControl.RemoveSMSMessageControl(dev, smsGroup)
+        SetSMSMessageControl(smsGroup)
+        mSmcSMSMessageControl.IsNewMessage = True
+        mSmcSMSMessageControl.ListNewMessageContact = listNewMessageContact
     End Sub
 
 

@@ -76,6 +76,7 @@ Partial Class frmAndroidSMS
         Me.btnRetry = New quameVik.Components.tbButton()
         Me.btnSend = New quameVik.Components.tbButton()
         Me.lstSMSMessage = New System.Windows.Forms.ListBox()
+        Me.txtNewNumber = New System.Windows.Forms.TextBox()
         Me.munSearch.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiSearchCurrentGroup, Me.tsmiSearchAll, Me.tsmiSearchContact})
         Me.munExport.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiExportToTxt, Me.tsmiExportToExcel})
         Me.tsmiExportToTxt.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiExportToTxtSelected, Me.tsmiExportToTxtAll})
@@ -145,10 +146,33 @@ Partial Class frmAndroidSMS
         Me.lstSMSMessage.ItemHeight = 24
         Me.btnSend.Dock = System.Windows.Forms.DockStyle.Right
         Me.btnSend.Text = "Send"
+        Me.btnFace.Dock = System.Windows.Forms.DockStyle.Right
+        Me.btnFace.Text = "Emoji"
+        Me.btnNewMessage.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnNewMessage.Text = "New message"
+        Me.txtSearchSMS.PromptText = "Search"
+        Me.pnlDelete.Height = 32
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label1.Width = 150
+        Me.btnBatchDelete.Text = "Delete..."
+        Me.btnRemove.Text = "Delete"
+        Me.btnAllDelete.Text = "Delete conversation"
+        Me.btnCancelDelete.Text = "Cancel"
+        For Each btn In {Me.btnBatchDelete, Me.btnRemove, Me.btnAllDelete, Me.btnCancelDelete}
+            btn.Dock = System.Windows.Forms.DockStyle.Left
+            btn.Width = 130
+            btn.Visible = btn Is Me.btnBatchDelete
+        Next
+        Me.pnlNewMessage.Height = 32
+        Me.pnlNewMessage.Visible = False
+        Me.txtNewNumber.Name = "txtNewNumber"
+        Me.txtNewNumber.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnOk.Dock = System.Windows.Forms.DockStyle.Right
+        Me.btnOk.Text = "OK"
         Me.tlpMain.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlContainer.Dock = System.Windows.Forms.DockStyle.Fill
         Me.rtxtSMSMessage.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.pnlNewMessage.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlNewMessage.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlHasRowLoading.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlFileEmpty.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlNoCallLog.Dock = System.Windows.Forms.DockStyle.Fill
@@ -178,8 +202,12 @@ Partial Class frmAndroidSMS
         Me.pnlDgv.Controls.AddRange(New System.Windows.Forms.Control() {Me.lstSMSMessage, Me.pnlLoadingFail, Me.pnlSearchFailure, Me.pnlNoSearchSMS, Me.pnlHasRowLoading, Me.pnlNewMessage, Me.pnlSendMessage})
         Me.pnlSendMessage.Controls.AddRange(New System.Windows.Forms.Control() {Me.rtxtSMSMessage, Me.btnSend, Me.btnFace, Me.lblSendHotkey, Me.lblTextLenght})
         Me.pnlContainer.Controls.AddRange(New System.Windows.Forms.Control() {Me.pnlDgv, Me.pnlDevice, Me.pnlDelete, Me.pnlSplit, Me.pnlShowAllDevice, Me.pnlGroups})
-        Me.pnlNewMessage.Controls.AddRange(New System.Windows.Forms.Control() {Me.picStep1, Me.picStep4, Me.btnOk})
+        Me.pnlNewMessage.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtNewNumber, Me.picStep1, Me.picStep4, Me.btnOk})
         Me.tlpTitle.ColumnCount = 2
+        Me.tlpTitle.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 200.0!))
+        Me.tlpTitle.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.tlpTitle.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.pnlTextSearch.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tlpTitle.Controls.Add(Me.btnNewMessage, 0, 0)
         Me.tlpTitle.Controls.Add(Me.pnlTextSearch, 1, 0)
         Me.pnlHasRowLoading.Controls.AddRange(New System.Windows.Forms.Control() {Me.picHasRowLoading, Me.lblHasRowLoading})
@@ -198,4 +226,5 @@ Partial Class frmAndroidSMS
     End Sub
 
     Friend WithEvents lstSMSMessage As System.Windows.Forms.ListBox
+    Friend WithEvents txtNewNumber As System.Windows.Forms.TextBox
 End Class

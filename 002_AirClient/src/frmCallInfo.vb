@@ -18,6 +18,8 @@ Public Class frmCallInfo
 
     Private Sub InitCallInfo()
         Me.lblTitle.Text = Me.mContact.Name
+        Me.lblTimeFrom.Text = String.Join(", ", Me.mContact.PhoneNumbers)
+        Me.lblRemark.Text = Me.mContact.Note
         Me.picIcon.SetImageByState(Global.AirClient.My.Resources.img_calllog_contact)
 
     End Sub

@@ -625,10 +625,9 @@ Public Class frmCommonMsg
         End If
     End Sub
     ''' <summary>
-    ''' btnClose is in this list, so a click on it also counts as a form click, besides raising
-    ''' ClickClose.
+    ''' btnClose is not in this list: a click on it only raises ClickClose.
     ''' </summary>
-    Private Sub frmCommonMsg_Click(sender As Object, e As EventArgs) Handles MyBase.Click, lblTimeFrom.Click, lblTitle.Click, btnClose.Click, pnlContent.Click, txtContent.Click, lblContent.Click, picIcon.Click
+    Private Sub frmCommonMsg_Click(sender As Object, e As EventArgs) Handles MyBase.Click, lblTimeFrom.Click, lblTitle.Click, pnlContent.Click, txtContent.Click, lblContent.Click, picIcon.Click
         AddFromClick()
 
     End Sub
@@ -636,7 +635,7 @@ Public Class frmCommonMsg
     Private Sub AddFromDoubleClick()
         RaiseEvent DoubleClickForm(Me, New EventArgs())
     End Sub
-    Private Sub frmCommonMsg_DoubleClick(sender As Object, e As EventArgs) Handles MyBase.DoubleClick, lblTimeFrom.DoubleClick, lblTitle.DoubleClick, btnClose.DoubleClick, pnlContent.DoubleClick, txtContent.DoubleClick, lblContent.DoubleClick, picIcon.DoubleClick
+    Private Sub frmCommonMsg_DoubleClick(sender As Object, e As EventArgs) Handles MyBase.DoubleClick, lblTimeFrom.DoubleClick, lblTitle.DoubleClick, pnlContent.DoubleClick, txtContent.DoubleClick, lblContent.DoubleClick, picIcon.DoubleClick
         AddFromDoubleClick()
     End Sub
 
@@ -824,7 +823,11 @@ Public Class frmCommonMsg
         lblPrompt.Hide()
 
     End Sub
-    Private Sub txtSendContent_TextChanged(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Each key typed into the reply starts the close time again, so a reply being written keeps the pop-up.
+    ''' </summary>
+    Private Sub txtSendContent_TextChanged(sender As Object, e As EventArgs) Handles txtSendContent.TextChanged
+        Me.CloseTime = minCloseTime
         If Me.txtSendContent.Text.Trim.Length = 0 Then
             Me.btnSend.ForeColor = My.Consts.ColorGrayLight
         Else

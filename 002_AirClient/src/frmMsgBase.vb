@@ -203,11 +203,16 @@ Partial Public Class frmMsgBase
                                                   .IconImage = imgUser, .ContentMaxRowCount = 1}
                 frm.Content = GetString(If(callState = AirCallState.Ringing, "IncomingCall", "MissedCall")) & " " & strPhoneNo
                 frm.Time = Date.Now
-                ' Reply opens the reply box; sending puts the text into the caller's conversation on the phone.
-                If objGroup IsNot Nothing Then frm.Action = New List(Of CommonMsgButton) From {New CommonMsgButton("Reply", GetString("Reply"))}
+                ' Reply opens the reply box; sending puts the text into the caller's conversation on the phone
+                ' (a new one for a number that has none). While a reply is written, the SMS close time counts.
+                frm.Action = New List(Of CommonMsgButton) From {New CommonMsgButton("Reply", GetString("Reply"))}
                 AddHandler frm.ClickAction, Sub()
                                                 If frm.ViewStyle = frmCommonMsg.MsgViewStyle.Receive Then
                                                     frm.ViewStyle = frmCommonMsg.MsgViewStyle.Reply
+                                                    frm.CloseTime = GetCloseTime(My.Settings.SMSCloseTime)
+                                                ElseIf objGroup Is Nothing Then
+                                                    dev.SendSMS(CStr(strPhoneNo), frm.SendContent)
+                                                    frm.Close()
                                                 Else
                                                     dev.SendSMS(objGroup.GroupId, frm.SendContent)
                                                     frm.Close()
@@ -225,12 +230,19 @@ Partial Public Class frmMsgBase
                 Dim frmOld As frmMsgBase = Nothing
                 If If(callState = AirCallState.Ringing, mDicCallRingingFrm, mDicCallMissFrm).TryGetValue(dev.Key, frmOld) Then frmOld.Close()
                 If callState = AirCallState.Ringing Then AddCallRingingForm(dev, frm) Else AddCallMissForm(dev, frm)
-                frm.CloseTime = 30000
+                frm.CloseTime = GetCloseTime(My.Settings.NotifyCloseTime)
                 UpdatePosition()
                 frm.Show()
             End Sub))
     End Sub
 
+
+    ''' <summary>
+    ''' The close time (ms) of a choice in the settings: 5 s, 10 s, 30 s or never (0).
+    ''' </summary>
+    Public Shared Function GetCloseTime(intChoice As Integer) As Integer
+        Return {5000, 10000, 30000, 0}(intChoice)
+    End Function
 
     ''' <summary>
     ''' Returns the first group whose uuid equals strGroupID, or Nothing when none matches.

@@ -332,10 +332,29 @@ public class PhoneServer
                     ["MinTimestamp"] = msgs.Count > 0 ? msgs[0]["SendDate"] : 0, ["SelectTimestamp"] = 0, ["SelectMessageID"] = 0, ["SMSMessages"] = new JArray(msgs.Select(SmsForClient))
                 };
             case "sendsms":
+                // Into a conversation (groupID), or to a number: its conversation, or a new one.
                 JArray all = Load(serial, "sms");
-                JToken first = all.First(m => (int)m["GroupID"] == (int)req["groupID"]);
-                int id = AddSms(serial, all, (int)req["groupID"], (string)first["PhoneNumber"], (string)req["content"], 2);
-                return new JObject { ["taskId"] = "task" + id, ["MsgID"] = id };
+                string number = (string)req["number"] ?? (string)all.First(m => (int)m["GroupID"] == (int)req["groupID"])["PhoneNumber"];
+                int group = (int?)req["groupID"] ?? GroupOf(all, number);
+                int id = AddSms(serial, all, group, number, (string)req["content"], 2);
+                return new JObject { ["taskId"] = "task" + id, ["MsgID"] = id, ["GroupID"] = group };
+            case "deletesms":
+                // The given messages of a conversation, or the whole conversation when none are given.
+                JArray stored = Load(serial, "sms");
+                List<int> ids = (req["ids"] as JArray)?.Select(i => (int)i).ToList();
+                stored.Where(m => (int)m["GroupID"] == (int)req["groupID"] && (ids == null || ids.Contains((int)m["MsgID"]))).ToList().ForEach(m => m.Remove());
+                Save(serial, "sms", stored);
+                break;
+            case "searchsms":
+                // The conversations whose contact, and those whose messages, hold the text.
+                string text = (string)req["text"];
+                List<JObject> groups = Load(serial, "sms").GroupBy(m => (int)m["GroupID"]).Select(g => SmsGroup(serial, g.Key, g.ToList())).ToList();
+                Func<string, bool> has = v => v != null && v.IndexOf(text, StringComparison.OrdinalIgnoreCase) >= 0;
+                return new JObject
+                {
+                    ["groups"] = new JArray(groups.Where(g => has((string)g["contactName"]) || has((string)g["contactPhoneNumber"]))),
+                    ["sms"] = new JArray(groups.Where(g => Load(serial, "sms").Any(m => (int)m["GroupID"] == (int)g["groupID"] && has((string)m["Content"]))))
+                };
             case "contacts":
                 return Load(serial, "contacts");
             case "savecontact":
@@ -413,13 +432,21 @@ public class PhoneServer
     }
 
     /// <summary>
-    /// A stored message as the client reads it: its SendDate a date, not milliseconds.
+    /// A stored message as the client reads it: its SendDate a date in China standard time (UTC+8), not milliseconds.
     /// </summary>
     private static JToken SmsForClient(JToken m)
     {
         JToken copy = m.DeepClone();
-        copy["SendDate"] = DateTimeOffset.FromUnixTimeMilliseconds((long)m["SendDate"]).LocalDateTime;
+        copy["SendDate"] = DateTimeOffset.FromUnixTimeMilliseconds((long)m["SendDate"]).ToOffset(TimeSpan.FromHours(8)).DateTime;
         return copy;
+    }
+
+    /// <summary>
+    /// The conversation of a number: the one it has, else a new one.
+    /// </summary>
+    private static int GroupOf(JArray all, string number)
+    {
+        return all.Where(m => (string)m["PhoneNumber"] == number).Select(m => (int)m["GroupID"]).DefaultIfEmpty(all.Select(m => (int)m["GroupID"]).DefaultIfEmpty(0).Max() + 1).First();
     }
 
     /// <summary>
@@ -488,7 +515,7 @@ public class PhoneServer
             {
                 case "sms":
                     JArray all = Load(serial, "sms");
-                    int groupID = all.Where(m => (string)m["PhoneNumber"] == number).Select(m => (int)m["GroupID"]).DefaultIfEmpty(all.Select(m => (int)m["GroupID"]).DefaultIfEmpty(0).Max() + 1).First();
+                    int groupID = GroupOf(all, number);
                     int id = AddSms(serial, all, groupID, number, (string)jo["content"], 1);
                     Raise(serial, "sms", new JObject { ["id"] = id.ToString(), ["groupID"] = groupID.ToString(), ["number"] = number, ["content"] = jo["content"] });
                     break;

@@ -175,6 +175,31 @@ public partial class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloud
         return (string)Ask("sendsms", new { groupID, content })["taskId"];
     }
 
+    /// <summary>
+    /// Sends a text to a number; gives back the conversation it went into (a new one when the number had none).
+    /// </summary>
+    public int SendSMS(string number, string content)
+    {
+        return (int)Ask("sendsms", new { number, content })["GroupID"];
+    }
+
+    /// <summary>
+    /// Deletes the given messages of a conversation, or the whole conversation when ids is null.
+    /// </summary>
+    public bool DeleteSMS(int groupID, IEnumerable<int> ids = null)
+    {
+        return Succeeded(() => Ask("deletesms", new { groupID, ids }));
+    }
+
+    /// <summary>
+    /// The conversations whose contact, and those whose messages, hold the text.
+    /// </summary>
+    public AirSMSSearchGroupResult SearchSMS(string text)
+    {
+        JToken jo = Ask("searchsms", new { text });
+        return AirSMSSearchGroupResult.Convert(this, jo["groups"].ToString(), jo["sms"].ToString());
+    }
+
     // Contacts.
 
     /// <summary>

@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Linq;
 using quameVik.CoreFoundation;
 
 namespace quameVik.Android
@@ -32,7 +33,8 @@ namespace quameVik.Android
 
         public static AirSMSSearchGroupResult Convert(AirDevice dev, string strGroupResult, string strSMSResult)
         {
-            return null;
+            Func<string, List<AirSMSGroup>> parse = s => Newtonsoft.Json.Linq.JArray.Parse(s).Select(jo => AirSMSGroup.ParseSMSGroup(jo.ToString())).ToList();
+            return new AirSMSSearchGroupResult { IsSucceed = true, Device = dev, GroupSearchResult = parse(strGroupResult), SMSSearchResult = parse(strSMSResult) };
         }
     }
 }

@@ -34,11 +34,12 @@ namespace quameVik.CoreFoundation
         }
 
         /// <summary>
-        /// The same moment as wall-clock time in China (UTC+8, no daylight saving).
+        /// A wall-clock time in China standard time (UTC+8, no daylight saving), as the phone writes its
+        /// dates, read as the same moment in this PC's time zone.
         /// </summary>
         public static DateTime ChineseDateTimeStandardTimeZone(this DateTime value)
         {
-            return DateTime.SpecifyKind(value.ToUniversalTime().AddHours(8), DateTimeKind.Unspecified);
+            return DateTime.SpecifyKind(value.AddHours(-8), DateTimeKind.Utc).ToLocalTime();
         }
 
         /// <summary>

@@ -1,0 +1,55 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Newtonsoft.Json.Linq
+Imports quameVik.Android
+
+''' <summary>The SMS page's live jobs: a message pushed from the phone reaches the open conversation and the list; a deleted conversation leaves the phone and the page.</summary>
+Public Class SMSLiveTests
+    Private Const Serial As String = "9A271FFAZ00"
+
+    ''' <summary>Signs in to a stand-in on a copy of the sample data and opens the SMS page on the phone with conversation groupID chosen.</summary>
+    Private Sub OnPage(groupID As Integer, job As Action(Of PhoneServer, AirClient.frmAndroidSMS, ListBox, ListBox, String))
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim server As PhoneServer = Nothing
+        Dim socket As New AirSocket(StartPhone(server, data))
+        Try
+            socket.Login("demo@example.com", "demo123")
+            Using frm As New AirClient.frmAndroidSMS(Nothing)
+                frm.Show()
+                frm.SelecteDevice(socket.DeviceController.GetDevice(Serial))
+                Dim groups = CType(frm.Controls.Find("lstGroups", True)(0), ListBox)
+                groups.SelectedItem = groups.Items.Cast(Of AirSMSGroup).First(Function(g) g.GroupId = groupID)
+                job(server, frm, groups, CType(frm.Controls.Find("lstSMSMessage", True)(0), ListBox), IO.Path.Combine(data, "phones", Serial, "sms.json"))
+            End Using
+        Finally
+            socket.Close()
+            server.Stop()
+            IO.Directory.Delete(data, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APushedMessageShowsInTheOpenConversationAndMovesItsRowUp()
+        OnPage(1, Sub(server, frm, groups, messages, sms)
+                      Dim count As Integer = messages.Items.Count
+                      server.Incoming(Serial, New JObject From {{"type", "sms"}, {"number", "+15550101"}, {"content", "Pushed hello"}})
+                      WaitFor(Function() messages.Items.Count > count AndAlso CType(groups.Items(0), AirSMSGroup).GroupId = 1)
+                      Assert.Equal("Pushed hello", CType(messages.Items(count), quameVik.CoreFoundation.SMSMessage).Content)
+                      Assert.Equal(count + 1, messages.Items.Count)
+                      Assert.Equal(1, CType(groups.Items(0), AirSMSGroup).GroupId)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTheConversationRemovesItFromThePhoneAndThePage()
+        OnPage(2, Sub(server, frm, groups, messages, sms)
+                      Dim click = Sub(name As String) GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.Controls.Find(name, True)(0), {EventArgs.Empty})
+                      click("btnBatchDelete")
+                      click("btnAllDelete")
+                      Assert.DoesNotContain(JArray.Parse(IO.File.ReadAllText(sms)), Function(m) CInt(m("GroupID")) = 2)
+                      Assert.DoesNotContain(groups.Items.Cast(Of AirSMSGroup), Function(g) g.GroupId = 2)
+                      Assert.Equal(0, messages.Items.Count)
+                  End Sub)
+    End Sub
+End Class
