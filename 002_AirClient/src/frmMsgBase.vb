@@ -210,6 +210,7 @@ Partial Public Class frmMsgBase
                                                 If frm.ViewStyle = frmCommonMsg.MsgViewStyle.Receive Then
                                                     frm.ViewStyle = frmCommonMsg.MsgViewStyle.Reply
                                                     frm.CloseTime = GetCloseTime(My.Settings.SMSCloseTime)
+                                                    frm.Activate()
                                                 ElseIf objGroup Is Nothing Then
                                                     dev.SendSMS(CStr(strPhoneNo), frm.SendContent)
                                                     frm.Close()
