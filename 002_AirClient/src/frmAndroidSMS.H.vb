@@ -19,10 +19,11 @@ Partial Public Class frmAndroidSMS
     End Sub
 
     ''' <summary>
-    ''' Runs a change of the page on its own thread; a page already closed takes none.
+    ''' Runs a change of the page on its own thread (at once when on it); a page already closed takes none.
     ''' </summary>
     Private Sub OnPage(act As Action)
-        If Me.IsHandleCreated AndAlso Not Me.IsDisposed Then Me.BeginInvoke(act)
+        If Me.IsDisposed OrElse Not Me.IsHandleCreated Then Return
+        If Me.InvokeRequired Then Me.BeginInvoke(act) Else act()
     End Sub
 
     ''' <summary>
