@@ -2,7 +2,8 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The pop-ups' job: a missed call pops up per phone, stacked; Reply sends an SMS to the caller, a click opens the contact card.</summary>
+''' <summary>The pop-ups' job: a missed call pops up per phone, stacked; Reply sends an SMS to the caller (to the number when it has no
+''' conversation), a click opens the contact card, which shows the number and closes; × only closes.</summary>
 Public Class PopupTests
     <Fact>
     Public Sub MissedCallsPopUpStackedAndReplyAndContactCardWork()
@@ -21,17 +22,35 @@ Public Class PopupTests
             WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 2)
             Dim pops = AirClient.frmMsgBase.mDicCallMissFrm.Values.Cast(Of AirClient.frmCommonMsg)().ToList()
             Assert.Equal(pops(1).Bottom, pops(0).Top)
-            Dim pop = pops(0)
+            Dim pop = pops(1)
             Dim click = Sub(name As String) GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pop.Controls.Find(name, True)(0), {EventArgs.Empty})
+            click("lblTitle") ' entered: it stays until it is closed
+            pop = pops(0)
             click("lblTitle")
             click("lblTitle")
-            Assert.Equal("Bob Jones", Application.OpenForms.OfType(Of AirClient.frmCallInfo)().Single().Controls.Find("lblTitle", True)(0).Text)
+            Dim card = Application.OpenForms.OfType(Of AirClient.frmCallInfo)().Single()
+            Assert.Equal("Bob Jones", card.Controls.Find("lblTitle", True)(0).Text)
+            Assert.Equal("+15550102", card.Controls.Find("lblTimeFrom", True)(0).Text)
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(card.Controls.Find("btnClose", True)(0), {EventArgs.Empty})
+            Assert.Empty(Application.OpenForms.OfType(Of AirClient.frmCallInfo)())
             click("btnMoreAction1")
             pop.SendContent = "Call you later"
             click("btnSend")
             Assert.Contains("Call you later", pop.Device.GetSMSMessages(2))
             WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 1)
             Assert.Equal(My.Computer.Screen.WorkingArea.Bottom, pops(1).Bottom)
+            pop = pops(1)
+            click("btnClose")
+            WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 0)
+            Assert.Empty(Application.OpenForms.OfType(Of AirClient.frmCallInfo)())
+            IO.File.WriteAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "incoming", "c.json"), "{""type"":""call"",""number"":""+15559876"",""state"":""missed""}")
+            WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 1)
+            pop = AirClient.frmMsgBase.mDicCallMissFrm.Values.Single()
+            click("btnMoreAction1")
+            pop.SendContent = "Who is this?"
+            click("btnSend")
+            Assert.Contains(Newtonsoft.Json.Linq.JArray.Parse(IO.File.ReadAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "sms.json"))),
+                            Function(m) CStr(m("PhoneNumber")) = "+15559876" AndAlso CStr(m("Content")) = "Who is this?")
             Application.OpenForms.OfType(Of AirClient.frmMsgBase)().ToList().ForEach(Sub(f) f.Close())
             main.Close()
         Finally

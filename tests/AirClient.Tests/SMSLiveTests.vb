@@ -29,24 +29,46 @@ Public Class SMSLiveTests
         End Try
     End Sub
 
+    ''' <summary>A click on the page's control of that name.</summary>
+    Private Sub Click(frm As Form, name As String)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.Controls.Find(name, True)(0), {EventArgs.Empty})
+    End Sub
+
     <Fact>
     Public Sub APushedMessageShowsInTheOpenConversationAndMovesItsRowUp()
         OnPage(1, Sub(server, frm, groups, messages, sms)
                       Dim count As Integer = messages.Items.Count
                       server.Incoming(Serial, New JObject From {{"type", "sms"}, {"number", "+15550101"}, {"content", "Pushed hello"}})
                       WaitFor(Function() messages.Items.Count > count AndAlso CType(groups.Items(0), AirSMSGroup).GroupId = 1)
-                      Assert.Equal("Pushed hello", CType(messages.Items(count), quameVik.CoreFoundation.SMSMessage).Content)
+                      Dim pushed = CType(messages.Items(count), quameVik.CoreFoundation.SMSMessage)
+                      Assert.Equal("Pushed hello", pushed.Content)
+                      Assert.InRange((Date.Now - pushed.SendDate).TotalMinutes, -1, 1)
                       Assert.Equal(count + 1, messages.Items.Count)
                       Assert.Equal(1, CType(groups.Items(0), AirSMSGroup).GroupId)
                   End Sub)
     End Sub
 
     <Fact>
+    Public Sub ANewMessageToANewNumberMakesItsConversation()
+        OnPage(1, Sub(server, frm, groups, messages, sms)
+                      Click(frm, "btnNewMessage")
+                      frm.Controls.Find("txtNewNumber", True)(0).Text = "+15550199"
+                      Click(frm, "btnOk")
+                      Assert.Equal(0, messages.Items.Count)
+                      frm.Controls.Find("rtxtSMSMessage", True)(0).Text = "Hi, new here"
+                      Click(frm, "btnSend")
+                      Dim group = CType(groups.SelectedItem, AirSMSGroup)
+                      Assert.Equal("+15550199", group.ContactPhoneNumber)
+                      Assert.Contains(JArray.Parse(IO.File.ReadAllText(sms)), Function(m) CInt(m("GroupID")) = group.GroupId AndAlso CStr(m("Content")) = "Hi, new here")
+                      Assert.Equal("Hi, new here", CType(messages.Items.Cast(Of Object).Single(), quameVik.CoreFoundation.SMSMessage).Content)
+                  End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DeletingTheConversationRemovesItFromThePhoneAndThePage()
         OnPage(2, Sub(server, frm, groups, messages, sms)
-                      Dim click = Sub(name As String) GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.Controls.Find(name, True)(0), {EventArgs.Empty})
-                      click("btnBatchDelete")
-                      click("btnAllDelete")
+                      Click(frm, "btnBatchDelete")
+                      Click(frm, "btnAllDelete")
                       Assert.DoesNotContain(JArray.Parse(IO.File.ReadAllText(sms)), Function(m) CInt(m("GroupID")) = 2)
                       Assert.DoesNotContain(groups.Items.Cast(Of AirSMSGroup), Function(g) g.GroupId = 2)
                       Assert.Equal(0, messages.Items.Count)
