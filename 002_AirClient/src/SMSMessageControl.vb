@@ -185,6 +185,7 @@ Partial Public Class SMSMessageControl
     Public Shared Function GetSMSMessageControl(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup) As SMSMessageControl
         SyncLock mDicSMSMessageControl
             If Socket IsNot dev.AirSocket.Owner Then
+                If Socket IsNot Nothing Then RemoveHandler Socket.CallBack, AddressOf mSocket_CallBack
                 mDicSMSMessageControl.Clear()
                 Socket = dev.AirSocket.Owner
                 AddHandler Socket.CallBack, AddressOf mSocket_CallBack
@@ -303,7 +304,11 @@ Partial Public Class SMSMessageControl
     ''' </summary>
     Public Sub GetShowSMSMessage()
         If Me.Group.ListSMSMessageInfo.Count > 0 Then
-            RaiseEvent AddBeforeMessageEvent(Me.Device, Me.Group, Me.Group.ListSMSMessageInfo.ToList(), Me.Group.MaxTimestamp)
+            Dim listSMSMessage As List(Of SMSMessage)
+            SyncLock Me.Group.ListSMSMessageInfo
+                listSMSMessage = Me.Group.ListSMSMessageInfo.ToList()
+            End SyncLock
+            RaiseEvent AddBeforeMessageEvent(Me.Device, Me.Group, listSMSMessage, Me.Group.MaxTimestamp)
             RefreshAfterSMS()
             Return
         End If

@@ -333,6 +333,7 @@ Partial Public Class frmAndroidSMS
     End Sub
 
     Private Sub SearchSMS()
+        If Me.CurrentDevice Is Nothing Then Return
         SearchSMS(Me.CurrentDevice, txtSearchSMS.Text.Trim())
     End Sub
 
@@ -485,7 +486,7 @@ Partial Public Class frmAndroidSMS
     ''' Lists the phone's conversations again, with the given one chosen.
     ''' </summary>
     Public Sub RefreshSMSGroupSelect(ByVal dev As AirDevice, ByVal strGroupID As String)
-        If dev Is mSgcSMSGroupControl.Device Then mSgcSMSGroupControl.LoadSMSGroups(CInt(strGroupID))
+        If dev.SerialNumber = mSgcSMSGroupControl.Device.SerialNumber Then mSgcSMSGroupControl.LoadSMSGroups(CInt(strGroupID))
     End Sub
 
 
@@ -716,6 +717,7 @@ Partial Public Class frmAndroidSMS
 
     Private Sub mSgcSMSGroupControl_GroupSelectedEvent(ByVal dev As AirDevice, ByVal smsGroup As AirSMSGroup)
         mCurrentSMSGroup = smsGroup
+        pnlNewMessage.Visible = False
         SetSMSMessageControl(smsGroup)
     End Sub
 

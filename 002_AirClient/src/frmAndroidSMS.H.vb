@@ -48,6 +48,7 @@ Partial Public Class frmAndroidSMS
     ''' Asks for the numbers (or contacts' names, separated by ";") of a new message.
     ''' </summary>
     Public Sub ShowNewMessage(strNumber As String)
+        If Me.CurrentDevice Is Nothing Then Return
         txtNewNumber.Text = strNumber
         pnlNewMessage.Visible = True
         txtNewNumber.Focus()

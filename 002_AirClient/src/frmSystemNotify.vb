@@ -227,6 +227,8 @@ Public Class frmSystemNotify
             Next
         Catch ex As Net.WebException
             Return False
+        Catch ex As Newtonsoft.Json.JsonException ' the server's answer cut short (e.g. while it stops)
+            Return False
         End Try
         Return True
     End Function

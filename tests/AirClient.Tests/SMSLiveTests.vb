@@ -3,7 +3,8 @@ Imports System.Windows.Forms
 Imports Newtonsoft.Json.Linq
 Imports quameVik.Android
 
-''' <summary>The SMS page's live jobs: a message pushed from the phone reaches the open conversation and the list; a deleted conversation leaves the phone and the page.</summary>
+''' <summary>The SMS page's jobs beside reading and sending: a message pushed from the phone reaches the open conversation and the list; a new message
+''' to a new number, search, emoji; a deleted conversation leaves the phone and the page.</summary>
 Public Class SMSLiveTests
     Private Const Serial As String = "9A271FFAZ00"
 
@@ -61,6 +62,34 @@ Public Class SMSLiveTests
                       Assert.Equal("+15550199", group.ContactPhoneNumber)
                       Assert.Contains(JArray.Parse(IO.File.ReadAllText(sms)), Function(m) CInt(m("GroupID")) = group.GroupId AndAlso CStr(m("Content")) = "Hi, new here")
                       Assert.Equal("Hi, new here", CType(messages.Items.Cast(Of Object).Single(), quameVik.CoreFoundation.SMSMessage).Content)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SearchListsTheConversationsWithTheTextAndEmptyListsAll()
+        OnPage(1, Sub(server, frm, groups, messages, sms)
+                      Dim search = frm.Controls.Find("txtSearchSMS", True)(0)
+                      Dim all As Integer = groups.Items.Count
+                      search.Text = "noon"
+                      WaitFor(Function() groups.Items.Count < all)
+                      Assert.Equal({1}, groups.Items.Cast(Of AirSMSGroup).Select(Function(g) g.GroupId))
+                      search.Text = "bob"
+                      WaitFor(Function() CType(groups.Items(0), AirSMSGroup).GroupId <> 1)
+                      Assert.Equal({2}, groups.Items.Cast(Of AirSMSGroup).Select(Function(g) g.GroupId))
+                      search.Text = ""
+                      WaitFor(Function() groups.Items.Count = all)
+                      Assert.Equal(1, CType(groups.SelectedItem, AirSMSGroup).GroupId)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AChosenEmojiGoesIntoTheInputBox()
+        OnPage(1, Sub(server, frm, groups, messages, sms)
+                      Click(frm, "btnFace")
+                      Dim picker = CType(GetType(AirClient.frmAndroidSMS).GetField("mEmojiPicker", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ToolStripDropDown)
+                      Dim people As Control = CType(picker.Items(0), ToolStripControlHost).Control.Controls(0).Controls(0)
+                      GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(people, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+                      Assert.Equal(New AirClient.EmojiGroupManager().GetEmojiCode(0), frm.Controls.Find("rtxtSMSMessage", True)(0).Text)
                   End Sub)
     End Sub
 
