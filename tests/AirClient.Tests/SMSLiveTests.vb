@@ -1,0 +1,106 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Newtonsoft.Json.Linq
+Imports quameVik.Android
+
+''' <summary>The SMS page's jobs beside reading and sending: a message pushed from the phone reaches the open conversation and the list; a new message
+''' to a new number, search, emoji; a deleted conversation leaves the phone and the page.</summary>
+Public Class SMSLiveTests
+    Private Const Serial As String = "9A271FFAZ00"
+
+    ''' <summary>Signs in to a stand-in on a copy of the sample data and opens the SMS page on the phone with conversation groupID chosen.</summary>
+    Private Sub OnPage(groupID As Integer, job As Action(Of PhoneServer, AirClient.frmAndroidSMS, ListBox, ListBox, String))
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim server As PhoneServer = Nothing
+        Dim socket As New AirSocket(StartPhone(server, data))
+        Try
+            socket.Login("demo@example.com", "demo123")
+            Using frm As New AirClient.frmAndroidSMS(Nothing)
+                frm.Show()
+                frm.SelecteDevice(socket.DeviceController.GetDevice(Serial))
+                Dim groups = CType(frm.Controls.Find("lstGroups", True)(0), ListBox)
+                groups.SelectedItem = groups.Items.Cast(Of AirSMSGroup).First(Function(g) g.GroupId = groupID)
+                job(server, frm, groups, CType(frm.Controls.Find("lstSMSMessage", True)(0), ListBox), IO.Path.Combine(data, "phones", Serial, "sms.json"))
+            End Using
+        Finally
+            socket.Close()
+            server.Stop()
+            IO.Directory.Delete(data, True)
+        End Try
+    End Sub
+
+    ''' <summary>A click on the page's control of that name.</summary>
+    Private Sub Click(frm As Form, name As String)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.Controls.Find(name, True)(0), {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub APushedMessageShowsInTheOpenConversationAndMovesItsRowUp()
+        OnPage(1, Sub(server, frm, groups, messages, sms)
+                      Dim count As Integer = messages.Items.Count
+                      server.Incoming(Serial, New JObject From {{"type", "sms"}, {"number", "+15550101"}, {"content", "Pushed hello"}})
+                      WaitFor(Function() messages.Items.Count > count AndAlso CType(groups.Items(0), AirSMSGroup).GroupId = 1)
+                      Dim pushed = CType(messages.Items(count), quameVik.CoreFoundation.SMSMessage)
+                      Assert.Equal("Pushed hello", pushed.Content)
+                      Assert.InRange((Date.Now - pushed.SendDate).TotalMinutes, -1, 1)
+                      Assert.Equal(count + 1, messages.Items.Count)
+                      Assert.Equal(1, CType(groups.Items(0), AirSMSGroup).GroupId)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ANewMessageToANewNumberMakesItsConversation()
+        OnPage(1, Sub(server, frm, groups, messages, sms)
+                      Click(frm, "btnNewMessage")
+                      frm.Controls.Find("txtNewNumber", True)(0).Text = "+15550199"
+                      Click(frm, "btnOk")
+                      Assert.Equal(0, messages.Items.Count)
+                      frm.Controls.Find("rtxtSMSMessage", True)(0).Text = "Hi, new here"
+                      Click(frm, "btnSend")
+                      Dim group = CType(groups.SelectedItem, AirSMSGroup)
+                      Assert.Equal("+15550199", group.ContactPhoneNumber)
+                      Assert.Contains(JArray.Parse(IO.File.ReadAllText(sms)), Function(m) CInt(m("GroupID")) = group.GroupId AndAlso CStr(m("Content")) = "Hi, new here")
+                      Assert.Equal("Hi, new here", CType(messages.Items.Cast(Of Object).Single(), quameVik.CoreFoundation.SMSMessage).Content)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SearchListsTheConversationsWithTheTextAndEmptyListsAll()
+        OnPage(1, Sub(server, frm, groups, messages, sms)
+                      Dim search = frm.Controls.Find("txtSearchSMS", True)(0)
+                      Dim all As Integer = groups.Items.Count
+                      search.Text = "noon"
+                      WaitFor(Function() groups.Items.Count < all)
+                      Assert.Equal({1}, groups.Items.Cast(Of AirSMSGroup).Select(Function(g) g.GroupId))
+                      search.Text = "bob"
+                      WaitFor(Function() CType(groups.Items(0), AirSMSGroup).GroupId <> 1)
+                      Assert.Equal({2}, groups.Items.Cast(Of AirSMSGroup).Select(Function(g) g.GroupId))
+                      search.Text = ""
+                      WaitFor(Function() groups.Items.Count = all)
+                      Assert.Equal(1, CType(groups.SelectedItem, AirSMSGroup).GroupId)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AChosenEmojiGoesIntoTheInputBox()
+        OnPage(1, Sub(server, frm, groups, messages, sms)
+                      Click(frm, "btnFace")
+                      Dim picker = CType(GetType(AirClient.frmAndroidSMS).GetField("mEmojiPicker", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ToolStripDropDown)
+                      Dim people As Control = CType(picker.Items(0), ToolStripControlHost).Control.Controls(0).Controls(0)
+                      GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(people, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+                      Assert.Equal(New AirClient.EmojiGroupManager().GetEmojiCode(0), frm.Controls.Find("rtxtSMSMessage", True)(0).Text)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTheConversationRemovesItFromThePhoneAndThePage()
+        OnPage(2, Sub(server, frm, groups, messages, sms)
+                      Click(frm, "btnBatchDelete")
+                      Click(frm, "btnAllDelete")
+                      Assert.DoesNotContain(JArray.Parse(IO.File.ReadAllText(sms)), Function(m) CInt(m("GroupID")) = 2)
+                      Assert.DoesNotContain(groups.Items.Cast(Of AirSMSGroup), Function(g) g.GroupId = 2)
+                      Assert.Equal(0, messages.Items.Count)
+                  End Sub)
+    End Sub
+End Class
