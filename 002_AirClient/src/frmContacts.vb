@@ -277,8 +277,7 @@ Partial Public Class frmContacts : Inherits frmAirBase
             Me.Application.MainForm.pnlMainView.Controls.OfType(Of frmAirMirrorHome)().First().ShowAirMirror().ShowPhoneCall(mContact, strPhone)
         ElseIf strMessage.StartsWith("Type=SMS|") Then
             Me.Application.MainForm.rdoSMS.Checked = True
-            Dim page As Object = Me.Application.MainForm.pnlMainView.Controls.OfType(Of frmAndroidSMS)().First()
-            page.ShowNewMessage(strPhone)
+            Me.Application.MainForm.pnlMainView.Controls.OfType(Of frmAndroidSMS)().First().ShowNewMessage(strPhone)
         End If
     End Sub
 
