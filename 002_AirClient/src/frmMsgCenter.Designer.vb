@@ -52,7 +52,9 @@ Partial Class frmMsgCenter
         Me.Controls.Add(Me.lblModeName)
         Me.Controls.Add(Me.pnlPushTitle)
         Me.Name = "frmMsgCenter"
-        Me.Text = "frmMsgCenter"
+        Me.Padding = New System.Windows.Forms.Padding(0, 30, 0, 0)
+        Me.Text = "Notifications"
+        Me.TitleHeight = 30.0!
         Me.ResumeLayout(False)
 
     End Sub

@@ -137,7 +137,9 @@ public class UsbDeviceDetector
             }
         }
 
-        foreach (UsbDevice gone in AdbDevices.Values.Where(d => !seen.Contains(d.DeviceID)).ToList())
+        List<UsbDevice> gones;
+        lock (AdbDevices) gones = AdbDevices.Values.Where(d => !seen.Contains(d.DeviceID)).ToList();
+        foreach (UsbDevice gone in gones)
         {
             lock (AdbDevices) AdbDevices.Remove(gone.DeviceID);
             gone.State = AndroidDeviceState.Disconnected;
