@@ -1,5 +1,6 @@
 ''' <summary>
-''' The call history window of a phone, opened from the call page.
+''' The call history window of a phone, opened from the call page: the phone's call records, as the
+''' Call records page shows them, under a title band with its ×.
 ''' </summary>
 Public Class frmCallMessageRecord
     Inherits frmAirBase
@@ -7,6 +8,14 @@ Public Class frmCallMessageRecord
     Public Sub New(app As IApplication, dev As AirDevice)
         MyBase.New(app)
         Me.mDev = dev
+        Me.Text = Strings.CallHistory
+        Me.TitleHeight = 30
+        Me.Padding = New Padding(0, 30, 0, 0)
+        Me.ClientSize = New Size(800, 560)
+        Dim page As New frmCallRecords(app) With {.TopLevel = False, .FormBorderStyle = FormBorderStyle.None, .Dock = DockStyle.Fill}
+        Me.Controls.Add(page)
+        page.Show()
+        page.SelecteDevice(dev)
     End Sub
 
 End Class
