@@ -219,7 +219,7 @@ public class PhoneServer
                 // Each friend with the serial of its main phone, where files sent to it land.
                 foreach (JObject f in acc["friends"])
                 {
-                    f["phone"] = Devices().Where(d => (string)d["account"] == (string)f["mail"] && (bool)d["main"]).Select(d => d["serial"]).FirstOrDefault();
+                    f["phone"] = Devices().Where(d => (string)d["account"] == (string)f["mail"] && (bool?)d["main"] == true).Select(d => d["serial"]).FirstOrDefault();
                 }
 
                 return acc["friends"];
