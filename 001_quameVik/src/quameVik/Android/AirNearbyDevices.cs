@@ -75,6 +75,7 @@ public class AirNearbyDevices
         {
             AirDevice dev = new AirDevice { DeviceType = AirDeviceType.Nearby };
             dev.Load(jo);
+            dev.AirSocket = new AirSocket(new AirSocket(), dev);
             Devices.Add(dev);
             AirNearbyDeviceChangedEvent?.Invoke(this, new AirNearbyDevicesChangedEventArgs { Type = AirNearbyDevicesChangedEventType.Add, Device = dev });
         }
