@@ -19,6 +19,8 @@ Public Class frmVNC
     ''' <summary>The last screenshot saved into the PC folder.</summary>
     Private mScreenshotFile As String
     Private mListening As Boolean
+    ''' <summary>A press on the picture was sent and its release not yet.</summary>
+    Private mPressed As Boolean
 
     ''' <summary>The host's point in the main view area that this window was last laid out for.</summary>
     Public _ParentLocation As Point
@@ -105,12 +107,15 @@ Public Class frmVNC
         SendKey(187)
     End Sub
 
-    ''' <summary>A press (action 0) or release (action 1) on the picture, at the phone's pixel under the pointer; off the picture nothing is sent.</summary>
+    ''' <summary>A press (action 0) or release (action 1) on the picture, at the phone's pixel under the pointer; a press off the picture sends nothing,
+    ''' and a release goes only after a press that was sent, at the picture's nearest edge.</summary>
     Private Sub SendTouch(sender As Object, e As MouseEventArgs, action As Integer)
         Dim box = CType(sender, tbPanel)
         Dim shown = New Rectangle(box.tbImageLeft, box.tbImageTop, If(box.Image?.Width, 0), If(box.Image?.Height, 0))
-        If mScreenImage Is Nothing OrElse Not shown.Contains(e.Location) Then Return
-        Dim x = (e.X - shown.X) * mScreenImage.Width \ shown.Width, y = (e.Y - shown.Y) * mScreenImage.Height \ shown.Height
+        If mScreenImage Is Nothing OrElse If(action = 0, Not shown.Contains(e.Location), Not mPressed) Then Return
+        mPressed = action = 0
+        Dim px = Math.Min(Math.Max(e.X, shown.Left), shown.Right - 1), py = Math.Min(Math.Max(e.Y, shown.Top), shown.Bottom - 1)
+        Dim x = (px - shown.X) * mScreenImage.Width \ shown.Width, y = (py - shown.Y) * mScreenImage.Height \ shown.Height
         SendInput("touch", x, y, action)
     End Sub
 

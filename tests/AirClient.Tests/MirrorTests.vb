@@ -36,6 +36,9 @@ Public Class MirrorTests
                         invoke(pb, name, New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
                     Next
                 Next
+                ' A press on the picture released off it: the release at the picture's nearest edge.
+                invoke(pb, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+                invoke(pb, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, pb.Width - 1, pb.Height - 1, 0))
                 ' Space with the screenshot button focused: its key-down goes to the phone, its key-up clicks nothing.
                 IO.Directory.CreateDirectory(AirClient.RegistryHelper.PCImagePath)
                 Dim before = shots().Length
@@ -55,6 +58,7 @@ Public Class MirrorTests
                 Assert.Equal(AirClient.AirTabControlButtonType.AirIME, host.SelectedTabType)
                 WaitFor(Function() pnlMain.Controls.OfType(Of AirClient.ucAirIme)().Single().Controls.OfType(Of AirClient.ucAirImeInput)().Any(Function(c) c.Visible))
                 Assert.Equal({"input {""kind"":""touch"",""x"":45,""y"":80,""code"":0}", "input {""kind"":""touch"",""x"":45,""y"":80,""code"":1}",
+                              "input {""kind"":""touch"",""x"":10,""y"":10,""code"":0}", "input {""kind"":""touch"",""x"":89,""y"":159,""code"":1}",
                               "input {""kind"":""key"",""x"":0,""y"":0,""code"":62}", "listen on", "ime on"}, IO.File.ReadAllLines(log).Select(Function(l) l.Substring(20)))
             End Using
         Finally
