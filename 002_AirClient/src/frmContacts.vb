@@ -428,6 +428,8 @@ Partial Public Class frmContacts : Inherits frmAirBase
 
 
     Private Sub SeletedDevice(dev As quameVik.Android.AirDevice)
+        ' Another phone's list is not filtered by the last phone's group (its filter menu lists its own groups).
+        mnuFilter.mSelectedItem = Nothing
         ShowDataGridView(dev)
         If dev Is Nothing Then
             ShowSelectDevice(dev)

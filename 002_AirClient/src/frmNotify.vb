@@ -373,11 +373,14 @@ Public Class frmNotify : Inherits frmAirBase
     Private Sub lstDevice_SelectedIndexChanged(sender As Object, e As EventArgs)
         Dim dev As AirDevice = mDeviceSelectButton.lstDevice.SelectedItem
         If dev Is Nothing Then Return
+        ' Another phone: its rows replace the last one's (the Loading view is not dropped as a repeat), and Clear waits for one of its apps (not the last phone's).
+        mViewStyleNow = ViewStyle.None
         mDeviceSelectButton.cbSelect.Checked = False
         mDeviceSelectButton.SelectDevice(dev)
         Dim args As New AirEventArgs With {.Device = dev}
         mDeviceSelectButton_OnDeviceSelectedChange(mDeviceSelectButton, args)
         OnDeviceSelectedChange(mDeviceSelectButton, args)
+        If mAppInfoNow?.Device IsNot dev Then DisableRemove()
     End Sub
 
     Private Sub OnSelectDevice(sender As Object, e As EventArgs)

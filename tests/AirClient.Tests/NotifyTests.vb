@@ -26,6 +26,14 @@ Public Class NotifyTests
             IO.File.WriteAllText(IO.Directory.CreateDirectory(IO.Path.Combine(data, "phones", "9A271FFAZ00", "incoming")).FullName & "/n.json", "{""type"":""notify"",""app"":""Chat"",""title"":""Ann"",""text"":""hi""}")
             WaitFor(Function() dgv.Rows.Count = 2)
             Assert.Equal("Ann hi", CType(dgv.Rows(0), AirClient.AirDataGridViewRow).tbContent)
+            ' The other phone chosen: this phone's rows leave the page, and Clear does not act on the app chosen here.
+            dgv.Rows(0).Selected = True
+            lst.SelectedItem = lst.Items.Cast(Of AirDevice)().First(Function(d) d.SerialNumber = "R58M12ABCDE")
+            Assert.Null(dgv.Parent.Parent)
+            Assert.False(page.Controls.Find("pnlTool", True)(0).Controls("btnRemove").Enabled)
+            ' Its list loaded before the centre closes (a later one would reach the next test's centre).
+            Dim other = CType(AirClient.frmMsgCenter.Instance.GetDGVPanel(CType(lst.SelectedItem, AirDevice).MModelKey).Controls(0), tbDataGridViewEx)
+            WaitFor(Function() other.Rows.Count = 1)
             AirClient.frmMsgCenter.Instance.Close()
             main.Close()
         Finally
