@@ -56,9 +56,10 @@ Public Class SendEmailTests
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "mail" & Guid.NewGuid().ToString("N"))
         Dim mail As New MailServer(port, folder)
         mail.Start()
-        With CType(ConfigurationManager.GetSection("system.net/mailSettings/smtp"), SmtpSection) ' as the program's config, on that port
-            .From = "airclient@localhost"
-            .Network.Host = "127.0.0.1"
+        Dim program As SmtpSection = CType(ConfigurationManager.OpenExeConfiguration(GetType(AirClient.FrmMain).Assembly.Location).GetSection("system.net/mailSettings/smtp"), SmtpSection)
+        With CType(ConfigurationManager.GetSection("system.net/mailSettings/smtp"), SmtpSection) ' the program's config, on that port
+            .From = program.From
+            .Network.Host = program.Network.Host
             .Network.Port = port
         End With
         DesktopCachedData.Instance.AirSocket = New AirSocket(url)
