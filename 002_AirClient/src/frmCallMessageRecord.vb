@@ -13,9 +13,9 @@ Public Class frmCallMessageRecord
         Me.Padding = New Padding(0, 30, 0, 0)
         Me.ClientSize = New Size(800, 560)
         Dim page As New frmCallRecords(app) With {.TopLevel = False, .FormBorderStyle = FormBorderStyle.None, .Dock = DockStyle.Fill}
+        AddHandler page.Load, Sub() page.SelecteDevice(dev)
         Me.Controls.Add(page)
         page.Show()
-        page.SelecteDevice(dev)
     End Sub
 
 End Class

@@ -9,6 +9,12 @@ Partial Class frmCallRecords
         Next
     End Sub
 
+    ''' <summary>The phone the page's host tells it of (the main window's, or the call history window's): its calls are shown.</summary>
+    Public Overrides Sub SelecteDevice(device As AirDevice)
+        MyBase.SelecteDevice(device)
+        OnDeviceChanged(Me, New AirEventArgs() With {.Device = device})
+    End Sub
+
     ''' <summary>
     ''' Starts loading the device's call log when its all-records grid holds none yet.
     ''' </summary>

@@ -277,9 +277,10 @@ Public Class frmPhoneCall
     Private Sub ShowCalling(strPhoneNumber As String)
         Dim con As Contact = Me.mDev.Contacts.Values.FirstOrDefault(Function(c) c.Numbers.Any(Function(n) n.Number = strPhoneNumber))
         Me.SafeInvoke(Sub()
+                          ' Shown before the labels take their text: labels filled while the panel was hidden stay undrawn under Mono.
+                          Me.ShowCalling()
                           Me.ucCalling.PhoneNumber = strPhoneNumber
                           Me.ucCalling.ContactName = If(con?.DisplayName, "")
-                          Me.ShowCalling()
                       End Sub)
     End Sub
 

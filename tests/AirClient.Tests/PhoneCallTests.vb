@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The tool window's phone call job: a number typed on the dial pad and Call reaches the phone; a batch dials its numbers one call after another, pauses and resumes.</summary>
+''' <summary>The tool window's phone call job: a number typed on the dial pad and Call reaches the phone; a batch dials its numbers one call after another, pauses and resumes; a number sent to the tab opens the phone's call history.</summary>
 Public Class PhoneCallTests
     <Fact>
     Public Sub ANumberDialledReachesThePhoneAndIsListedAndABatchDialsEachNumberAfterTheLastCallEnded()
@@ -45,6 +45,15 @@ Public Class PhoneCallTests
                 Assert.Equal({"EndCall", "EndCall", "EndCall"}, rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(1).Value))
                 Assert.Equal({"5504", "5503", "5502"}, calls().Take(3))
                 Assert.Equal("Call ended", page.Controls.Find("lblTip", True)(0).Text)
+
+                ' A number sent to the tab (a contact's Call) opens the call history window: this phone's calls, closed by its ×.
+                host.ShowPhoneCall(Nothing, "5505")
+                Dim history = Application.OpenForms.OfType(Of AirClient.frmCallMessageRecord)().Single()
+                Dim dgvHistory = history.Controls.Find("pnlDatagridview", True)(0).Controls.OfType(Of quameVik.Components.tbDataGridViewEx)().First(Function(g) g.DeviceInfo.SerialNumber = dev.SerialNumber)
+                WaitFor(Function() dgvHistory.Rows.Count > 0)
+                Assert.Contains("5504", dgvHistory.Rows.Cast(Of AirClient.tbDataGridViewCallRecordsRow)().Select(Function(r) r.tbTitle))
+                history.Controls.OfType(Of Button)().Single().PerformClick()
+                Assert.True(history.IsDisposed)
             End Using
             main.Close()
         Finally
