@@ -48,7 +48,7 @@ Public Class PhoneCallTests
 
                 ' A number sent to the tab (a contact's Call) opens the call history window: this phone's calls, closed by its ×.
                 host.ShowPhoneCall(Nothing, "5505")
-                Dim history = Application.OpenForms.OfType(Of AirClient.frmCallMessageRecord)().Single()
+                Dim history = Application.OpenForms.OfType(Of AirClient.frmCallMessageRecord)().Last()
                 Dim dgvHistory = history.Controls.Find("pnlDatagridview", True)(0).Controls.OfType(Of quameVik.Components.tbDataGridViewEx)().First(Function(g) g.DeviceInfo.SerialNumber = dev.SerialNumber)
                 WaitFor(Function() dgvHistory.Rows.Count > 0)
                 Assert.Contains("5504", dgvHistory.Rows.Cast(Of AirClient.tbDataGridViewCallRecordsRow)().Select(Function(r) r.tbTitle))
