@@ -618,6 +618,7 @@ Partial Public Class frmAndroidSMS
             RemoveHandler mSmcSMSMessageControl.DeleteSMSMessageFailureEvent, AddressOf mSmcSMSMessageControl_DeleteSMSMessageFailureEvent
         End If
         lstSMSMessage.Items.Clear()
+        RefreshBtnRemove()
         mSmcSMSMessageControl = If(smsGroup Is Nothing, Nothing, SMSMessageControl.GetSMSMessageControl(Me.CurrentDevice, smsGroup))
         If mSmcSMSMessageControl Is Nothing Then Return
         AddHandler mSmcSMSMessageControl.AddBeforeMessageEvent, AddressOf mSmcSMSMessageControl_AddBeforeMessageEvent

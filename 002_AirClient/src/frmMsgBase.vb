@@ -211,6 +211,7 @@ Partial Public Class frmMsgBase
                                                     frm.ViewStyle = frmCommonMsg.MsgViewStyle.Reply
                                                     frm.CloseTime = GetCloseTime(My.Settings.SMSCloseTime)
                                                     frm.Activate()
+                                                    frm.txtSendContent.Focus()
                                                 ElseIf objGroup Is Nothing Then
                                                     dev.SendSMS(CStr(strPhoneNo), frm.SendContent)
                                                     frm.Close()

@@ -34,6 +34,7 @@ Public Class PopupTests
             GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(card.Controls.Find("btnClose", True)(0), {EventArgs.Empty})
             Assert.Empty(Application.OpenForms.OfType(Of AirClient.frmCallInfo)())
             click("btnMoreAction1")
+            Assert.True(pop.Controls.Find("txtSendContent", True)(0).Focused) ' the reply is typed into its box
             pop.SendContent = "Call you later"
             click("btnSend")
             Assert.Contains("Call you later", pop.Device.GetSMSMessages(2))

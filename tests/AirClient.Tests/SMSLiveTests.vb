@@ -101,6 +101,11 @@ Public Class SMSLiveTests
                       Assert.DoesNotContain(JArray.Parse(IO.File.ReadAllText(sms)), Function(m) CInt(m("GroupID")) = 2)
                       Assert.DoesNotContain(groups.Items.Cast(Of AirSMSGroup), Function(g) g.GroupId = 2)
                       Assert.Equal(0, messages.Items.Count)
+                      Click(frm, "btnBatchDelete")
+                      groups.SelectedIndex = 0
+                      messages.SelectedIndex = 0
+                      frm.SelecteDevice(frm.CurrentDevice) ' the phone chosen again closes the conversation: nothing is left to delete
+                      Assert.False(frm.Controls.Find("btnRemove", True)(0).Enabled)
                   End Sub)
     End Sub
 End Class
