@@ -403,7 +403,7 @@ Partial Class frmSettings
         Me.pnlNotifySetting.Location = New System.Drawing.Point(451, 37)
         Me.pnlNotifySetting.Name = "pnlNotifySetting"
         Me.pnlNotifySetting.Visible = False
-        Me.pnlNotifySetting.Size = New System.Drawing.Size(400, 370)
+        Me.pnlNotifySetting.Size = New System.Drawing.Size(400, 550)
         Me.pnlNotifySetting.TabIndex = 14
         '
         'cbNoShowSMSContent
