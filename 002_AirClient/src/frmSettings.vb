@@ -56,6 +56,10 @@ Public Class frmSettings : Inherits AirClient.frmPngBase
         My.Settings.SMSCloseTime = _SMSCloseTime
         My.Settings.NotifyCloseTime = _NotifyCloseTime
         My.Settings.Save()
+        ' About, opened from here, runs on this window's thread, which ends with it: it closes too.
+        For Each frm As frmAbout In Application.OpenForms.OfType(Of frmAbout)().Where(Function(f) Not f.InvokeRequired).ToList()
+            frm.Close()
+        Next
     End Sub
 
     Private Sub btnMini_Click(sender As Object, e As EventArgs) Handles btnMini.Click

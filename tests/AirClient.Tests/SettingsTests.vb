@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>The settings' job: a changed value is saved on close and shown by the next window; About opens from it.</summary>
+''' <summary>The settings' job: a changed value is saved on close and shown by the next window; About opens from it and closes with it.</summary>
 Public Class SettingsTests
     <Fact>
     Public Sub AChangedValueIsShownByTheNextSettingsWindowAndAboutOpens()
@@ -13,13 +13,13 @@ Public Class SettingsTests
             CType(settings.Controls.Find("btnAbout", True)(0), RadioButton).PerformClick()
             Assert.Single(Application.OpenForms.OfType(Of AirClient.frmAbout)())
             CType(settings.Controls.Find("btnClose", True)(0), Button).PerformClick()
+            Assert.Empty(Application.OpenForms.OfType(Of AirClient.frmAbout)())
         End Using
         Using settings As New AirClient.frmSettings(Nothing)
             settings.Show()
             Assert.Equal(sortOrder, CType(settings.Controls.Find("cbxSortOrder", True)(0), ComboBox).SelectedIndex)
             settings.Close()
         End Using
-        Application.OpenForms.OfType(Of AirClient.frmAbout)().Single().Close()
     End Sub
 
     ''' <summary>A setting takes effect: the file path chosen in the settings window receives the next download from the phone's files.</summary>
