@@ -302,6 +302,8 @@ Partial Public Class frmAirCloud
         UIHelper.SetHint(Me.btnHint, Me.cmHintBackupSuccesss)
 
         Me.HideLoading()
+        ' Back up takes the progress link's place.
+        Me.lnkProgress.Hide()
         ' Sets the link text before it may be shown.
         Me.RefreshVideoGuide()
         Me.btnOpenFolder.Show()

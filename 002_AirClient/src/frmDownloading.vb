@@ -451,6 +451,8 @@ Public Class frmDownloading
         End If
         AddHandler item.OnProgress, AddressOf OnTaskUpdate
         AddHandler item.OnStatusChanged, AddressOf OnTaskUpdate
+        ' What the transfer did before its row was there shows at once.
+        OnTaskUpdate(Nothing, item)
     End Sub
 
 

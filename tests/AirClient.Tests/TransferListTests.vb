@@ -32,20 +32,28 @@ Public Class TransferListTests
             Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
             Using frm As New AirClient.frmAndroidFile(Nothing, dev)
                 frm.Show()
-                Dim dgv As DataGridView = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of AirClient.frmDownloading)()).Single().Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of DataGridView)()).Single()
+                Dim list As AirClient.frmDownloading = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of AirClient.frmDownloading)()).Single()
+                Dim dgv As DataGridView = list.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of DataGridView)()).Single()
                 MultiThreadDownload.GetInstance().Add(New List(Of MultiThreadDownloadItemInfo) From {New MultiThreadDownloadItemInfo("http://127.0.0.1:" & CType(source.LocalEndpoint, IPEndPoint).Port & "/f", target)})
                 WaitFor(Function() dgv.RowCount = 1 AndAlso CType(dgv.Rows(0).Cells("progress").Value, ProgressBar).Value = 25)
                 Assert.Equal(25, CType(dgv.Rows(0).Cells("progress").Value, ProgressBar).Value)
                 Assert.True(IO.File.Exists(target))
 
                 Dim cell As Integer = dgv.Columns("progress").Index
-                GetType(DataGridView).GetMethod("OnCellMouseEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellEventArgs(cell, 0)})
-                Dim size As Size = dgv.GetCellDisplayRectangle(cell, 0, False).Size
-                GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellMouseEventArgs(cell, 0, size.Width - 15, size.Height \ 2, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                Dim cancel = Sub()
+                                 GetType(DataGridView).GetMethod("OnCellMouseEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellEventArgs(cell, 0)})
+                                 Dim size As Size = dgv.GetCellDisplayRectangle(cell, 0, False).Size
+                                 GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellMouseEventArgs(cell, 0, size.Width - 15, size.Height \ 2, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                             End Sub
+                cancel()
                 WaitFor(Function() Not IO.File.Exists(target))
                 Assert.False(IO.File.Exists(target))
                 Assert.Empty(MultiThreadDownload.GetInstance().mListItem)
                 Assert.Equal("Paused", dgv.Rows(0).Cells("Status").Value)
+                ' Start takes a cancelled transfer up again.
+                list.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of Button)()).First(Function(b) b.Text = "Start").PerformClick()
+                Assert.NotEmpty(MultiThreadDownload.GetInstance().mListItem)
+                cancel()
             End Using
         Finally
             release.Set()

@@ -189,6 +189,7 @@ namespace quameVik.CoreFoundation
 				}
 				if (item.mCancelled)
 				{
+					item.InstallState = InstallState.Paused;
 					if (File.Exists(item.DestinationPath))
 					{
 						File.Delete(item.DestinationPath);
