@@ -24,8 +24,9 @@ case "${1:-test}" in
     log=$(mktemp)
     for _ in 1 2; do
       timeout 300 mono "$runner" tests/quameVik.Tests/bin/Debug/net48/quameVik.Tests.dll tests/AirClient.Tests/bin/Debug/net48/AirClient.Tests.dll -noshadow -parallel none | tee "$log"
-      # A busy machine's X server now and then refuses the first connection: then the run is repeated once.
-      grep -q "Could not open display" "$log" || break
+      # A busy machine's X server now and then refuses the first connection, and Mono now and then dies
+      # natively before its summary: then the run is repeated once.
+      grep -q "TEST EXECUTION SUMMARY" "$log" && ! grep -q "Could not open display" "$log" && break
     done
     awk '/Total:/ { gsub(/,/, ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t += $(i+1); if ($i == "Errors:") e += $(i+1); if ($i == "Failed:") f += $(i+1); if ($i == "Skipped:") s += $(i+1) } }
          END { printf "%d passed, %d failed\n", t - f - s, f + e; exit (f + e > 0 || t == 0) }' \

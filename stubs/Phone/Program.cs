@@ -208,6 +208,7 @@ public class PhoneServer
                 {
                     ["code"] = 1,
                     ["session"] = session,
+                    ["seq"] = mSeq,
                     ["user"] = new JObject { ["account"] = acc["account"], ["id"] = acc["id"], ["nick"] = acc["nick"], ["vip"] = Paid },
                     ["devices"] = devices
                 };

@@ -92,6 +92,7 @@ public partial class AirSocket
         }
 
         mSession = (string)jo["session"];
+        mLastSeq = (int?)jo["seq"] ?? mLastSeq; // pushes from before the sign-in are not news
         User = jo["user"].ToObject<AirUser>();
         User.Password = password;
         DeviceController.Update((JArray)jo["devices"]);
