@@ -53,19 +53,17 @@ Partial Public Class frmContacts : Inherits frmAirBase
     Public Sub New(application As IApplication, iPhone As AndroidDevice)
         MyBase.New(application)
         InitializeComponent()
-        InitControls()
         SetInterface()
     End Sub
 
     Public Sub New(application As IApplication)
         MyBase.New(application)
         InitializeComponent()
-        InitControls()
         SetInterface()
     End Sub
 
     ''' <summary>
-    ''' Both constructors call this only after InitializeComponent, because it hooks btnRetry and
+    ''' Runs once, when the page loads (tbBaseGuiForm), after InitializeComponent: it hooks btnRetry and
     ''' pnlGroups, which exist only once the designer code has run. The timing goes to the debug
     ''' log.
     ''' </summary>
