@@ -178,7 +178,7 @@ Public Class frmVNC
     ''' <summary>The screenshot's menu: opens the folder of the screenshots, the last one chosen in it.</summary>
     Private Sub mMirror_OpenFolder(sender As Object, e As EventArgs) Handles mMirror.OpenFolder
         IO.Directory.CreateDirectory(RegistryHelper.PCImagePath)
-        Util.TryDo(Sub() Util.GotoExplorerEx.GotoFolderEx(If(mScreenshotFile, IO.Path.Combine(RegistryHelper.PCImagePath, ScreenshotName()))), Console.Error)
+        Util.GotoExplorerEx.GotoFolderEx(If(mScreenshotFile, IO.Path.Combine(RegistryHelper.PCImagePath, ScreenshotName())))
     End Sub
 
     ''' <summary>The screenshot's menu: puts the phone's screen on the clipboard.</summary>

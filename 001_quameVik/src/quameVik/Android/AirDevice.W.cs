@@ -49,9 +49,9 @@ public partial class AirDevice
             File.WriteAllText(ltsFile, JObject.FromObject(now).ToString());
         }
 
-        foreach (KeyValuePair<AirCloudType, int> kind in counts)
+        if (Phone.db != null)
         {
-            if (Phone.db != null)
+            foreach (KeyValuePair<AirCloudType, int> kind in counts)
             {
                 Record("Update AirCloud Set sEnd = @now Where uid = @uid And iType = @iType And sEnd Is Null", kind.Key, kind.Value);
                 Record("Insert Into AirCloud (uid, iType, iData, sStart) Values (@uid, @iType, @iData, @now)", kind.Key, kind.Value);
