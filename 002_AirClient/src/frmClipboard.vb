@@ -35,7 +35,11 @@ Public Class frmClipboard
 
         Select Case m.Msg
             Case WM_DRAWCLIPBOARD
-                onClipboardChange()
+                ' Mono's X11 clipboard throws on a clipboard that holds no text (a picture), where Windows gives none: nothing is sent then.
+                Try
+                    onClipboardChange()
+                Catch ex As ExecutionEngineException
+                End Try
                 ' Forward the notice so later viewers in the chain still see clipboard changes.
                 SendMessage(nextClipboardViewer, m.Msg, m.WParam, m.LParam)
             Case WM_CHANGECBCHAIN

@@ -107,13 +107,13 @@ Public Class frmVNC
         SendKey(187)
     End Sub
 
-    ''' <summary>A press (action 0) or release (action 1) on the picture, at the phone's pixel under the pointer; a press off the picture sends nothing,
-    ''' and a release goes only after a press that was sent, at the picture's nearest edge.</summary>
+    ''' <summary>A press (action 0), release (action 1) or move (action 2) on the picture, at the phone's pixel under the pointer; a press off the picture sends nothing,
+    ''' and a release or move goes only after a press that was sent, at the picture's nearest edge.</summary>
     Private Sub SendTouch(sender As Object, e As MouseEventArgs, action As Integer)
         Dim box = CType(sender, tbPanel)
-        Dim shown = New Rectangle(box.tbImageLeft, box.tbImageTop, If(box.Image?.Width, 0), If(box.Image?.Height, 0))
+        Dim shown = box.ImageBounds
         If mScreenImage Is Nothing OrElse If(action = 0, Not shown.Contains(e.Location), Not mPressed) Then Return
-        mPressed = action = 0
+        mPressed = action <> 1
         Dim px = Math.Min(Math.Max(e.X, shown.Left), shown.Right - 1), py = Math.Min(Math.Max(e.Y, shown.Top), shown.Bottom - 1)
         Dim x = (px - shown.X) * mScreenImage.Width \ shown.Width, y = (py - shown.Y) * mScreenImage.Height \ shown.Height
         SendInput("touch", x, y, action)
@@ -130,6 +130,10 @@ Public Class frmVNC
 
     Private Sub mMirror_ScreenImageMouseUp(sender As Object, e As MouseEventArgs) Handles mMirror.ScreenImageMouseUp
         SendTouch(sender, e, 1)
+    End Sub
+
+    Private Sub mMirror_ScreenImageMouseMove(sender As Object, e As MouseEventArgs) Handles mMirror.ScreenImageMouseMove
+        SendTouch(sender, e, 2)
     End Sub
 
     ''' <summary>A typed key as the phone's key code: letters, digits and the editing keys; others are not sent.</summary>

@@ -312,6 +312,7 @@ Partial Class ucAirMirrorControl
         Me.pbScreenImage.Location = New System.Drawing.Point(0, 0)
         Me.pbScreenImage.Name = "pbScreenImage"
         Me.pbScreenImage.Size = New System.Drawing.Size(422, 355)
+        Me.pbScreenImage.SizeMode = quameVik.Components.tbPanel.tbSizeMode.Zoom
         Me.pbScreenImage.TabIndex = 7
         '
         'pnlAnnotation

@@ -737,7 +737,7 @@ Public Class ucAirMirrorControl
 
     Private Sub pbScreenImage_MouseMove(sender As Object, e As MouseEventArgs) _
         Handles pbScreenImage.MouseMove, pnlContainer.MouseMove
-
+        RaiseEvent ScreenImageMouseMove(sender, e)
     End Sub
 
 

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The clipboard's job: text copied on the PC reaches the phones through the main window's clipboard window.</summary>
+''' <summary>The clipboard's job: text copied on the PC reaches the phones through the main window's clipboard window; a picture is not sent.</summary>
 Public Class ClipboardTests
     <Fact>
     Public Sub TextCopiedOnThePCReachesThePhone()
@@ -13,6 +13,11 @@ Public Class ClipboardTests
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
             Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
             main.Show()
+            ' A picture copied by another program sends nothing, and the window stays.
+            Process.Start("sh", "-c ""xclip -selection clipboard -t image/png -i " & IO.Path.Combine(data, "phones", "9A271FFAZ00", "screen.png") & " >/dev/null 2>&1""").WaitForExit()
+            Dim sw As Stopwatch = Stopwatch.StartNew()
+            WaitFor(Function() sw.ElapsedMilliseconds > 2000)
+            Assert.True(main.Visible)
             Dim text As String = "copied on the PC " & Date.Now.Ticks
             Clipboard.SetText(text)
             Dim file As String = IO.Path.Combine(data, "phones", "9A271FFAZ00", "clipboard.txt")

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports quameVik.Android
 
 ''' <summary>Mirroring's job: chosen in the phone's tool window, the mirroring window shows the phone's screen, fetched from the phone stand-in;
-''' a click on the picture reaches the phone at the pixel under it (off the picture nothing), a typed key only the phone, the toolbar's
+''' a click or drag on the picture reaches the phone at the pixel under it (off the picture nothing), a typed key only the phone, the toolbar's
 ''' screenshot, its menu, Listening and Input reach the PC folder, the clipboard, the phone and the keyboard tab.</summary>
 Public Class MirrorTests
     <Fact>
@@ -31,14 +31,12 @@ Public Class MirrorTests
                 Dim pb As Control = mirror.Controls.Find("pbScreenImage", True)(0)
                 Dim button = Function(name As String) CType(mirror.Controls.Find(name, True)(0), Button)
                 Dim invoke = Function(c As Control, name As String, arg As Object) GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {arg})
-                For Each p In {New Point(45, 80), New Point(pb.Width - 1, pb.Height - 1)}
-                    For Each name In {"OnMouseDown", "OnMouseUp"}
-                        invoke(pb, name, New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
-                    Next
-                Next
-                ' A press on the picture released off it: the release at the picture's nearest edge.
-                invoke(pb, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
-                invoke(pb, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, pb.Width - 1, pb.Height - 1, 0))
+                Dim mouse = Sub(name As String, x As Integer, y As Integer) invoke(pb, name, New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
+                ' The picture is scaled into the box, as high as it, centred: a click in the middle, one on the bar beside it (nothing sent),
+                ' then a drag from the picture's bottom to the middle, released off it at its nearest edge.
+                mouse("OnMouseDown", pb.Width \ 2, pb.Height \ 2) : mouse("OnMouseUp", pb.Width \ 2, pb.Height \ 2)
+                mouse("OnMouseDown", 0, 0) : mouse("OnMouseUp", 0, 0)
+                mouse("OnMouseDown", pb.Width \ 2, pb.Height - 1) : mouse("OnMouseMove", pb.Width \ 2, pb.Height \ 2) : mouse("OnMouseUp", pb.Width - 1, 0)
                 ' Space with the screenshot button focused: its key-down goes to the phone, its key-up clicks nothing.
                 IO.Directory.CreateDirectory(AirClient.RegistryHelper.PCImagePath)
                 Dim before = shots().Length
@@ -58,7 +56,8 @@ Public Class MirrorTests
                 Assert.Equal(AirClient.AirTabControlButtonType.AirIME, host.SelectedTabType)
                 WaitFor(Function() pnlMain.Controls.OfType(Of AirClient.ucAirIme)().Single().Controls.OfType(Of AirClient.ucAirImeInput)().Any(Function(c) c.Visible))
                 Assert.Equal({"input {""kind"":""touch"",""x"":45,""y"":80,""code"":0}", "input {""kind"":""touch"",""x"":45,""y"":80,""code"":1}",
-                              "input {""kind"":""touch"",""x"":10,""y"":10,""code"":0}", "input {""kind"":""touch"",""x"":89,""y"":159,""code"":1}",
+                              "input {""kind"":""touch"",""x"":45,""y"":159,""code"":0}", "input {""kind"":""touch"",""x"":45,""y"":80,""code"":2}",
+                              "input {""kind"":""touch"",""x"":89,""y"":0,""code"":1}",
                               "input {""kind"":""key"",""x"":0,""y"":0,""code"":62}", "listen on", "ime on"}, IO.File.ReadAllLines(log).Select(Function(l) l.Substring(20)))
             End Using
         Finally

@@ -16,7 +16,8 @@ namespace quameVik.Components
         {
             None,
             Fill,
-            FixedHeight
+            FixedHeight,
+            Zoom
         }
 
         private bool mHover;
@@ -81,13 +82,26 @@ namespace quameVik.Components
                     g.FillRectangle(b, r);
             tbPaint.Fill(g, r, mHover ? tbPaint.Pick(FillColor, BackColor_MouseOver) : FillColor, CornerRadius);
             if (Image == null) return;
-            Rectangle dest = SizeMode == tbSizeMode.Fill ? r
-                : SizeMode == tbSizeMode.FixedHeight ? new Rectangle(tbImageLeft, 0, Image.Width * r.Height / System.Math.Max(1, Image.Height), r.Height)
-                : new Rectangle(new Point(tbImageLeft, tbImageTop), Image.Size);
             using (var attr = new ImageAttributes())
             {
                 attr.SetColorMatrix(new ColorMatrix { Matrix33 = Image_Alpha / 255f });
-                g.DrawImage(Image, dest, 0, 0, Image.Width, Image.Height, GraphicsUnit.Pixel, attr);
+                g.DrawImage(Image, ImageBounds, 0, 0, Image.Width, Image.Height, GraphicsUnit.Pixel, attr);
+            }
+        }
+
+        /// <summary>Where the picture is drawn, as SizeMode says; Zoom: as large as the panel takes it, its proportions kept, centred.</summary>
+        public Rectangle ImageBounds
+        {
+            get
+            {
+                Rectangle r = ClientRectangle;
+                if (Image == null) return Rectangle.Empty;
+                if (SizeMode == tbSizeMode.Fill) return r;
+                if (SizeMode == tbSizeMode.FixedHeight) return new Rectangle(tbImageLeft, 0, Image.Width * r.Height / System.Math.Max(1, Image.Height), r.Height);
+                if (SizeMode != tbSizeMode.Zoom) return new Rectangle(new Point(tbImageLeft, tbImageTop), Image.Size);
+                float k = System.Math.Min((float)r.Width / Image.Width, (float)r.Height / Image.Height);
+                Size s = new Size((int)(Image.Width * k), (int)(Image.Height * k));
+                return new Rectangle((r.Width - s.Width) / 2, (r.Height - s.Height) / 2, s.Width, s.Height);
             }
         }
 
