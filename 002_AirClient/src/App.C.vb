@@ -4,9 +4,9 @@ Partial Public NotInheritable Class App
 
     ''' <summary>One folder a backup type, under the user's data folder.</summary>
     Public Class BackupUser
-        Public ReadOnly Property FolderPhotoBackup As String = IO.Path.Combine(Folder.UserTempDataPath, "Backup", "Photo")
-        Public ReadOnly Property FolderVideoBackup As String = IO.Path.Combine(Folder.UserTempDataPath, "Backup", "Video")
-        Public ReadOnly Property FolderMusicBackup As String = IO.Path.Combine(Folder.UserTempDataPath, "Backup", "Music")
-        Public ReadOnly Property FolderAPPBackup As String = IO.Path.Combine(Folder.UserTempDataPath, "Backup", "APP")
+        Public ReadOnly Property FolderPhotoBackup As String = IO.Path.Combine(Folder.UserDataFolder, "Backup", "Photo")
+        Public ReadOnly Property FolderVideoBackup As String = IO.Path.Combine(Folder.UserDataFolder, "Backup", "Video")
+        Public ReadOnly Property FolderMusicBackup As String = IO.Path.Combine(Folder.UserDataFolder, "Backup", "Music")
+        Public ReadOnly Property FolderAPPBackup As String = IO.Path.Combine(Folder.UserDataFolder, "Backup", "APP")
     End Class
 End Class

@@ -624,6 +624,11 @@ Partial Public Class frmAndroidFile
             e.CancelEdit = True
             Return
         End If
+        Dim strNewPath As String = f.FullName.Substring(0, f.FullName.LastIndexOf("/"c) + 1) & e.Label
+        If m_objDevice.FileExists(strNewPath) OrElse m_objDevice.DirectoryExists(strNewPath) Then
+            OnAfterLabelEditFileExistsed(CType(sender, ListView).Items(e.Item), e)
+            Return
+        End If
         m_objDevice.RenameFile(f.FullName, e.Label)
         e.CancelEdit = True
         UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
@@ -662,8 +667,9 @@ Partial Public Class frmAndroidFile
 
     End Sub
 
+    ''' <summary>A name that another file or folder beside it has: refused, the old name stays.</summary>
     Private Sub OnAfterLabelEditFileExistsed(lstItem As ListViewItem, ByVal e As LabelEditEventArgs)
-
+        e.CancelEdit = True
     End Sub
 
 #End Region

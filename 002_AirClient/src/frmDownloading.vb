@@ -502,7 +502,14 @@ Public Class frmDownloading
 
     Public Sub OnDownloaded(sender As Object, e As DataTransferEventArgs)
         BeginInvoke(CType(Sub()
-                              If GetRowByInstallArgs(e.InstallArgs) IsNot Nothing Then RemoveOneRow(e)
+                              Dim row As DataGridViewRow = GetRowByInstallArgs(e.InstallArgs)
+                              If row Is Nothing Then Return
+                              ' A failed download keeps its row, with its error (Show error) in Data.
+                              If e.Value IsNot Nothing AndAlso e.Value.InstallState = InstallState.Failed Then
+                                  row.Cells("Status").Value = TranslationService.Translate(DownloadState.Failed)
+                              Else
+                                  RemoveOneRow(e)
+                              End If
                           End Sub, MethodInvoker))
     End Sub
 

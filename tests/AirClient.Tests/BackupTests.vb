@@ -2,17 +2,23 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The backup tab's job: Back up brings the phone's new photos into the photo backup folder and shows the result.</summary>
+''' <summary>The backup tab's job: Back up brings the phone's new photos into the photo backup folder and shows the result; a second run brings only what is new.</summary>
 Public Class BackupTests
     <Fact>
     Public Sub BackUpBringsThePhonesNewPhotosAndShowsTheResult()
         Dim server As PhoneServer = Nothing
         Dim url As String = StartPhone(server)
         Dim socket As New AirSocket(url)
+        ' Under the user's data folder, each phone's files under their own folders: same names don't meet.
+        Dim sdcard As String = IO.Path.Combine(SampleData, "phones", "9A271FFAZ00", "sdcard")
+        Dim shot As String = IO.Path.Combine(sdcard, "DCIM", "Screenshots", "IMG_0001.png")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(shot))
+        IO.File.WriteAllBytes(shot, New Byte() {1, 2, 3})
         Try
             socket.Login("demo@example.com", "demo123")
             Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
-            Dim photo As String = IO.Path.Combine(AirClient.App.tempUser.FolderPhotoBackup, "IMG_0001.png")
+            Dim backup As String = IO.Path.Combine(quameVik.CoreFoundation.Folder.UserDataFolder, "Backup", "Photo", dev.SerialNumber, "DCIM")
+            Dim photo As String = IO.Path.Combine(backup, "Camera", "IMG_0001.png")
             IO.File.Delete(photo)
             IO.File.Delete(IO.Path.Combine(dev.GetAirCloudBackupPath(dev), "lts.json"))
             Using host As New AirClient.frmAirTabControl(Nothing, dev)
@@ -24,11 +30,19 @@ Public Class BackupTests
                 CType(ctl("btnStartBackup"), Button).PerformClick()
                 WaitFor(Function() btnOpenFolder.Visible)
                 Assert.True(btnOpenFolder.Visible)
-                Assert.True(IO.File.Exists(photo))
+                Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(sdcard, "DCIM", "Camera", "IMG_0001.png")), IO.File.ReadAllBytes(photo))
+                Assert.Equal(New Byte() {1, 2, 3}, IO.File.ReadAllBytes(IO.Path.Combine(backup, "Screenshots", "IMG_0001.png")))
                 Assert.Equal("100%", ctl("lnkProgress").Text)
                 Assert.Equal(AirCloudType.PHOTO, dev.CloudItem.Type)
+                ' A second run copies only what is new.
+                IO.File.Delete(photo)
+                btnOpenFolder.Hide()
+                CType(ctl("btnStartBackup"), Button).PerformClick()
+                WaitFor(Function() btnOpenFolder.Visible)
+                Assert.False(IO.File.Exists(photo))
             End Using
         Finally
+            IO.Directory.Delete(IO.Path.GetDirectoryName(shot), True)
             socket.Close()
             server.Stop()
         End Try

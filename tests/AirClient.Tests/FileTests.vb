@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The phone files' job: the browser lists the phone's folders, downloads a file through the transfer list, makes and deletes folders on the phone.</summary>
+''' <summary>The phone files' job: the browser lists the phone's folders, downloads a file through the transfer list, makes and deletes folders on the phone, and refuses a name that is taken.</summary>
 Public Class FileTests
     <Fact>
     Public Sub TheFileBrowserListsAFolderAndDownloadsAFile()
@@ -48,14 +48,15 @@ Public Class FileTests
                 Dim tree As TreeView = frm.Controls.OfType(Of TreeView)().First()
                 Dim lvw As ListView = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of ListView)()).First()
                 Dim button = Function(text As String) frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of Button)()).First(Function(b) b.Text = text)
-                Dim edit = Sub(label As String)
-                               button("New folder").PerformClick()
-                               ' Mono's list keeps the label's edit box in its item area.
-                               Dim items As Object = GetType(ListView).GetField("item_control", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(lvw)
-                               Dim box As TextBox = items.GetType().GetField("edit_text_box", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(items)
-                               box.Text = label
-                               GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Return)})
-                           End Sub
+                Dim rename = Sub(item As String, label As String)
+                                 If item Is Nothing Then button("New folder").PerformClick() Else lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = item).BeginEdit()
+                                 ' Mono's list keeps the label's edit box in its item area.
+                                 Dim items As Object = GetType(ListView).GetField("item_control", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(lvw)
+                                 Dim box As TextBox = items.GetType().GetField("edit_text_box", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(items)
+                                 box.Text = label
+                                 GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Return)})
+                             End Sub
+                Dim edit = Sub(label As String) rename(Nothing, label)
                 tree.SelectedNode = tree.Nodes(0).Nodes("/Download")
                 Dim count As Integer = lvw.Items.Count
                 edit("")
@@ -63,6 +64,11 @@ Public Class FileTests
                 edit("Holiday")
                 Assert.True(IO.Directory.Exists(folder))
                 Assert.Contains("Holiday", tree.SelectedNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                ' A name that a file beside it has is refused: nothing on the phone changes.
+                rename("Holiday", "readme.txt")
+                Assert.True(IO.Directory.Exists(folder))
+                Assert.Equal("A file on the Pixel.", IO.File.ReadAllText(IO.Path.Combine(folder, "..", "readme.txt")).Trim())
+                Assert.Contains("Holiday", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
 
                 lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Holiday").Selected = True
                 button("Delete").PerformClick()

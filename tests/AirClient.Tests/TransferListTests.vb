@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Imports quameVik.Android
 Imports quameVik.CoreFoundation
 
-''' <summary>The transfer list's job: a download shows its progress, and its cancel button stops it and removes the partial file.</summary>
+''' <summary>The transfer list's job: a download shows its progress, and its cancel button stops it and removes the partial file; a failed one stays, as Failed.</summary>
 Public Class TransferListTests
     <Fact>
     Public Sub ARunningDownloadShowsItsProgressAndCancelStopsItAndRemovesThePartialFile()
@@ -58,6 +58,36 @@ Public Class TransferListTests
         Finally
             release.Set()
             source.Stop()
+            socket.Close()
+            server.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AFailedDownloadKeepsItsRowAsFailed()
+        Dim server As PhoneServer = Nothing
+        Dim socket As New AirSocket(StartPhone(server))
+        Try
+            socket.Login("demo@example.com", "demo123")
+            Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
+            Using frm As New AirClient.frmAndroidFile(Nothing, dev)
+                frm.Show()
+                Dim list As AirClient.frmDownloading = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of AirClient.frmDownloading)()).Single()
+                Dim dgv As DataGridView = list.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of DataGridView)()).Single()
+                Dim tree As TreeView = frm.Controls.OfType(Of TreeView)().First()
+                Dim lvw As ListView = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of ListView)()).First()
+                ' A file removed on the phone after it was listed, then opened.
+                Dim gone As String = IO.Path.Combine(SampleData, "phones", dev.SerialNumber, "sdcard", "Download", "gone.txt")
+                IO.File.WriteAllText(gone, "x")
+                tree.SelectedNode = tree.Nodes(0).Nodes("/Download")
+                IO.File.Delete(gone)
+                lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "gone.txt").Selected = True
+                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lvw, {EventArgs.Empty})
+                WaitFor(Function() dgv.RowCount = 1 AndAlso "Failed".Equals(dgv.Rows(0).Cells("Status").Value))
+                Assert.Equal(1, dgv.RowCount)
+                Assert.Equal("Failed", dgv.Rows(0).Cells("Status").Value)
+            End Using
+        Finally
             socket.Close()
             server.Stop()
         End Try

@@ -13,7 +13,7 @@ public partial class AirDevice
 {
     /// <summary>
     /// Backs up the phone's new files since its last backup: each listed file is saved into the
-    /// folder folderOf gives for its kind (none: skipped), CloudItem.Type being that kind; the phone is told each file's
+    /// folder folderOf gives for its kind (none: skipped), under the phone's serial number and the file's path on the phone, CloudItem.Type being that kind; the phone is told each file's
     /// state and progress (0-100) goes to progress, the phone's update times are kept for the next run, and a row of the backup records (AirCloud) keeps each kind's count. Returns their sum.
     /// </summary>
     public int PullBackup(Func<AirCloudType, string> folderOf, Action<int> progress)
@@ -33,10 +33,12 @@ public partial class AirDevice
                 continue;
             }
 
-            Directory.CreateDirectory(folder);
+            // Each phone's files keep their own folders, so no same-named file overwrites another.
+            string target = Path.Combine(folder, SerialNumber, path.TrimStart('/').Replace('/', Path.DirectorySeparatorChar));
+            Directory.CreateDirectory(Path.GetDirectoryName(target));
             HttpWebRequest req = null;
             counts.TryGetValue(CloudItem.Type, out int count);
-            counts[CloudItem.Type] = count + (DownloadFile(this, path, null, out WebHeaderCollection _, new AirFileArgs { Path = Path.Combine(folder, Path.GetFileName(path)) }, ref req, null) == DownloadFileFromPhoneState.Success ? 1 : 0);
+            counts[CloudItem.Type] = count + (DownloadFile(this, path, null, out WebHeaderCollection _, new AirFileArgs { Path = target }, ref req, null) == DownloadFileFromPhoneState.Success ? 1 : 0);
 
             SendFileStatus(this, path, i + 1, list.Count);
             progress(BackupProgress);
