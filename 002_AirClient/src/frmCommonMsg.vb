@@ -275,6 +275,7 @@ Public Class frmCommonMsg
     Sub New()
         InitializeComponent()
         mMaxHeight = Me.Height
+        HookMouse(Me)
     End Sub
     Protected Overrides ReadOnly Property CreateParams As System.Windows.Forms.CreateParams
         Get
@@ -613,9 +614,9 @@ Public Class frmCommonMsg
 #Region "Custom event"
 
     ''' <summary>
-    ''' The first click only marks the mouse as entered and focuses the form; ClickForm is raised
-    ''' from the second click on. Marking the mouse as entered also stops AutoClose, and
-    ''' OnFormMouseLeave resets it.
+    ''' The pointer on the pop-up marks the mouse as entered, so a click raises ClickForm; a click
+    ''' that came with no mouse enter only marks it and focuses the form. Marking the mouse as
+    ''' entered also stops AutoClose, and OnFormMouseLeave resets it.
     ''' </summary>
     Private Sub AddFromClick()
         If mHasMouseEnter Then
@@ -696,6 +697,22 @@ Public Class frmCommonMsg
     End Sub
     Public Sub OnFormMouseLeave()
         mHasMouseEnter = False
+    End Sub
+    ''' <summary>
+    ''' The pointer entering the pop-up or any of its controls marks the mouse as entered; once it has
+    ''' left the pop-up, OnFormMouseLeave resets the mark and the close time starts again.
+    ''' </summary>
+    Private Sub HookMouse(ctl As Control)
+        AddHandler ctl.MouseEnter, Sub() mHasMouseEnter = True
+        AddHandler ctl.MouseLeave, AddressOf Form_MouseLeave
+        For Each c As Control In ctl.Controls
+            HookMouse(c)
+        Next
+    End Sub
+    Private Sub Form_MouseLeave(sender As Object, e As EventArgs)
+        If blnFormClosing OrElse Me.Bounds.Contains(Cursor.Position) Then Return
+        OnFormMouseLeave()
+        Me.CloseTime = minCloseTime
     End Sub
     Private Function EnterForm() As Boolean
         mHasMouseEnter = True

@@ -20,13 +20,14 @@ Public Class frmSendFilesPopup
 
     ''' <summary>
     ''' Queues a file, or every file under a folder (kept in that folder on the phone), for the phone
-    ''' with this serial number, or for this phone (AirDevice) when the account has none of its number.
+    ''' with this serial number, or for this phone (AirDevice) when the account has none of its number;
+    ''' a phone with no number (a friend's, when the friend has no main phone) is no such phone.
     ''' </summary>
     Public Sub AddFileToTask(ByVal serial As Object, ByVal filePath As String, ByVal blnIsFolder As Boolean)
         Dim dev As AirDevice = TryCast(serial, AirDevice)
         Dim files As String() = If(blnIsFolder, Directory.GetFiles(filePath, "*", SearchOption.AllDirectories), New String() {filePath})
         For Each f As String In files
-            Dim item As New ListViewItem(New String() {f.Substring(Path.GetDirectoryName(filePath.TrimEnd(Path.DirectorySeparatorChar)).Length).TrimStart(Path.DirectorySeparatorChar), If(dev?.SerialNumber, CStr(serial)), "Waiting"})
+            Dim item As New ListViewItem(New String() {f.Substring(Path.GetDirectoryName(filePath.TrimEnd(Path.DirectorySeparatorChar)).Length).TrimStart(Path.DirectorySeparatorChar), If(dev Is Nothing, CStr(serial), dev.SerialNumber), "Waiting"})
             item.Tag = f
             item.SubItems(1).Tag = dev
             lvwTasks.Items.Add(item)
@@ -47,7 +48,7 @@ Public Class frmSendFilesPopup
             Dim strState As String = "Sent"
             Try
                 Dim dev As AirDevice = If(socket?.DeviceController.GetDevice(CStr(item.SubItems(1).Text)), TryCast(item.SubItems(1).Tag, AirDevice))
-                If dev Is Nothing Then
+                If dev Is Nothing OrElse String.IsNullOrEmpty(dev.SerialNumber) Then
                     strState = "No such phone"
                 Else
                     dev.UploadFile(CStr(item.Tag), RemoteFolder & item.Text.Replace(Path.DirectorySeparatorChar, "/"c))

@@ -51,10 +51,12 @@ Public Class ucBatchCall
         mGrid.Columns.Add("colNumber", "")
         mGrid.Columns.Add("colStatus", "")
         Me.pnlMain.Controls.Add(mGrid)
+        AddHandler mGrid.CellMouseClick, AddressOf OnSelectionChanged
     End Sub
 
+    ''' <summary>A row clicked hands its number to the host (SelectNumber).</summary>
     Private Sub OnSelectionChanged(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
-
+        If e.RowIndex >= 0 Then RaiseEvent SelectNumber(Me, New AirEventArgs(Of String)(CStr(mGrid.Rows(e.RowIndex).Cells(0).Value)))
     End Sub
 
     Private Sub btnImport_Click(sender As Object, e As EventArgs) Handles btnImport.Click

@@ -43,7 +43,15 @@ Public Class FriendsTests
                          Assert.Equal("hello", IO.File.ReadAllText(sent))
                          Application.OpenForms.OfType(Of AirClient.frmSendFilesPopup)().ToList().ForEach(Sub(f) f.Close())
 
+                         ' Bob has no main phone: the pop-up says so.
                          Dim bob As Drawing.Rectangle = dgv.GetRowDisplayRectangle(1, False)
+                         pt = dgv.PointToScreen(bob.Location + New Drawing.Size(5, 5))
+                         Raise(dgv, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, pt.X, pt.Y, DragDropEffects.Copy, DragDropEffects.Copy))
+                         Dim popup = Application.OpenForms.OfType(Of AirClient.frmSendFilesPopup)().Single()
+                         Dim state = Function() CType(popup.Controls.Find("lvwTasks", True)(0), ListView).Items(0).SubItems(2).Text
+                         WaitFor(Function() state() = "No such phone")
+                         Assert.Equal("No such phone", state())
+                         popup.Close()
                          Raise(dgv, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, dgv.ClientSize.Width - 10, bob.Top + bob.Height \ 2, 0))
                          WaitFor(Function() dgv.Rows.Count = 1)
                          Assert.Equal("Ann", dgv.Rows.OfType(Of tbDataGridViewContactRow)().Single().Value1)

@@ -34,6 +34,9 @@ Public Class PhoneCallTests
                 For Each n In {"5502", "5503", "5504"}
                     batch.AddNumber(n)
                 Next
+                ' A row clicked puts its number into the dial box.
+                GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rows(1).DataGridView, {New DataGridViewCellMouseEventArgs(0, 1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+                Assert.Equal("5503", page.Controls.Find("txtCurrent", True)(0).Text)
                 button("btnStart").PerformClick()
                 button("btnPause").PerformClick()
                 WaitFor(Function() "EndCall".Equals(rows(0).Cells(1).Value))

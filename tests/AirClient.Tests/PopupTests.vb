@@ -23,10 +23,11 @@ Public Class PopupTests
             Dim pops = AirClient.frmMsgBase.mDicCallMissFrm.Values.Cast(Of AirClient.frmCommonMsg)().ToList()
             Assert.Equal(pops(1).Bottom, pops(0).Top)
             Dim pop = pops(1)
-            Dim click = Sub(name As String) GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pop.Controls.Find(name, True)(0), {EventArgs.Empty})
+            Dim mouse = Sub(name As String, method As String) GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pop.Controls.Find(name, True)(0), {EventArgs.Empty})
+            Dim click = Sub(name As String) mouse(name, "OnClick")
             click("lblTitle") ' entered: it stays until it is closed
             pop = pops(0)
-            click("lblTitle")
+            mouse("lblTitle", "OnMouseEnter") ' the pointer on it: one click opens the card
             click("lblTitle")
             Dim card = Application.OpenForms.OfType(Of AirClient.frmCallInfo)().Single()
             Assert.Equal("Bob Jones", card.Controls.Find("lblTitle", True)(0).Text)
@@ -52,6 +53,19 @@ Public Class PopupTests
             click("btnSend")
             Assert.Contains(Newtonsoft.Json.Linq.JArray.Parse(IO.File.ReadAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "sms.json"))),
                             Function(m) CStr(m("PhoneNumber")) = "+15559876" AndAlso CStr(m("Content")) = "Who is this?")
+            ' The pointer on a pop-up keeps it past its time; once the pointer has left, it closes after its time.
+            IO.File.WriteAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "incoming", "c.json"), "{""type"":""call"",""number"":""+15559876"",""state"":""missed""}")
+            WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 1)
+            pop = AirClient.frmMsgBase.mDicCallMissFrm.Values.Single()
+            mouse("picIcon", "OnMouseEnter")
+            pop.CloseTime = 100
+            Dim sw As Stopwatch = Stopwatch.StartNew()
+            WaitFor(Function() sw.ElapsedMilliseconds > 500)
+            Assert.False(pop.IsDisposed)
+            Cursor.Position = Drawing.Point.Empty
+            mouse("picIcon", "OnMouseLeave")
+            WaitFor(Function() pop.IsDisposed)
+            Assert.True(pop.IsDisposed)
             Application.OpenForms.OfType(Of AirClient.frmMsgBase)().ToList().ForEach(Sub(f) f.Close())
             main.Close()
         Finally
