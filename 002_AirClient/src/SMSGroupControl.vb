@@ -44,10 +44,12 @@ Public Class SMSGroupControl
 
     ''' <summary>
     ''' Lists the groups; the chosen one (the given id, else the one chosen before) stays chosen without
-    ''' being chosen again.
+    ''' being chosen again, and shows no unread count (it is open, so read).
     ''' </summary>
     Public Sub ShowGroups(ByVal groups As IEnumerable(Of AirSMSGroup), Optional ByVal inSelectGroupId As Integer = -1)
         If inSelectGroupId = -1 AndAlso lstGroups.SelectedItem IsNot Nothing Then inSelectGroupId = DirectCast(lstGroups.SelectedItem, AirSMSGroup).GroupId
+        groups = groups.ToList()
+        groups.Where(Function(g) g.GroupId = inSelectGroupId).ToList().ForEach(Sub(g) g.UnReadMessageCount = 0)
         mShowing = True
         lstGroups.BeginUpdate()
         lstGroups.Items.Clear()
@@ -66,6 +68,7 @@ Public Class SMSGroupControl
     Private Sub lstGroups_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstGroups.SelectedIndexChanged
         If lstGroups.SelectedItem IsNot Nothing AndAlso Not mShowing Then
             RaiseEvent GroupSelectedEvent(Me.Device, DirectCast(lstGroups.SelectedItem, AirSMSGroup))
+            ShowGroups(lstGroups.Items.Cast(Of AirSMSGroup)())
         End If
     End Sub
 

@@ -415,11 +415,12 @@ Partial Public Class SMSMessageControl
     End Function
 
     ''' <summary>
-    ''' A new message: sent to each chosen number; each goes into its conversation, a new one when the number had none.
+    ''' A new message: sent to each chosen number; each goes into its conversation, a new one when the number had none;
+    ''' the conversations are told once all are sent.
     ''' </summary>
     Private Function SendSMSMessageNewGroup(ByVal strContent As String) As Boolean
-        For Each contact In mListNewMessageContact
-            Dim con = GetSMSMessageControlFromContact(Me.Device, contact.Name, Mgr.SendSMS(contact.Number, strContent), contact.Number, strContent)
+        Dim listCon = mListNewMessageContact.Select(Function(contact) GetSMSMessageControlFromContact(Me.Device, contact.Name, Mgr.SendSMS(contact.Number, strContent), contact.Number, strContent)).ToList()
+        For Each con In listCon
             RaiseEvent MessageChange(Me.Device, con.Group)
         Next
         Return True

@@ -317,17 +317,34 @@ Partial Public Class frmContacts : Inherits frmAirBase
 
     Private Sub ShowContact(con As CoreFoundation.Contact)
         mContact = con
-        Dim html As New StringBuilder("<html><body><script>var contact = " & Newtonsoft.Json.JsonConvert.SerializeObject(GetContactJson(con)) & ";</script>" &
+        GetAirViewWebBrowserEx.DocumentText = GetContactHtml(con)
+    End Sub
+
+    ''' <summary>
+    ''' The contact's page: its name, its numbers (label, number, Call and Message), its emails, addresses and groups.
+    ''' </summary>
+    Private Function GetContactHtml(con As CoreFoundation.Contact) As String
+        Dim dicJson = GetContactJson(con)
+        Dim html As New StringBuilder("<html><body><script>var contact = " & Newtonsoft.Json.JsonConvert.SerializeObject(dicJson) & ";</script>" &
             Net.WebUtility.HtmlEncode(ContactHelper.GetShowFullName(con)))
         For Each n As PhoneItem In con.Numbers
-            html.Append("<div>" & Net.WebUtility.HtmlEncode(n.Value))
+            html.Append("<div>" & Net.WebUtility.HtmlEncode(n.Label & " " & n.Value))
             For Each strType As String In {"Call", "SMS"}
                 html.Append(" <button onclick=""window.external.NewMessage(" & Net.WebUtility.HtmlEncode(Newtonsoft.Json.JsonConvert.SerializeObject("Type=" & strType & "|Message=" & n.Value)) & ")"">" & If(strType = "Call", "Call", "Message") & "</button>")
             Next
             html.Append("</div>")
         Next
-        GetAirViewWebBrowserEx.DocumentText = html.Append("</body></html>").ToString()
-    End Sub
+        For Each item In dicJson("email_items")
+            html.Append("<div>" & Net.WebUtility.HtmlEncode(item("label") & " " & item("value")) & "</div>")
+        Next
+        For Each item In dicJson("address_items")
+            html.Append("<div>" & Net.WebUtility.HtmlEncode(String.Join(" ", New Object() {item("label"), item("region"), item("city"), item("country")}.Where(Function(v) Not String.IsNullOrEmpty(v)))) & "</div>")
+        Next
+        For Each item In dicJson("groups")
+            html.Append("<div>" & Net.WebUtility.HtmlEncode(item("name")) & "</div>")
+        Next
+        Return html.Append("</body></html>").ToString()
+    End Function
 
 
     Private Function InitGridView(ByVal dev As AirDevice) As tbDataGridViewEx

@@ -4,7 +4,7 @@ Imports Newtonsoft.Json.Linq
 Imports quameVik.Android
 
 ''' <summary>The SMS page's jobs beside reading and sending: a message pushed from the phone reaches the open conversation and the list; a new message
-''' to a new number, search, emoji; a deleted conversation leaves the phone and the page.</summary>
+''' to new numbers, the chosen conversation read, search, emoji; a deleted conversation leaves the phone and the page.</summary>
 Public Class SMSLiveTests
     Private Const Serial As String = "9A271FFAZ00"
 
@@ -50,10 +50,10 @@ Public Class SMSLiveTests
     End Sub
 
     <Fact>
-    Public Sub ANewMessageToANewNumberMakesItsConversation()
+    Public Sub ANewMessageToNewNumbersMakesTheirConversations()
         OnPage(1, Sub(server, frm, groups, messages, sms)
                       Click(frm, "btnNewMessage")
-                      frm.Controls.Find("txtNewNumber", True)(0).Text = "+15550199"
+                      frm.Controls.Find("txtNewNumber", True)(0).Text = "+15550199; +15550198"
                       Click(frm, "btnOk")
                       Assert.Equal(0, messages.Items.Count)
                       frm.Controls.Find("rtxtSMSMessage", True)(0).Text = "Hi, new here"
@@ -62,6 +62,19 @@ Public Class SMSLiveTests
                       Assert.Equal("+15550199", group.ContactPhoneNumber)
                       Assert.Contains(JArray.Parse(IO.File.ReadAllText(sms)), Function(m) CInt(m("GroupID")) = group.GroupId AndAlso CStr(m("Content")) = "Hi, new here")
                       Assert.Equal("Hi, new here", CType(messages.Items.Cast(Of Object).Single(), quameVik.CoreFoundation.SMSMessage).Content)
+                      Assert.Contains(groups.Items.Cast(Of AirSMSGroup), Function(g) g.ContactPhoneNumber = "+15550198")
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AChosenConversationShowsNoUnreadCount()
+        OnPage(1, Sub(server, frm, groups, messages, sms)
+                      server.Incoming(Serial, New JObject From {{"type", "sms"}, {"number", "+15550102"}, {"content", "Still there?"}})
+                      WaitFor(Function() groups.Items.Cast(Of AirSMSGroup).Any(Function(g) g.UnReadMessageCount = 1))
+                      Dim group = groups.Items.Cast(Of AirSMSGroup).First(Function(g) g.GroupId = 2)
+                      Assert.Contains("(1)", groups.GetItemText(group))
+                      groups.SelectedItem = group
+                      Assert.DoesNotContain("(1)", groups.GetItemText(groups.SelectedItem))
                   End Sub)
     End Sub
 

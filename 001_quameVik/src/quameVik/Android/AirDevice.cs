@@ -325,6 +325,8 @@ public partial class AirDevice : IAirFileSystem, IAirMobileDeviceData, IAirCloud
             PicPath = (string)c["pic_path"],
             CtctInfoMain = (string)c["phone_items"]?.FirstOrDefault()?["value"],
             PhoneItems = (c["phone_items"] ?? new JArray()).Select(i => (ContactItem)new PhoneItem { Label = (string)i["label"], Value = (string)i["value"] }).ToList(),
+            EmailItems = (c["email_items"] ?? new JArray()).Select(i => new ContactItem { Label = (string)i["label"], Value = (string)i["value"] }).ToList(),
+            AddressItems = (c["address_items"] ?? new JArray()).Select(a => new AddressItem { Label = (string)a["label"], Region = (string)a["region"], City = (string)a["city"], Country = (string)a["country"] }).ToList(),
             Groups = (c["groups"] ?? new JArray()).Select(g => new ContactGroup { GroupID = (string)g["group_id"], name = (string)g["name"] }).ToList()
         });
     }
