@@ -186,6 +186,7 @@ Public Class AirDeviceControl
     Public Sub InitNew(user As AirUser, strModelName As String, blnIsAirMirror As Boolean)
 
         InitializeComponent()
+        mLanguage = quameVik.CoreFoundation.LanguageInterface.GetInstance()
         mIsAirMirror = blnIsAirMirror
         If mIsAirMirror Then InitDataGridTop()
     End Sub
@@ -336,7 +337,7 @@ Public Class AirDeviceControl
     Private Sub InitSpecialRow()
         For Each strView As String In {"HomePage", "SendbyEmail", "Nearby", "Friends", "SystemNotification", "USB"}
             Dim row As New DataGridViewRow With {.Tag = strView}
-            row.CreateCells(mDgvDevice, strView)
+            row.CreateCells(mDgvDevice, mLanguage.GetString(strView))
             mDgvDevice.InsertRow(row, mDgvDevice.RowCount)
         Next
     End Sub

@@ -659,7 +659,7 @@ Public Class frmNotify : Inherits frmAirBase
     Private Sub ThreadGetNotify(dev As AirDevice)
         Try
             Dim lst As List(Of AirNotify) = dev.GetNotifications()
-            Me.BeginInvoke(Sub() lst.ForEach(Sub(msg) ReceiveNotify(dev, msg)))
+            Me.BeginInvoke(Sub() lst.OrderBy(Function(msg) msg.Time).ToList().ForEach(Sub(msg) ReceiveNotify(dev, msg)))
         Catch ex As Net.WebException
             Me.BeginInvoke(Sub() mListDeviceLoaded.Remove(dev.MModelKey))
         End Try

@@ -12,6 +12,8 @@ Public Class NotifyTests
         Dim url As String = StartPhone(server, data)
         DesktopCachedData.Instance.AirSocket = New AirSocket(url)
         Try
+            ' The phone lists Calendar's before Mail's, and Mail's newest before its older one.
+            IO.File.WriteAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "notifications.json"), "[{""id"":""1"",""app"":""Calendar"",""title"":""Cal"",""time"":3},{""id"":""2"",""app"":""Mail"",""title"":""new"",""time"":2},{""id"":""3"",""app"":""Mail"",""title"":""old"",""time"":1}]")
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
             Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance
             main.Show()
@@ -21,10 +23,11 @@ Public Class NotifyTests
             Assert.Equal(2, lst.Items.Count)
             lst.SelectedItem = lst.Items.Cast(Of AirDevice)().First(Function(d) d.SerialNumber = "9A271FFAZ00")
             Dim dgv = page.Controls.Find("pnlDatagridview", True)(0).Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of tbDataGridViewEx)()).First()
-            WaitFor(Function() dgv.Rows.Count = 1)
-            Assert.Equal("Mail", CType(dgv.Rows(0), AirClient.AirDataGridViewRow).tbTitle)
-            IO.File.WriteAllText(IO.Directory.CreateDirectory(IO.Path.Combine(data, "phones", "9A271FFAZ00", "incoming")).FullName & "/n.json", "{""type"":""notify"",""app"":""Chat"",""title"":""Ann"",""text"":""hi""}")
             WaitFor(Function() dgv.Rows.Count = 2)
+            Assert.Equal("Calendar", CType(dgv.Rows(0), AirClient.AirDataGridViewRow).tbTitle)
+            Assert.Equal("new ", CType(dgv.Rows(1), AirClient.AirDataGridViewRow).tbContent)
+            IO.File.WriteAllText(IO.Directory.CreateDirectory(IO.Path.Combine(data, "phones", "9A271FFAZ00", "incoming")).FullName & "/n.json", "{""type"":""notify"",""app"":""Chat"",""title"":""Ann"",""text"":""hi""}")
+            WaitFor(Function() dgv.Rows.Count = 3)
             Assert.Equal("Ann hi", CType(dgv.Rows(0), AirClient.AirDataGridViewRow).tbContent)
             ' The other phone chosen: this phone's rows leave the page, and Clear does not act on the app chosen here.
             dgv.Rows(0).Selected = True

@@ -68,11 +68,12 @@ public class AirDeviceManager : IEnumerable<AirDevice>, IContactsInterface
     }
 
     /// <summary>
-    /// Keeps the phones still bound (their details refreshed), adds the new ones, drops the gone ones.
+    /// Keeps the phones still bound (their details refreshed; a renamed one is a change of the device),
+    /// adds the new ones, drops the gone ones.
     /// </summary>
     public void Update(JArray details)
     {
-        List<AirDevice> added = new List<AirDevice>(), removed;
+        List<AirDevice> added = new List<AirDevice>(), renamed = new List<AirDevice>(), removed;
         lock (mDevices)
         {
             foreach (JObject jo in details)
@@ -86,7 +87,12 @@ public class AirDeviceManager : IEnumerable<AirDevice>, IContactsInterface
                     added.Add(dev);
                 }
 
+                string name = dev.NickName;
                 dev.Load(jo);
+                if (name != null && name != dev.NickName)
+                {
+                    renamed.Add(dev);
+                }
             }
 
             removed = mDevices.Where(d => !details.Any(j => (string)j["serial"] == d.SerialNumber)).ToList();
@@ -95,6 +101,7 @@ public class AirDeviceManager : IEnumerable<AirDevice>, IContactsInterface
 
         added.ForEach(d => OnAirDeviceAdded?.Invoke(d));
         removed.ForEach(d => OnAirDeviceRemoved?.Invoke(d));
+        renamed.ForEach(mSocket.RaiseDeviceStatusChanges);
     }
 
     public void ClearDevices()

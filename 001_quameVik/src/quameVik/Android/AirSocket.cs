@@ -239,6 +239,14 @@ public partial class AirSocket
         }
     }
 
+    /// <summary>
+    /// The lists of the phones hear of a change of the device (its state or its name).
+    /// </summary>
+    internal void RaiseDeviceStatusChanges(AirDevice dev)
+    {
+        DeviceStatusChanges?.Invoke(dev.AirSocket, new AirDeviceStatusArgs { Device = dev });
+    }
+
     private void Dispatch(JObject ev)
     {
         string type = (string)ev["type"];
@@ -287,7 +295,7 @@ public partial class AirSocket
                 return;
             case "status":
                 dev.IsLogin = (bool)data["online"];
-                DeviceStatusChanges?.Invoke(dev.AirSocket, new AirDeviceStatusArgs { Device = dev });
+                RaiseDeviceStatusChanges(dev);
                 return;
             case "backup":
                 dev.AirSocket.OnAirBackup?.Invoke(dev.AirSocket, new AirCloudModelKeyEventArgs { Key = (string)data["key"] });
