@@ -306,6 +306,11 @@ Public Class frmUSBWeb
             Me.Invoke(Sub()
                           '当重启adb时，
                           '防止处理状态中一个设备出现状态后
+                          If Not UsbDeviceDetector.GetInstance().ContainsDevice(e.UsbDevice.DeviceID) Then
+                              ' A phone adb no longer lists is unplugged.
+                              Me.wbFeedback.GetMainBrowser().GetMainFrame().ExecuteJavaScriptAsync("removeDevice(" + ToJsString(e.UsbDevice.DeviceID) + ")")
+                              Exit Sub
+                          End If
                           TryFristDeviceWebsocketAirMirror()
                       End Sub)
 

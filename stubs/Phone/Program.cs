@@ -481,6 +481,12 @@ public class PhoneServer
                 File.WriteAllText(json, device.ToString());
                 break;
             case "ping":
+                // A phone whose app is not running ("online": false) does not answer.
+                if ((bool?)JObject.Parse(File.ReadAllText(Path.Combine(Dir(serial), "device.json")))["online"] == false)
+                {
+                    throw new IOException("the phone does not answer");
+                }
+
                 break;
             default:
                 throw new ArgumentException("unknown command " + cmd);

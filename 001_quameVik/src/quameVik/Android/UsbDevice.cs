@@ -20,6 +20,8 @@ public partial class UsbDevice
 
     public bool IsUnauthorized => State == AndroidDeviceState.unauthorized;
 
+    public bool IsConnecting => State == AndroidDeviceState.AirConnection || State == AndroidDeviceState.RegularConnection;
+
     public bool IsAirConnect => State == AndroidDeviceState.AirConnection || State == AndroidDeviceState.AirOK;
 
     /// <summary>

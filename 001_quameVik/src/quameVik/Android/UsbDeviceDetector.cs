@@ -61,19 +61,22 @@ public class UsbDeviceDetector
         lock (AdbDevices) return AdbDevices.TryGetValue(id, out UsbDevice dev) ? dev : null;
     }
 
+    /// <summary>
+    /// USBDebugging (the page asks to connect a phone with USB debugging on) starts its connection.
+    /// </summary>
     public void SetStateWithDeviceID(string id, AndroidDeviceState state, Action<UsbDevice> callback)
     {
         UsbDevice dev = GetUsbDevice(id);
         if (dev != null)
         {
             callback?.Invoke(dev);
-            SetState(dev, state);
+            SetState(dev, state != AndroidDeviceState.USBDebugging ? state : dev.IsAirDevice ? AndroidDeviceState.AirConnection : AndroidDeviceState.RegularConnection);
         }
     }
 
     /// <summary>
     /// Connects a listed phone (through the account when it is one of its phones); false when
-    /// adb does not list it, so its driver is missing.
+    /// adb does not list it, so its driver is missing. A phone already connecting goes on.
     /// </summary>
     public bool ResetStateWithDeviceID(string id, bool blnHasAirDevice, AirDevice device)
     {
@@ -84,14 +87,39 @@ public class UsbDeviceDetector
             return false;
         }
 
-        SetState(dev, blnHasAirDevice || device != null ? AndroidDeviceState.AirConnection : AndroidDeviceState.RegularConnection);
+        if (!dev.IsConnecting)
+        {
+            SetState(dev, blnHasAirDevice || device != null || dev.IsAirDevice ? AndroidDeviceState.AirConnection : AndroidDeviceState.RegularConnection);
+        }
+
         return true;
     }
 
+    /// <summary>
+    /// Tells the new state; a phone that starts connecting is then asked whether it answers.
+    /// </summary>
     private void SetState(UsbDevice dev, AndroidDeviceState state)
     {
         dev.State = state;
         OnUsbStateChanged?.Invoke(this, new UsbDeviceEventArgs { UsbDevice = dev });
+        if (dev.IsConnecting)
+        {
+            new Thread(() => Answer(dev)) { IsBackground = true }.Start();
+        }
+    }
+
+    /// <summary>
+    /// The phone's app answers over the connection: AirOK; else the phone is back Online, to be asked again.
+    /// </summary>
+    private void Answer(UsbDevice dev)
+    {
+        AirDevice air = new AirDevice { SerialNumber = dev.DeviceID };
+        air.AirSocket = new AirSocket(DesktopCachedData.Instance.AirSocket ?? new AirSocket(), air);
+        bool answered = air.PingPhone(air);
+        if (GetUsbDevice(dev.DeviceID) == dev)
+        {
+            SetState(dev, answered ? AndroidDeviceState.AirOK : AndroidDeviceState.Online);
+        }
     }
 
     /// <summary>
@@ -141,7 +169,14 @@ public class UsbDeviceDetector
         lock (AdbDevices) gones = AdbDevices.Values.Where(d => !seen.Contains(d.DeviceID)).ToList();
         foreach (UsbDevice gone in gones)
         {
-            lock (AdbDevices) AdbDevices.Remove(gone.DeviceID);
+            lock (AdbDevices)
+            {
+                if (!AdbDevices.Remove(gone.DeviceID))
+                {
+                    continue; // a run beside this one dropped it
+                }
+            }
+
             gone.State = AndroidDeviceState.Disconnected;
             OnUsbChanged?.Invoke(this, new UsbDeviceEventArgs { UsbDevice = gone });
         }
