@@ -309,6 +309,7 @@ Public Class frmUSBWeb
                           If Not UsbDeviceDetector.GetInstance().ContainsDevice(e.UsbDevice.DeviceID) Then
                               ' A phone adb no longer lists is unplugged.
                               Me.wbFeedback.GetMainBrowser().GetMainFrame().ExecuteJavaScriptAsync("removeDevice(" + ToJsString(e.UsbDevice.DeviceID) + ")")
+                              Me.mStatDevices.Remove(e.UsbDevice.DeviceID)
                               Exit Sub
                           End If
                           TryFristDeviceWebsocketAirMirror()
@@ -575,7 +576,8 @@ Public Class frmUSBWeb
                 If objpair.Value Is Nothing Then
                     Continue For
                 End If
-                UpdateDeviceView(objpair.Value, USBWebState.None)
+                ' A phone keeps the state the page was last told (a phone plugged in beside it is no reason to drop it).
+                UpdateDeviceView(objpair.Value, If(Me.mStatDevices.ContainsKey(objpair.Key), Me.mStatDevices(objpair.Key), USBWebState.None))
             Next
             ' This is set whenever the list is non-empty, even if every entry was Nothing.
             UsbDeviceDetector.GetInstance.IsTimingEnabled = True

@@ -152,7 +152,16 @@ public class UsbDeviceDetector
             {
                 dev = new UsbDevice { DeviceID = parts[0], ProductModel = model, State = state };
                 dev.IsAirDevice = DesktopCachedData.Instance.AirSocket?.DeviceController.GetDevice(parts[0]) != null;
-                lock (AdbDevices) AdbDevices[dev.DeviceID] = dev;
+                lock (AdbDevices)
+                {
+                    if (AdbDevices.ContainsKey(dev.DeviceID))
+                    {
+                        continue; // a run beside this one added it
+                    }
+
+                    AdbDevices[dev.DeviceID] = dev;
+                }
+
                 OnUsbChanged?.Invoke(this, new UsbDeviceEventArgs { UsbDevice = dev });
                 if (dev.IsUnauthorized)
                 {
