@@ -613,10 +613,11 @@ Partial Public Class frmAndroidFile
     Private Sub lvw_AfterLabelEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LabelEditEventArgs)
         Dim f As AndroidFileEntry = CType(sender, ListView).Items(e.Item).Tag
         If f Is Nothing Then
-            ' The new folder's row: an empty or bad name makes no folder.
+            ' The new folder's row: an empty or bad name, or a file's, makes no folder.
             Dim strName As String = If(e.Label, mCurrentDefaultNewFolderName).Trim()
             e.CancelEdit = True
-            If strName <> "" AndAlso Not ContainSpecialChar(strName) Then m_objDevice.CreateDirectory(GetUploadTargetPath().TrimEnd("/"c) & "/" & strName)
+            Dim strPath As String = GetUploadTargetPath().TrimEnd("/"c) & "/" & strName
+            If strName <> "" AndAlso Not ContainSpecialChar(strName) AndAlso Not m_objDevice.FileExists(strPath) Then m_objDevice.CreateDirectory(strPath)
             UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
             Return
         End If

@@ -504,7 +504,7 @@ Public Class frmDownloading
         BeginInvoke(CType(Sub()
                               Dim row As DataGridViewRow = GetRowByInstallArgs(e.InstallArgs)
                               If row Is Nothing Then Return
-                              ' A failed download keeps its row, with its error (Show error) in Data.
+                              ' A failed download keeps its row, with its error in Data.
                               If e.Value IsNot Nothing AndAlso e.Value.InstallState = InstallState.Failed Then
                                   row.Cells("Status").Value = TranslationService.Translate(DownloadState.Failed)
                               Else

@@ -64,8 +64,9 @@ Public Class FileTests
                 edit("Holiday")
                 Assert.True(IO.Directory.Exists(folder))
                 Assert.Contains("Holiday", tree.SelectedNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
-                ' A name that a file beside it has is refused: nothing on the phone changes.
+                ' A name that a file beside it has is refused (a rename, a new folder): nothing on the phone changes.
                 rename("Holiday", "readme.txt")
+                edit("readme.txt")
                 Assert.True(IO.Directory.Exists(folder))
                 Assert.Equal("A file on the Pixel.", IO.File.ReadAllText(IO.Path.Combine(folder, "..", "readme.txt")).Trim())
                 Assert.Contains("Holiday", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
