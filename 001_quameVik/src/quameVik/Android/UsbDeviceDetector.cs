@@ -89,7 +89,7 @@ public class UsbDeviceDetector
 
         if (!dev.IsConnecting)
         {
-            SetState(dev, blnHasAirDevice || device != null || dev.IsAirDevice ? AndroidDeviceState.AirConnection : AndroidDeviceState.RegularConnection);
+            SetState(dev, blnHasAirDevice || device != null ? AndroidDeviceState.AirConnection : AndroidDeviceState.RegularConnection);
         }
 
         return true;
@@ -114,7 +114,7 @@ public class UsbDeviceDetector
     private void Answer(UsbDevice dev)
     {
         AirDevice air = new AirDevice { SerialNumber = dev.DeviceID };
-        air.AirSocket = new AirSocket(DesktopCachedData.Instance.AirSocket ?? new AirSocket(), air);
+        air.AirSocket = new AirSocket(DesktopCachedData.Instance.AirSocket, air);
         bool answered = air.PingPhone(air);
         if (GetUsbDevice(dev.DeviceID) == dev)
         {
