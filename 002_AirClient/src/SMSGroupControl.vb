@@ -50,12 +50,14 @@ Public Class SMSGroupControl
         If inSelectGroupId = -1 AndAlso lstGroups.SelectedItem IsNot Nothing Then inSelectGroupId = DirectCast(lstGroups.SelectedItem, AirSMSGroup).GroupId
         groups = groups.ToList()
         groups.Where(Function(g) g.GroupId = inSelectGroupId).ToList().ForEach(Sub(g) g.UnReadMessageCount = 0)
+        Dim intTop As Integer = lstGroups.TopIndex
         mShowing = True
         lstGroups.BeginUpdate()
         lstGroups.Items.Clear()
         lstGroups.Items.AddRange(groups.ToArray())
         lstGroups.SelectedItem = groups.FirstOrDefault(Function(g) g.GroupId = inSelectGroupId)
         lstGroups.EndUpdate()
+        lstGroups.TopIndex = intTop
         mShowing = False
     End Sub
 
