@@ -421,7 +421,7 @@ Public Class frmPhoneCall
 
 
     Public Sub AddExternalPhoneNumber(strPhoneNumber As String)
-        Me.ucHistory.AddPhoneNumber(strPhoneNumber)
+        Me.ucHistory.PhoneNumber = strPhoneNumber
         Me.ShowCallHistory()
 
         Me.ShowPhoneNumber(strPhoneNumber)

@@ -51,6 +51,7 @@ Public Class PhoneCallTests
 
                 ' A number sent to the tab (a contact's Call) opens the call history window: this phone's calls, closed by its ×.
                 host.ShowPhoneCall(Nothing, "5505")
+                Assert.Equal({"5505", "5501"}, page.Controls.Find("pnlHistory", True)(0).Controls.OfType(Of DataGridView)().Single().Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value))
                 Dim history = Application.OpenForms.OfType(Of AirClient.frmCallMessageRecord)().Last()
                 Dim dgvHistory = history.Controls.Find("pnlDatagridview", True)(0).Controls.OfType(Of quameVik.Components.tbDataGridViewEx)().First(Function(g) g.DeviceInfo.SerialNumber = dev.SerialNumber)
                 WaitFor(Function() dgvHistory.Rows.Count > 0)
