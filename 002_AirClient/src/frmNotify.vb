@@ -368,18 +368,22 @@ Public Class frmNotify : Inherits frmAirBase
         mDeviceSelectButton.lstDevice.BringToFront()
         AddHandler mDeviceSelectButton.lstDevice.SelectedIndexChanged, AddressOf lstDevice_SelectedIndexChanged
         InitDevices()
+        mDeviceSelectButton.lstDevice.SelectedItem = mDeviceSelectButton.Device
     End Sub
 
     Private Sub lstDevice_SelectedIndexChanged(sender As Object, e As EventArgs)
         Dim dev As AirDevice = mDeviceSelectButton.lstDevice.SelectedItem
         If dev Is Nothing Then Return
-        ' Another phone: its rows replace the last one's (the Loading view is not dropped as a repeat), and Clear waits for one of its apps (not the last phone's).
+        ' Another phone: its rows replace the last one's (the Loading view is not dropped as a repeat), no app of either is chosen by the grids on the way, and Clear waits for one of its apps (not the last phone's).
         mViewStyleNow = ViewStyle.None
         mDeviceSelectButton.cbSelect.Checked = False
         mDeviceSelectButton.SelectDevice(dev)
         Dim args As New AirEventArgs With {.Device = dev}
+        mDonotAllowSelect = True
         mDeviceSelectButton_OnDeviceSelectedChange(mDeviceSelectButton, args)
         OnDeviceSelectedChange(mDeviceSelectButton, args)
+        GetDataGridViewByDev(dev, True).ClearSelection()
+        mDonotAllowSelect = False
         If mAppInfoNow?.Device IsNot dev Then DisableRemove()
     End Sub
 

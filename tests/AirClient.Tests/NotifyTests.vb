@@ -21,6 +21,8 @@ Public Class NotifyTests
             Dim page As AirClient.frmNotify = AirClient.frmNotify.Instance
             Dim lst = page.Controls.Find("pnlDevice", True)(0).Controls.OfType(Of ListBox)().First()
             Assert.Equal(2, lst.Items.Count)
+            ' It opens on the main window's phone, not on the hint to install the app.
+            Assert.False(page.Controls.Find("UcGuidanceBindingDevice1", True)(0).Visible)
             lst.SelectedItem = lst.Items.Cast(Of AirDevice)().First(Function(d) d.SerialNumber = "9A271FFAZ00")
             Dim dgv = page.Controls.Find("pnlDatagridview", True)(0).Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of tbDataGridViewEx)()).First()
             WaitFor(Function() dgv.Rows.Count = 2)
