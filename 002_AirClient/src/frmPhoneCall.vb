@@ -421,7 +421,6 @@ Public Class frmPhoneCall
 
 
     Public Sub AddExternalPhoneNumber(strPhoneNumber As String)
-        Me.ucHistory.PhoneNumber = strPhoneNumber
         Me.ShowCallHistory()
 
         Me.ShowPhoneNumber(strPhoneNumber)
