@@ -6,8 +6,7 @@ Imports quameVik.Components
 Public Class CallRecordsTests
     <Fact>
     Public Sub ThePageListsTheChosenPhonesCallsAndARecordDeletedThroughItsRowLeavesThePhone()
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         IO.File.WriteAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "calls.json"), "[{""id"":1,""number"":""5551"",""type"":2,""date"":1700000000000,""duration"":3},{""id"":2,""number"":""5552"",""type"":2,""date"":1700000001000,""duration"":3}]")
         Dim server As PhoneServer = Nothing
         Dim url As String = StartPhone(server, data)

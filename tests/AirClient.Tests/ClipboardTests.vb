@@ -5,8 +5,7 @@ Imports quameVik.Android
 Public Class ClipboardTests
     <Fact>
     Public Sub TextCopiedOnThePCReachesThePhone()
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         Dim server As PhoneServer = Nothing
         DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
         Try

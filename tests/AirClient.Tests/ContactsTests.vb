@@ -6,8 +6,7 @@ Imports quameVik.Components
 Public Class ContactsTests
     <Fact>
     Public Sub TheContactsPageListsShowsFiltersAndCallsTheMainPhonesContacts()
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         Dim server As PhoneServer = Nothing
         DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
         Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance

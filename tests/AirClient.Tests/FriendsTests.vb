@@ -5,8 +5,7 @@ Imports quameVik.Components
 ''' <summary>The home page's friends and the tool window's title: the friends listed, a file dropped on a friend, a friend removed; the phone renamed, the window closed.</summary>
 Public Class FriendsTests
     Private Shared Sub WithData(job As Action(Of String))
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         Dim server As PhoneServer = Nothing
         DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
         Try

@@ -35,8 +35,7 @@ Public Class HomeTests
 
     <Fact>
     Public Sub TheListShowsItsEntriesTitlesAndFollowsARenamedPhone()
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         Dim server As PhoneServer = Nothing
         DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
         Try

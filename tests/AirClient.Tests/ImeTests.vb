@@ -8,8 +8,7 @@ Imports quameVik.Android
 Public Class ImeTests
     ''' <summary>Signs in to a copy of the sample data (changed by change), opens the phone's input method and waits for its start.</summary>
     Private Sub WithIme(serial As String, change As Action(Of String), test As Action(Of AirClient.frmAirTabControl, AirClient.ucAirIme, String))
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         IO.File.Delete(IO.Path.Combine(data, "phones", serial, "log.txt"))
         change?.Invoke(data)
         Dim server As PhoneServer = Nothing

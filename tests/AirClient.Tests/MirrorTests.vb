@@ -8,8 +8,7 @@ Imports quameVik.Android
 Public Class MirrorTests
     <Fact>
     Public Sub TheMirrorWindowShowsThePhonesScreen()
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         Dim log = IO.Path.Combine(data, "phones", "9A271FFAZ00", "log.txt")
         IO.File.Delete(log)
         Dim server As PhoneServer = Nothing

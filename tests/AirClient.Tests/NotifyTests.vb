@@ -6,8 +6,7 @@ Imports quameVik.Components
 Public Class NotifyTests
     <Fact>
     Public Sub TheMessageCentreShowsAPhonesNotificationsByAppAndAPushedOne()
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         Dim server As PhoneServer = Nothing
         Dim url As String = StartPhone(server, data)
         DesktopCachedData.Instance.AirSocket = New AirSocket(url)
@@ -49,8 +48,7 @@ Public Class NotifyTests
 
     <Fact>
     Public Sub AChosenAppsNotificationsAreReadAndClearTakesThemOffThePhone()
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         Dim server As PhoneServer = Nothing
         DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
         Dim main As AirClient.FrmMain = AirClient.FrmMain.Instance

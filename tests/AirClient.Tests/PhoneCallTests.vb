@@ -5,8 +5,7 @@ Imports quameVik.Android
 Public Class PhoneCallTests
     <Fact>
     Public Sub ANumberDialledReachesThePhoneAndIsListedAndABatchDialsEachNumberAfterTheLastCallEnded()
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         Dim server As PhoneServer = Nothing
         Dim url As String = StartPhone(server, data)
         DesktopCachedData.Instance.AirSocket = New AirSocket(url)

@@ -16,6 +16,13 @@ Friend Module PhoneStandIn
         Return "http://127.0.0.1:" & port
     End Function
 
+    ''' <summary>A copy of the sample data in a new temporary folder, for a test that changes it.</summary>
+    Friend Function SampleDataCopy() As String
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Return data
+    End Function
+
     ''' <summary>The adb stand-in of this checkout (stubs/adb).</summary>
     Friend Function AdbStandIn() As String
         Dim dir As String = IO.Path.GetDirectoryName(GetType(PhoneServer).Assembly.Location)

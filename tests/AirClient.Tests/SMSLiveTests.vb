@@ -10,8 +10,7 @@ Public Class SMSLiveTests
 
     ''' <summary>Signs in to a stand-in on a copy of the sample data and opens the SMS page on the phone with conversation groupID chosen.</summary>
     Private Sub OnPage(groupID As Integer, job As Action(Of PhoneServer, AirClient.frmAndroidSMS, ListBox, ListBox, String))
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        My.Computer.FileSystem.CopyDirectory(SampleData, data)
+        Dim data As String = SampleDataCopy()
         Dim server As PhoneServer = Nothing
         Dim socket As New AirSocket(StartPhone(server, data))
         Try
