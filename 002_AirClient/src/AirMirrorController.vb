@@ -21,6 +21,11 @@ Public Class AirMirrorController
     ''' <summary>Starts the phone app and opens its channel; AirMirroException(ADBConnectionTimeout) when it does not answer in 5 seconds.</summary>
     Public Function Start(id As String) As Task
         Return Task.Run(Sub()
+                            ' The phone's old channel is dropped: only the one this start opens counts.
+                            SyncLock mClients
+                                Client(id)?.Close()
+                                mClients.Remove(id)
+                            End SyncLock
                             Status.ADB.Execute(id, $"shell am start -n {Constants.PackageName}/{Constants.ActivityName}")
                             Dim port As Integer
                             If Not Integer.TryParse(Status.ADB.Execute(id, $"forward tcp:0 localabstract:{Constants.PackageName}").Trim(), port) Then Throw New AirMirroException(AirErrorCode.ADBConnectionTimeout)

@@ -43,6 +43,7 @@ Public Class ucAirImeUSBGuide
             '引导的正常性，所以选择第一台设备Plugins(0)
             Await Task.Delay(500)
             Await StartADBAirMirror(Plugins(0).ID)
+            RaiseEvent OnUSBStartAirIMESuccess(Me, EventArgs.Empty)
 
         Catch ex1 As AirMirroException
             '处理等待超时的情况

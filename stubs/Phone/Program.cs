@@ -1,12 +1,14 @@
 // Stand-in for the phones (Android devices) and for the account and push servers.
 // It plays the phones of data/phones/<serial>/ over HTTP + JSON on 127.0.0.1:<port>, stores what
 // the client changes, and pushes what arrives on a phone (files dropped into its incoming/ folder,
-// or lines typed on the console). Start: mono Phone.exe <port> [data folder]
+// or lines typed on the console), and the phone's app for adb (stubs/adb), which finds it through the file url
+// in the data folder. Start: mono Phone.exe <port> [data folder]
 using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Linq;
 using System.Net;
+using System.Net.Sockets;
 using System.Security.Cryptography;
 using System.Text;
 using System.Threading;
@@ -22,6 +24,8 @@ public class PhoneServer
     private int mSeq;
     private readonly Dictionary<string, string> mSessions = new Dictionary<string, string>(); // account: its newest sign-in
     private string mPhones; // the phones' details as last pushed
+    private readonly HashSet<string> mStarted = new HashSet<string>(); // the phones whose app adb started
+    private readonly List<TcpClient> mChannels = new List<TcpClient>(); // the channels the apps took
 
     /// <summary>
     /// A premium account; the stand-in answers unpaid unless a test sets it.
@@ -79,6 +83,7 @@ public class PhoneServer
     public void Start()
     {
         mListener.Start();
+        File.WriteAllText(Path.Combine(mRoot, "url"), mListener.Prefixes.First());
         new Thread(() =>
         {
             while (!mStopped)
@@ -480,6 +485,30 @@ public class PhoneServer
                 device["name"] = req["name"];
                 File.WriteAllText(json, device.ToString());
                 break;
+            case "start":
+                mStarted.Add(serial);
+                Log(serial, "app started");
+                break;
+            case "forward":
+                // The started app takes the channel on a local port; one that does not answer ("online": false) refuses it.
+                if (!mStarted.Contains(serial) || (bool?)JObject.Parse(File.ReadAllText(Path.Combine(Dir(serial), "device.json")))["online"] == false)
+                {
+                    throw new IOException("the phone's app does not answer");
+                }
+
+                TcpListener channel = new TcpListener(IPAddress.Loopback, 0);
+                channel.Start();
+                channel.BeginAcceptTcpClient(r =>
+                {
+                    lock (mChannels)
+                    {
+                        mChannels.Add(channel.EndAcceptTcpClient(r));
+                    }
+
+                    channel.Stop();
+                    Log(serial, "channel open");
+                }, null);
+                return ((IPEndPoint)channel.LocalEndpoint).Port;
             case "ping":
                 // A phone whose app is not running ("online": false) does not answer.
                 if ((bool?)JObject.Parse(File.ReadAllText(Path.Combine(Dir(serial), "device.json")))["online"] == false)

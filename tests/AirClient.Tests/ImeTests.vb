@@ -67,24 +67,45 @@ Public Class ImeTests
                 End Sub)
     End Sub
 
-    <Fact>
-    Public Sub APhoneOnUsbShowsItsGuideAndSkipGoesToTheInput()
+    ''' <summary>WithIme for the phone on USB, adb played by its stand-in on the same data (its device.json changed by change), its guide not yet skipped.</summary>
+    Private Sub WithUsbIme(change As Action(Of String), test As Action(Of AirClient.ucAirIme))
         AirSetting.AdbPath = AdbStandIn()
+        GetType(AirClient.ucAirIme).GetField("SkipUSBGuide", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, 0) ' as at the program's start
         Try
             WithIme("R58M12ABCDE", Sub(data)
+                                       change?.Invoke(IO.Path.Combine(data, "phones", "R58M12ABCDE", "device.json"))
                                        Environment.SetEnvironmentVariable("PHONE_DATA", data)
                                        UsbDeviceDetector.GetInstance().Detect()
-                                   End Sub,
-                    Sub(host, ime, log)
-                        Dim guide = Assert.IsType(Of AirClient.ucAirImeUSBGuide)(Shown(ime))
-                        Assert.Equal({"btnSkip", "btnStartUSB", "lblSubTitle", "lblTitle", "picAutoSwitch"}, guide.Controls.Cast(Of Control)().Where(Function(c) c.Visible).Select(Function(c) c.Name).OrderBy(Function(n) n))
-                        CType(guide.Controls("btnSkip"), Button).PerformClick()
-                        Assert.IsType(Of AirClient.ucAirImeInput)(Shown(ime))
-                    End Sub)
+                                   End Sub, Sub(host, ime, log) test(ime))
         Finally
             UsbDeviceDetector.GetInstance().Detect()
             Environment.SetEnvironmentVariable("PHONE_DATA", Nothing)
             AirSetting.AdbPath = Nothing
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub APhoneOnUsbShowsItsGuideAndSkipGoesToTheInput()
+        WithUsbIme(Nothing,
+                   Sub(ime)
+                       Dim guide = Assert.IsType(Of AirClient.ucAirImeUSBGuide)(Shown(ime))
+                       Assert.Equal({"btnSkip", "btnStartUSB", "lblSubTitle", "lblTitle", "picAutoSwitch"}, guide.Controls.Cast(Of Control)().Where(Function(c) c.Visible).Select(Function(c) c.Name).OrderBy(Function(n) n))
+                       CType(guide.Controls("btnSkip"), Button).PerformClick()
+                       Assert.IsType(Of AirClient.ucAirImeInput)(Shown(ime))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StartOnTheUsbGuideGoesToTheInputWhenThePhoneAnswersAndFailsWhenNot()
+        For Each online In {True, False}
+            WithUsbIme(Sub(device) If Not online Then IO.File.WriteAllText(device, IO.File.ReadAllText(device).Replace("""usb""", """online"": false, ""usb""")),
+                       Sub(ime)
+                           Dim guide = Assert.IsType(Of AirClient.ucAirImeUSBGuide)(Shown(ime))
+                           CType(guide.Controls("btnStartUSB"), Button).PerformClick()
+                           WaitFor(Function() TypeOf Shown(ime) Is AirClient.ucAirImeInput OrElse guide.Controls("btnHint").Visible)
+                           Assert.Equal(online, TypeOf Shown(ime) Is AirClient.ucAirImeInput)
+                           Assert.Equal(Not online, guide.Controls("btnHint").Visible)
+                       End Sub)
+        Next
     End Sub
 End Class
