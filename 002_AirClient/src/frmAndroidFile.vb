@@ -279,7 +279,14 @@ Partial Public Class frmAndroidFile
     ''' <remarks></remarks> 
     Private Sub UpdateTreeNode(node As TreeNode, blnLoadDetail As Boolean, blnLoadTreeNode As Boolean, Optional bisRefresh As Boolean = False)
         Dim strPath As String = node.Tag
-        Dim lstFiles As List(Of AndroidFileEntry) = (From jo In m_objDevice.GetFolder(strPath) Select New AndroidFileEntry(strPath, jo)).ToList()
+        Dim lstFiles As List(Of AndroidFileEntry)
+        Try
+            lstFiles = (From jo In m_objDevice.GetFolder(strPath) Select New AndroidFileEntry(strPath, jo)).ToList()
+        Catch ex As InvalidOperationException When node.Parent IsNot Nothing
+            ' The folder has gone from the phone: its parent is shown as the phone holds it now.
+            If tvwLeft.SelectedNode Is node.Parent Then UpdateTreeNode(node.Parent, True, True) Else tvwLeft.SelectedNode = node.Parent
+            Return
+        End Try
         If blnLoadTreeNode Then
             ClearTreeNode(node)
             AddTreeNodeList(node, (From f In lstFiles Where f.IsDirectory Select CType(CreateTreeNode(f.FullName, f.Name, TreeNodeType.FileSystem, f), TreeNode)).ToList())
@@ -486,7 +493,12 @@ Partial Public Class frmAndroidFile
     End Sub
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click, tsmiDownLoadToPC.Click
-        DownloadItems(SelectedEntries(), RegistryHelper.PCDownloadPath)
+        Try
+            DownloadItems(SelectedEntries(), RegistryHelper.PCDownloadPath)
+        Catch ex As InvalidOperationException
+            ' A folder that has gone from the phone: the page shows the folder as the phone holds it now.
+            UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
+        End Try
     End Sub
 
     ''' <summary>
@@ -630,7 +642,11 @@ Partial Public Class frmAndroidFile
             OnAfterLabelEditFileExistsed(CType(sender, ListView).Items(e.Item), e)
             Return
         End If
-        m_objDevice.RenameFile(f.FullName, e.Label)
+        Try
+            m_objDevice.RenameFile(f.FullName, e.Label)
+        Catch ex As InvalidOperationException
+            ' The file has gone from the phone: the refresh below no longer lists it.
+        End Try
         e.CancelEdit = True
         UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
     End Sub

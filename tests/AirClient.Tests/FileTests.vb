@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The phone files' job: the browser lists the phone's folders, downloads a file through the transfer list, makes and deletes folders on the phone, and refuses a name that is taken.</summary>
+''' <summary>The phone files' job: the browser lists the phone's folders, downloads a file through the transfer list, makes and deletes folders on the phone, refuses a name that is taken, and shows what the phone holds when a file or folder has gone from it.</summary>
 Public Class FileTests
     <Fact>
     Public Sub TheFileBrowserListsAFolderAndDownloadsAFile()
@@ -74,6 +74,21 @@ Public Class FileTests
                 lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Holiday").Selected = True
                 button("Delete").PerformClick()
                 Assert.False(IO.Directory.Exists(folder))
+                Assert.DoesNotContain("Holiday", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                ' A file or folder gone from the phone since it was listed, renamed, clicked in the tree or exported: the page shows what the phone holds.
+                IO.File.WriteAllText(folder & ".txt", "x")
+                edit("Holiday")
+                IO.File.Delete(folder & ".txt")
+                rename("Holiday.txt", "Trip.txt")
+                Assert.DoesNotContain("Holiday.txt", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                IO.Directory.Delete(folder)
+                tree.SelectedNode = tree.SelectedNode.Nodes("/Download/Holiday")
+                Assert.Equal("/Download", tree.SelectedNode.Name)
+                Assert.DoesNotContain("Holiday", tree.SelectedNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                edit("Holiday")
+                IO.Directory.Delete(folder)
+                lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Holiday").Selected = True
+                button("Export").PerformClick()
                 Assert.DoesNotContain("Holiday", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                 button("Up").PerformClick()
                 Assert.Same(tree.Nodes(0), tree.SelectedNode)
