@@ -141,10 +141,10 @@ Partial Public Class frmAirCloud
     Private Sub OnBackup(dev As AirDevice, type As AirCloudType, cloud As AirCloud)
         Me.ShowBackuping()
         If dev.AirSocket IsNot Nothing Then
-            dev.AirSocket.SendCloudMsg()
-            dev.CloudItem.IsCancel = False
             Dim t As New Thread(Sub()
                                     Try
+                                        dev.AirSocket.SendCloudMsg()
+                                        dev.CloudItem.IsCancel = False
                                         dev.PullBackup(AddressOf BackupFolderOf, Sub(p) Me.BeginInvoke(Sub() Me.lnkProgress.Text = p & "%"))
                                         Me.BeginInvoke(New Action(AddressOf ShowBackupResult))
                                     Catch ex As Exception When TypeOf ex Is Net.WebException OrElse TypeOf ex Is IOException
@@ -349,6 +349,9 @@ Partial Public Class frmAirCloud
     Private Sub ShowFailed(blnHasLink As Boolean)
         UIHelper.SetHint(Me.btnHint, Me.lang.AC_FAILED_HINT)
         Me.HideLoading()
+        ' Back up takes the progress link's place, to try again.
+        Me.lnkProgress.Hide()
+        Me.btnStartBackup.Show()
     End Sub
 
     Private Sub lnkOpenFolder_LinkClicked(sender As Object, e As EventArgs)

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The backup tab's job: Back up brings the phone's new photos into the photo backup folder and shows the result; a second run brings only what is new.</summary>
+''' <summary>The backup tab's job: Back up brings the phone's new photos into the photo backup folder and shows the result; a second run brings only what is new; with the phone out of reach it fails, and works again once the phone is back.</summary>
 Public Class BackupTests
     <Fact>
     Public Sub BackUpBringsThePhonesNewPhotosAndShowsTheResult()
@@ -40,6 +40,17 @@ Public Class BackupTests
                 CType(ctl("btnStartBackup"), Button).PerformClick()
                 WaitFor(Function() btnOpenFolder.Visible)
                 Assert.False(IO.File.Exists(photo))
+                ' With the phone out of reach the failure shows; once it is back, Back up works again.
+                server.Stop()
+                CType(ctl("btnStartBackup"), Button).PerformClick()
+                WaitFor(Function() ctl("btnStartBackup").Visible)
+                Assert.True(ctl("btnStartBackup").Visible)
+                Assert.Equal(AirClient.App.Language.AC_FAILED_HINT, ctl("btnHint").Text)
+                server = New PhoneServer(New Uri(url).Port, SampleData)
+                server.Start()
+                CType(ctl("btnStartBackup"), Button).PerformClick()
+                WaitFor(Function() btnOpenFolder.Visible)
+                Assert.True(btnOpenFolder.Visible)
             End Using
         Finally
             IO.Directory.Delete(IO.Path.GetDirectoryName(shot), True)
