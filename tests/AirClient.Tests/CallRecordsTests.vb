@@ -33,7 +33,7 @@ Public Class CallRecordsTests
             Assert.Same(dgv, dgv.Parent.Controls(0))
             Assert.InRange(dgv.Height, 300, 2000)
 
-            ' A click on the selected second row deletes nothing; one on its delete area (under its time) deletes it.
+            ' Clicks on the chosen second row delete nothing and open no edit box; one on its delete area (under its time) deletes it.
             dgv.Rows(1).Selected = True
             Dim top As Integer = dgv.GetRowDisplayRectangle(1, False).Top
             Dim click = Sub(x As Integer)
@@ -42,9 +42,11 @@ Public Class CallRecordsTests
                             Next
                         End Sub
             click(100)
+            click(100)
             Dim sw As Stopwatch = Stopwatch.StartNew()
             WaitFor(Function() sw.ElapsedMilliseconds > 1000)
             Assert.Equal(2, dgv.Rows.Count)
+            Assert.False(dgv.IsCurrentCellInEditMode)
             click(556)
             WaitFor(Function() dgv.Rows.Count = 1)
             Assert.Equal("5552", CType(dgv.Rows(0), AirClient.tbDataGridViewCallRecordsRow).tbTitle)

@@ -45,6 +45,7 @@ namespace quameVik.Components
         {
             this.DeviceInfo = dev;
             this.ColumnHeadersVisible = false;
+            this.ReadOnly = true;
             this.Columns.Add(new DataGridViewTextBoxColumn { AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill });
         }
 
