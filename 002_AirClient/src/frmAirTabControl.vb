@@ -32,6 +32,7 @@ Public Class frmAirTabControl
         Title = If(dev.Name, "")
         mApp = application
         mDev = dev
+        AddHandler dev.AirSocket.Owner.DeviceStatusChanges, AddressOf OnDeviceStatusChanges
         Me.mShowTitle = blnShowTitle
         ' The title is only touched when it must be hidden; otherwise the base form's default
         ' stays.
@@ -224,7 +225,9 @@ Public Class frmAirTabControl
         End Set
     End Property
 
+    ''' <summary>The title shows the phone's name as it is now.</summary>
     Private Sub OnDeviceStatusChanges(sender As Object, e As quameVik.Android.AirDeviceStatusArgs)
+        If e.Device.SerialNumber = mDev.SerialNumber AndAlso Me.IsHandleCreated Then Me.BeginInvoke(Sub() Title = e.Device.NickName)
     End Sub
     ''' <summary>
     ''' 第一次change 在生命周期结束时发出的回调

@@ -83,7 +83,8 @@ Public Class frmClipboard
     Private Sub socket_CallBack(sender As Object, e As quameVik.Android.AirEventArgs)
         If e.EventName <> AirEvent.EVENT_PACKAGE_PHONECLIPBOARD Then Return
         Dim text As String = e.Value("text").ToString()
-        Me.BeginInvoke(Sub() Clipboard.SetText(text))
+        ' As plain text: Mono's SetText marks the text formats as serialized objects, and text copied later by another program could not be read then.
+        Me.BeginInvoke(Sub() Clipboard.SetDataObject(text))
     End Sub
 
 End Class

@@ -38,6 +38,12 @@ Public Class frmMsgCenter
         Me.Activate()
     End Sub
 
+    ''' <summary>Closed, the centre closes its page too (Mono leaves an owned window open), so the page leaves the pushes.</summary>
+    Protected Overrides Sub BeforeFormClose(ByRef pblnCancelClose As Boolean)
+        mNotify?.Close()
+        MyBase.BeforeFormClose(pblnCancelClose)
+    End Sub
+
     Private Sub PlaceNotify(sender As Object, e As EventArgs) Handles Me.Move, pnlContent.Resize
         If mNotify IsNot Nothing AndAlso Not mNotify.IsDisposed Then mNotify.Bounds = Me.pnlContent.RectangleToScreen(Me.pnlContent.ClientRectangle)
     End Sub

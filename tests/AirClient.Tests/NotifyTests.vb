@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports quameVik.Android
 Imports quameVik.Components
 
-''' <summary>The notifications' job: the message centre, opened from the main window, lists a phone's notifications by app, and a pushed one appears.</summary>
+''' <summary>The notifications' job: the message centre, opened from the main window, lists a phone's notifications by app, and a pushed one appears, once also in a centre opened again.</summary>
 Public Class NotifyTests
     <Fact>
     Public Sub TheMessageCentreShowsAPhonesNotificationsByAppAndAPushedOne()
@@ -55,7 +55,13 @@ Public Class NotifyTests
         Try
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
             main.Show()
-            CType(main.Controls.Find("btnNotify", True)(0), Button).PerformClick()
+            ' The centre closed with its × (its list loaded) and opened again.
+            Dim btn = CType(main.Controls.Find("btnNotify", True)(0), Button)
+            btn.PerformClick()
+            Dim first = AirClient.frmMsgCenter.Instance.GetDGVPanel(DesktopCachedData.Instance.AirSocket.DeviceController.GetDevice("R58M12ABCDE").MModelKey).Controls(0)
+            WaitFor(Function() CType(first, tbDataGridViewEx).Rows.Count = 1)
+            AirClient.frmMsgCenter.Instance.Close()
+            btn.PerformClick()
             Dim page As AirClient.frmNotify = AirClient.frmNotify.Instance
             Dim lst = page.Controls.Find("pnlDevice", True)(0).Controls.OfType(Of ListBox)().First()
             lst.SelectedItem = lst.Items.Cast(Of AirDevice)().First(Function(d) d.SerialNumber = "R58M12ABCDE")
@@ -70,6 +76,14 @@ Public Class NotifyTests
             WaitFor(Function() dgv.Rows.Count = 0)
             Assert.Equal(0, dgv.Rows.Count)
             Assert.Empty(Newtonsoft.Json.Linq.JArray.Parse(IO.File.ReadAllText(IO.Path.Combine(data, "phones", "R58M12ABCDE", "notifications.json"))))
+            ' A push reaches the centre opened again once: listed once, counted once.
+            IO.File.WriteAllText(IO.Directory.CreateDirectory(IO.Path.Combine(data, "phones", "R58M12ABCDE", "incoming")).FullName & "/n.json", "{""type"":""notify"",""app"":""Chat"",""title"":""Bob"",""text"":""hi""}")
+            WaitFor(Function() dgv.Rows.Count = 1)
+            Dim sw As Stopwatch = Stopwatch.StartNew()
+            WaitFor(Function() sw.ElapsedMilliseconds > 1000)
+            row = CType(dgv.Rows(0), AirClient.AirDataGridViewRow)
+            Assert.Equal(1, row.tbBadgeNumber)
+            Assert.Single(CType(row.Tag, AirAppInfo).Notifies)
         Finally
             AirClient.frmMsgCenter.Instance.Close()
             main.Close()
