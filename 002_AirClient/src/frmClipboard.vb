@@ -35,10 +35,12 @@ Public Class frmClipboard
 
         Select Case m.Msg
             Case WM_DRAWCLIPBOARD
-                ' Mono's X11 clipboard throws on a clipboard that holds no text (a picture), where Windows gives none: nothing is sent then.
+                ' Mono's X11 clipboard throws on a clipboard that holds no text (a picture), where Windows gives none, and on text
+                ' copied by another program once this one copied text from a box or a grid (Mono marks those formats serialized): nothing is sent then.
                 Try
                     onClipboardChange()
                 Catch ex As ExecutionEngineException
+                Catch ex As Runtime.Serialization.SerializationException
                 End Try
                 ' Forward the notice so later viewers in the chain still see clipboard changes.
                 SendMessage(nextClipboardViewer, m.Msg, m.WParam, m.LParam)

@@ -663,9 +663,9 @@ Public Class frmNotify : Inherits frmAirBase
     Private Sub ThreadGetNotify(dev As AirDevice)
         Try
             Dim lst As List(Of AirNotify) = dev.GetNotifications()
-            Me.BeginInvoke(Sub() lst.OrderBy(Function(msg) msg.Time).ToList().ForEach(Sub(msg) ReceiveNotify(dev, msg)))
+            If Me.IsHandleCreated Then Me.BeginInvoke(Sub() lst.OrderBy(Function(msg) msg.Time).ToList().ForEach(Sub(msg) ReceiveNotify(dev, msg)))
         Catch ex As Net.WebException
-            Me.BeginInvoke(Sub() mListDeviceLoaded.Remove(dev.MModelKey))
+            If Me.IsHandleCreated Then Me.BeginInvoke(Sub() mListDeviceLoaded.Remove(dev.MModelKey))
         End Try
     End Sub
     Private Sub SelectRow(dgvContact As tbDataGridViewEx)
@@ -820,7 +820,7 @@ Public Class frmNotify : Inherits frmAirBase
         DisableRemove()
         Dim thr As New Threading.Thread(Sub()
                                             Dim lstDeleted = lst.Where(Function(n) appInfo.Device.DeleteNotification(n.ID)).ToList()
-                                            Me.BeginInvoke(Sub() EndRemove(appInfo, lstDeleted))
+                                            If Me.IsHandleCreated Then Me.BeginInvoke(Sub() EndRemove(appInfo, lstDeleted))
                                         End Sub) With {.IsBackground = True}
         thr.Start()
     End Sub

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The clipboard's job: a phone's push goes onto the PC's clipboard; text copied on the PC after it reaches the phones through the main window's clipboard window; a picture is not sent.</summary>
+''' <summary>The clipboard's job: a phone's push goes onto the PC's clipboard; text copied on the PC after it reaches the phones through the main window's clipboard window; a picture is not sent; text copied on the PC after a copy in the program leaves the window there.</summary>
 Public Class ClipboardTests
     <Fact>
     Public Sub TextCopiedOnThePCReachesThePhone()
@@ -25,6 +25,18 @@ Public Class ClipboardTests
             Dim file As String = IO.Path.Combine(data, "phones", "9A271FFAZ00", "clipboard.txt")
             WaitFor(Function() IO.File.Exists(file) AndAlso IO.File.ReadAllText(file) = text)
             Assert.Equal(text, IO.File.ReadAllText(file))
+            Assert.True(main.Visible)
+            ' Text copied from a box of the program (it reaches the phones first), then on the PC: the window stays.
+            Using box As New TextBox With {.Text = "copied in the program"}
+                main.Controls.Add(box)
+                box.SelectAll()
+                box.Copy()
+                sw.Restart()
+                WaitFor(Function() sw.ElapsedMilliseconds > 1000)
+            End Using
+            Process.Start("sh", "-c ""printf 'then on the PC' | xclip -selection clipboard >/dev/null 2>&1""").WaitForExit()
+            sw.Restart()
+            WaitFor(Function() sw.ElapsedMilliseconds > 2000)
             Assert.True(main.Visible)
             main.Close()
         Finally

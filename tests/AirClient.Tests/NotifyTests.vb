@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports quameVik.Android
 Imports quameVik.Components
 
-''' <summary>The notifications' job: the message centre, opened from the main window, lists a phone's notifications by app, and a pushed one appears, once also in a centre opened again.</summary>
+''' <summary>The notifications' job: the message centre, opened from the main window, lists a phone's notifications by app, and a pushed one appears, once also in a centre opened again; a list that comes after the centre closed is dropped.</summary>
 Public Class NotifyTests
     <Fact>
     Public Sub TheMessageCentreShowsAPhonesNotificationsByAppAndAPushedOne()
@@ -61,6 +61,8 @@ Public Class NotifyTests
             Dim first = AirClient.frmMsgCenter.Instance.GetDGVPanel(DesktopCachedData.Instance.AirSocket.DeviceController.GetDevice("R58M12ABCDE").MModelKey).Controls(0)
             WaitFor(Function() CType(first, tbDataGridViewEx).Rows.Count = 1)
             AirClient.frmMsgCenter.Instance.Close()
+            ' A list that comes after the centre closed (a slow phone) is dropped, and the program goes on.
+            GetType(AirClient.frmNotify).GetMethod("ThreadGetNotify", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(AirClient.frmNotify.Instance, {DesktopCachedData.Instance.AirSocket.DeviceController.GetDevice("R58M12ABCDE")})
             btn.PerformClick()
             Dim page As AirClient.frmNotify = AirClient.frmNotify.Instance
             Dim lst = page.Controls.Find("pnlDevice", True)(0).Controls.OfType(Of ListBox)().First()
