@@ -286,6 +286,10 @@ Partial Public Class frmAndroidFile
             ' The folder has gone from the phone: its parent is shown as the phone holds it now.
             If tvwLeft.SelectedNode Is node.Parent Then UpdateTreeNode(node.Parent, True, True) Else tvwLeft.SelectedNode = node.Parent
             Return
+        Catch ex As Net.WebException
+            ' The phone is out of reach: the page keeps what it shows.
+            Logger.WriteLine(ex)
+            Return
         End Try
         If blnLoadTreeNode Then
             ClearTreeNode(node)
@@ -495,7 +499,7 @@ Partial Public Class frmAndroidFile
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click, tsmiDownLoadToPC.Click
         Try
             DownloadItems(SelectedEntries(), RegistryHelper.PCDownloadPath)
-        Catch ex As InvalidOperationException
+        Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is Net.WebException
             ' A folder that has gone from the phone: the page shows the folder as the phone holds it now.
             UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
         End Try
@@ -505,9 +509,13 @@ Partial Public Class frmAndroidFile
     ''' Deletes the chosen files and folders on the phone.
     ''' </summary>
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click, tsmiDelete.Click
-        For Each f As AndroidFileEntry In SelectedEntries()
-            m_objDevice.Delete(f.FullName)
-        Next
+        Try
+            For Each f As AndroidFileEntry In SelectedEntries()
+                m_objDevice.Delete(f.FullName)
+            Next
+        Catch ex As Net.WebException
+            Logger.WriteLine(ex)
+        End Try
         UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
     End Sub
 
@@ -629,7 +637,11 @@ Partial Public Class frmAndroidFile
             Dim strName As String = If(e.Label, mCurrentDefaultNewFolderName).Trim()
             e.CancelEdit = True
             Dim strPath As String = GetUploadTargetPath().TrimEnd("/"c) & "/" & strName
-            If strName <> "" AndAlso Not ContainSpecialChar(strName) AndAlso Not m_objDevice.FileExists(strPath) Then m_objDevice.CreateDirectory(strPath)
+            Try
+                If strName <> "" AndAlso Not ContainSpecialChar(strName) AndAlso Not m_objDevice.FileExists(strPath) Then m_objDevice.CreateDirectory(strPath)
+            Catch ex As Net.WebException
+                Logger.WriteLine(ex)
+            End Try
             UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
             Return
         End If
@@ -638,14 +650,14 @@ Partial Public Class frmAndroidFile
             Return
         End If
         Dim strNewPath As String = f.FullName.Substring(0, f.FullName.LastIndexOf("/"c) + 1) & e.Label
-        If m_objDevice.FileExists(strNewPath) OrElse m_objDevice.DirectoryExists(strNewPath) Then
-            OnAfterLabelEditFileExistsed(CType(sender, ListView).Items(e.Item), e)
-            Return
-        End If
         Try
+            If m_objDevice.FileExists(strNewPath) OrElse m_objDevice.DirectoryExists(strNewPath) Then
+                OnAfterLabelEditFileExistsed(CType(sender, ListView).Items(e.Item), e)
+                Return
+            End If
             m_objDevice.RenameFile(f.FullName, e.Label)
-        Catch ex As InvalidOperationException
-            ' The file has gone from the phone: the refresh below no longer lists it.
+        Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is Net.WebException
+            ' The file has gone from the phone, or the phone is out of reach: the refresh below shows what it can.
         End Try
         e.CancelEdit = True
         UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
@@ -723,9 +735,13 @@ Partial Public Class frmAndroidFile
     ''' </summary>
     Private Sub UploadFiles(files As String())
         Dim strTarget As String = GetUploadTargetPath().TrimEnd("/"c)
-        For Each strFile As String In files.Where(AddressOf File.Exists)
-            m_objDevice.UploadFile(strFile, strTarget & "/" & Path.GetFileName(strFile))
-        Next
+        Try
+            For Each strFile As String In files.Where(AddressOf File.Exists)
+                m_objDevice.UploadFile(strFile, strTarget & "/" & Path.GetFileName(strFile))
+            Next
+        Catch ex As Net.WebException
+            Logger.WriteLine(ex)
+        End Try
         UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
     End Sub
 

@@ -98,4 +98,31 @@ Public Class FileTests
             server.Stop()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TheFileBrowserStaysWhenThePhoneIsOutOfReach()
+        Dim server As PhoneServer = Nothing
+        Dim socket As New AirSocket(StartPhone(server))
+        Try
+            socket.Login("demo@example.com", "demo123")
+            Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
+            Using frm As New AirClient.frmAndroidFile(Nothing, dev)
+                frm.Show()
+                Dim tree As TreeView = frm.Controls.OfType(Of TreeView)().First()
+                Dim lvw As ListView = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of ListView)()).First()
+                server.Stop()
+                ' A folder clicked, a folder deleted or exported, a file uploaded: each asks the phone, and the page stays as it was.
+                tree.SelectedNode = tree.Nodes(0).Nodes("/Download")
+                lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "DCIM").Selected = True
+                For Each text As String In {"Delete", "Export"}
+                    frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of Button)()).First(Function(b) b.Text = text).PerformClick()
+                Next
+                frm.GetType().GetMethod("UploadFiles", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New String() {GetType(FileTests).Assembly.Location}})
+                Assert.Contains("DCIM", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            End Using
+        Finally
+            socket.Close()
+            server.Stop()
+        End Try
+    End Sub
 End Class
