@@ -41,14 +41,20 @@ Public Class NearbyTests
     End Sub
 
     <Fact>
-    Public Sub TheNearbyListShowsTheBonjourStateWhenTheSearchFails()
+    Public Sub TheNearbyListShowsTheBonjourStateWhenTheSearchFailsUntilItAnswersAgain()
         WithServer(Sub()
-                       AirSetting.ServerUrl = "http://127.0.0.1:1"
+                       Dim url As String = AirSetting.ServerUrl
                        Dim page As New AirClient.frmNearbyDeviceListview(DesktopCachedData.Instance.AirSocket.User)
                        page.Show()
                        Dim pnl = page.Controls.Find("pnlContainer", True)(0)
-                       WaitFor(Function() pnl.Controls.OfType(Of AirClient.frmNeighborInfo)().Any(Function(f) f.Visible))
-                       Assert.True(pnl.Controls.OfType(Of AirClient.frmNeighborInfo)().Single().Visible)
+                       Dim shown = Function() pnl.Controls.OfType(Of AirClient.frmNeighborInfo)().Any(Function(f) f.Visible)
+                       WaitFor(Function() pnl.Controls.OfType(Of ListView)().First().Items.Count = 2)
+                       AirSetting.ServerUrl = "http://127.0.0.1:1"
+                       WaitFor(shown)
+                       Assert.True(shown())
+                       AirSetting.ServerUrl = url
+                       WaitFor(Function() Not shown())
+                       Assert.False(shown())
                        page.Close()
                    End Sub)
     End Sub

@@ -61,7 +61,7 @@ public class AirNearbyDevices
         catch (WebException)
         {
             AirNearbyDeviceErrorEvent?.Invoke(this, new AirNearbyDevicesErrorEventArgs { Type = AirNearbyDevicesErrorEventType.StartFailureBonjourService });
-            return;
+            list = new JArray(); // none is known now: found again, each is added again
         }
 
         List<string> serials = list.Select(j => (string)j["serial"]).ToList();
