@@ -128,7 +128,7 @@ Public Class frmSendFileByEmail
     ''' </summary>
     Private Sub AddFiles(files As String())
         Dim blnIsAdded As Boolean
-        For Each strFilePath As String In files
+        For Each strFilePath As String In files.Where(AddressOf File.Exists)
             Dim f As New FileInfo(strFilePath)
             'Ignore files if its size overstep the limit size
             Dim lngMaxSize As Long = GetMaxFileSize()

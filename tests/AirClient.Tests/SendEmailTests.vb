@@ -10,7 +10,7 @@ Public Class SendEmailTests
     Public Sub ThePageMailsADroppedFileToTwoAddresses()
         OnPage(Sub(page, mail)
                    Dim bytes As Byte() = Text.Encoding.ASCII.GetBytes("the report's bytes")
-                   Drop(page, "report.txt", bytes)
+                   Drop(page, "report.txt", bytes, True)
                    page.Controls.Find("txtEmail", True)(0).Text = "alice@example.com, bob@example.org"
                    page.Controls.Find("txtSubject", True)(0).Text = "Report"
                    Click(page.Controls.Find("btnSend", True)(0))
@@ -88,12 +88,12 @@ Public Class SendEmailTests
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Drops a new file of the given bytes on the page's body.</summary>
-    Private Sub Drop(page As Form, name As String, bytes As Byte())
+    ''' <summary>Drops a new file of the given bytes on the page's body; withFolder drops its folder too (no file: left out).</summary>
+    Private Sub Drop(page As Form, name As String, bytes As Byte(), Optional withFolder As Boolean = False)
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"), name)
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
         IO.File.WriteAllBytes(path, bytes)
-        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, {path}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, If(withFolder, {IO.Path.GetDirectoryName(path), path}, {path})), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
         GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(page.Controls.Find("pnlMain", True)(0), {e})
     End Sub
 End Class
