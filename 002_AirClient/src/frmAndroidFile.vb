@@ -739,7 +739,7 @@ Partial Public Class frmAndroidFile
             For Each strFile As String In files.Where(AddressOf File.Exists)
                 m_objDevice.UploadFile(strFile, strTarget & "/" & Path.GetFileName(strFile))
             Next
-        Catch ex As Net.WebException
+        Catch ex As Exception When TypeOf ex Is Net.WebException OrElse TypeOf ex Is IOException
             Logger.WriteLine(ex)
         End Try
         UpdateTreeNode(mCurrentSelectedTreeNode, True, True)

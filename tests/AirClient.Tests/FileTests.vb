@@ -110,6 +110,14 @@ Public Class FileTests
                 frm.Show()
                 Dim tree As TreeView = frm.Controls.OfType(Of TreeView)().First()
                 Dim lvw As ListView = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of ListView)()).First()
+                Dim upload = Sub(file As String) frm.GetType().GetMethod("UploadFiles", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New String() {file}})
+                ' A file of over 2 GB, which the upload cannot read whole, leaves the page too.
+                Dim huge As String = IO.Path.GetTempFileName()
+                Using fs As New IO.FileStream(huge, IO.FileMode.Open)
+                    fs.SetLength(2200L * 1024 * 1024)
+                End Using
+                upload(huge)
+                IO.File.Delete(huge)
                 server.Stop()
                 ' A folder clicked, a folder deleted or exported, a file uploaded: each asks the phone, and the page stays as it was.
                 tree.SelectedNode = tree.Nodes(0).Nodes("/Download")
@@ -117,7 +125,7 @@ Public Class FileTests
                 For Each text As String In {"Delete", "Export"}
                     frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of Button)()).First(Function(b) b.Text = text).PerformClick()
                 Next
-                frm.GetType().GetMethod("UploadFiles", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New String() {GetType(FileTests).Assembly.Location}})
+                upload(GetType(FileTests).Assembly.Location)
                 Assert.Contains("DCIM", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
             End Using
         Finally
