@@ -419,7 +419,13 @@ Partial Public Class SMSMessageControl
     ''' the conversations are told once all are sent.
     ''' </summary>
     Private Function SendSMSMessageNewGroup(ByVal strContent As String) As Boolean
-        Dim listCon = mListNewMessageContact.Select(Function(contact) GetSMSMessageControlFromContact(Me.Device, contact.Name, Mgr.SendSMS(contact.Number, strContent), contact.Number, strContent)).ToList()
+        Dim listCon As List(Of SMSMessageControl)
+        Try
+            listCon = mListNewMessageContact.Select(Function(contact) GetSMSMessageControlFromContact(Me.Device, contact.Name, Mgr.SendSMS(contact.Number, strContent), contact.Number, strContent)).ToList()
+        Catch ex As Exception
+            Logger.WriteLine(ex)
+            Return False
+        End Try
         For Each con In listCon
             RaiseEvent MessageChange(Me.Device, con.Group)
         Next

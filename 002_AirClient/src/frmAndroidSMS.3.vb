@@ -345,7 +345,11 @@ Partial Public Class frmAndroidSMS
         If strSearchText.Length = 0 Then
             mSgcSMSGroupControl.LoadSMSGroups(If(mSmcSMSMessageControl?.Group.GroupId, -1))
         Else
-            EndThreadSearchSMS(dev.SearchSMS(strSearchText))
+            Try
+                EndThreadSearchSMS(dev.SearchSMS(strSearchText))
+            Catch ex As Exception
+                Logger.WriteLine(ex)
+            End Try
         End If
     End Sub
 

@@ -55,7 +55,13 @@ Partial Public Class frmAndroidSMS
     End Sub
 
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
-        Dim contacts = txtNewNumber.Text.Split({";"c, ","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(s) ToNewMessageContact(s.Trim())).ToList()
+        Dim contacts As List(Of NewMessageContact)
+        Try
+            contacts = txtNewNumber.Text.Split({";"c, ","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(s) ToNewMessageContact(s.Trim())).ToList()
+        Catch ex As Exception
+            Logger.WriteLine(ex) ' the phone does not answer: a contact's name cannot be told from a number
+            Return
+        End Try
         If contacts.Count = 0 Then Return
         pnlNewMessage.Visible = False
         mSgcSMSGroupControl.lstGroups.ClearSelected()

@@ -120,4 +120,27 @@ Public Class SMSLiveTests
                       Assert.False(frm.Controls.Find("btnRemove", True)(0).Enabled)
                   End Sub)
     End Sub
+
+    <Fact>
+    Public Sub WithThePhoneStoppedASearchAndANewMessageLeaveThePageAndTheTypedText()
+        OnPage(1, Sub(server, frm, groups, messages, sms)
+                      frm.CurrentDevice.GetContacts()
+                      server.Stop()
+                      frm.Controls.Find("txtSearchSMS", True)(0).Text = "bob"
+                      Dim sw As Stopwatch = Stopwatch.StartNew()
+                      WaitFor(Function() sw.ElapsedMilliseconds > 1000)
+                      Click(frm, "btnNewMessage")
+                      frm.Controls.Find("txtNewNumber", True)(0).Text = "Bob Jones"
+                      Click(frm, "btnOk")
+                      frm.Controls.Find("rtxtSMSMessage", True)(0).Text = "Not sent"
+                      Click(frm, "btnSend")
+                      Assert.Equal("Not sent", frm.Controls.Find("rtxtSMSMessage", True)(0).Text)
+                      ' Another phone, whose contacts were never read: the numbers wait for the phone.
+                      frm.SelecteDevice(frm.CurrentDevice.CurrentConnection.DeviceController.GetDevice("R58M12ABCDE"))
+                      Click(frm, "btnNewMessage")
+                      frm.Controls.Find("txtNewNumber", True)(0).Text = "Bob Jones"
+                      Click(frm, "btnOk")
+                      Assert.True(frm.Controls.Find("pnlNewMessage", True)(0).Visible)
+                  End Sub)
+    End Sub
 End Class
