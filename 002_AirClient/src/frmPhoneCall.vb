@@ -275,7 +275,12 @@ Public Class frmPhoneCall
     End Sub
     ''' <summary>The calling panel: the number dialled, the name it has in the phone's contacts, and the tip.</summary>
     Private Sub ShowCalling(strPhoneNumber As String)
-        Dim con As Contact = Me.mDev.Contacts.Values.FirstOrDefault(Function(c) c.Numbers.Any(Function(n) n.Number = strPhoneNumber))
+        Dim con As Contact = Nothing
+        Try
+            con = Me.mDev.Contacts.Values.FirstOrDefault(Function(c) c.Numbers.Any(Function(n) n.Number = strPhoneNumber))
+        Catch ex As Exception
+            Logger.WriteLine(ex) ' the phone does not answer: the number is shown without a name
+        End Try
         Me.SafeInvoke(Sub()
                           ' Shown before the labels take their text: labels filled while the panel was hidden stay undrawn under Mono.
                           Me.ShowCalling()
@@ -471,7 +476,11 @@ Public Class frmPhoneCall
 
             ' A manual call sends no call ID, unlike batch calls.
             Dim cmd As New CommandCall(strPhoneNumber, Nothing)
-            Me.mDev.CurrentConnection.SendCommand(cmd)
+            Try
+                Me.mDev.CurrentConnection.SendCommand(cmd)
+            Catch ex As Exception
+                Me.ShowCallFailed(0, strPhoneNumber, ex.Message)
+            End Try
 
             '非批量拨打
 

@@ -58,6 +58,17 @@ Public Class PhoneCallTests
                 history.Controls.OfType(Of Button)().Single().PerformClick()
                 Assert.True(history.IsDisposed)
             End Using
+            ' The other phone (its contacts never read) not answering: its call fails on the calling panel, the window stays.
+            server.Stop()
+            Using host As New AirClient.frmAirTabControl(main, DesktopCachedData.Instance.AirSocket.DeviceController.GetDevice("R58M12ABCDE"))
+                host.Show()
+                host.ShowPhoneCall(Nothing, Nothing)
+                Dim page = host.Controls("pnlPhoneCall").Controls.OfType(Of AirClient.frmPhoneCall)().Single()
+                For Each name In {"btn5", "btnCall"}
+                    CType(page.Controls.Find(name, True)(0), Button).PerformClick()
+                Next
+                Assert.StartsWith("Call failed", page.Controls.Find("lblTip", True)(0).Text)
+            End Using
             main.Close()
         Finally
             server.Stop()
