@@ -566,7 +566,7 @@ Public Class frmCallRecords
 
     ''' <summary>
     ''' Loading is guarded per serial number. A second request while one is in flight returns
-    ''' without starting a thread. The entry is removed only in EndGetCallLog.
+    ''' without starting a thread. The entry is removed in EndGetCallLog, or when the phone does not answer.
     ''' </summary>
     Private Sub StartGetCallLog(dev As AirDevice, inOffset As Integer, inPcount As Integer)
 
@@ -584,7 +584,16 @@ Public Class frmCallRecords
     ''' </summary>
     Private Sub GetCallLog(obObject As Object)
         Dim dev As AirDevice = CType(obObject, AirDevice)
-        Dim log = dev.GetCallLog(mPageCount)
+        Dim log As CallLog
+        Try
+            log = dev.GetCallLog(mPageCount)
+        Catch ex As Exception
+            Me.Invoke(Sub()
+                          mListDeviceLoading.Remove(dev.SerialNumber)
+                          ShowFailure(dev)
+                      End Sub)
+            Return
+        End Try
         Me.Invoke(Sub() EndGetCallLog(dev, log))
 
     End Sub

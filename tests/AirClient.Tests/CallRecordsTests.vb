@@ -24,9 +24,17 @@ Public Class CallRecordsTests
             Assert.Equal(3, titles.Count)
             Assert.Contains("+15550199", titles)
 
-            ' Another phone chosen in the main window: its own calls, in front, filling the page.
+            ' Another phone chosen in the main window: its own calls, in front, filling the page (chosen while the stand-in is stopped, once it is back).
             Dim phones = CType(main.Controls.Find("lvDevices", True)(0), ListView)
-            phones.Items.Cast(Of ListViewItem)().First(Function(i) CType(i.Tag, AirDevice).SerialNumber = "9A271FFAZ00").Selected = True
+            Dim choose = Sub(serial As String) phones.Items.Cast(Of ListViewItem)().First(Function(i) CType(i.Tag, AirDevice).SerialNumber = serial).Selected = True
+            server.Stop()
+            choose("9A271FFAZ00")
+            Dim stopped As Stopwatch = Stopwatch.StartNew()
+            WaitFor(Function() stopped.ElapsedMilliseconds > 1000)
+            server = New PhoneServer(New Uri(url).Port, data)
+            server.Start()
+            choose("R58M12ABCDE")
+            choose("9A271FFAZ00")
             Dim dgv = grids.First(Function(g) g.DeviceInfo.SerialNumber = "9A271FFAZ00")
             WaitFor(Function() dgv.Rows.Count = 2)
             Assert.Equal({"5552", "5551"}, dgv.Rows.Cast(Of AirClient.tbDataGridViewCallRecordsRow)().Select(Function(r) r.tbTitle))
