@@ -160,7 +160,7 @@ public class PhoneServer
                 answer = Account(parts[1], req);
             }
         }
-        catch (Exception ex) when (ex is IOException || ex is JsonException || ex is ArgumentException || ex is IndexOutOfRangeException || ex is UnauthorizedAccessException)
+        catch (Exception ex) when (ex is IOException || ex is JsonException || ex is ArgumentException || ex is IndexOutOfRangeException || ex is InvalidOperationException || ex is UnauthorizedAccessException)
         {
             ctx.Response.StatusCode = 400;
             answer = new JObject { ["code"] = -1, ["msg"] = ex.Message };
