@@ -212,11 +212,12 @@ Partial Public Class frmMsgBase
                                                     frm.CloseTime = GetCloseTime(My.Settings.SMSCloseTime)
                                                     frm.Activate()
                                                     frm.txtSendContent.Focus()
-                                                ElseIf objGroup Is Nothing Then
-                                                    dev.SendSMS(CStr(strPhoneNo), frm.SendContent)
-                                                    frm.Close()
                                                 Else
-                                                    dev.SendSMS(objGroup.GroupId, frm.SendContent)
+                                                    Try
+                                                        If objGroup Is Nothing Then dev.SendSMS(CStr(strPhoneNo), frm.SendContent) Else dev.SendSMS(objGroup.GroupId, frm.SendContent)
+                                                    Catch ex As Net.WebException ' the phone out of reach: the reply stays, to be sent again
+                                                        Return
+                                                    End Try
                                                     frm.Close()
                                                 End If
                                             End Sub

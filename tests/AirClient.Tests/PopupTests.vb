@@ -65,6 +65,17 @@ Public Class PopupTests
             mouse("picIcon", "OnMouseLeave")
             WaitFor(Function() pop.IsDisposed)
             Assert.True(pop.IsDisposed)
+            ' A reply sent while the phone is out of reach leaves the pop-up and its text, and the program.
+            IO.File.WriteAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "incoming", "c.json"), "{""type"":""call"",""number"":""+15559876""}")
+            WaitFor(Function() AirClient.frmMsgBase.mDicCallRingingFrm.Count = 1)
+            pop = AirClient.frmMsgBase.mDicCallRingingFrm.Values.Single()
+            click("btnMoreAction1")
+            pop.SendContent = "Later"
+            server.Stop()
+            click("btnSend")
+            Assert.False(pop.IsDisposed)
+            server = New PhoneServer(New Uri(url).Port, data)
+            server.Start()
             Application.OpenForms.OfType(Of AirClient.frmMsgBase)().ToList().ForEach(Sub(f) f.Close())
             main.Close()
         Finally
