@@ -165,7 +165,12 @@ Public Class FrmMain
         If Not Me.IsHandleCreated Then Return
         Me.BeginInvoke(Sub()
                            RaiseEvent ApplyCallBackEvent(sender, e)
-                           If e.EventName = AirMsgType.Knockout.ToString() Then Call New frmKnockOut(AirKnockOutType.Kickout).Show()
+                           If e.EventName = AirMsgType.Knockout.ToString() Then
+                               ' Handed the chosen phone, as the pages are: its Exit closes that phone's link.
+                               Dim knock As New frmKnockOut(AirKnockOutType.Kickout)
+                               knock.SelecteDevice(mDeviceNow)
+                               knock.Show()
+                           End If
                            If e.EventType = AirEvent.UPDATE_DEVICES_SUCCESS Then
                                RefreshDevices()
                                DevMgr.HandleAllDevices(Sub(dev) RaiseEvent PushRcnectChanged(dev))

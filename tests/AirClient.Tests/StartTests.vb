@@ -42,6 +42,7 @@ Public Class StartTests
             WaitFor(Function() Application.OpenForms.OfType(Of AirClient.frmKnockOut)().Any())
             Dim knock As AirClient.frmKnockOut = Application.OpenForms.OfType(Of AirClient.frmKnockOut)().Single()
             Assert.False(DesktopCachedData.Instance.AirSocket.IsConnected)
+            Assert.NotNull(knock.CurrentDevice) ' its Exit closes the chosen phone's link
             CType(knock.Controls.Find("btnOK", True)(0), Button).PerformClick()
             Dim again As AirClient.frmAirLogin = Application.OpenForms.OfType(Of AirClient.frmAirLogin)().Single()
             CType(again.Controls("btnLogin"), Button).PerformClick()
