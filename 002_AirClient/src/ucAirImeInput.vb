@@ -213,7 +213,10 @@ Partial Public Class ucAirImeInput
 
     Private Sub txtInput_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtInput.KeyPress
         If mInputControl IsNot Nothing AndAlso mInputControl.CanInput AndAlso mInputControl.Device IsNot Nothing Then
-            mInputControl.Device.SendInput("text", 0, 0, AscW(e.KeyChar))
+            Try
+                mInputControl.Device.SendInput("text", 0, 0, AscW(e.KeyChar))
+            Catch ex As Net.WebException ' the phone out of reach: the key is not sent
+            End Try
         End If
 
     End Sub

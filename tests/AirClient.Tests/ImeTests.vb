@@ -6,12 +6,12 @@ Imports quameVik.Android
 ''' into its box reaches the phone stand-in, and closing its tab switches it off; a refused start shows the failure view,
 ''' whose Retry starts again; a phone on USB shows its guide first.</summary>
 Public Class ImeTests
+    Private server As PhoneServer
     ''' <summary>Signs in to a copy of the sample data (changed by change), opens the phone's input method and waits for its start.</summary>
     Private Sub WithIme(serial As String, change As Action(Of String), test As Action(Of AirClient.frmAirTabControl, AirClient.ucAirIme, String))
         Dim data As String = SampleDataCopy()
         IO.File.Delete(IO.Path.Combine(data, "phones", serial, "log.txt"))
         change?.Invoke(data)
-        Dim server As PhoneServer = Nothing
         DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
         Try
             DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
@@ -44,6 +44,10 @@ Public Class ImeTests
                     For Each c In "hi"
                         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(c)})
                     Next
+                    server.Stop() ' a key typed while the phone is out of reach is dropped, and the program stays
+                    GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs("!"c)})
+                    server = New PhoneServer(New Uri(DesktopCachedData.Instance.AirSocket.ServerUrl).Port, IO.Path.GetDirectoryName(IO.Path.GetDirectoryName(IO.Path.GetDirectoryName(log))))
+                    server.Start()
                     Dim strip = CType(host.Controls("atcTabControl"), AirClient.AirTabControl)
                     strip.RemoveButton(AirClient.AirTabControlButtonType.AirIME)
                     Assert.True(ime.IsDisposed)
