@@ -57,6 +57,16 @@ Public Class ImeTests
     End Sub
 
     <Fact>
+    Public Sub AKeyTypedForAPhoneTakenOffTheAccountIsDropped()
+        WithIme("9A271FFAZ00", Nothing,
+                Sub(host, ime, log)
+                    IO.Directory.Delete(IO.Path.GetDirectoryName(log), True)
+                    WaitFor(Function() DesktopCachedData.Instance.AirSocket.DeviceController.GetDevices().Count = 1)
+                    GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Shown(ime).Controls.Find("txtInput", True).Single(), {New KeyPressEventArgs("!"c)})
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ARefusedStartShowsTheFailureAndRetryStartsAgain()
         Dim device = Function(data As String) IO.Path.Combine(data, "phones", "9A271FFAZ00", "device.json")
         WithIme("9A271FFAZ00", Sub(data) IO.File.WriteAllText(device(data), IO.File.ReadAllText(device(data)).Replace("""usb""", """imeRefused"": true, ""usb""")),
