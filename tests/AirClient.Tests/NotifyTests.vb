@@ -86,6 +86,11 @@ Public Class NotifyTests
             row = CType(dgv.Rows(0), AirClient.AirDataGridViewRow)
             Assert.Equal(1, row.tbBadgeNumber)
             Assert.Single(CType(row.Tag, AirAppInfo).Notifies)
+            ' The list of a phone taken off the account while the centre lists it is not had, and the program goes on.
+            Dim gone = DesktopCachedData.Instance.AirSocket.DeviceController.GetDevice("9A271FFAZ00")
+            IO.Directory.Delete(IO.Path.Combine(data, "phones", "9A271FFAZ00"), True)
+            WaitFor(Function() DesktopCachedData.Instance.AirSocket.DeviceController.GetDevices().Count = 1)
+            GetType(AirClient.frmNotify).GetMethod("ThreadGetNotify", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page, {gone})
         Finally
             AirClient.frmMsgCenter.Instance.Close()
             main.Close()
