@@ -212,11 +212,12 @@ Partial Public Class frmMsgBase
                                                     frm.CloseTime = GetCloseTime(My.Settings.SMSCloseTime)
                                                     frm.Activate()
                                                     frm.txtSendContent.Focus()
-                                                ElseIf objGroup Is Nothing Then
-                                                    dev.SendSMS(CStr(strPhoneNo), frm.SendContent)
-                                                    frm.Close()
                                                 Else
-                                                    dev.SendSMS(objGroup.GroupId, frm.SendContent)
+                                                    Try
+                                                        If objGroup Is Nothing Then dev.SendSMS(CStr(strPhoneNo), frm.SendContent) Else dev.SendSMS(objGroup.GroupId, frm.SendContent)
+                                                    Catch ex As Exception When TypeOf ex Is Net.WebException OrElse TypeOf ex Is InvalidOperationException ' the phone out of reach or taken off the account: the reply stays
+                                                        Return
+                                                    End Try
                                                     frm.Close()
                                                 End If
                                             End Sub
