@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The phone files' job: the browser lists the phone's folders, downloads a file through the transfer list, makes and deletes folders on the phone, refuses a name that is taken, and shows what the phone holds when a file or folder has gone from it.</summary>
+''' <summary>The phone files' job: the browser lists the phone's folders, downloads a file through the transfer list, makes and deletes folders on the phone, refuses a name that is taken, and shows what the phone holds when a file or folder has gone from it, or what it showed when the phone is out of reach.</summary>
 Public Class FileTests
     <Fact>
     Public Sub TheFileBrowserListsAFolderAndDownloadsAFile()
@@ -92,26 +92,9 @@ Public Class FileTests
                 Assert.DoesNotContain("Holiday", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                 button("Up").PerformClick()
                 Assert.Same(tree.Nodes(0), tree.SelectedNode)
-            End Using
-        Finally
-            socket.Close()
-            server.Stop()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub TheFileBrowserStaysWhenThePhoneIsOutOfReach()
-        Dim server As PhoneServer = Nothing
-        Dim socket As New AirSocket(StartPhone(server))
-        Try
-            socket.Login("demo@example.com", "demo123")
-            Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
-            Using frm As New AirClient.frmAndroidFile(Nothing, dev)
-                frm.Show()
-                Dim tree As TreeView = frm.Controls.OfType(Of TreeView)().First()
-                Dim lvw As ListView = frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of ListView)()).First()
+                ' A file of over 2 GB, which the upload cannot read whole, leaves the page; so does the phone out of reach:
+                ' a folder clicked, a folder deleted or exported, a file uploaded each ask the phone, and the page stays as it was.
                 Dim upload = Sub(file As String) frm.GetType().GetMethod("UploadFiles", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New String() {file}})
-                ' A file of over 2 GB, which the upload cannot read whole, leaves the page too.
                 Dim huge As String = IO.Path.GetTempFileName()
                 Using fs As New IO.FileStream(huge, IO.FileMode.Open)
                     fs.SetLength(2200L * 1024 * 1024)
@@ -119,12 +102,10 @@ Public Class FileTests
                 upload(huge)
                 IO.File.Delete(huge)
                 server.Stop()
-                ' A folder clicked, a folder deleted or exported, a file uploaded: each asks the phone, and the page stays as it was.
                 tree.SelectedNode = tree.Nodes(0).Nodes("/Download")
                 lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "DCIM").Selected = True
-                For Each text As String In {"Delete", "Export"}
-                    frm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of Button)()).First(Function(b) b.Text = text).PerformClick()
-                Next
+                button("Delete").PerformClick()
+                button("Export").PerformClick()
                 upload(GetType(FileTests).Assembly.Location)
                 Assert.Contains("DCIM", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
             End Using
