@@ -76,6 +76,10 @@ Public Class PopupTests
             Assert.False(pop.IsDisposed)
             server = New PhoneServer(New Uri(url).Port, data)
             server.Start()
+            IO.Directory.Delete(IO.Path.Combine(data, "phones", "9A271FFAZ00"), True) ' so does one sent once the phone is taken off the account
+            WaitFor(Function() DesktopCachedData.Instance.AirSocket.DeviceController.GetDevices().Count = 1)
+            click("btnSend")
+            Assert.False(pop.IsDisposed)
             Application.OpenForms.OfType(Of AirClient.frmMsgBase)().ToList().ForEach(Sub(f) f.Close())
             main.Close()
         Finally
