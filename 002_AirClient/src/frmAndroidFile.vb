@@ -282,13 +282,13 @@ Partial Public Class frmAndroidFile
         Dim lstFiles As List(Of AndroidFileEntry)
         Try
             lstFiles = (From jo In m_objDevice.GetFolder(strPath) Select New AndroidFileEntry(strPath, jo)).ToList()
-        Catch ex As InvalidOperationException When node.Parent IsNot Nothing
-            ' The folder has gone from the phone: its parent is shown as the phone holds it now.
-            If tvwLeft.SelectedNode Is node.Parent Then UpdateTreeNode(node.Parent, True, True) Else tvwLeft.SelectedNode = node.Parent
-            Return
         Catch ex As Net.WebException
             ' The phone is out of reach: the page keeps what it shows.
             Logger.WriteLine(ex)
+            Return
+        Catch ex As InvalidOperationException When node.Parent IsNot Nothing
+            ' The folder has gone from the phone: its parent is shown as the phone holds it now.
+            If tvwLeft.SelectedNode Is node.Parent Then UpdateTreeNode(node.Parent, True, True) Else tvwLeft.SelectedNode = node.Parent
             Return
         End Try
         If blnLoadTreeNode Then
@@ -499,8 +499,8 @@ Partial Public Class frmAndroidFile
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click, tsmiDownLoadToPC.Click
         Try
             DownloadItems(SelectedEntries(), RegistryHelper.PCDownloadPath)
-        Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is Net.WebException
-            ' A folder that has gone from the phone: the page shows the folder as the phone holds it now.
+        Catch ex As InvalidOperationException
+            ' A folder that has gone from the phone: the page shows the folder as the phone holds it now; the phone out of reach (a WebException is one): as it was.
             UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
         End Try
     End Sub
@@ -656,7 +656,7 @@ Partial Public Class frmAndroidFile
                 Return
             End If
             m_objDevice.RenameFile(f.FullName, e.Label)
-        Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is Net.WebException
+        Catch ex As InvalidOperationException
             ' The file has gone from the phone, or the phone is out of reach: the refresh below shows what it can.
         End Try
         e.CancelEdit = True

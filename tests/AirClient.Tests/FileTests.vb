@@ -103,6 +103,7 @@ Public Class FileTests
                 IO.File.Delete(huge)
                 server.Stop()
                 tree.SelectedNode = tree.Nodes(0).Nodes("/Download")
+                Assert.Equal("/Download", tree.SelectedNode.Name)
                 lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "DCIM").Selected = True
                 button("Delete").PerformClick()
                 button("Export").PerformClick()
