@@ -587,7 +587,7 @@ Public Class frmCallRecords
         Dim log As CallLog
         Try
             log = dev.GetCallLog(mPageCount)
-        Catch ex As Exception
+        Catch ex As InvalidOperationException ' the phone does not answer (a WebException is one) or refuses
             Me.Invoke(Sub()
                           mListDeviceLoading.Remove(dev.SerialNumber)
                           ShowFailure(dev)
