@@ -310,6 +310,11 @@ public class PhoneServer
         return Directory.Exists(dir) ? dir : throw new ArgumentException("no phone " + serial);
     }
 
+    private JObject Device(string serial)
+    {
+        return JObject.Parse(File.ReadAllText(Path.Combine(Dir(serial), "device.json")));
+    }
+
     private JArray Load(string serial, string name)
     {
         string file = Path.Combine(Dir(serial), name + ".json");
@@ -456,7 +461,7 @@ public class PhoneServer
             case "ime":
             case "listen":
                 // "imeRefused": true (or "listenRefused") in the phone's device.json makes it refuse.
-                bool refused = (bool?)JObject.Parse(File.ReadAllText(Path.Combine(Dir(serial), "device.json")))[cmd + "Refused"] == true;
+                bool refused = (bool?)Device(serial)[cmd + "Refused"] == true;
                 Log(serial, cmd + " " + ((int)req["cmd"] == 1 ? "on" : "off") + (refused ? " refused" : ""));
                 return new JObject { ["code"] = refused ? -1 : 0 };
             case "uts":
@@ -491,7 +496,7 @@ public class PhoneServer
                 break;
             case "forward":
                 // The started app takes the channel on a local port; one that does not answer ("online": false) refuses it.
-                if (!mStarted.Contains(serial) || (bool?)JObject.Parse(File.ReadAllText(Path.Combine(Dir(serial), "device.json")))["online"] == false)
+                if (!mStarted.Contains(serial) || (bool?)Device(serial)["online"] == false)
                 {
                     throw new IOException("the phone's app does not answer");
                 }
@@ -511,7 +516,7 @@ public class PhoneServer
                 return ((IPEndPoint)channel.LocalEndpoint).Port;
             case "ping":
                 // A phone whose app is not running ("online": false) does not answer.
-                if ((bool?)JObject.Parse(File.ReadAllText(Path.Combine(Dir(serial), "device.json")))["online"] == false)
+                if ((bool?)Device(serial)["online"] == false)
                 {
                     throw new IOException("the phone does not answer");
                 }
