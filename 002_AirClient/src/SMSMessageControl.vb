@@ -422,7 +422,7 @@ Partial Public Class SMSMessageControl
         Dim listCon As List(Of SMSMessageControl)
         Try
             listCon = mListNewMessageContact.Select(Function(contact) GetSMSMessageControlFromContact(Me.Device, contact.Name, Mgr.SendSMS(contact.Number, strContent), contact.Number, strContent)).ToList()
-        Catch ex As Exception
+        Catch ex As InvalidOperationException ' the phone does not answer (a WebException is one): the text stays
             Logger.WriteLine(ex)
             Return False
         End Try

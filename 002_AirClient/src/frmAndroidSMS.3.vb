@@ -347,7 +347,7 @@ Partial Public Class frmAndroidSMS
         Else
             Try
                 EndThreadSearchSMS(dev.SearchSMS(strSearchText))
-            Catch ex As Exception
+            Catch ex As InvalidOperationException ' the phone does not answer (a WebException is one): the list stays
                 Logger.WriteLine(ex)
             End Try
         End If

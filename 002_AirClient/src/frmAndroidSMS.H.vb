@@ -58,7 +58,7 @@ Partial Public Class frmAndroidSMS
         Dim contacts As List(Of NewMessageContact)
         Try
             contacts = txtNewNumber.Text.Split({";"c, ","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(s) ToNewMessageContact(s.Trim())).ToList()
-        Catch ex As Exception
+        Catch ex As InvalidOperationException
             Logger.WriteLine(ex) ' the phone does not answer: a contact's name cannot be told from a number
             Return
         End Try

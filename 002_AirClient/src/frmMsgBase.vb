@@ -215,7 +215,7 @@ Partial Public Class frmMsgBase
                                                 Else
                                                     Try
                                                         If objGroup Is Nothing Then dev.SendSMS(CStr(strPhoneNo), frm.SendContent) Else dev.SendSMS(objGroup.GroupId, frm.SendContent)
-                                                    Catch ex As Exception When TypeOf ex Is Net.WebException OrElse TypeOf ex Is InvalidOperationException ' the phone out of reach or taken off the account: the reply stays
+                                                    Catch ex As InvalidOperationException ' the phone out of reach (a WebException is one) or taken off the account: the reply stays
                                                         Return
                                                     End Try
                                                     frm.Close()

@@ -664,7 +664,7 @@ Public Class frmNotify : Inherits frmAirBase
         Try
             Dim lst As List(Of AirNotify) = dev.GetNotifications()
             If Me.IsHandleCreated Then Me.BeginInvoke(Sub() lst.OrderBy(Function(msg) msg.Time).ToList().ForEach(Sub(msg) ReceiveNotify(dev, msg)))
-        Catch ex As Exception When TypeOf ex Is Net.WebException OrElse TypeOf ex Is InvalidOperationException ' out of reach, or taken off the account
+        Catch ex As InvalidOperationException ' out of reach (a WebException is one), or taken off the account
             If Me.IsHandleCreated Then Me.BeginInvoke(Sub() mListDeviceLoaded.Remove(dev.MModelKey))
         End Try
     End Sub

@@ -278,7 +278,7 @@ Public Class frmPhoneCall
         Dim con As Contact = Nothing
         Try
             con = Me.mDev.Contacts.Values.FirstOrDefault(Function(c) c.Numbers.Any(Function(n) n.Number = strPhoneNumber))
-        Catch ex As Exception
+        Catch ex As InvalidOperationException
             Logger.WriteLine(ex) ' the phone does not answer: the number is shown without a name
         End Try
         Me.SafeInvoke(Sub()
@@ -478,7 +478,7 @@ Public Class frmPhoneCall
             Dim cmd As New CommandCall(strPhoneNumber, Nothing)
             Try
                 Me.mDev.CurrentConnection.SendCommand(cmd)
-            Catch ex As Exception
+            Catch ex As InvalidOperationException ' the phone does not answer (a WebException is one)
                 Me.ShowCallFailed(0, strPhoneNumber, ex.Message)
             End Try
 

@@ -215,7 +215,7 @@ Partial Public Class ucAirImeInput
         If mInputControl IsNot Nothing AndAlso mInputControl.CanInput AndAlso mInputControl.Device IsNot Nothing Then
             Try
                 mInputControl.Device.SendInput("text", 0, 0, AscW(e.KeyChar))
-            Catch ex As Exception When TypeOf ex Is Net.WebException OrElse TypeOf ex Is InvalidOperationException ' the phone out of reach or taken off the account: the key is not sent
+            Catch ex As InvalidOperationException ' the phone out of reach (a WebException is one) or taken off the account: the key is not sent
             End Try
         End If
 
