@@ -4,20 +4,6 @@ Imports quameVik.Components
 
 ''' <summary>The home page's friends and the tool window's title: the friends listed, a file dropped on a friend, a friend removed; the phone renamed, the window closed.</summary>
 Public Class FriendsTests
-    Private Shared Sub WithData(job As Action(Of String))
-        Dim data As String = SampleDataCopy()
-        Dim server As PhoneServer = Nothing
-        DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
-        Try
-            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
-            job(data)
-        Finally
-            DesktopCachedData.Instance.AirSocket.Close()
-            server.Stop()
-            IO.Directory.Delete(data, True)
-        End Try
-    End Sub
-
     Private Shared Sub Raise(ctl As Control, name As String, e As EventArgs)
         GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {e})
     End Sub

@@ -35,30 +35,22 @@ Public Class HomeTests
 
     <Fact>
     Public Sub TheListShowsItsEntriesTitlesAndFollowsARenamedPhone()
-        Dim data As String = SampleDataCopy()
-        Dim server As PhoneServer = Nothing
-        DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
-        Try
-            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
-            Using home As New AirClient.frmAirMirrorHome(AirClient.FrmMain.Instance)
-                home.Show()
-                home.SelecteDevice(DesktopCachedData.Instance.AirSocket.DeviceController.GetDevice("R58M12ABCDE"))
-                Dim tab As AirClient.frmAirTabControl = home.ShowAirMirror()
-                Dim dgv = CType(home.Controls.Find("dgvDevice", True).First(), DataGridView)
-                Assert.Equal("Home", dgv.Rows(0).Cells(0).Value)
-                Dim json As String = IO.Path.Combine(data, "phones", "R58M12ABCDE", "device.json")
-                IO.File.WriteAllText(json, IO.File.ReadAllText(json).Replace("Galaxy S10", "Work phone"))
-                Dim row = dgv.Rows.OfType(Of quameVik.Components.tbDataGridViewContactRow)().Single(Function(r) r.Device.SerialNumber = "R58M12ABCDE")
-                WaitFor(Function() row.Value1 = "Work phone" AndAlso tab.Title = "Work phone")
-                Assert.Equal("Work phone", row.Value1)
-                ' The phone's open tool window follows too.
-                Assert.Equal("Work phone", tab.Title)
-                tab.Dispose()
-            End Using
-        Finally
-            DesktopCachedData.Instance.AirSocket.Close()
-            server.Stop()
-            IO.Directory.Delete(data, True)
-        End Try
+        WithData(Sub(data)
+                     Using home As New AirClient.frmAirMirrorHome(AirClient.FrmMain.Instance)
+                         home.Show()
+                         home.SelecteDevice(DesktopCachedData.Instance.AirSocket.DeviceController.GetDevice("R58M12ABCDE"))
+                         Dim tab As AirClient.frmAirTabControl = home.ShowAirMirror()
+                         Dim dgv = CType(home.Controls.Find("dgvDevice", True).First(), DataGridView)
+                         Assert.Equal("Home", dgv.Rows(0).Cells(0).Value)
+                         Dim json As String = IO.Path.Combine(data, "phones", "R58M12ABCDE", "device.json")
+                         IO.File.WriteAllText(json, IO.File.ReadAllText(json).Replace("Galaxy S10", "Work phone"))
+                         Dim row = dgv.Rows.OfType(Of quameVik.Components.tbDataGridViewContactRow)().Single(Function(r) r.Device.SerialNumber = "R58M12ABCDE")
+                         WaitFor(Function() row.Value1 = "Work phone" AndAlso tab.Title = "Work phone")
+                         Assert.Equal("Work phone", row.Value1)
+                         ' The phone's open tool window follows too.
+                         Assert.Equal("Work phone", tab.Title)
+                         tab.Dispose()
+                     End Using
+                 End Sub)
     End Sub
 End Class

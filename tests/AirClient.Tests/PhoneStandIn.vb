@@ -1,5 +1,6 @@
 Imports System.Net
 Imports System.Net.Sockets
+Imports quameVik.Android
 
 ''' <summary>The phone stand-in for a test: on a free local port, with the sample data beside the tests or a given folder.</summary>
 Friend Module PhoneStandIn
@@ -22,6 +23,21 @@ Friend Module PhoneStandIn
         My.Computer.FileSystem.CopyDirectory(SampleData, data)
         Return data
     End Function
+
+    ''' <summary>Runs job on a copy of the sample data, signed in to the sample account on a stand-in of its own.</summary>
+    Friend Sub WithData(job As Action(Of String))
+        Dim data As String = SampleDataCopy()
+        Dim server As PhoneServer = Nothing
+        DesktopCachedData.Instance.AirSocket = New AirSocket(StartPhone(server, data))
+        Try
+            DesktopCachedData.Instance.AirSocket.Login("demo@example.com", "demo123")
+            job(data)
+        Finally
+            DesktopCachedData.Instance.AirSocket.Close()
+            server.Stop()
+            IO.Directory.Delete(data, True)
+        End Try
+    End Sub
 
     ''' <summary>The adb stand-in of this checkout (stubs/adb).</summary>
     Friend Function AdbStandIn() As String
