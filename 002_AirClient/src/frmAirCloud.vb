@@ -147,7 +147,7 @@ Partial Public Class frmAirCloud
                                         dev.CloudItem.IsCancel = False
                                         dev.PullBackup(AddressOf BackupFolderOf, Sub(p) Me.BeginInvoke(Sub() Me.lnkProgress.Text = p & "%"))
                                         Me.BeginInvoke(New Action(AddressOf ShowBackupResult))
-                                    Catch ex As Exception When TypeOf ex Is Net.WebException OrElse TypeOf ex Is IOException
+                                    Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is IOException
                                         Me.BeginInvoke(New Action(AddressOf ShowFailed))
                                     End Try
                                 End Sub) With {.IsBackground = True}

@@ -282,8 +282,8 @@ Partial Public Class frmAndroidFile
         Dim lstFiles As List(Of AndroidFileEntry)
         Try
             lstFiles = (From jo In m_objDevice.GetFolder(strPath) Select New AndroidFileEntry(strPath, jo)).ToList()
-        Catch ex As Net.WebException
-            ' The phone is out of reach: the page keeps what it shows.
+        Catch ex As InvalidOperationException When TypeOf ex Is Net.WebException OrElse node.Parent Is Nothing
+            ' The phone is out of reach, or refuses its root (taken off the account): the page keeps what it shows.
             Logger.WriteLine(ex)
             Return
         Catch ex As InvalidOperationException When node.Parent IsNot Nothing
@@ -513,7 +513,7 @@ Partial Public Class frmAndroidFile
             For Each f As AndroidFileEntry In SelectedEntries()
                 m_objDevice.Delete(f.FullName)
             Next
-        Catch ex As Net.WebException
+        Catch ex As InvalidOperationException
             Logger.WriteLine(ex)
         End Try
         UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
@@ -639,8 +639,9 @@ Partial Public Class frmAndroidFile
             Dim strPath As String = GetUploadTargetPath().TrimEnd("/"c) & "/" & strName
             Try
                 If strName <> "" AndAlso Not ContainSpecialChar(strName) AndAlso Not m_objDevice.FileExists(strPath) Then m_objDevice.CreateDirectory(strPath)
-            Catch ex As Net.WebException
+            Catch ex As InvalidOperationException
                 Logger.WriteLine(ex)
+                CType(sender, ListView).Items.RemoveAt(e.Item)
             End Try
             UpdateTreeNode(mCurrentSelectedTreeNode, True, True)
             Return

@@ -2,15 +2,17 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The backup tab's job: Back up brings the phone's new photos into the photo backup folder and shows the result; a second run brings only what is new; with the phone out of reach it fails, and works again once the phone is back.</summary>
+''' <summary>The backup tab's job: Back up brings the phone's new photos into the photo backup folder and shows the result; a second run brings only what is new; with the phone out of reach it fails, and works again once the phone is back; with the phone taken off the account it fails.</summary>
 Public Class BackupTests
     <Fact>
     Public Sub BackUpBringsThePhonesNewPhotosAndShowsTheResult()
         Dim server As PhoneServer = Nothing
-        Dim url As String = StartPhone(server)
+        Dim data As String = SampleDataCopy()
+        Dim url As String = StartPhone(server, data)
         Dim socket As New AirSocket(url)
         ' Under the user's data folder, each phone's files under their own folders: same names don't meet.
-        Dim sdcard As String = IO.Path.Combine(SampleData, "phones", "9A271FFAZ00", "sdcard")
+        Dim phone As String = IO.Path.Combine(data, "phones", "9A271FFAZ00")
+        Dim sdcard As String = IO.Path.Combine(phone, "sdcard")
         Dim shot As String = IO.Path.Combine(sdcard, "DCIM", "Screenshots", "IMG_0001.png")
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(shot))
         IO.File.WriteAllBytes(shot, New Byte() {1, 2, 3})
@@ -46,16 +48,21 @@ Public Class BackupTests
                 WaitFor(Function() ctl("btnStartBackup").Visible)
                 Assert.True(ctl("btnStartBackup").Visible)
                 Assert.Equal(AirClient.App.Language.AC_FAILED_HINT, ctl("btnHint").Text)
-                server = New PhoneServer(New Uri(url).Port, SampleData)
+                server = New PhoneServer(New Uri(url).Port, data)
                 server.Start()
                 CType(ctl("btnStartBackup"), Button).PerformClick()
                 WaitFor(Function() btnOpenFolder.Visible)
                 Assert.True(btnOpenFolder.Visible)
+                ' A phone taken off the account while its window is open fails the same way.
+                IO.Directory.Delete(phone, True)
+                CType(ctl("btnStartBackup"), Button).PerformClick()
+                WaitFor(Function() ctl("btnStartBackup").Visible)
+                Assert.Equal(AirClient.App.Language.AC_FAILED_HINT, ctl("btnHint").Text)
             End Using
         Finally
-            IO.Directory.Delete(IO.Path.GetDirectoryName(shot), True)
             socket.Close()
             server.Stop()
+            IO.Directory.Delete(data, True)
         End Try
     End Sub
 End Class

@@ -37,12 +37,13 @@ Public Class FileTests
     <Fact>
     Public Sub TheFileBrowserMakesAndDeletesAFolderOnThePhoneAndGoesUp()
         Dim server As PhoneServer = Nothing
-        Dim url As String = StartPhone(server)
+        Dim data As String = SampleDataCopy()
+        Dim url As String = StartPhone(server, data)
         Dim socket As New AirSocket(url)
         Try
             socket.Login("demo@example.com", "demo123")
             Dim dev As AirDevice = socket.DeviceController.GetDevices().First(Function(d) d.SerialNumber = "9A271FFAZ00")
-            Dim folder As String = IO.Path.Combine(SampleData, "phones", dev.SerialNumber, "sdcard", "Download", "Holiday")
+            Dim folder As String = IO.Path.Combine(data, "phones", dev.SerialNumber, "sdcard", "Download", "Holiday")
             Using frm As New AirClient.frmAndroidFile(Nothing, dev)
                 frm.Show()
                 Dim tree As TreeView = frm.Controls.OfType(Of TreeView)().First()
@@ -93,7 +94,7 @@ Public Class FileTests
                 button("Up").PerformClick()
                 Assert.Same(tree.Nodes(0), tree.SelectedNode)
                 ' A file of over 2 GB, which the upload cannot read whole, leaves the page; so does the phone out of reach:
-                ' a folder clicked, a folder deleted or exported, a file uploaded each ask the phone, and the page stays as it was.
+                ' a folder clicked, a folder deleted, exported or made, a file uploaded each ask the phone, and the page stays as it was.
                 Dim upload = Sub(file As String) frm.GetType().GetMethod("UploadFiles", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New String() {file}})
                 Dim huge As String = IO.Path.GetTempFileName()
                 Using fs As New IO.FileStream(huge, IO.FileMode.Open)
@@ -108,11 +109,23 @@ Public Class FileTests
                 button("Delete").PerformClick()
                 button("Export").PerformClick()
                 upload(GetType(FileTests).Assembly.Location)
+                Dim listed As Integer = lvw.Items.Count
+                edit("Trip")
+                Assert.Equal(listed, lvw.Items.Count)
                 Assert.Contains("DCIM", lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                ' So does the phone taken off the account, which refuses a folder clicked, deleted or made.
+                server = New PhoneServer(New Uri(url).Port, data)
+                server.Start()
+                IO.Directory.Delete(IO.Path.Combine(data, "phones", dev.SerialNumber), True)
+                tree.SelectedNode = tree.Nodes(0)
+                button("Delete").PerformClick()
+                edit("Trip")
+                Assert.Equal(listed, lvw.Items.Count)
             End Using
         Finally
             socket.Close()
             server.Stop()
+            IO.Directory.Delete(data, True)
         End Try
     End Sub
 End Class
