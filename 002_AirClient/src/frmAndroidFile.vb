@@ -286,7 +286,7 @@ Partial Public Class frmAndroidFile
             ' The phone is out of reach, or refuses its root (taken off the account): the page keeps what it shows.
             Logger.WriteLine(ex)
             Return
-        Catch ex As InvalidOperationException When node.Parent IsNot Nothing
+        Catch ex As InvalidOperationException
             ' The folder has gone from the phone: its parent is shown as the phone holds it now.
             If tvwLeft.SelectedNode Is node.Parent Then UpdateTreeNode(node.Parent, True, True) Else tvwLeft.SelectedNode = node.Parent
             Return
