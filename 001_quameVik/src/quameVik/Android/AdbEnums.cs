@@ -68,10 +68,10 @@ namespace quameVik.Android
 	[Flags]
 	public enum AndroidImportMode
 	{
-		Music,
-		Photo,
-		Video,
-		File
+		Music = 1,
+		Photo = 2,
+		Video = 4,
+		File = 8
 	}
 
 	[Flags]
