@@ -222,7 +222,7 @@ namespace quameVik.Android
             }
             quameVik.CoreFoundation.JsonObject vJsonObject_Log = new quameVik.CoreFoundation.JsonObject();
             vJsonObject_Log.Put("Files", jsonArray);
-            m_DataSet.ReadXml(new System.IO.StringReader(vJsonObject_Log.ToString()));
+            m_DataSet.ReadXml(new System.Xml.XmlNodeReader(Newtonsoft.Json.JsonConvert.DeserializeXmlNode(vJsonObject_Log.ToString(), "ADJson")));
             if (this.m_DataSet.Tables.Count == 0)
             {
                 return;
