@@ -30,14 +30,17 @@ public class AvatarDownloader
     {
         if (dev.DeviceType == AirDeviceType.Friend && !String.IsNullOrEmpty(dev.AccountIDEX))
         {
-            _queueAddDevice.Enqueue(dev);
-
-            if (_thAvatarDownloader == null || !_thAvatarDownloader.IsAlive)
+            lock (_queueAddDevice)
             {
-                // Background thread, so it never keeps the process alive at exit.
-                _thAvatarDownloader = new Thread(ThAvatarDownloader);
-                _thAvatarDownloader.IsBackground = true;
-                _thAvatarDownloader.Start();
+                _queueAddDevice.Enqueue(dev);
+
+                if (_thAvatarDownloader == null || !_thAvatarDownloader.IsAlive)
+                {
+                    // Background thread, so it never keeps the process alive at exit.
+                    _thAvatarDownloader = new Thread(ThAvatarDownloader);
+                    _thAvatarDownloader.IsBackground = true;
+                    _thAvatarDownloader.Start();
+                }
             }
         }
     }
@@ -54,9 +57,16 @@ public class AvatarDownloader
             {
                 while (true)
                 {
-                    if (_queueAddDevice.Count > 0)
+                    AirDevice dev;
+                    bool dequeued;
+                    lock (_queueAddDevice)
                     {
-                        AirDevice dev = _queueAddDevice.Dequeue() as AirDevice;
+                        dequeued = _queueAddDevice.Count > 0;
+                        dev = dequeued ? _queueAddDevice.Dequeue() : null;
+                    }
+
+                    if (dequeued)
+                    {
                         if (dev != null)
                         {
                             // Built-in avatars are copied from the local resource folder instead
@@ -77,6 +87,7 @@ public class AvatarDownloader
                                 // stays unchanged.
                                 if (File.Exists(path))
                                 {
+                                    string resourcePath = path;
                                     path = Path.Combine(Folder.UserDataFolder, "PC_ForPersonalFriendSettings");
                                     path = Path.Combine(path, dev.AccountIDEX);
                                     path = Path.Combine(path, "Avatar");
@@ -89,7 +100,7 @@ public class AvatarDownloader
                                     // instead of overwriting the old one.
                                     path = Path.Combine(path, dev.AccountIDEX + Guid.NewGuid().ToString() + ".png");
                                     using FileStream fileStream = File.Create(path);
-                                    using Bitmap bmpImage = new Bitmap(dev.UserHeadImageURLEx);
+                                    using Bitmap bmpImage = new Bitmap(resourcePath);
                                     bmpImage.Save(fileStream, System.Drawing.Imaging.ImageFormat.Png);
                                     dev.UserHeadImageURLEx = path;
                                     OnAvatarRefresh?.Invoke(null, EventArgs.Empty);
