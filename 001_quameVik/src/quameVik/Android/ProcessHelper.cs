@@ -186,6 +186,7 @@ namespace quameVik.Android
         {
             // cehck error file is existed
             var fileName = Path.Combine(this.m_ExecutableFolder, "Error.txt");
+            Console.Error.Dispose();
             // Removes the previous run's file so the log holds only this run's output.
             if (File.Exists(fileName))
             {
@@ -310,7 +311,7 @@ namespace quameVik.Android
             // Both pipes are drained on separate threads while waiting. Otherwise a full stdout or
             // stderr buffer could block the child, and WaitForExit would never return. Background
             // threads do not keep the application alive.
-            new Thread(() =>
+            var outThread = new Thread(() =>
             {
                 var line = String.Empty;
 
@@ -320,9 +321,10 @@ namespace quameVik.Android
                 }
 
             })
-            { IsBackground = true }.Start();
+            { IsBackground = true };
+            outThread.Start();
 
-            new Thread(() =>
+            var errThread = new Thread(() =>
             {
                 var line = String.Empty;
 
@@ -332,9 +334,12 @@ namespace quameVik.Android
                 }
 
             })
-            { IsBackground = true }.Start();
+            { IsBackground = true };
+            errThread.Start();
 
             proc.WaitForExit();
+            outThread.Join();
+            errThread.Join();
 
             // ExitCode is only available after the process has exited, hence the wait first.
             return proc.ExitCode;
