@@ -20,7 +20,10 @@ namespace quameVik.CoreFoundation.SevenZip
             // ArgumentException before 7z.dll is called.
             if (!OutFormatGuids.TryGetValue(format, out guid))
                 throw new System.ArgumentException("Cannot get Output Archive of Format : " + format.ToString());
-            return (IOutArchive)CreateObject(guid);
+            System.Guid IID_IOutArchive = typeof(IOutArchive).GUID;
+            object result;
+            CreateObject(ref guid, ref IID_IOutArchive, out result);
+            return (IOutArchive)result;
         }
 
         /// <summary>
