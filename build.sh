@@ -33,7 +33,7 @@ case "${1:-test}" in
       <(grep -E "^\s+\S+\s+Total: " "$log")
     ;;
   run)
-    for p in stubs/Phone/Phone.csproj 002_AirClient/src/AirClient.vbproj; do
+    for p in stubs/Phone/Phone.csproj AirClient/src/AirClient.vbproj; do
       dotnet build "$p" -c Debug -nologo -v q || exit 1
     done
     # The phone stand-in on 127.0.0.1:8730 (AirSetting.ini), with its sample data, unless it runs.
@@ -44,7 +44,7 @@ case "${1:-test}" in
     display
     # The desktop's browser (stubs/xdg-open) is looked for on the PATH.
     export PATH="$PWD/stubs:$PATH"
-    exec mono 002_AirClient/src/bin/Debug/net48/AirClient.exe "${@:2}"
+    exec mono AirClient/src/bin/Debug/net48/AirClient.exe "${@:2}"
     ;;
   *) echo "usage: bash build.sh [test|run]"; exit 2 ;;
 esac
