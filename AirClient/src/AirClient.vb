@@ -46,7 +46,7 @@ Public Class ApplePackageReaderSort
     Implements IComparer(Of quameVik.CoreFoundation.PackageInfo)
 
     Public Function Compare(ByVal x As quameVik.CoreFoundation.PackageInfo, ByVal y As quameVik.CoreFoundation.PackageInfo) As Integer Implements IComparer(Of quameVik.CoreFoundation.PackageInfo).Compare
-        Return CDate(y.Modify).CompareTo(CDate(x.Modify))
+        Return y.Modify.CompareTo(x.Modify)
     End Function
 End Class
 ''' <summary>

@@ -665,8 +665,8 @@ Public Class frmFile
     ''' <remarks></remarks>
     Private Sub OnRefreshSummary(sender As Object, e As quameVik.Android.AirEventArgs)
         ' Only events that carry a device and whose ModelName matches AirPilot.Name_File are
-        ' handled. ModelName goes through CStr before the comparison.
-        If e.Device IsNot Nothing AndAlso (AirPilot.Name_File = CStr(e.ModelName)) Then
+        ' handled.
+        If e.Device IsNot Nothing AndAlso (AirPilot.Name_File = e.ModelName) Then
             Dim strDevID As String = e.Device.ID
             ' The summary for this device ID is refreshed before ShowMe runs, so anything ShowMe
             ' reads is already current.

@@ -156,7 +156,7 @@ Public Class frmNotify : Inherits frmAirBase
         Me.pnlDatagridview.Controls.Clear()
         Select Case view
             Case ViewStyle.None
-                CType(frmMsgCenter.Instance, frmMsgCenter).HidePushTitle()
+                frmMsgCenter.Instance.HidePushTitle()
                 mNoDevice.Visible = False
                 Me.pnlShowAllDevice.Visible = False
                 Me.pnlNoCallLog.Visible = False
@@ -164,7 +164,7 @@ Public Class frmNotify : Inherits frmAirBase
                 Me.picLoading.Visible = False
                 Me.pnlDeviceUpdate.Visible = False
             Case ViewStyle.NoDevice
-                CType(frmMsgCenter.Instance, frmMsgCenter).HidePushTitle()
+                frmMsgCenter.Instance.HidePushTitle()
                 mNoDevice.Visible = True
                 Me.pnlNotifyInfo.Visible = False
                 Me.pnlShowAllDevice.Visible = False
@@ -173,7 +173,7 @@ Public Class frmNotify : Inherits frmAirBase
                 Me.picLoading.Visible = False
                 Me.pnlDeviceUpdate.Visible = False
             Case ViewStyle.SelectedDevice
-                CType(frmMsgCenter.Instance, frmMsgCenter).HidePushTitle()
+                frmMsgCenter.Instance.HidePushTitle()
                 mNoDevice.Visible = False
                 Me.pnlNotifyInfo.Visible = False
                 Me.pnlNoCallLog.Visible = False
@@ -183,7 +183,7 @@ Public Class frmNotify : Inherits frmAirBase
                 Me.UcGuidanceBindingDevice1.StartMarquee()
             ' Leaves pnlShowAllDevice, pnlNoCallLog and picLoading as they were.
             Case ViewStyle.Loading
-                CType(frmMsgCenter.Instance, frmMsgCenter).HidePushTitle()
+                frmMsgCenter.Instance.HidePushTitle()
 
                 Me.UcGuidanceBindingDevice1.Visible = False
                 mNoDevice.Visible = False
@@ -191,7 +191,7 @@ Public Class frmNotify : Inherits frmAirBase
                 Me.pnlLoadingFail.Visible = False
                 Me.pnlDeviceUpdate.Visible = False
             Case ViewStyle.LoadingFailure
-                CType(frmMsgCenter.Instance, frmMsgCenter).HidePushTitle()
+                frmMsgCenter.Instance.HidePushTitle()
                 Me.UcGuidanceBindingDevice1.Visible = False
                 mNoDevice.Visible = False
                 Me.pnlNotifyInfo.Visible = False
@@ -239,7 +239,7 @@ Public Class frmNotify : Inherits frmAirBase
                 Me.pnlDeviceUpdate.Visible = False
             Case ViewStyle.DeviceUpdate
                 Me.UcGuidanceBindingDevice1.Visible = False
-                CType(frmMsgCenter.Instance, frmMsgCenter).HidePushTitle()
+                frmMsgCenter.Instance.HidePushTitle()
                 mNoDevice.Visible = False
                 Me.pnlNotifyInfo.Visible = False
                 Me.pnlNoCallLog.Visible = False
@@ -293,18 +293,15 @@ Public Class frmNotify : Inherits frmAirBase
     End Sub
 
     ''' <summary>
-    ''' Both push-title helpers forward to frmMsgCenter.Instance, which must be a frmMsgCenter for
-    ''' the cast to succeed.
+    ''' Both push-title helpers forward to frmMsgCenter.Instance.
     ''' </summary>
     Private Sub ShowPushTitle()
         ShowTitle()
-        Dim msgCenter = CType(frmMsgCenter.Instance, frmMsgCenter)
-        msgCenter.ShowPushTitle()
+        frmMsgCenter.Instance.ShowPushTitle()
     End Sub
 
     Private Sub HidePushTitle()
-        Dim msgCenter = CType(frmMsgCenter.Instance, frmMsgCenter)
-        msgCenter.HidePushTitle()
+        frmMsgCenter.Instance.HidePushTitle()
     End Sub
 #Region "设备切换"
     ''' <summary>
@@ -507,7 +504,7 @@ Public Class frmNotify : Inherits frmAirBase
                 Return Nothing
             End If
         End If
-        Return CType(frmMsgCenter.Instance, frmMsgCenter).GetDGVPanel(key)
+        Return frmMsgCenter.Instance.GetDGVPanel(key)
     End Function
 
     ''' <summary>
@@ -763,8 +760,8 @@ Public Class frmNotify : Inherits frmAirBase
 
     ''' <summary>The phone's unread count and the centre's total, from the badges.</summary>
     Public Sub RefreshAllUnread(dev As AirDevice)
-        CType(frmMsgCenter.Instance, frmMsgCenter).UpdateDeviceUnGroupUnreadCount(dev)
-        CType(frmMsgCenter.Instance, frmMsgCenter).InitUnreadCount()
+        frmMsgCenter.Instance.UpdateDeviceUnGroupUnreadCount(dev)
+        frmMsgCenter.Instance.InitUnreadCount()
     End Sub
 
 #End Region

@@ -450,9 +450,8 @@ Public Class frmPhoneCall
     Private Sub ThreadCall(ByVal obj As Object)
         ' The anonymous type arrives as Object and ID and No are resolved late, at run time.
         ' Renaming those properties where the thread starts only fails here, at run time.
-        Dim wrapObj = DirectCast(obj, Object)
-        Dim lngID As Long = DirectCast(wrapObj.ID, Long)
-        Dim strPhoneNumber As String = DirectCast(wrapObj.No, String)
+        Dim lngID As Long = DirectCast(obj.ID, Long)
+        Dim strPhoneNumber As String = DirectCast(obj.No, String)
 
         Dim cmd As New CommandCall(strPhoneNumber, lngID)
         Try

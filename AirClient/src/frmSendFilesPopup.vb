@@ -47,7 +47,7 @@ Public Class frmSendFilesPopup
             SetState(item, "Sending")
             Dim strState As String = "Sent"
             Try
-                Dim dev As AirDevice = If(socket?.DeviceController.GetDevice(CStr(item.SubItems(1).Text)), TryCast(item.SubItems(1).Tag, AirDevice))
+                Dim dev As AirDevice = If(socket?.DeviceController.GetDevice(item.SubItems(1).Text), TryCast(item.SubItems(1).Tag, AirDevice))
                 If dev Is Nothing OrElse String.IsNullOrEmpty(dev.SerialNumber) Then
                     strState = "No such phone"
                 Else

@@ -17,7 +17,7 @@ Public Class frmSettings : Inherits AirClient.frmPngBase
     End Sub
 
     Protected Overrides Sub SetInterface()
-        PI = CType(ApplicationPresentation.Instance, IApplicationPresentation)
+        PI = ApplicationPresentation.Instance
         ' Each call adds another subscription, so this must run once per form.
         AddHandler MyBase.SettingsChanged, AddressOf Me.OnSettingsUpdate
     End Sub
