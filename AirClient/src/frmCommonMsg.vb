@@ -458,8 +458,7 @@ Public Class frmCommonMsg
         ' Appends the new text on a new line after the trimmed current lblContent text. The result
         ' goes through the same row and link rules.
         Dim strContentAdd As String = Me.lblContent.Text.Trim & Environment.NewLine & strAddContent
-        Dim strContentAfter As String = ControlOneContent(strContentAdd)
-        Return strContentAfter
+        Return ControlOneContent(strContentAdd)
     End Function
 
     Public Function ContentHeightCheck(strContent As String) As Boolean

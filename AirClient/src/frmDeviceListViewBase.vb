@@ -446,8 +446,7 @@ Public Class frmDeviceListViewBase
     End Sub
 
     Private Function CheckInclude(item As Contact, strSearch As String) As Boolean
-        Dim result As Boolean = True
-        Return result
+        Return True
     End Function
 
     Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click

@@ -230,7 +230,7 @@ namespace quameVik.Android
             {
                 if (!Directory.Exists(Path.Combine(Folder.UserProgamData, @"AirLog")))
                     Directory.CreateDirectory(Path.Combine(Folder.UserProgamData, @"AirLog"));
-                File.AppendAllText(""+AirLog.DefaultExceptionLogOfToday+"", String.Format("时间:{0}:\r\nUserId:{1}\r\nDeviceId:{2}\r\n错误:{3}\r\n*******************************************************************\r\n", DateTime.Now.ToString("yyyyMMdd hh:mm:ss"), strUserID, strDeviceID, strContent));
+                File.AppendAllText(AirLog.DefaultExceptionLogOfToday, String.Format("时间:{0}:\r\nUserId:{1}\r\nDeviceId:{2}\r\n错误:{3}\r\n*******************************************************************\r\n", DateTime.Now.ToString("yyyyMMdd hh:mm:ss"), strUserID, strDeviceID, strContent));
             }
         }
 

@@ -71,8 +71,7 @@ namespace quameVik.Android
                 dr["Content"] = strJson;
                 dr["DateTime"] = DateTime.Now.ToString("yyyy-MM-dd");
                 dr.EndEdit();
-                DataRow newRow = dr;
-                this.m_DataTable_Log.Rows.Add(newRow);
+                this.m_DataTable_Log.Rows.Add(dr);
             }
         }
 
