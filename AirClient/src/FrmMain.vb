@@ -93,7 +93,7 @@ Public Class FrmMain
         End Get
     End Property
 
-    ''' <summary>The menu's radio button of the page now shown (FrmMain.6.vb).</summary>
+    ''' <summary>The menu's radio button of the page now shown (FrmMain.PageMenu.vb).</summary>
     Public Function GetClickedItem() As tbRadioButton Implements IApplication.GetClickedItem
         Return mClickedItem
     End Function
@@ -228,15 +228,15 @@ Public Class FrmMain
         My.Application.NearbyDevices?.Stop()
     End Sub
 
-    ''' <summary>Hosts the home page (FrmMain.2.vb, built once frmAirMirrorHome is).</summary>
+    ''' <summary>Hosts the home page (FrmMain.HomePage.vb, built once frmAirMirrorHome is).</summary>
     Partial Private Sub ShowHome()
     End Sub
 
-    ''' <summary>Pop-ups on calls and kick-out (FrmMain.3.vb, built once frmMsgBase and frmKnockOut are).</summary>
+    ''' <summary>Pop-ups on calls and kick-out (FrmMain.PopupsAndSettings.vb, built once frmMsgBase and frmKnockOut are).</summary>
     Partial Private Sub SetHooks()
     End Sub
 
-    ''' <summary>The settings window (FrmMain.3.vb, built once frmSettings is).</summary>
+    ''' <summary>The settings window (FrmMain.PopupsAndSettings.vb, built once frmSettings is).</summary>
     Partial Private Sub ShowSettings()
     End Sub
 End Class
