@@ -69,21 +69,20 @@ Public Class StringHelper
     End Sub
 
     Private Shared Sub LinkLabelAddLinks(ByVal llLinkLabel As LinkLabel, ByVal strLink As String, ByVal blnClear As Boolean)
-        Dim str As String
-        Dim str2 As String
-        Dim m As Integer
-        Dim n As Integer
+        Dim strText As String
+        Dim intStart As Integer
+        Dim intLength As Integer
 
         If blnClear Then
             llLinkLabel.Links.Clear()
         End If
 
-        str2 = llLinkLabel.Text
+        strText = llLinkLabel.Text
 
         ' Only the first occurrence of strLink in the label text becomes a link.
-        n = str2.IndexOf(strLink)
-        m = strLink.Length
+        intStart = strText.IndexOf(strLink)
+        intLength = strLink.Length
 
-        llLinkLabel.Links.Add(n, m, strLink)
+        llLinkLabel.Links.Add(intStart, intLength, strLink)
     End Sub
 End Class
