@@ -228,15 +228,15 @@ Public Class FrmMain
         My.Application.NearbyDevices?.Stop()
     End Sub
 
-    ''' <summary>Hosts the home page (FrmMain.HomePage.vb, built once frmAirMirrorHome is).</summary>
+    ''' <summary>Hosts the home page (FrmMain.HomePage.vb).</summary>
     Partial Private Sub ShowHome()
     End Sub
 
-    ''' <summary>Pop-ups on calls and kick-out (FrmMain.PopupsAndSettings.vb, built once frmMsgBase and frmKnockOut are).</summary>
+    ''' <summary>Pop-ups on calls and kick-out (FrmMain.PopupsAndSettings.vb).</summary>
     Partial Private Sub SetHooks()
     End Sub
 
-    ''' <summary>The settings window (FrmMain.PopupsAndSettings.vb, built once frmSettings is).</summary>
+    ''' <summary>The settings window (FrmMain.PopupsAndSettings.vb).</summary>
     Partial Private Sub ShowSettings()
     End Sub
 End Class

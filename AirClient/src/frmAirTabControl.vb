@@ -151,7 +151,7 @@ Public Class frmAirTabControl
         OpenAirIme()
     End Sub
 
-    ''' <summary>The input method and the dial pad in this window: frmAirTabControl.ImeAndPhoneCall.vb, built once ucAirIme and frmPhoneCall are.</summary>
+    ''' <summary>The input method and the dial pad in this window: frmAirTabControl.ImeAndPhoneCall.vb.</summary>
     Partial Private Sub OpenAirIme()
     End Sub
 
