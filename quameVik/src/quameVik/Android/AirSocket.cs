@@ -86,7 +86,7 @@ public partial class AirSocket
             return null;
         }
 
-        if ((int)jo["code"] != 1)
+        if ((int)jo["code"] != (int)AirServerResultCode.Success)
         {
             return null;
         }
