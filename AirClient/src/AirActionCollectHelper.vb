@@ -294,6 +294,7 @@ Public Class AirActionCollectHelper
         If (CollectClose) Then Return
         Dim objJson As JsonObject = GetOperateActionInfo(Nothing, device, ModuleOperate, model, ActionDataType.Site,
                                                          0, "", strValue)
+        Call AddToDB(objJson.getJsonArray)
     End Sub
 
     Public Shared Sub ClickOther(device As AirDevice, model As AirModelKey, Optional strValue As String = "-1")
