@@ -11,6 +11,7 @@ Public Class AirAudioPlayer
     Private mCallEndNumber As Integer
     Private mAudioPlayCall As Microsoft.VisualBasic.Devices.Audio
     Private Shared mIsPlayingCall As Boolean
+    Private Shared mIsCallPending As Boolean
     Private Shared mStartTransferVoice As MemoryStream
     Private Shared mEndTransferVoice As MemoryStream
     Private Shared mMessageVoice As MemoryStream
@@ -49,9 +50,12 @@ Public Class AirAudioPlayer
     ''' </summary>
     Private Shared Sub PlayStartTransfile(ByVal obj As Object)
         Try
-            mStartTransferVoice.Seek(0, SeekOrigin.Begin)
-            mCallAudio.Stream = mStartTransferVoice
-            mCallAudio.Play()
+            SyncLock mCallAudio
+                mStartTransferVoice.Seek(0, SeekOrigin.Begin)
+                mCallAudio.Stream = mStartTransferVoice
+                mCallAudio.Play()
+                mIsPlayingCall = False
+            End SyncLock
         Catch ex As Exception
             Trace.WriteLine("" + {"P", "l", "a", "y", "S", "t", "a", "r", "t", "T", "r", "a", "n", "s", "f", "i", "l", "e"}.GetType.Name)
         End Try
@@ -62,9 +66,12 @@ Public Class AirAudioPlayer
     End Sub
     Private Shared Sub PlayEndTransfile(ByVal obj As Object)
         Try
-            mEndTransferVoice.Seek(0, SeekOrigin.Begin)
-            mCallAudio.Stream = mEndTransferVoice
-            mCallAudio.Play()
+            SyncLock mCallAudio
+                mEndTransferVoice.Seek(0, SeekOrigin.Begin)
+                mCallAudio.Stream = mEndTransferVoice
+                mCallAudio.Play()
+                mIsPlayingCall = False
+            End SyncLock
         Catch ex As Exception
             Trace.WriteLine("" + {"P", "l", "a", "y", "E", "n", "d", "T", "r", "a", "n", "s", "f", "i", "l", "e"}.GetType.Name)
         End Try
@@ -75,9 +82,12 @@ Public Class AirAudioPlayer
     End Sub
     Private Shared Sub PlayMessage(ByVal obj As Object)
         Try
-            mMessageVoice.Seek(0, SeekOrigin.Begin)
-            mCallAudio.Stream = mMessageVoice
-            mCallAudio.Play()
+            SyncLock mCallAudio
+                mMessageVoice.Seek(0, SeekOrigin.Begin)
+                mCallAudio.Stream = mMessageVoice
+                mCallAudio.Play()
+                mIsPlayingCall = False
+            End SyncLock
         Catch ex As Exception
             Trace.WriteLine("" + {"P", "l", "a", "y", "M", "e", "s", "s", "a", "g", "e"}.GetType.Name)
         End Try
@@ -87,16 +97,21 @@ Public Class AirAudioPlayer
     ''' The ring sound loops until StopPlayCall runs.
     ''' </summary>
     Public Shared Sub PlayCall()
+        mIsCallPending = True
         ThreadPool.QueueUserWorkItem(AddressOf PlayCall, Nothing)
     End Sub
     Private Shared Sub PlayCall(ByVal obj As Object)
         Try
-            mCallVoice.Seek(0, SeekOrigin.Begin)
-            mCallAudio.Stream = mCallVoice
-            mCallAudio.PlayLooping()
-            ' Set only after PlayLooping succeeds, so a failed start leaves StopPlayCall doing
-            ' nothing.
-            mIsPlayingCall = True
+            SyncLock mCallAudio
+                If mIsCallPending Then
+                    mCallVoice.Seek(0, SeekOrigin.Begin)
+                    mCallAudio.Stream = mCallVoice
+                    mCallAudio.PlayLooping()
+                    ' Set only after PlayLooping succeeds, so a failed start leaves StopPlayCall doing
+                    ' nothing.
+                    mIsPlayingCall = True
+                End If
+            End SyncLock
         Catch ex As Exception
             Trace.WriteLine("" + {"P", "l", "a", "y", "C", "a", "l", "l"}.GetType.Name)
         End Try
@@ -107,14 +122,17 @@ Public Class AirAudioPlayer
     ''' own is left alone.
     ''' </summary>
     Public Shared Sub StopPlayCall()
-        If mIsPlayingCall Then
-            Try
-                mCallAudio.Stop()
-                mIsPlayingCall = False
-            Catch ex As Exception
-                Trace.WriteLine("" + {"S", "t", "o", "p", "P", "l", "a", "y", "C", "a", "l", "l"}.GetType.Name)
-            End Try
-        End If
+        SyncLock mCallAudio
+            mIsCallPending = False
+            If mIsPlayingCall Then
+                Try
+                    mCallAudio.Stop()
+                    mIsPlayingCall = False
+                Catch ex As Exception
+                    Trace.WriteLine("" + {"S", "t", "o", "p", "P", "l", "a", "y", "C", "a", "l", "l"}.GetType.Name)
+                End Try
+            End If
+        End SyncLock
     End Sub
     Private Shared Function CanPlay() As Boolean
         Return True
