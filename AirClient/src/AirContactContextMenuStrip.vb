@@ -120,7 +120,24 @@ Public Class AirContactContextMenuStrip
             Me.mHoverItem = Me.mItems.Item(y).Text
             Me.SetStyle(ControlStyles.UserPaint, True)
             Me.Invalidate()
+        ElseIf Me.mHoverItem IsNot Nothing Then
+            Me.mHoverItem = Nothing
+            Me.Invalidate()
         End If
+    End Sub
+
+    Protected Overrides Sub OnMouseLeave(e As System.EventArgs)
+        MyBase.OnMouseLeave(e)
+        Me.mHoverItem = Nothing
+        Me.Invalidate()
+    End Sub
+
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing Then
+            If Me.mTextFont IsNot Nothing Then Me.mTextFont.Dispose()
+            If Me.mNumberFont IsNot Nothing Then Me.mNumberFont.Dispose()
+        End If
+        MyBase.Dispose(disposing)
     End Sub
 
 End Class
