@@ -147,7 +147,7 @@ Public Class AirDataGridViewBaseRow
 
 	Private Sub DataGridView_MouseMove(sender As Object, e As MouseEventArgs)
 		' Points left of or above the grid are ignored before hit-testing.
-		If e.X < 0 OrElse e.Y < 0 Then
+		If DataGridView Is Nothing OrElse e.X < 0 OrElse e.Y < 0 Then
 			Return
 		End If
 		Dim oInfo As DataGridView.HitTestInfo = DataGridView.HitTest(e.X, e.Y)
