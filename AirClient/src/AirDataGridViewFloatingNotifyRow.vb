@@ -136,6 +136,14 @@ Public Class AirDataGridViewFloatingNotifyRow
 	End Sub
 
 	Private Sub DataGridView_MouseMove(sender As Object, e As MouseEventArgs)
+		If DataGridView Is Nothing Then
+			Dim oGrid As System.Windows.Forms.DataGridView = TryCast(sender, System.Windows.Forms.DataGridView)
+			If oGrid IsNot Nothing Then
+				RemoveHandler oGrid.MouseMove, AddressOf DataGridView_MouseMove
+				RemoveHandler oGrid.MouseDown, AddressOf DataGridView_MouseDown
+			End If
+			Return
+		End If
 		If e.X < 0 OrElse e.Y < 0 Then
 			Return
 		End If
