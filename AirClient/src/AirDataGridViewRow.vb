@@ -175,12 +175,18 @@ Partial Public Class AirDataGridViewRow
         tgraphics.DrawImage(mSelectBackListImage, mBackListRight, 23, 48, 32)
         DrawDeleteButton(tgraphics, mDeleteRectangle, tbSplitStructure.Right, 0, mCanDelete, mDeleteMouseStates, mDeleteState)
         ' A 3-pixel separator along the top edge of the row.
-        tgraphics.DrawLine(New Pen(lineColor, 3),
+        Using linePen As New Pen(lineColor, 3)
+            tgraphics.DrawLine(linePen,
                      New Point(tgraphics.RowBounds.Left, tgraphics.RowBounds.Top),
                      New Point(tgraphics.RowBounds.Right, tgraphics.RowBounds.Top))
+        End Using
     End Sub
     Private Sub DataGridView_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim clientLocation As Point = DataGridView.PointToClient(e.Location)
+        If DataGridView IsNot sender Then
+            DetachGridHandlers(TryCast(sender, System.Windows.Forms.DataGridView))
+            Return
+        End If
+        Dim clientLocation As Point = e.Location
         SetMouseRectangle(clientLocation, mDeleteRectangle, mDeleteMouseStates)
     End Sub
     ''' <summary>
@@ -188,7 +194,11 @@ Partial Public Class AirDataGridViewRow
     ''' delete rectangle contains the point reacts.
     ''' </summary>
     Private Sub DataGridView_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim location As Point = DataGridView.PointToClient(e.Location)
+        If DataGridView IsNot sender Then
+            DetachGridHandlers(TryCast(sender, System.Windows.Forms.DataGridView))
+            Return
+        End If
+        Dim location As Point = e.Location
         If e.Button = MouseButtons.Left Then
             If mDeleteRectangle.Contains(location) Then
                 If mCanDelete Then
@@ -206,6 +216,7 @@ Partial Public Class AirDataGridViewRow
     ''' </summary>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
+            DetachGridHandlers(DataGridView)
             mFocusIconTop = Nothing
             mIconTop = Nothing
             mIcon = Nothing
@@ -243,6 +254,11 @@ Partial Public Class AirDataGridViewRow
             Return mAnimateImage.CurrentFrame
         End SyncLock
     End Function
+    Private Sub DetachGridHandlers(ByVal grid As System.Windows.Forms.DataGridView)
+        If grid Is Nothing Then Return
+        RemoveHandler grid.MouseMove, AddressOf DataGridView_MouseMove
+        RemoveHandler grid.MouseDown, AddressOf DataGridView_MouseDown
+    End Sub
     Private Sub StartDelete()
         SyncLock lockObj
             ' Starting is a silent no-op unless both the animation and the deleting image are
