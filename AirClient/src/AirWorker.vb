@@ -88,9 +88,10 @@ Public MustInherit Class BackgroundTask
     End Sub
 
     Public Sub Abort()
-        If mThread IsNot Nothing Then
+        Dim t As Thread = mThread
+        If t IsNot Nothing Then
             '停止后台任务线程
-            mThread.Abort()
+            t.Abort()
         End If
 
     End Sub
