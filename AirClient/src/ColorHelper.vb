@@ -251,19 +251,21 @@ Public Class ColorHelper
 
 			' The background is painted first, so the separator lines drawn below overwrite it on
 			' the pixels they share.
-			g.DrawLine(New Pen(backColor), 0, 0, 0, 1)
-			g.DrawLine(New Pen(backColor), 0, 0, 1, 0)
+			Using backPen As New Pen(backColor), separatePen As New Pen(separateColor)
+				g.DrawLine(backPen, 0, 0, 0, 1)
+				g.DrawLine(backPen, 0, 0, 1, 0)
 
-			' Anchor is a flag set, and only the Bottom and Right bits change the drawing. Other
-			' bits such as Top or Left draw nothing extra but still make a separate cache entry,
-			' so Bottom Or Left is cached apart from Bottom.
-			If (ancho And AnchorStyles.Bottom) = AnchorStyles.Bottom Then
-				g.DrawLine(New Pen(separateColor), 0, 0, 1, 0)
-			End If
+				' Anchor is a flag set, and only the Bottom and Right bits change the drawing. Other
+				' bits such as Top or Left draw nothing extra but still make a separate cache entry,
+				' so Bottom Or Left is cached apart from Bottom.
+				If (ancho And AnchorStyles.Bottom) = AnchorStyles.Bottom Then
+					g.DrawLine(separatePen, 0, 1, 1, 1)
+				End If
 
-			If (ancho And AnchorStyles.Right) = AnchorStyles.Right Then
-				g.DrawLine(New Pen(separateColor), 1, 0, 1, 1)
-			End If
+				If (ancho And AnchorStyles.Right) = AnchorStyles.Right Then
+					g.DrawLine(separatePen, 1, 0, 1, 1)
+				End If
+			End Using
 
 			' Only the Graphics is released here. The bitmap itself lives on in the cache.
 			g.Dispose()
