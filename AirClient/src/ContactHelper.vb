@@ -20,14 +20,14 @@ Public Class ContactHelper
     End Function
 
     ''' <summary>
-    ''' strName must not be Nothing because ToString is called on it. An empty name returns an empty
+    ''' A Nothing or empty strName returns an empty
     ''' string. cont is not read.
     ''' </summary>
     Public Shared Function GetContactName(ByVal cont As Contact, ByVal strName As String) As String
 
         Dim i As Integer = 0
 
-        Dim strValue As String = strName.ToString
+        Dim strValue As String = If(strName, String.Empty)
 
         Dim strNewValue As String = String.Empty
 
