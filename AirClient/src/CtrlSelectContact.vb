@@ -48,11 +48,12 @@ Partial Public Class CtrlSelectContactItem
 
         ' Draw background
         If Not mIsOnDelete Then
-            g.FillRectangle(New SolidBrush(Color.FromArgb(AppThemes.Current.ContactSelectBackgroundR, _
+            Using brushBack As New SolidBrush(Color.FromArgb(AppThemes.Current.ContactSelectBackgroundA, _
+                                                                AppThemes.Current.ContactSelectBackgroundR, _
                                                                 AppThemes.Current.ContactSelectBackgroundG, _
-                                                                AppThemes.Current.ContactSelectBackgroundB, _
-                                                                AppThemes.Current.ContactSelectBackgroundA)),
-                            New Rectangle(0, 0, Width, Height))
+                                                                AppThemes.Current.ContactSelectBackgroundB))
+                g.FillRectangle(brushBack, New Rectangle(0, 0, Width, Height))
+            End Using
         End If
 
 
@@ -60,10 +61,10 @@ Partial Public Class CtrlSelectContactItem
         If mPenBorder Is Nothing Then
             ' One pen is shared by all chips and built from the current theme on the first paint.
             ' A later theme change does not recolour the borders.
-            mPenBorder = New Pen(Color.FromArgb(AppThemes.Current.ContactSelectBorderR, _
+            mPenBorder = New Pen(Color.FromArgb(AppThemes.Current.ContactSelectBorderA, _
+                                                    AppThemes.Current.ContactSelectBorderR, _
                                                     AppThemes.Current.ContactSelectBorderG, _
-                                                    AppThemes.Current.ContactSelectBorderB, _
-                                                    AppThemes.Current.ContactSelectBorderA))
+                                                    AppThemes.Current.ContactSelectBorderB))
         End If
 
         g.DrawLine(mPenBorder, New Point(0, 1), New Point(Width, 1))
