@@ -169,9 +169,8 @@ Public Class TextElement
         mColor = color
         mWidth = intWidth
         mText = strText
-        ' The text size comes only from this fixed 12-point font, never from intWidth. The font is
-        ' created once per element and kept for its lifetime.
-        mFont = New Font(ConsoleEx.Default.Font.Name, 12, FontStyle.Regular)
+        ' The text size comes only from a fixed 12-point font, never from intWidth. The font is
+        ' created on each Draw and released when that Draw ends.
     End Sub
 
     ''' <summary>
@@ -181,7 +180,9 @@ Public Class TextElement
         MyBase.Draw(g)
         Using p = New Pen(mColor, mWidth)
             Using b = New SolidBrush(mColor)
-                g.DrawString(mText, mFont, b, mRect)
+                Using f = New Font(ConsoleEx.Default.Font.Name, 12, FontStyle.Regular)
+                    g.DrawString(mText, f, b, mRect)
+                End Using
             End Using
         End Using
     End Sub
