@@ -78,7 +78,7 @@ Public Class EasyFlowLayoutPanel
             y = lastCtrl.Top
 
             ' Next row
-            If x + ctrl.Width > Me.Right - mRightOffset Then
+            If x + ctrl.Width > Me.ClientSize.Width - mRightOffset Then
                 x = Me.Padding.Left
                 y += GetMaxHeightOfLastRow(ctrl)
             End If
@@ -95,15 +95,15 @@ Public Class EasyFlowLayoutPanel
     End Sub
 
     Private Function GetMaxHeightOfLastRow(ctrl As Control) As Integer
-        ' This scans back to the latest control ending within the limit and uses its height as the
-        ' row step. It returns 0 when none qualifies.
+        ' This scans back over the controls sharing the last control's top and uses the tallest
+        ' height as the row step. It returns 0 when the list is empty.
+        Dim maxHeight As Integer = 0
         For i = mListControls.Count() - 1 To 0 Step -1
             Dim c = mListControls(i)
-            If c.Right <= Me.Right - mRightOffset Then
-                Return c.Height
-            End If
+            If c.Top <> mListControls(mListControls.Count() - 1).Top Then Exit For
+            maxHeight = Math.Max(maxHeight, c.Height)
         Next
-        Return 0
+        Return maxHeight
     End Function
 
     Private Sub EasyFlowLayoutPanel_ControlRemoved(sender As Object, e As ControlEventArgs)
