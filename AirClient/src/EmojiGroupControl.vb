@@ -56,8 +56,8 @@ Public Class EmojiGroupControl
         mYIndex = tmpY \ (mOneEmojiSize.Height + 1)
 
         ' With a 24x24 emoji the pitch is 25, so a click at (60, 30) gives column 2 and row 1. The
-        ' index is then 2 * 23 + 1 = 47.
-        RaiseEvent EmojiSelected(Me, New quameVik.Android.AirEventArgs(Of Integer)((mXIndex * Me.mRowEmojiCount) + mYIndex))
+        ' index is then 1 * 23 + 2 = 25.
+        RaiseEvent EmojiSelected(Me, New quameVik.Android.AirEventArgs(Of Integer)((mYIndex * Me.mRowEmojiCount) + mXIndex))
     End Sub
 
     Private Sub ucEmoji_MouseLeave(sender As Object, e As EventArgs)
