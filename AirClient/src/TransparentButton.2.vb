@@ -6,7 +6,7 @@ Public Class TransparentButton
     End Sub
     Protected Overrides ReadOnly Property CreateParams As System.Windows.Forms.CreateParams
         Get
-            Return Nothing
+            Return MyBase.CreateParams
         End Get
     End Property
     ''' <summary>
