@@ -68,8 +68,10 @@ Partial Public Class frmAirCloud
     End Sub
 
     Private Sub RemoveEventHandlers()
-        ' With no device or socket there is nothing to unhook.
-        If Me.m_Dev Is Nothing OrElse Me.m_Dev.AirSocket Is Nothing Then Return
+        ' With no device there is nothing to unhook; with no socket only the device event is unhooked.
+        If Me.m_Dev Is Nothing Then Return
+        RemoveHandler Me.m_Dev.CloudRecover, AddressOf OnCloudRecover
+        If Me.m_Dev.AirSocket Is Nothing Then Return
         Me.m_Dev.AirSocket.OnAirBackup = Nothing
     End Sub
 
@@ -113,14 +115,14 @@ Partial Public Class frmAirCloud
         Me.btnHint.Left = (Me.Width - btnHint.Width) \ 2
 
         ' A recover request from the device goes through the same send path as a manual backup.
-        AddHandler Me.m_Dev.CloudRecover, Sub(evtArgs As AirBackupEventArgs)
-
-
-                                              Me.OnBackup(m_Dev, AirCloudType.Recover, New AirCloud)
-
-                                          End Sub
+        RemoveHandler Me.m_Dev.CloudRecover, AddressOf OnCloudRecover
+        AddHandler Me.m_Dev.CloudRecover, AddressOf OnCloudRecover
 
         AddHandler Me.btnOpenFolder.Click, AddressOf lnkOpenFolder_LinkClicked
+    End Sub
+
+    Private Sub OnCloudRecover(evtArgs As AirBackupEventArgs)
+        Me.OnBackup(m_Dev, AirCloudType.Recover, New AirCloud)
     End Sub
 
     ''' <summary>
