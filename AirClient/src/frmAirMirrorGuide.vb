@@ -68,6 +68,7 @@ Public Class frmAirMirrorGuide
         AddHandler Me.FormClosing, AddressOf frmFloatingTransferGuide_FormClosing
         AddHandler Me.Click, AddressOf frmFloatingTransferGuide_Click
         AddHandler Me.Deactivate, AddressOf Me.frmAirMirrorGuide_Deactivate
+        AddHandler Me.Disposed, AddressOf Me.frmAirMirrorGuide_Disposed
         ' Must run before DrawForm, which draws through mFromGraphics.
         Me.DrawWindow()
         Me.mBgImg = My.Resources.airmirror_bg
@@ -93,6 +94,13 @@ Public Class frmAirMirrorGuide
 
     End Sub
 
+    Private Sub frmAirMirrorGuide_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.mFromGraphics IsNot Nothing Then
+            Me.mFromGraphics.Dispose()
+            Me.mFromGraphics = Nothing
+        End If
+    End Sub
+
 
     ''' <summary>
     ''' Draws at the client origin and records the drawn image in mFormImg.
@@ -100,10 +108,13 @@ Public Class frmAirMirrorGuide
     Private Sub DrawForm(ByVal imImage As Image)
         Me.mFromGraphics.DrawImage(imImage, 0, 0)
         Me.mFormImg = imImage
+        Me.Invalidate()
     End Sub
 
     Private Sub frmFloatingTransferGuide_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-
+        If Me.mFormImg IsNot Nothing Then
+            e.Graphics.DrawImage(Me.mFormImg, 0, 0)
+        End If
     End Sub
 
     Private Sub frmFlatingButton_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
