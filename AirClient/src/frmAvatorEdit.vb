@@ -59,6 +59,7 @@ Public Class frmAvatorEdit
                     File.Copy(strOriginAvatorPath, strAgentAvatorPath, True)
                     blnCopySucess = True
                 Catch ex As Exception
+                    strAgentAvatorPath = strOriginAvatorPath
                 End Try
             End If
             ' Rescale when the copy was just refreshed, the scaled file is missing, the sizes
