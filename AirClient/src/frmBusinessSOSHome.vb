@@ -206,9 +206,8 @@ Public Class frmBusinessSOSHome
     Private Sub RefreshVNCSizeLoaction()
         If mVNCForm IsNot Nothing AndAlso Not mVNCForm.IsDisposed Then
             Dim mLocation As Point = mApp.MainViewArea.PointToScreen(New Point(0, 0))
-            ' SwitchView calls back into this method, so the assignments below must leave size and
-            ' position equal to the main view area, or this recurses. When nothing differs, only
-            ' the splitter line front status is refreshed.
+            ' SwitchView is called below with refresh off, so it does not call back into this
+            ' method. When nothing differs, only the splitter line front status is refreshed.
             If Me.Width <> mApp.MainViewArea.Width OrElse Me.Height <> mApp.MainViewArea.Height OrElse Me.Left <> mLocation.X OrElse Me.Top <> mLocation.Y Then
                 Me.Left = mLocation.X
                 Me.Top = mLocation.Y
@@ -268,7 +267,9 @@ Public Class frmBusinessSOSHome
             Case ViewStyle.Success
 
         End Select
-        RefreshVNCSizeLoaction()
+        If blnRefresh Then
+            RefreshVNCSizeLoaction()
+        End If
     End Sub
 
     Private Enum ViewStyle
