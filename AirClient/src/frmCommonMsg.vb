@@ -332,7 +332,7 @@ Public Class frmCommonMsg
         End If
         '将指定ButtonPanel ,相关全部下压，并且 可形成回复状态
         pnlButton.Top = Me.mMaxHeight - pnlButton.Height
-        Me.pnlContent.Top = Me.pnlButton1.Top
+        Me.pnlContent.Top = intTopPosition
         Me.pnlContent.Height = Me.pnlButton1.Top - intTopPosition
         If Me.mViewStyle = MsgViewStyle.Reply Then
             Me.pnlReply.Visible = True
@@ -810,7 +810,7 @@ Public Class frmCommonMsg
     Private Sub txtSendContent_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSendContent.KeyDown
         If e.KeyCode = Keys.Enter Then
             blnKeyDownEnter = True
-            e.Handled = True
+            e.SuppressKeyPress = True
 
         End If
     End Sub
@@ -819,10 +819,10 @@ Public Class frmCommonMsg
             Return
         End If
 
-        If blnKeyDownEnter Then
-            blnKeyDownEnter = False
+        If Not blnKeyDownEnter Then
             Return
         End If
+        blnKeyDownEnter = False
         SendReplyContent()
     End Sub
     Private Sub txtSendContent_LostFocus(sender As Object, e As EventArgs) Handles txtSendContent.LostFocus
