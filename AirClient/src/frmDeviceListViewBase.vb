@@ -188,7 +188,7 @@ Public Class frmDeviceListViewBase
             ' DoubleBuffered is a protected member of Control, so it is set on the header through
             ' reflection; the call is skipped once the list is disposed.
             If Not .IsDisposed Then _
-            .GetType.InvokeMember("DoubleBuffered",
+            .HeaderControl.GetType.InvokeMember("DoubleBuffered",
                     System.Reflection.BindingFlags.NonPublic _
                     Or System.Reflection.BindingFlags.Instance _
                     Or System.Reflection.BindingFlags.SetProperty,
