@@ -25,6 +25,7 @@ Partial Public Class frmDeviceSelectButton
 
     ' 在 InitializeComponent() 调用之后添加任何初始化。
     Me.Sock = sock
+    AddHandler Me.Disposed, AddressOf ReleaseSock
 
     ' Without a host form, no SizeChanged forwarding is attached.
     If frmParam IsNot Nothing Then
@@ -73,6 +74,13 @@ Partial Public Class frmDeviceSelectButton
     AddHandler mSock.DevicesChanged, AddressOf OnDeviceChanged
     AddHandler mSock.OnCallBack, AddressOf OnCallBack
     AddHandler mSock.DeviceStatusChanges, AddressOf OnDeviceStatusChanges
+  End Sub
+
+  Private Sub ReleaseSock(sender As Object, e As EventArgs)
+    If mSock Is Nothing Then Exit Sub
+    RemoveHandler mSock.DevicesChanged, AddressOf OnDeviceChanged
+    RemoveHandler mSock.OnCallBack, AddressOf OnCallBack
+    RemoveHandler mSock.DeviceStatusChanges, AddressOf OnDeviceStatusChanges
   End Sub
 
   ''' <summary>
