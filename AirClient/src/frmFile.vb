@@ -248,8 +248,7 @@ Public Class frmFile
 
     ''' <summary>
     ''' Each case sets the visibility of every panel so nothing from the previous view stays on
-    ''' screen. SelectedRow only touches the title panels and leaves the content panels as they
-    ''' were.
+    ''' screen. SelectedRow also hides the push title and shows the store panel.
     ''' </summary>
     Private Sub SwitchView(ByVal view As ViewStyle, ByVal blnRefresh As Boolean)
         Select Case view
@@ -339,6 +338,14 @@ Public Class frmFile
             Case ViewStyle.SelectedRow
                 HidePushTitle()
                 ShowTitle()
+                UcGuidanceBindingDevice1.Visible = False
+                panelStore.Visible = True
+                pnlLoadingFail.Visible = False
+                pnlNoContacts.Visible = False
+                pnlNoPermission.Visible = False
+                pnlDeviceUpdate.Visible = False
+                pnlFileEmpty.Visible = False
+                picLoading.Visible = False
 
 
             Case ViewStyle.NoPermission
@@ -461,16 +468,16 @@ Public Class frmFile
         ElseIf DeviceHasNoPermissionOfContact(dev) Then
             SwitchView(ViewStyle.NoPermission)
         ElseIf (Not Application.LicenseExpired) AndAlso dev.GetDeviceStatus(DeviceWorkType.FileAndPhoto) = DeviceStatus.LoadComplate Then
-            ' Only NoDevice, SelectedDevice and None lead to the device state being read again.
-            ' Every other recorded view is simply re-applied. A recorded view with no case here
-            ' (NoPermission, NotSupportedDevice, DeviceUpdate, NoRemotePermission) leaves the
+            ' Only NoDevice, SelectedDevice, None, NoPermission and NotSupportedDevice lead to the
+            ' device state being read again. Every other recorded view is simply re-applied. A
+            ' recorded view with no case here (DeviceUpdate, NoRemotePermission) leaves the
             ' screen and mViewStyleNow as they are.
             Select Case mViewStyleNow
                 Case ViewStyle.Loading
                     SwitchView(ViewStyle.Loading)
                 Case ViewStyle.LoadingFailure
                     SwitchView(ViewStyle.LoadingFailure)
-                Case ViewStyle.NoDevice, ViewStyle.SelectedDevice, ViewStyle.None
+                Case ViewStyle.NoDevice, ViewStyle.SelectedDevice, ViewStyle.None, ViewStyle.NoPermission, ViewStyle.NotSupportedDevice
                     ' A load failure outranks an empty device, and an empty device outranks the
                     ' selection check. A negative selected index means no row is selected.
                     If dev.GetLoadContactStatus() = DeviceStatus.LoadFail Then
