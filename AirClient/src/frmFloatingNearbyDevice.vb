@@ -21,6 +21,7 @@ Public Class frmFloatingNearbyDevice : Inherits frmAirBase
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         mSocket = socket
+        InitDownloadManager()
     End Sub
 
     '初始化时调用的初始化控件
