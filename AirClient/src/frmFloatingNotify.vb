@@ -42,6 +42,15 @@ Public Class frmFloatingNotify
         ' The count is added whatever pblnCancelClose holds after the base call.
         AirMagnt.GetAndAdd("Notification").AddClickTime()
     End Sub
+
+    Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
+        RemoveHandler mSocket.OnMsgCenterDeleteAllNotificationFinish, AddressOf OnCallBack
+        RemoveHandler mSocket.OnMsgCenterDeleteNotificationFinish, AddressOf OnCallBack
+        RemoveHandler mSocket.OnMsgCenterNotificationsParsed, AddressOf OnCallBack
+        RemoveHandler mSocket.OnMsgCenterImageDownloaded, AddressOf OnImageDownloadCallBack
+        RemoveHandler mSocket.OnNotifi, New CEventHandler(Of quameVik.Android.AirEventArgs)(AddressOf OnCallBack)
+        MyBase.OnFormClosed(e)
+    End Sub
     Private Sub InitDataGrid()
 
     End Sub
