@@ -187,7 +187,7 @@ Public Class frmFullScreenAirMirrorControl
     Private Sub RefreshScreenImage(dblRatio As Double)
 
 
-        Me.btnListening.Visible = DevRecord.LastOpenedWindowsTable.ShowListeningFunction
+        Me.btnListening.Visible = DevRecord.LastOpenedWindowsTable.ShowListeningFunction AndAlso Not Me.IsVirtualDisplay
     End Sub
 
     Private Sub RefreshPhoneFunctionButtonSizeLocation()
@@ -272,6 +272,7 @@ Public Class frmFullScreenAirMirrorControl
 #Region "公开函数"
     Private mQuality As ScreenshotDefinition
     Private mRatio As Double
+    Private mOwnedFrame As Bitmap
 
     ''' <summary>
     ''' For an extra screen or camera, the frame is copied into a new bitmap owned by the picture
@@ -288,6 +289,8 @@ Public Class frmFullScreenAirMirrorControl
             g.DrawImage(imNewScreenImage, 0, 0, imNewScreenImage.Width, imNewScreenImage.Height)
 
             Me.pbScreenImage.Image = bnOriginal
+            If Me.mOwnedFrame IsNot Nothing Then Me.mOwnedFrame.Dispose()
+            Me.mOwnedFrame = bnOriginal
             g.Dispose()
         Else
             Me.pbScreenImage.Image = imNewScreenImage
@@ -519,10 +522,10 @@ Public Class frmFullScreenAirMirrorControl
 
     Private mHasClose As Boolean
     ''' <summary>
-    ''' Returning True marks every command key as handled, so none gets default processing.
+    ''' Command keys get the default processing of the base form.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
-        Return True
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Private Sub frmFullScreenControl_KeyDown(sender As Object, e As KeyEventArgs)
         Me.Refresh()
