@@ -70,7 +70,9 @@ Public Class frmGames : Inherits frmAirBase
     End Sub
 
     Private Sub wbNavigate_DocumentCompleted(sender As Object, e As WebNavigatedEventArgs)
+#If DEBUG Then
         wbFeedback.WebBrowser.ShowDevTools()
+#End If
         ' Once a load error has been recorded, completed navigations leave the progress display
         ' alone.
         If (mHasFailed) Then Exit Sub
