@@ -354,7 +354,7 @@ Public Class frmNearbyTransferList
 		Get
 			' Stops at the first downloading row. An empty grid returns False.
 			For Each row As DataGridViewRow In dgvTask.Rows
-				If CType(row.Tag, DataTransferEventArgs).Value.InstallState = InstallState.Downloading Then
+				If CType(row.Tag, MultiThreadDownloadItem).InstallState = InstallState.Downloading Then
 					Return True
 				End If
 			Next
@@ -363,8 +363,8 @@ Public Class frmNearbyTransferList
     End Property
 
     Private Sub RemoveRow(ByVal intIndex As Integer)
-        ' Only indexes from 1 to RowCount - 1 get past this check, so row 0 is never handled here.
-        If intIndex < 1 OrElse intIndex >= Me.dgvTask.RowCount Then Return
+        ' Only indexes from 0 to RowCount - 1 get past this check.
+        If intIndex < 0 OrElse intIndex >= Me.dgvTask.RowCount Then Return
 
     End Sub
 
