@@ -118,8 +118,8 @@ Public Class frmPromptMessage
     End Sub
 
     ''' <summary>
-    ''' Both bounds below use the base 400x68, taken before any per-state resize, so a later height
-    ''' increase does not move the top edge.
+    ''' The bottom bound uses the base height 68, taken before any per-state resize, so a later
+    ''' height increase does not move the top edge.
     ''' </summary>
     Public Sub SetPromptMessage(ByVal pmsState As PromptMessageState)
 
@@ -132,7 +132,6 @@ Public Class frmPromptMessage
         Dim selectedScreen As Screen = Screen.FromPoint(FrmMain.DesktopLocation)
 
         Dim boundBottom As Integer = selectedScreen.Bounds.Bottom - intHeight
-        Dim boundRight As Integer = selectedScreen.Bounds.Right - intWidth
 
         ' When rdoHide is checked the popup sits at that screen's bottom-right corner; otherwise
         ' it aligns under the main window's right edge.
@@ -148,7 +147,7 @@ Public Class frmPromptMessage
                 Case PromptMessageState.PS_NeedRestart
                     Me.Size = New Size(80, intHeight + 20)
             End Select
-            Me.Location = New Point(boundRight, boundBottom)
+            Me.Location = New Point(selectedScreen.Bounds.Right - Me.Width, boundBottom)
         Else
             Select Case pmsState
                 Case PromptMessageState.PS_LeftMessage, PromptMessageState.PS_PrintScreen, PromptMessageState.PS_SwitchIme, PromptMessageState.PS_NoticePrintScreen, PromptMessageState.PS_SwitchAirdroidTip
