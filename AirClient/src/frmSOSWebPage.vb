@@ -37,7 +37,7 @@ Public Class frmSOSWebPage
         AddHandler wbFeedback.NewMessage, AddressOf WebBrowser_NewMessage
     End Sub
     Protected Overrides Sub InitControls()
-        btnBack.Tag = mLanguage.GetString("OBTN_REFRESH")
+        btnBack.Tag = mLanguage.GetString("OBTN_BACK")
         btnForward.Tag = mLanguage.GetString("OBTN_FORWARD")
         btnRefresh.Tag = mLanguage.GetString("OBTN_REFRESH")
 #Region " 设置按钮颜色 "
