@@ -90,6 +90,7 @@ Public Class frmScreenRecordingTime : Inherits TransparencyForm
 
     Private Sub frmFloatingTransferGuide_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         '绘制窗体
+        mFromGraphics = e.Graphics
         DrawWindow()
     End Sub
 
