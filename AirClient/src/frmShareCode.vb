@@ -100,7 +100,7 @@ Public Class frmShareCode
     End Sub
 
     Private Sub FormatCode()
-        Dim location As Integer = txtAlterNickname.Parent.PointToScreen(Me.txtAlterNickname.Location).X - Me.Bounds.X
+        Dim location As Integer = Me.txtAlterNickname.Location.X
         txtAlterNickname.Location = New Point(location, Me.txtAlterNickname.Location.Y)
     End Sub
 
