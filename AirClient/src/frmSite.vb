@@ -127,6 +127,7 @@ Public Class frmSite
 
         End If
 
+        RemoveHandler Me.lblInfo.LinkClicked, AddressOf lblInfo_LinkClicked
         AddHandler Me.lblInfo.LinkClicked, AddressOf lblInfo_LinkClicked
 
     End Sub
