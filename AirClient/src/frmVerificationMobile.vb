@@ -64,18 +64,20 @@ Public Class frmVerificationMobile
     End Sub
 
     Private isMouseDown As Boolean
+    Private mouseDownPoint As Point
 
     Private Sub frmSettings_MouseDown(sender As Object, e As MouseEventArgs)
         isMouseDown = True
+        mouseDownPoint = e.Location
     End Sub
 
     Private Sub frmSettings_MouseMove(sender As Object, e As MouseEventArgs)
         If isMouseDown Then
-            Dim x As Integer = e.X
-            Dim y As Integer = e.Y
-            ' Follows the cursor, less the press offset inside the form, plus a fixed shift;
-            ' cursor (500,300) pressed at (20,10) puts the form at (233,281).
-            Me.Location = New Point(MousePosition.X - x - 247, MousePosition.Y - y - 9)
+            Dim x As Integer = e.X - mouseDownPoint.X
+            Dim y As Integer = e.Y - mouseDownPoint.Y
+            ' Moves the form by the pointer's shift from the press point inside the form;
+            ' pressed at (20,10), a move to (30,15) shifts the form by (10,5).
+            Me.Location = New Point(Me.Left + x, Me.Top + y)
         End If
     End Sub
 
