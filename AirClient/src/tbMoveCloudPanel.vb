@@ -78,6 +78,7 @@ Public Class tbMoveCloudPanel
         ' Position depends on how many paints have run, not on elapsed time. The first paint gives
         ' x = 40, then 30, 20, and so on. Any other repaint also moves the cloud.
         inCount -= 10
+        If 50 + inCount + CloudFrontImage.Width < 0 Then inCount = Me.Width - 50
         Me.tbImageLeft = 50 + inCount
 
         Dim pt As New Point(tbImageLeft, tbImageTop)
