@@ -67,11 +67,13 @@ Public Class tbRichTextBoxMenu
         dlgSuggest.intCurWordStart = intLeftWordPos
         dlgSuggest.intCurWordLength = intRightWordPos - intLeftWordPos
         ' Mid is 1-based, hence the +1; selection end 7 and word end 10 give the characters at
-        ' offsets 7 to 9. A selection reaching past the word end gives a negative length, which
-        ' Mid rejects.
-        dlgSuggest.strRightAdd = Mid(content, intSelectionStart + intSelectionLength + 1, Me.GetWordEnd(content) - (intSelectionStart + intSelectionLength))
-        dlgSuggest.ShowDialog(Me.FindForm)
-        ' This runs whatever the dialog result. strTarget must not be Nothing, and an empty string
+        ' offsets 7 to 9. A selection reaching past the word end gives an empty string.
+        dlgSuggest.strRightAdd = Mid(content, intSelectionStart + intSelectionLength + 1, Math.Max(0, Me.GetWordEnd(content) - (intSelectionStart + intSelectionLength)))
+        If dlgSuggest.ShowDialog(Me.FindForm) = DialogResult.Cancel OrElse dlgSuggest.strTarget Is Nothing Then
+            dlgSuggest.Dispose()
+            Return
+        End If
+        ' This runs only when the dialog is not cancelled and strTarget is set; an empty string
         ' deletes the word.
         Dim intReplaceWordLength As Integer = intRightWordPos - intLeftWordPos
         Me.Select(intLeftWordPos, intReplaceWordLength)
@@ -120,7 +122,7 @@ Public Class tbRichTextBoxMenu
         Next
         If Me.ReadOnly OrElse Me.Text.Length = 0 Then
             Me.mMainMenu.Items(MenuID_Cut).Enabled = False
-            Me.mMainMenu.Items(MenuID_Paste).Enabled = False
+            Me.mMainMenu.Items(MenuID_Paste).Enabled = Not Me.ReadOnly
         Else
             If Me.BorderStyle = Windows.Forms.BorderStyle.None AndAlso Me.SelectionLength = 0 Then
                 Me.mMainMenu.Items(MenuID_Cut).Enabled = False
