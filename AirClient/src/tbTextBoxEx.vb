@@ -53,6 +53,7 @@ Public Class tbTextBoxEx
         End Get
         Set(value As String)
             mtbPromptText = value
+            If mlblPrompt IsNot Nothing Then mlblPrompt.Text = value
         End Set
     End Property
 
@@ -141,8 +142,8 @@ Public Class tbTextBoxEx
     Private Sub Password()
         If mblnIsPassword = False Then Return
 
-        If mpicPrompt Is Nothing Then
-            mpicPrompt = New PictureBox()
+        If mpbPasswordVisible Is Nothing Then
+            If mpicPrompt Is Nothing Then mpicPrompt = New PictureBox()
 
             If Me.Size.Height <> 0 Then
                 mpicPrompt.Size = New Size(Me.Size.Width - 20, Me.Size.Height - 2)
@@ -167,6 +168,8 @@ Public Class tbTextBoxEx
             If Me.Size.Height <> 0 Then
                 mpicPrompt.Size = New Size(Me.Size.Width - 20, Me.Size.Height - 2)
             End If
+            mpbPasswordVisible.Location = New Point(mpicPrompt.Width - 12, 0)
+            mpbPasswordVisible.Size = mpicPrompt.Size
 
             ShowPasswordBtn()
         End If
@@ -213,13 +216,19 @@ Public Class tbTextBoxEx
             ' Unmasked text shows the open-eye icon and sets mblnPasswordVisible; masked text
             ' shows the closed one.
             If Not Me.IsPasswordChar Then
-                mpbPasswordVisible.Image = My.Resources.password_visible
+                SetEyeImage(My.Resources.password_visible)
                 Me.mblnPasswordVisible = True
             Else
-                mpbPasswordVisible.Image = My.Resources.password
+                SetEyeImage(My.Resources.password)
                 Me.mblnPasswordVisible = False
             End If
         End If
+    End Sub
+
+    Private Sub SetEyeImage(img As Image)
+        Dim old = mpbPasswordVisible.Image
+        mpbPasswordVisible.Image = img
+        If old IsNot Nothing Then old.Dispose()
     End Sub
 
     Public Sub HidePasswordBtn()
@@ -233,11 +242,11 @@ Public Class tbTextBoxEx
         ' Toggles masking and keeps the icon and flag in step.
         If Me.IsPasswordChar Then
             Me.PasswordChar = Nothing
-            mpbPasswordVisible.Image = My.Resources.password_visible
+            SetEyeImage(My.Resources.password_visible)
             Me.mblnPasswordVisible = True
         Else
-            Me.PasswordChar = "●"
-            mpbPasswordVisible.Image = My.Resources.password
+            Me.PasswordChar = If(mchPasswordChar <> Nothing, mchPasswordChar, "●"c)
+            SetEyeImage(My.Resources.password)
             Me.mblnPasswordVisible = False
         End If
 
@@ -269,6 +278,7 @@ Public Class tbTextBoxEx
         mlblPrompt.Size = New Size(Me.Width - 10, 25)
 
         Me.Controls.Add(mlblPrompt)
+        If Len(Me.Text) <> 0 Then mlblPrompt.Hide()
 
         AddHandler mlblPrompt.Click, AddressOf mlblPrompt_Click
 
@@ -279,6 +289,7 @@ Public Class tbTextBoxEx
 
         ' Len of Nothing is 0, so null text shows the prompt as well. GetText is raised only for
         ' non-empty text.
+        If mlblPrompt Is Nothing Then Return
         If Len(Me.Text) = 0 Then
             mlblPrompt.Show()
         Else
