@@ -66,7 +66,7 @@ Partial Class ucAirImeConnectedFailure
         '
         Me.btnRetry.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.btnRetry.BackColor = System.Drawing.Color.Transparent
-        Me.btnRetry.Cursor = System.Windows.Forms.Cursors.AppStarting
+        Me.btnRetry.Cursor = System.Windows.Forms.Cursors.Hand
         Me.btnRetry.Font = New System.Drawing.Font("Microsoft YaHei UI", 12.0!)
         Me.btnRetry.Image = Nothing
         Me.btnRetry.Location = New System.Drawing.Point(252, 333)
