@@ -149,6 +149,7 @@ Partial Public Class ucAirImeInput
             btnHint.Visible = True
             txtInput.ReadOnly = False
             ' Reattached before clearing, so the clear does raise TextChanged.
+            RemoveHandler txtInput.TextChanged, AddressOf txtInput_TextChanged
             AddHandler txtInput.TextChanged, AddressOf txtInput_TextChanged
             txtInput.Text = ""
         End If
