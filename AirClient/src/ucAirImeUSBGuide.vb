@@ -107,7 +107,8 @@ Public Class ucAirImeUSBGuide
         End If
 
         ' The returned task is not awaited, so this handler returns before mirroring finishes.
-        StartADBAirMirror(e.DeviceId)
+        ' A fault in the task is observed and shows the failed view.
+        StartADBAirMirror(e.DeviceId).ContinueWith(Sub(t) SwitchView(USBConnectState.failed), TaskContinuationOptions.OnlyOnFaulted)
 
     End Sub
 
