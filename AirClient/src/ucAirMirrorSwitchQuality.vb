@@ -43,7 +43,7 @@ Public Class ucAirMirrorSwitchQuality
         ' stay after them.
         If blnIsStreaming = True Then
             lblTitle.Text = mLanguage.GetWord("Sys.Select_Streaming_Rate")
-            rdbLD.Text = String.Format("{0}", SDValue.Height)
+            rdbLD.Text = String.Format("{0}", LDValue.Height)
             rdbSD.Text = String.Format("{0}", 480)
             rdbHD.Text = String.Format("{0}", 720)
 
