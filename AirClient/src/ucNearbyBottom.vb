@@ -16,6 +16,7 @@ Public Class ucNearbyBottom
         ' Modal, so this handler waits until the guide closes; each click builds a new guide.
         mSettingIme = New frmNearbyNoDeviceGuide()
         mSettingIme.ShowDialog()
+        mSettingIme.Dispose()
     End Sub
 
     Private Sub lblSearchGuide_MouseHover(sender As Object, e As EventArgs)
