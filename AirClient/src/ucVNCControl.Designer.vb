@@ -5,7 +5,14 @@ Partial Class ucVNCControl
     'UserControl 重写 Dispose，以清理组件列表。
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        MyBase.Dispose(disposing)
+        Try
+            If disposing Then
+                If components IsNot Nothing Then components.Dispose()
+                If cmsSaveAS IsNot Nothing Then cmsSaveAS.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
     End Sub
 
     'Windows 窗体设计器所必需的
