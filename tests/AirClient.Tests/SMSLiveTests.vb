@@ -102,6 +102,11 @@ Public Class SMSLiveTests
                       Dim people As Control = CType(picker.Items(0), ToolStripControlHost).Control.Controls(0).Controls(0)
                       GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(people, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
                       Assert.Equal(New AirClient.EmojiGroupManager().GetEmojiCode(0), frm.Controls.Find("rtxtSMSMessage", True)(0).Text)
+                      ' The grid is read row by row: the second cell of the first row is the second emoji.
+                      Dim picked As Integer = -1
+                      AddHandler CType(people, AirClient.EmojiGroupControl).EmojiSelected, Sub(s, e) picked = e.Data
+                      GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(people, {New MouseEventArgs(MouseButtons.Left, 1, 27, 2, 0)})
+                      Assert.Equal(1, picked)
                   End Sub)
     End Sub
 
