@@ -52,6 +52,18 @@ Public Class PopupTests
             click("btnSend")
             Assert.Contains(Newtonsoft.Json.Linq.JArray.Parse(IO.File.ReadAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "sms.json"))),
                             Function(m) CStr(m("PhoneNumber")) = "+15559876" AndAlso CStr(m("Content")) = "Who is this?")
+            ' Enter in the reply box sends the reply too.
+            WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 0)
+            IO.File.WriteAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "incoming", "c.json"), "{""type"":""call"",""number"":""+15559876"",""state"":""missed""}")
+            WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 1)
+            pop = AirClient.frmMsgBase.mDicCallMissFrm.Values.Single()
+            click("btnMoreAction1")
+            pop.SendContent = "Sent with Enter"
+            For Each key In {"OnKeyDown", "OnKeyUp"}
+                GetType(Control).GetMethod(key, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pop.Controls.Find("txtSendContent", True)(0), {New KeyEventArgs(Keys.Enter)})
+            Next
+            Assert.Contains(Newtonsoft.Json.Linq.JArray.Parse(IO.File.ReadAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "sms.json"))),
+                            Function(m) CStr(m("Content")) = "Sent with Enter")
             ' The pointer on a pop-up keeps it past its time; once the pointer has left, it closes after its time.
             IO.File.WriteAllText(IO.Path.Combine(data, "phones", "9A271FFAZ00", "incoming", "c.json"), "{""type"":""call"",""number"":""+15559876"",""state"":""missed""}")
             WaitFor(Function() AirClient.frmMsgBase.mDicCallMissFrm.Count = 1)
