@@ -55,18 +55,18 @@ Public Class frmAirMirrorGuide
         InitializeComponent()
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
-        AddHandler Me.Paint, AddressOf frmFloatingTransferGuide_Paint
+        AddHandler Me.Paint, AddressOf frmAirMirrorGuide_Paint
 
-        AddHandler Me.MouseEnter, AddressOf frmFlatingButton_MouseEnter
-        AddHandler Me.MouseLeave, AddressOf frmFlatingButton_MouseLeave
-        AddHandler Me.MouseMove, AddressOf frmFloatingTransferGuide_MouseMove
+        AddHandler Me.MouseEnter, AddressOf frmAirMirrorGuide_MouseEnter
+        AddHandler Me.MouseLeave, AddressOf frmAirMirrorGuide_MouseLeave
+        AddHandler Me.MouseMove, AddressOf frmAirMirrorGuide_MouseMove
 
-        AddHandler Me.MouseDown, AddressOf frmFloatingTransferGuide_MouseDown
+        AddHandler Me.MouseDown, AddressOf frmAirMirrorGuide_MouseDown
 
-        AddHandler Me.Load, AddressOf frmFloatingTransferGuide_Load
-        AddHandler Me.LocationChanged, AddressOf frmFloatingTransferGuide_LocationChanged
-        AddHandler Me.FormClosing, AddressOf frmFloatingTransferGuide_FormClosing
-        AddHandler Me.Click, AddressOf frmFloatingTransferGuide_Click
+        AddHandler Me.Load, AddressOf frmAirMirrorGuide_Load
+        AddHandler Me.LocationChanged, AddressOf frmAirMirrorGuide_LocationChanged
+        AddHandler Me.FormClosing, AddressOf frmAirMirrorGuide_FormClosing
+        AddHandler Me.Click, AddressOf frmAirMirrorGuide_Click
         AddHandler Me.Deactivate, AddressOf Me.frmAirMirrorGuide_Deactivate
         AddHandler Me.Disposed, AddressOf Me.frmAirMirrorGuide_Disposed
         ' Must run before DrawForm, which draws through mFromGraphics.
@@ -111,17 +111,17 @@ Public Class frmAirMirrorGuide
         Me.Invalidate()
     End Sub
 
-    Private Sub frmFloatingTransferGuide_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub frmAirMirrorGuide_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         If Me.mFormImg IsNot Nothing Then
             e.Graphics.DrawImage(Me.mFormImg, 0, 0)
         End If
     End Sub
 
-    Private Sub frmFlatingButton_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmAirMirrorGuide_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.MouseEnterHandler()
     End Sub
 
-    Private Sub frmFlatingButton_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmAirMirrorGuide_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.MouseLeaveHandler()
     End Sub
 
@@ -137,21 +137,21 @@ Public Class frmAirMirrorGuide
 
     End Sub
 
-    Private Sub frmFloatingTransferGuide_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub frmAirMirrorGuide_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
 
     End Sub
 
-    Private Sub frmFloatingTransferGuide_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub frmAirMirrorGuide_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
 
     End Sub
 
-    Private Sub frmFloatingTransferGuide_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmAirMirrorGuide_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Icon = My.Resources.favicon
     End Sub
 
     Public Sub BringArrow()
     End Sub
-    Private Sub frmFloatingTransferGuide_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmAirMirrorGuide_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
     Public Sub MoveGuide()
@@ -173,12 +173,12 @@ Public Class frmAirMirrorGuide
     End Sub
 
 
-    Private Sub frmFloatingTransferGuide_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmAirMirrorGuide_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
 
 
     End Sub
 
-    Private Sub frmFloatingTransferGuide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmAirMirrorGuide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
     Public Sub ShowPointOnRight()

@@ -48,10 +48,10 @@ Public Class frmAirMirrorTipOnScreen : Implements IAirMirrorTip
     Private Sub DrawForm(ByVal imImage As Image)
     End Sub
 
-    Private Sub frmFloatingTransferGuide_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub frmAirMirrorTipOnScreen_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
     End Sub
 
-    Private Sub frmFloatingTransferGuide_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmAirMirrorTipOnScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 #End Region
     ''' <summary>

@@ -48,12 +48,12 @@ Public Class frmListenTip : Implements IAirMirrorTip
     Private Sub DrawForm(ByVal imImage As Image)
     End Sub
 
-    Private Sub frmFloatingTransferGuide_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub frmListenTip_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         TextRenderer.DrawText(e.Graphics, mText, Me.Font, Me.ClientRectangle, Me.ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
     End Sub
 
     ''' <summary>The tip fits its text and closes itself after two seconds.</summary>
-    Private Sub frmFloatingTransferGuide_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmListenTip_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Size = TextRenderer.MeasureText(If(mText, ""), Me.Font) + New Size(24, 12)
         tmrClose.Interval = 2000
         tmrClose.Start()

@@ -88,13 +88,13 @@ Public Class frmScreenRecordingTime : Inherits TransparencyForm
 
     End Sub
 
-    Private Sub frmFloatingTransferGuide_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub frmScreenRecordingTime_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         '绘制窗体
         mFromGraphics = e.Graphics
         DrawWindow()
     End Sub
 
-    Private Sub frmFloatingTransferGuide_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmScreenRecordingTime_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Changing ShowInTaskbar once the handle exists makes Windows Forms recreate the window,
         ' so styles set on the old handle are lost. This includes the one SetPenetrate adds.
         Me.ShowInTaskbar = True

@@ -57,21 +57,21 @@ Public Class frmVerificationMobile
     ''' <remarks></remarks>
     Private Sub InitMouseMove(conParan As Control)
 
-        AddHandler conParan.MouseDown, New MouseEventHandler(AddressOf frmSettings_MouseDown)
-        AddHandler conParan.MouseMove, New MouseEventHandler(AddressOf frmSettings_MouseMove)
-        AddHandler conParan.MouseUp, New MouseEventHandler(AddressOf frmSettings_MouseUp)
+        AddHandler conParan.MouseDown, New MouseEventHandler(AddressOf frmVerificationMobile_MouseDown)
+        AddHandler conParan.MouseMove, New MouseEventHandler(AddressOf frmVerificationMobile_MouseMove)
+        AddHandler conParan.MouseUp, New MouseEventHandler(AddressOf frmVerificationMobile_MouseUp)
 
     End Sub
 
     Private isMouseDown As Boolean
     Private mouseDownPoint As Point
 
-    Private Sub frmSettings_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub frmVerificationMobile_MouseDown(sender As Object, e As MouseEventArgs)
         isMouseDown = True
         mouseDownPoint = e.Location
     End Sub
 
-    Private Sub frmSettings_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub frmVerificationMobile_MouseMove(sender As Object, e As MouseEventArgs)
         If isMouseDown Then
             Dim x As Integer = e.X - mouseDownPoint.X
             Dim y As Integer = e.Y - mouseDownPoint.Y
@@ -81,7 +81,7 @@ Public Class frmVerificationMobile
         End If
     End Sub
 
-    Private Sub frmSettings_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub frmVerificationMobile_MouseUp(sender As Object, e As MouseEventArgs)
         isMouseDown = False
     End Sub
 
