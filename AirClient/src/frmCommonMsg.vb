@@ -332,7 +332,6 @@ Public Class frmCommonMsg
         End If
         '将指定ButtonPanel ,相关全部下压，并且 可形成回复状态
         pnlButton.Top = Me.mMaxHeight - pnlButton.Height
-        Me.pnlContent.Top = intTopPosition
         Me.pnlContent.Height = Me.pnlButton1.Top - intTopPosition
         If Me.mViewStyle = MsgViewStyle.Reply Then
             Me.pnlReply.Visible = True
