@@ -186,8 +186,7 @@ Partial Public Class AirDataGridViewRow
             DetachGridHandlers(TryCast(sender, System.Windows.Forms.DataGridView))
             Return
         End If
-        Dim clientLocation As Point = e.Location
-        SetMouseRectangle(clientLocation, mDeleteRectangle, mDeleteMouseStates)
+        SetMouseRectangle(e.Location, mDeleteRectangle, mDeleteMouseStates)
     End Sub
     ''' <summary>
     ''' Every row subscribes to the same grid, so each row sees every click. Only the row whose
@@ -198,9 +197,8 @@ Partial Public Class AirDataGridViewRow
             DetachGridHandlers(TryCast(sender, System.Windows.Forms.DataGridView))
             Return
         End If
-        Dim location As Point = e.Location
         If e.Button = MouseButtons.Left Then
-            If mDeleteRectangle.Contains(location) Then
+            If mDeleteRectangle.Contains(e.Location) Then
                 If mCanDelete Then
                     StartDelete()
                 End If
