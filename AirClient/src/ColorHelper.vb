@@ -101,12 +101,12 @@ Public Class ColorHelper
 	Public Shared RemoteSupportTipTextColor As Color
 
 	''' <summary>
-	''' Tile cache: the outer key is the separator colour and the inner key is the anchor value.
-	''' Entries are never removed, so it holds one bitmap per distinct pair for the life of the
-	''' process. Color keys use Color equality, which compares more than the ARGB value, so
-	''' Color.Black and Color.FromArgb(0, 0, 0) are different keys.
+	''' Tile cache: the outer key is the background and separator colour pair and the inner key is
+	''' the anchor value. Entries are never removed, so it holds one bitmap per distinct key for the
+	''' life of the process. Color keys use Color equality, which compares more than the ARGB value,
+	''' so Color.Black and Color.FromArgb(0, 0, 0) are different keys.
 	''' </summary>
-	Public Shared DicBackgroupImage As Dictionary(Of Color, Dictionary(Of AnchorStyles, Image))
+	Public Shared DicBackgroupImage As Dictionary(Of Tuple(Of Color, Color), Dictionary(Of AnchorStyles, Image))
 
 
 	Public Shared AirMirrorHintTextColor As Color
@@ -231,7 +231,7 @@ Public Class ColorHelper
 		DialPadSelectedBgColor = Color.FromArgb(241, 242, 243)
 		ExtSDTipTextColor = Color.FromArgb(255, 148, 36)
 		BusinessGroupDeviceCountTextColor = Color.FromArgb(171, 171, 171)
-		DicBackgroupImage = New Dictionary(Of Color, Dictionary(Of AnchorStyles, Image))()
+		DicBackgroupImage = New Dictionary(Of Tuple(Of Color, Color), Dictionary(Of AnchorStyles, Image))()
 	End Sub
 
 	''' <summary>
@@ -242,9 +242,10 @@ Public Class ColorHelper
 	''' <param name="ancho">The anchor style. (BOTTOM | RIGHT)</param>
 	''' <returns>The background image.</returns>
 	Public Shared Function GetBackgroupImage(backColor As Color, separateColor As Color, ancho As AnchorStyles) As Image
-		' Builds a tile only when this separator colour and anchor pair is not cached yet.
+		' Builds a tile only when this background, separator colour and anchor are not cached yet.
 		' Otherwise the tile already stored is returned as is.
-		If Not DicBackgroupImage.ContainsKey(separateColor) OrElse Not DicBackgroupImage(separateColor).ContainsKey(ancho) Then
+		Dim key = Tuple.Create(backColor, separateColor)
+		If Not DicBackgroupImage.ContainsKey(key) OrElse Not DicBackgroupImage(key).ContainsKey(ancho) Then
 			' A 2 by 2 pixel tile.
 			Dim bmp As Bitmap = New Bitmap(2, 2)
 			Dim g As Graphics = Graphics.FromImage(bmp)
@@ -271,18 +272,18 @@ Public Class ColorHelper
 			g.Dispose()
 			' The outer entry can already exist when only this anchor was missing, and Add throws
 			' on a duplicate key, so the entry is created only when absent.
-			If Not DicBackgroupImage.ContainsKey(separateColor) Then
-				DicBackgroupImage.Add(separateColor, New Dictionary(Of AnchorStyles, Image)())
+			If Not DicBackgroupImage.ContainsKey(key) Then
+				DicBackgroupImage.Add(key, New Dictionary(Of AnchorStyles, Image)())
 			End If
 
-			If Not DicBackgroupImage(separateColor).ContainsKey(ancho) Then
-				DicBackgroupImage(separateColor).Add(ancho, bmp)
+			If Not DicBackgroupImage(key).ContainsKey(ancho) Then
+				DicBackgroupImage(key).Add(ancho, bmp)
 			End If
 		End If
 
 		' The same cached instance goes to every caller, so disposing it or drawing on it affects
 		' every other user of that tile.
-		Return DicBackgroupImage(separateColor)(ancho)
+		Return DicBackgroupImage(key)(ancho)
 	End Function
 
 	''' <summary>
