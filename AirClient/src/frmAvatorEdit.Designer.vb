@@ -16,6 +16,7 @@ Partial Class frmAvatorEdit
         Me.pnlContainer = New quameVik.Components.tbPanel
         Me.btnmini = New quameVik.Components.tbButton
         Me.btnclose = New quameVik.Components.tbButton
+        Me.WebBrowserCenter = New quameVik.Components.tbWebBrowserEx
         '
         'pnlContainer
         '
@@ -28,6 +29,12 @@ Partial Class frmAvatorEdit
         'btnclose
         '
         Me.btnclose.Name = "btnclose"
+        '
+        'WebBrowserCenter
+        '
+        Me.WebBrowserCenter.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.WebBrowserCenter.Name = "WebBrowserCenter"
+        Me.Controls.Add(Me.WebBrowserCenter)
 
     End Sub
     Friend WithEvents pnlContainer As quameVik.Components.tbPanel

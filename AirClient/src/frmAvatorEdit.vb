@@ -24,6 +24,11 @@ Public Class frmAvatorEdit
     Public ReadOnly Property Avatar() As System.Drawing.Image
 
     Private ReadOnly Property User() As AirUser
+        Get
+            Return ApplicationHelper.CurrentUser
+        End Get
+    End Property
+
 
 #End Region
 
