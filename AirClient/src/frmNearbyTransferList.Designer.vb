@@ -43,6 +43,7 @@ Partial Class frmNearbyTransferList
 		Me.timiTunesDowmload = New System.Windows.Forms.ToolStripMenuItem()
 		Me.tsmiShowError = New System.Windows.Forms.ToolStripMenuItem()
 		Me.lblTitle = New System.Windows.Forms.Label()
+		Me.dgvTask = New tbDataGridViewEx()
 		Me.pnlMain.SuspendLayout()
 		Me.menuDownload.SuspendLayout()
 		Me.SuspendLayout()
@@ -229,10 +230,16 @@ Partial Class frmNearbyTransferList
 		Me.lblTitle.TabIndex = 1
 		Me.lblTitle.Text = "传输列表"
 		'
+		'dgvTask
+		'
+		Me.dgvTask.Dock = System.Windows.Forms.DockStyle.Fill
+		Me.dgvTask.Name = "dgvTask"
+		'
 		'frmNearbyTransferList
 		'
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(145.0!, 140.0!)
 		Me.ClientSize = New System.Drawing.Size(802, 577)
+		Me.Controls.Add(Me.dgvTask)
 		Me.Controls.Add(Me.pnlTop)
 		Me.Controls.Add(Me.pnlMain)
 		Me.Controls.Add(Me.lblTitle)
