@@ -302,6 +302,7 @@ Public Class ucAirMirrorControl
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         '获取目标手机
         DATA.Device = dev
+        mSOSParent = sosParent
 
     End Sub
 #End Region 'Constructor
@@ -798,7 +799,7 @@ Public Class ucAirMirrorControl
     Private Sub btnZoomIn_Click(sender As Object, e As EventArgs)
 
         '已经放大到最大了，不能继续采样了
-        If Me.Width >= pbScreenImage.Image.Size.Width Then Return
+        If pbScreenImage.Image Is Nothing OrElse Me.Width >= pbScreenImage.Image.Size.Width Then Return
 
         '微调宽度，使得窗体宽度是偶数（偶数才能整除2）
         If Me.Width.IsAdjusting() Then
