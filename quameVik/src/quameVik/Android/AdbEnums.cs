@@ -77,10 +77,10 @@ namespace quameVik.Android
 	[Flags]
 	public enum CallType
 	{
-		AllCall,
-		EnterCall,
-		OutCall,
-		MissCall,
+		AllCall = EnterCall | OutCall | MissCall,
+		EnterCall = 1,
+		OutCall = 2,
+		MissCall = 4,
 
 		// Other names of the same kinds.
 		CLT_INCOMING = EnterCall,
