@@ -5,8 +5,9 @@ Imports quameVik.Android
 ''' <summary>
 ''' Pop-up message form. Its layout hangs off mMaxHeight: the chosen button panel, and in Reply
 ''' style the reply panel, are bottom-aligned to it, and the form is resized to it. Owners act only
-''' through the events below. ClickAction, ClickReply, ClickClose and AutoClose all carry empty
-''' EventArgs, so a handler has to read state such as SendContent from the form.
+''' through the events below. ClickReply, ClickClose and AutoClose carry empty EventArgs, and so
+''' does ClickAction for a sent reply, so a handler has to read state such as SendContent from the
+''' form; ClickAction from an action button carries that button's ActionModel.
 ''' </summary>
 Public Class frmCommonMsg
     Inherits frmMsgBase
@@ -560,6 +561,7 @@ Public Class frmCommonMsg
                     End If
 
                     Me.pnlButton = tmp_mfrmMoreAction
+                    Me.mfrmMoreAction = New frmMoreAction()
                     Me.pnlButtonMore.Visible = Not mfrmMoreAction.Visible
                 End If
 
@@ -766,12 +768,13 @@ Public Class frmCommonMsg
 
     ''' <summary>
     ''' For btnMoreAction1 and btnMoreAction2 the Tag holds an ActionModel; for the other buttons
-    ''' TryCast gives Nothing. The event's sender is the form, not the button.
+    ''' TryCast gives Nothing. The event's sender is the form, not the button; its arguments carry
+    ''' the ActionModel.
     ''' </summary>
     Private Sub btnAction_Click(sender As Object, e As EventArgs) Handles btnMoreAction1.Click, btnMoreAction2.Click, btn3Action1.Click, btn3Action2.Click, btn3Action3.Click, btn2Action2.Click, btn2Action1.Click
         Dim actionModel As ActionModel
         actionModel = TryCast((CType(sender, Control)).Tag, ActionModel)
-        RaiseEvent ClickAction(Me, New EventArgs())
+        RaiseEvent ClickAction(Me, New AirEventArgs(Of ActionModel)(actionModel))
     End Sub
 
     ''' <summary>
