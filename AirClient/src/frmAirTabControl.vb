@@ -55,10 +55,11 @@ Public Class frmAirTabControl
     End Sub
 
     ''' <summary>
-    ''' No CloseReason is checked, so every close request only hides the window and the instance
-    ''' with its tabs stays alive for reuse.
+    ''' A user's close only hides the window and the instance with its tabs stays alive for reuse;
+    ''' the program's exit or the system's shutdown closes it.
     ''' </summary>
     Private Sub frmAirTabControl_FormClosing(sender As Object, e As FormClosingEventArgs)
+        If e.CloseReason <> CloseReason.UserClosing Then Return
         ' Mirroring goes on behind the hidden window unless the settings close it (or, asked, the user does).
         Dim closeType As CloseVNCType = My.Settings.CloseAirMirror
         If mInlineVNC IsNot Nothing AndAlso (closeType = CloseVNCType.DirectClose OrElse closeType = CloseVNCType.None AndAlso

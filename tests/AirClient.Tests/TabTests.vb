@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports quameVik.Android
 
-''' <summary>The tool window's job: a tab clicked shows its tool; closing a tab takes it and its tool away.</summary>
+''' <summary>The tool window's job: a tab clicked shows its tool; closing a tab takes it and its tool away; closing the window hides it.</summary>
 Public Class TabTests
     <Fact>
     Public Sub ATabClickedShowsItsToolAndClosingItTakesItAway()
@@ -32,6 +32,16 @@ Public Class TabTests
                 Assert.False(strip.HaveButton(AirClient.AirTabControlButtonType.Mirror))
                 Assert.Equal(AirClient.AirTabControlButtonType.Select, host.SelectedTabType)
                 Assert.Empty(pnlMain.Controls.OfType(Of AirClient.frmVNC)())
+
+                ' The user's close only hides the window; the program's exit is not held up by it.
+                Dim closing = Function(reason As CloseReason)
+                                  Dim e As New FormClosingEventArgs(reason, False)
+                                  GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, {e})
+                                  Return e.Cancel
+                              End Function
+                Assert.True(closing(CloseReason.UserClosing))
+                Assert.False(host.Visible)
+                Assert.False(closing(CloseReason.ApplicationExitCall))
             End Using
         Finally
             socket.Close()
