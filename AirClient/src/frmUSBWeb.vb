@@ -122,7 +122,11 @@ Public Class frmUSBWeb
     Private Sub wbNavigate_Navigating(sender As Object, e As WebNavigatingEventArgs)
     End Sub
 
+    ''' <summary>A load that ends without an error shows the page again.</summary>
     Private Sub wbNavigate_LoadingStateChanged(sender As Object, e As LoadingStateChangedEventArgs)
+        If e.IsLoading OrElse mHasFailed Then Return
+        Me.picIcon.Visible = False
+        Me.wbFeedback.Visible = True
     End Sub
 
     Private mConnectedDevice As Dictionary(Of String, String)
@@ -342,7 +346,7 @@ Public Class frmUSBWeb
         End If
 
         ' The flag is set before the failure view is shown so repeated error events exit early.
-        ' Only the refresh button clears it.
+        ' Only the refresh button and the failure link clear it.
         mHasFailed = True
         quameVik.CoreFoundation.LoggingService.[Error]("loginHome Load Error" + " message:" + e.ErrorCode.ToString() + " Des:" + e.ErrorText)
         Me.ShowFail()
@@ -379,8 +383,9 @@ Public Class frmUSBWeb
 
 
     Private Sub lblInfo_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        Me.wbFeedback.Reload()
+        Me.mHasFailed = False
         Me.ShowLoading()
+        Me.wbFeedback.Reload()
     End Sub
 
     Private Sub OnUserInfoRefresh()
@@ -397,10 +402,10 @@ Public Class frmUSBWeb
 
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
         ' The flag is cleared before reloading so that a new load error shows the failure view
-        ' again.
+        ' again, and the loading view is shown before the load's end replaces it.
         Me.mHasFailed = False
-        Me.wbFeedback.Reload()
         Me.GoToSNSWebPage()
+        Me.wbFeedback.Reload()
     End Sub
 
     Private Sub frmFeedback_Shown(sender As Object, e As EventArgs)

@@ -35,6 +35,22 @@ Public Class UsbTests
                     End Sub)
     End Sub
 
+    <Fact>
+    Public Sub RefreshShowsThePageAgainAndAFailedReloadShowsTheFailure()
+        WithUsbPage(Sub(data, scripts, send)
+                        Dim frm As Form = Application.OpenForms.OfType(Of AirClient.frmUSBWeb)().Single()
+                        Dim page As Control = frm.Controls.Find("WbFeedback", True)(0)
+                        Dim info As LinkLabel = frm.Controls.Find("pnlContainer", True)(0).Controls.OfType(Of LinkLabel)().Single()
+                        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.Controls.Find("btnRefresh", True)(0), {EventArgs.Empty})
+                        Assert.True(page.Visible)
+                        CType(page, quameVik_CefSharp.WinForms.BrowserTabUserControl).GetMainBrowser().Load(New Uri(IO.Path.Combine(data, "missing.html")).AbsoluteUri)
+                        Assert.True(info.Visible)
+                        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(info, {New LinkLabelLinkClickedEventArgs(New LinkLabel.Link())})
+                        Assert.True(info.Visible)
+                        Assert.False(page.Visible)
+                    End Sub)
+    End Sub
+
     Private Shared Sub Plug(data As String, serial As String, usb As String)
         IO.File.WriteAllText(IO.Path.Combine(data, "phones", serial, "device.json"), "{""serial"": """ & serial & """, ""model"": ""Pixel 7"", ""usb"": " & usb & "}")
         UsbDeviceDetector.GetInstance().Detect()
