@@ -335,7 +335,7 @@ Public Class frmDownloading
         End If
         ' The tooltip is chosen by matching the cell's displayed text against translated strings;
         ' any text outside these pairs gets an empty tooltip.
-        Select Case dgvTask.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString()
+        Select Case dgvTask.Rows(e.RowIndex).Cells(e.ColumnIndex).Value?.ToString()
             Case GetTranslation("frmDownloading.vb-12")
                 tipDgvCell.SetToolTip(dgvTask, GetTranslation("frmDownloading.vb-13"))
             Case GetTranslation("frmDownloading.vb-14")
