@@ -363,14 +363,16 @@ Public Class frmSendFileByEmail
     End Sub
 
     ''' <summary>
-    ''' Only the body and the attachment lists are reset. Subject, address and
-    ''' mCurrentAttachmentCount keep their values.
+    ''' Only the body, the attachment lists and their count are reset. Subject and address keep
+    ''' their values.
     ''' </summary>
     Private Sub Clear()
         rtxtContent.InnerControl.Text = String.Empty
         mFilesToSend.Clear()
         mTasks.Clear()
         mTaskPaths.Clear()
+        mCurrentAttachmentCount = 0
+        UpdateAttachmentLimitInfo()
         pnlFile.Visible = False
     End Sub
 

@@ -23,6 +23,20 @@ Public Class SendEmailTests
     End Sub
 
     <Fact>
+    Public Sub AfterASendTheAttachmentLimitStartsAgain()
+        OnPage(Sub(page, mail)
+                   For i = 1 To 19 ' the most one email takes
+                       Drop(page, "part" & i & ".txt", {CByte(i)})
+                   Next
+                   page.Controls.Find("txtEmail", True)(0).Text = "alice@example.com"
+                   Click(page.Controls.Find("btnSend", True)(0))
+                   WaitFor(Function() page.Controls.Find("pnlSuccess", True)(0).Visible)
+                   Drop(page, "next.txt", {20})
+                   Assert.True(page.Controls.Find("pnlFile", True)(0).Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ABadAddressIsShownAndNothingIsSent()
         OnPage(Sub(page, mail)
                    Drop(page, "report.txt", {1, 2, 3})
