@@ -315,7 +315,7 @@ Partial Public Class tbDataGridViewCallRecordsRow
         End If
 
         ' Subscribes once per row object, on its first paint. The handlers go on the whole grid
-        ' and are never removed, so every painted row gets every grid mouse event.
+        ' until the row leaves it, so every painted row gets every grid mouse event.
         If Not Me.mAddMouseEvent Then
 
             AddHandler Me.DataGridView.MouseMove, AddressOf Me.DataGridView_MouseMove
