@@ -191,37 +191,37 @@ Partial Public Class tbDataGridViewCallRecordsRow
 
         If Me.mSelectBackgroundImage IsNot Nothing Then
             ' The scaled background is rebuilt only when this row is the first displayed one.
-            ' Otherwise the image this row built last time is drawn again. For example, rowIndex 2
-            ' gives an image (source width) x 240 drawn at y = 160.
+            ' Otherwise the image this row built last time is drawn again. Either is drawn at the
+            ' row's top, the image being (source width) x the row's height.
             If isFirstDisplayedRow Then
                 If rowState.HasFlag(DataGridViewElementStates.Selected) Then
-                    Me.mSelectIconTop = Me.mSelectBackgroundImage.GetThumbnailImage(Me.mSelectBackgroundImage.Width, rowIndex * 80 + 80, Nothing, Nothing)
-                    Call graphics.DrawImage(Me.mSelectIconTop, 0, rowIndex * 80)
+                    Me.mSelectIconTop = Me.mSelectBackgroundImage.GetThumbnailImage(Me.mSelectBackgroundImage.Width, rowBounds.Height, Nothing, Nothing)
+                    Call graphics.DrawImage(Me.mSelectIconTop, 0, rowBounds.Top)
                 Else
-                    Me.mIconTop = Me.tbBackgroundImage.GetThumbnailImage(Me.tbBackgroundImage.Width, rowIndex * 80 + 80, Nothing, Nothing)
-                    Call graphics.DrawImage(Me.mIconTop, 0, rowIndex * 80)
+                    Me.mIconTop = Me.tbBackgroundImage.GetThumbnailImage(Me.tbBackgroundImage.Width, rowBounds.Height, Nothing, Nothing)
+                    Call graphics.DrawImage(Me.mIconTop, 0, rowBounds.Top)
                 End If
             Else
                 If rowState.HasFlag(DataGridViewElementStates.Selected) Then
-                    Call graphics.DrawImage(Me.mSelectIconTop, 0, rowIndex * 80)
+                    Call graphics.DrawImage(Me.mSelectIconTop, 0, rowBounds.Top)
                 Else
-                    Call graphics.DrawImage(Me.mIconTop, 0, rowIndex * 80)
+                    Call graphics.DrawImage(Me.mIconTop, 0, rowBounds.Top)
                 End If
             End If
         Else
             If isFirstDisplayedRow Then
                 If rowState.HasFlag(DataGridViewElementStates.Selected) Then
-                    Me.mSelectIconTop = Me.tbBackgroundImage.GetThumbnailImage(Me.tbBackgroundImage.Width, rowIndex * 80 + 80, Nothing, Nothing)
-                    Call graphics.DrawImage(Me.mSelectIconTop, 0, rowIndex * 80)
+                    Me.mSelectIconTop = Me.tbBackgroundImage.GetThumbnailImage(Me.tbBackgroundImage.Width, rowBounds.Height, Nothing, Nothing)
+                    Call graphics.DrawImage(Me.mSelectIconTop, 0, rowBounds.Top)
                 Else
-                    Me.mIconTop = Me.tbBackgroundImage.GetThumbnailImage(Me.tbBackgroundImage.Width, rowIndex * 80 + 80, Nothing, Nothing)
-                    Call graphics.DrawImage(Me.mIconTop, 0, rowIndex * 80)
+                    Me.mIconTop = Me.tbBackgroundImage.GetThumbnailImage(Me.tbBackgroundImage.Width, rowBounds.Height, Nothing, Nothing)
+                    Call graphics.DrawImage(Me.mIconTop, 0, rowBounds.Top)
                 End If
             Else
                 If rowState.HasFlag(DataGridViewElementStates.Selected) Then
-                    Call graphics.DrawImage(Me.mSelectIconTop, 0, rowIndex * 80)
+                    Call graphics.DrawImage(Me.mSelectIconTop, 0, rowBounds.Top)
                 Else
-                    Call graphics.DrawImage(Me.mIconTop, 0, rowIndex * 80)
+                    Call graphics.DrawImage(Me.mIconTop, 0, rowBounds.Top)
                 End If
             End If
         End If
