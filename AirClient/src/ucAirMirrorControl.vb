@@ -385,14 +385,16 @@ Public Class ucAirMirrorControl
         'reset ScreenImage
         mScreenImageRectangle = New Rectangle(0, 0, newImage.Width, newImage.Height)
 
-        ' In fit mode the picture box is sized to the fit size and the method returns early.
-        ' Margin, MinimumSize and MaximumSize are then left as they were, and the caller still
-        ' gets the border-based size. pbScreenImage.Image must already be set.
+        ' In fit mode the picture box is locked at the fit size and the method returns early, so
+        ' the caller gets the fit size. Margin is left as it was. pbScreenImage.Image must already
+        ' be set.
         If mIsFit Then
             Dim fitSize = GetFitSize(pbScreenImage.Image)
             pbScreenImage.Image = pbScreenImage.Image.Resize(fitSize.Item1)
+            pbScreenImage.MinimumSize = fitSize.Item1
+            pbScreenImage.MaximumSize = fitSize.Item1
             pbScreenImage.Size = fitSize.Item1
-            Return newImage
+            Return fitSize.Item1
         End If
 
         pbScreenImage.Margin = New Padding(0)
@@ -873,7 +875,7 @@ Public Class ucAirMirrorControl
         ' The flag is cleared before the refresh so that the refresh hides btnOrigin.
         mHasManualZoom = False
         ' MinimumSize equals MaximumSize after RefreshScreenImage, so this returns the box to the
-        ' locked border-based size.
+        ' locked size.
         pbScreenImage.Size = pbScreenImage.MinimumSize
         RefreshSizeLocation(True)
     End Sub
