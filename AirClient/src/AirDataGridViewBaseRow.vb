@@ -161,8 +161,15 @@ Public Class AirDataGridViewBaseRow
 	End Sub
 
 	Private Sub DataGridView_DoubleClick(sender As Object, e As EventArgs)
-		' This fires for a double-click anywhere on the grid, with the grid as sender rather than
-		' this row.
+		' Every row of the grid hears the grid's double-click; only the row under the pointer
+		' raises it, with the grid as sender rather than this row.
+		If DataGridView Is Nothing Then
+			Return
+		End If
+		Dim oPoint As Point = DataGridView.PointToClient(Control.MousePosition)
+		If DataGridView.HitTest(oPoint.X, oPoint.Y).RowIndex <> Index Then
+			Return
+		End If
 		RaiseEvent DoubleClick(DataGridView, New EventArgs())
 	End Sub
 
