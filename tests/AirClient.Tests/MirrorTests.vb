@@ -49,7 +49,13 @@ Public Class MirrorTests
                 Clipboard.Clear()
                 CType(GetType(AirClient.ucAirMirrorControl).GetProperty("smiSaveToClip", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(mirror), ToolStripMenuItem).PerformClick()
                 Assert.True(Clipboard.ContainsImage())
-                WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllText(log).Contains("""code"":62"))
+                ' Read while the stand-in may still append to it: a plain read would make its append fail and drop the key.
+                WaitFor(Function()
+                            If Not IO.File.Exists(log) Then Return False
+                            Using r As New IO.StreamReader(New IO.FileStream(log, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite))
+                                Return r.ReadToEnd().Contains("""code"":62")
+                            End Using
+                        End Function)
                 button("btnListening").PerformClick()
                 button("btnInput").PerformClick()
                 Assert.Equal(AirClient.AirTabControlButtonType.AirIME, host.SelectedTabType)
